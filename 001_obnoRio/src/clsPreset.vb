@@ -1,0 +1,3 @@
+Class clsPreset
+    Public Description As String
+End Class

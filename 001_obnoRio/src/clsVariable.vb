@@ -1,0 +1,4 @@
+Class clsVariable
+    Public varName As String
+    Public varGroup As String
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandADcreateUser
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

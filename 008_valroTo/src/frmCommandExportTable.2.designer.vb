@@ -1,0 +1,8 @@
+Partial Class frmCommandExportTable
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandExportTable
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmCommandScriptObject
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class frmCommandFTP
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents picDestinationFolder As System.Windows.Forms.PictureBox
+End Class

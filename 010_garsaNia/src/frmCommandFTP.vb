@@ -1,0 +1,36 @@
+Partial Class frmCommandFTP
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents KryptonGroup1 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents cmdCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmdOk As ComponentFactory.Krypton.Toolkit.KryptonButton
+    ''' <summary>
+    ''' This dialog browses folders in the local Windows shell, so it cannot list folders on the FTP
+    ''' server.
+    ''' </summary>
+    Friend WithEvents FolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents navMain As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageFTPserver As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageSource As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageDestination As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageOptions As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageSecurity As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonLabel3 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents picPassword As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtUsername As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picUsername As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtHostname As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picHostname As System.Windows.Forms.PictureBox
+    Friend WithEvents chkIncludeSubdir As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents KryptonLabel12 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtSearchPattern As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picSearchPattern As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel11 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtRootPath As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picRootPath As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdBrowseDestination As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents KryptonLabel14 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtDestinationFolder As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+End Class

@@ -1,0 +1,721 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCommandRCP
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If components IsNot Nothing Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCommandRCP))
+        Me.KryptonPanel = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
+        Me.KryptonGroup1 = New ComponentFactory.Krypton.Toolkit.KryptonGroup()
+        Me.KryptonNavigator1 = New ComponentFactory.Krypton.Navigator.KryptonNavigator()
+        Me.KryptonPage1 = New ComponentFactory.Krypton.Navigator.KryptonPage()
+        Me.KryptonLabel8 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.cmbProtocol = New ComponentFactory.Krypton.Toolkit.KryptonComboBox()
+        Me.KryptonLabel7 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.KryptonLabel2 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.optGet = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
+        Me.KryptonLabel5 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.optPut = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
+        Me.txtPassword = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.picPassword = New System.Windows.Forms.PictureBox()
+        Me.picUsername = New System.Windows.Forms.PictureBox()
+        Me.txtRemoteFile = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.cmdBrowseLocalFile = New ComponentFactory.Krypton.Toolkit.KryptonButton()
+        Me.KryptonLabel3 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.txtUsername = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.txtHostname = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.picRemoteFile = New System.Windows.Forms.PictureBox()
+        Me.KryptonLabel6 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.picTimeout = New System.Windows.Forms.PictureBox()
+        Me.picLocalFile = New System.Windows.Forms.PictureBox()
+        Me.KryptonLabel1 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.picHostname = New System.Windows.Forms.PictureBox()
+        Me.txtLocalFile = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.KryptonLabel4 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.txtTimeout = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.KryptonPage2 = New ComponentFactory.Krypton.Navigator.KryptonPage()
+        Me.KryptonLabel13 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.txtFWport = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.chkFirewallAutodetect = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
+        Me.picFWport = New System.Windows.Forms.PictureBox()
+        Me.KryptonLabel9 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.KryptonLabel12 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.txtFWpassword = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.cmbFirewall = New ComponentFactory.Krypton.Toolkit.KryptonComboBox()
+        Me.picFWpassword = New System.Windows.Forms.PictureBox()
+        Me.picFWhostname = New System.Windows.Forms.PictureBox()
+        Me.KryptonLabel11 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.txtFWhostname = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.txtFWusername = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
+        Me.KryptonLabel10 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
+        Me.picFWusername = New System.Windows.Forms.PictureBox()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.cmdCancel = New ComponentFactory.Krypton.Toolkit.KryptonButton()
+        Me.cmdOk = New ComponentFactory.Krypton.Toolkit.KryptonButton()
+        Me.picIcon = New System.Windows.Forms.PictureBox()
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
+        CType(Me.KryptonPanel, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonPanel.SuspendLayout()
+        CType(Me.KryptonGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.KryptonGroup1.Panel, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonGroup1.Panel.SuspendLayout()
+        Me.KryptonGroup1.SuspendLayout()
+        CType(Me.KryptonNavigator1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonNavigator1.SuspendLayout()
+        CType(Me.KryptonPage1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonPage1.SuspendLayout()
+        CType(Me.cmbProtocol, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picPassword, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picUsername, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picRemoteFile, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picTimeout, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picLocalFile, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picHostname, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.KryptonPage2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.KryptonPage2.SuspendLayout()
+        CType(Me.picFWport, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cmbFirewall, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picFWpassword, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picFWhostname, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picFWusername, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picIcon, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'KryptonPanel
+        '
+        Me.KryptonPanel.Controls.Add(Me.KryptonGroup1)
+        Me.KryptonPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.KryptonPanel.Location = New System.Drawing.Point(0, 0)
+        Me.KryptonPanel.Name = "KryptonPanel"
+        Me.KryptonPanel.Size = New System.Drawing.Size(411, 368)
+        Me.KryptonPanel.TabIndex = 0
+        '
+        'KryptonGroup1
+        '
+        Me.KryptonGroup1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.KryptonGroup1.GroupBorderStyle = ComponentFactory.Krypton.Toolkit.PaletteBorderStyle.ControlRibbon
+        Me.KryptonGroup1.Location = New System.Drawing.Point(0, 0)
+        Me.KryptonGroup1.Name = "KryptonGroup1"
+        '
+        'KryptonGroup1.Panel
+        '
+        Me.KryptonGroup1.Panel.Controls.Add(Me.KryptonNavigator1)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.PictureBox1)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.cmdCancel)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.cmdOk)
+        Me.KryptonGroup1.Panel.Controls.Add(Me.picIcon)
+        Me.KryptonGroup1.Size = New System.Drawing.Size(411, 368)
+        Me.KryptonGroup1.TabIndex = 0
+        '
+        'KryptonNavigator1
+        '
+        Me.KryptonNavigator1.Button.ButtonDisplayLogic = ComponentFactory.Krypton.Navigator.ButtonDisplayLogic.None
+        Me.KryptonNavigator1.Button.CloseButtonAction = ComponentFactory.Krypton.Navigator.CloseButtonAction.None
+        Me.KryptonNavigator1.Button.CloseButtonDisplay = ComponentFactory.Krypton.Navigator.ButtonDisplay.Hide
+        Me.KryptonNavigator1.Group.GroupBorderStyle = ComponentFactory.Krypton.Toolkit.PaletteBorderStyle.ControlRibbon
+        Me.KryptonNavigator1.Location = New System.Drawing.Point(10, 10)
+        Me.KryptonNavigator1.Name = "KryptonNavigator1"
+        Me.KryptonNavigator1.NavigatorMode = ComponentFactory.Krypton.Navigator.NavigatorMode.BarRibbonTabGroup
+        Me.KryptonNavigator1.Pages.AddRange(New ComponentFactory.Krypton.Navigator.KryptonPage() {Me.KryptonPage1, Me.KryptonPage2})
+        Me.KryptonNavigator1.SelectedIndex = 0
+        Me.KryptonNavigator1.Size = New System.Drawing.Size(388, 304)
+        Me.KryptonNavigator1.TabIndex = 140
+        Me.KryptonNavigator1.Text = "KryptonNavigator1"
+        '
+        'KryptonPage1
+        '
+        Me.KryptonPage1.AutoHiddenSlideSize = New System.Drawing.Size(200, 200)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel8)
+        Me.KryptonPage1.Controls.Add(Me.cmbProtocol)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel7)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel2)
+        Me.KryptonPage1.Controls.Add(Me.optGet)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel5)
+        Me.KryptonPage1.Controls.Add(Me.optPut)
+        Me.KryptonPage1.Controls.Add(Me.txtPassword)
+        Me.KryptonPage1.Controls.Add(Me.picPassword)
+        Me.KryptonPage1.Controls.Add(Me.picUsername)
+        Me.KryptonPage1.Controls.Add(Me.txtRemoteFile)
+        Me.KryptonPage1.Controls.Add(Me.cmdBrowseLocalFile)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel3)
+        Me.KryptonPage1.Controls.Add(Me.txtUsername)
+        Me.KryptonPage1.Controls.Add(Me.txtHostname)
+        Me.KryptonPage1.Controls.Add(Me.picRemoteFile)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel6)
+        Me.KryptonPage1.Controls.Add(Me.picTimeout)
+        Me.KryptonPage1.Controls.Add(Me.picLocalFile)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel1)
+        Me.KryptonPage1.Controls.Add(Me.picHostname)
+        Me.KryptonPage1.Controls.Add(Me.txtLocalFile)
+        Me.KryptonPage1.Controls.Add(Me.KryptonLabel4)
+        Me.KryptonPage1.Controls.Add(Me.txtTimeout)
+        Me.KryptonPage1.Flags = 65534
+        Me.KryptonPage1.ImageSmall = My.Resources.Resources.preferences
+        Me.KryptonPage1.LastVisibleSet = True
+        Me.KryptonPage1.MinimumSize = New System.Drawing.Size(50, 50)
+        Me.KryptonPage1.Name = "KryptonPage1"
+        Me.KryptonPage1.Size = New System.Drawing.Size(384, 273)
+        Me.KryptonPage1.Text = "Connection"
+        Me.KryptonPage1.ToolTipTitle = "Page ToolTip"
+        Me.KryptonPage1.UniqueName = "A0FA787DAA51462A0B773506B49BA2BE"
+        '
+        'KryptonLabel8
+        '
+        Me.KryptonLabel8.Location = New System.Drawing.Point(338, 147)
+        Me.KryptonLabel8.Name = "KryptonLabel8"
+        Me.KryptonLabel8.Size = New System.Drawing.Size(31, 20)
+        Me.KryptonLabel8.TabIndex = 144
+        Me.KryptonLabel8.Values.Text = "Port"
+        '
+        'cmbProtocol
+        '
+        Me.cmbProtocol.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbProtocol.DropDownWidth = 151
+        Me.cmbProtocol.Location = New System.Drawing.Point(32, 146)
+        Me.cmbProtocol.Name = "cmbProtocol"
+        Me.cmbProtocol.Size = New System.Drawing.Size(151, 21)
+        Me.cmbProtocol.TabIndex = 6
+        '
+        'KryptonLabel7
+        '
+        Me.KryptonLabel7.Location = New System.Drawing.Point(28, 125)
+        Me.KryptonLabel7.Name = "KryptonLabel7"
+        Me.KryptonLabel7.Size = New System.Drawing.Size(62, 20)
+        Me.KryptonLabel7.TabIndex = 142
+        Me.KryptonLabel7.Values.Text = "Protocol"
+        '
+        'KryptonLabel2
+        '
+        Me.KryptonLabel2.Location = New System.Drawing.Point(28, 29)
+        Me.KryptonLabel2.Name = "KryptonLabel2"
+        Me.KryptonLabel2.Size = New System.Drawing.Size(72, 20)
+        Me.KryptonLabel2.TabIndex = 126
+        Me.KryptonLabel2.Values.Text = "Action Type"
+        '
+        'optGet
+        '
+        Me.optGet.Checked = True
+        Me.optGet.Location = New System.Drawing.Point(124, 12)
+        Me.optGet.Name = "optGet"
+        Me.optGet.Size = New System.Drawing.Size(64, 20)
+        Me.optGet.TabIndex = 1
+        Me.optGet.Values.Text = "GET"
+        '
+        'KryptonLabel5
+        '
+        Me.KryptonLabel5.Location = New System.Drawing.Point(28, 221)
+        Me.KryptonLabel5.Name = "KryptonLabel5"
+        Me.KryptonLabel5.Size = New System.Drawing.Size(79, 20)
+        Me.KryptonLabel5.TabIndex = 135
+        Me.KryptonLabel5.Values.Text = "Remote File"
+        '
+        'optPut
+        '
+        Me.optPut.Location = New System.Drawing.Point(194, 12)
+        Me.optPut.Name = "optPut"
+        Me.optPut.Size = New System.Drawing.Size(62, 20)
+        Me.optPut.TabIndex = 2
+        Me.optPut.Values.Text = "PUT"
+        '
+        'txtPassword
+        '
+        Me.txtPassword.Location = New System.Drawing.Point(218, 99)
+        Me.txtPassword.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
+        Me.txtPassword.Size = New System.Drawing.Size(151, 20)
+        Me.txtPassword.TabIndex = 5
+        Me.txtPassword.UseSystemPasswordChar = True
+        '
+        'picPassword
+        '
+        Me.picPassword.BackColor = System.Drawing.Color.Transparent
+        Me.picPassword.Image = CType(resources.GetObject("picPassword.Image"), System.Drawing.Image)
+        Me.picPassword.Location = New System.Drawing.Point(196, 101)
+        Me.picPassword.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picPassword.Name = "picPassword"
+        Me.picPassword.Size = New System.Drawing.Size(16, 16)
+        Me.picPassword.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picPassword.TabIndex = 128
+        Me.picPassword.TabStop = False
+        '
+        'picUsername
+        '
+        Me.picUsername.BackColor = System.Drawing.Color.Transparent
+        Me.picUsername.Image = CType(resources.GetObject("picUsername.Image"), System.Drawing.Image)
+        Me.picUsername.Location = New System.Drawing.Point(10, 101)
+        Me.picUsername.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picUsername.Name = "picUsername"
+        Me.picUsername.Size = New System.Drawing.Size(16, 16)
+        Me.picUsername.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picUsername.TabIndex = 122
+        Me.picUsername.TabStop = False
+        '
+        'txtRemoteFile
+        '
+        Me.txtRemoteFile.Location = New System.Drawing.Point(32, 243)
+        Me.txtRemoteFile.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtRemoteFile.Name = "txtRemoteFile"
+        Me.txtRemoteFile.Size = New System.Drawing.Size(337, 20)
+        Me.txtRemoteFile.TabIndex = 10
+        '
+        'cmdBrowseLocalFile
+        '
+        Me.cmdBrowseLocalFile.AutoSize = True
+        Me.cmdBrowseLocalFile.Location = New System.Drawing.Point(344, 191)
+        Me.cmdBrowseLocalFile.Margin = New System.Windows.Forms.Padding(3, 3, 10, 3)
+        Me.cmdBrowseLocalFile.Name = "cmdBrowseLocalFile"
+        Me.cmdBrowseLocalFile.Size = New System.Drawing.Size(25, 24)
+        Me.cmdBrowseLocalFile.TabIndex = 9
+        Me.cmdBrowseLocalFile.Values.Image = CType(resources.GetObject("cmdBrowseLocalFile.Values.Image"), System.Drawing.Image)
+        Me.cmdBrowseLocalFile.Values.Text = ""
+        '
+        'KryptonLabel3
+        '
+        Me.KryptonLabel3.Location = New System.Drawing.Point(214, 77)
+        Me.KryptonLabel3.Name = "KryptonLabel3"
+        Me.KryptonLabel3.Size = New System.Drawing.Size(68, 20)
+        Me.KryptonLabel3.TabIndex = 129
+        Me.KryptonLabel3.Values.Text = "Password"
+        '
+        'txtUsername
+        '
+        Me.txtUsername.Location = New System.Drawing.Point(32, 99)
+        Me.txtUsername.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtUsername.Name = "txtUsername"
+        Me.txtUsername.Size = New System.Drawing.Size(151, 20)
+        Me.txtUsername.TabIndex = 4
+        '
+        'txtHostname
+        '
+        Me.txtHostname.Location = New System.Drawing.Point(32, 51)
+        Me.txtHostname.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtHostname.Name = "txtHostname"
+        Me.txtHostname.Size = New System.Drawing.Size(337, 20)
+        Me.txtHostname.TabIndex = 3
+        '
+        'picRemoteFile
+        '
+        Me.picRemoteFile.BackColor = System.Drawing.Color.Transparent
+        Me.picRemoteFile.Image = CType(resources.GetObject("picRemoteFile.Image"), System.Drawing.Image)
+        Me.picRemoteFile.Location = New System.Drawing.Point(10, 245)
+        Me.picRemoteFile.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picRemoteFile.Name = "picRemoteFile"
+        Me.picRemoteFile.Size = New System.Drawing.Size(16, 16)
+        Me.picRemoteFile.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picRemoteFile.TabIndex = 134
+        Me.picRemoteFile.TabStop = False
+        '
+        'KryptonLabel6
+        '
+        Me.KryptonLabel6.Location = New System.Drawing.Point(214, 125)
+        Me.KryptonLabel6.Name = "KryptonLabel6"
+        Me.KryptonLabel6.Size = New System.Drawing.Size(62, 20)
+        Me.KryptonLabel6.TabIndex = 139
+        Me.KryptonLabel6.Values.Text = "Timeout"
+        '
+        'picTimeout
+        '
+        Me.picTimeout.BackColor = System.Drawing.Color.Transparent
+        Me.picTimeout.Image = CType(resources.GetObject("picTimeout.Image"), System.Drawing.Image)
+        Me.picTimeout.Location = New System.Drawing.Point(196, 149)
+        Me.picTimeout.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picTimeout.Name = "picTimeout"
+        Me.picTimeout.Size = New System.Drawing.Size(16, 16)
+        Me.picTimeout.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picTimeout.TabIndex = 138
+        Me.picTimeout.TabStop = False
+        '
+        'picLocalFile
+        '
+        Me.picLocalFile.BackColor = System.Drawing.Color.Transparent
+        Me.picLocalFile.Image = CType(resources.GetObject("picLocalFile.Image"), System.Drawing.Image)
+        Me.picLocalFile.Location = New System.Drawing.Point(10, 197)
+        Me.picLocalFile.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picLocalFile.Name = "picLocalFile"
+        Me.picLocalFile.Size = New System.Drawing.Size(16, 16)
+        Me.picLocalFile.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picLocalFile.TabIndex = 131
+        Me.picLocalFile.TabStop = False
+        '
+        'KryptonLabel1
+        '
+        Me.KryptonLabel1.Location = New System.Drawing.Point(28, 77)
+        Me.KryptonLabel1.Name = "KryptonLabel1"
+        Me.KryptonLabel1.Size = New System.Drawing.Size(71, 20)
+        Me.KryptonLabel1.TabIndex = 123
+        Me.KryptonLabel1.Values.Text = "IP Address"
+        '
+        'picHostname
+        '
+        Me.picHostname.BackColor = System.Drawing.Color.Transparent
+        Me.picHostname.Image = CType(resources.GetObject("picHostname.Image"), System.Drawing.Image)
+        Me.picHostname.Location = New System.Drawing.Point(10, 53)
+        Me.picHostname.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picHostname.Name = "picHostname"
+        Me.picHostname.Size = New System.Drawing.Size(16, 16)
+        Me.picHostname.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picHostname.TabIndex = 125
+        Me.picHostname.TabStop = False
+        '
+        'txtLocalFile
+        '
+        Me.txtLocalFile.Location = New System.Drawing.Point(32, 195)
+        Me.txtLocalFile.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtLocalFile.Name = "txtLocalFile"
+        Me.txtLocalFile.Size = New System.Drawing.Size(306, 20)
+        Me.txtLocalFile.TabIndex = 8
+        '
+        'KryptonLabel4
+        '
+        Me.KryptonLabel4.Location = New System.Drawing.Point(28, 173)
+        Me.KryptonLabel4.Name = "KryptonLabel4"
+        Me.KryptonLabel4.Size = New System.Drawing.Size(64, 20)
+        Me.KryptonLabel4.TabIndex = 132
+        Me.KryptonLabel4.Values.Text = "Local File"
+        '
+        'txtTimeout
+        '
+        Me.txtTimeout.Location = New System.Drawing.Point(218, 147)
+        Me.txtTimeout.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtTimeout.Name = "txtTimeout"
+        Me.txtTimeout.Size = New System.Drawing.Size(114, 20)
+        Me.txtTimeout.TabIndex = 7
+        Me.txtTimeout.Text = "0"
+        Me.txtTimeout.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'KryptonPage2
+        '
+        Me.KryptonPage2.AutoHiddenSlideSize = New System.Drawing.Size(200, 200)
+        Me.KryptonPage2.Controls.Add(Me.KryptonLabel13)
+        Me.KryptonPage2.Controls.Add(Me.txtFWport)
+        Me.KryptonPage2.Controls.Add(Me.chkFirewallAutodetect)
+        Me.KryptonPage2.Controls.Add(Me.picFWport)
+        Me.KryptonPage2.Controls.Add(Me.KryptonLabel9)
+        Me.KryptonPage2.Controls.Add(Me.KryptonLabel12)
+        Me.KryptonPage2.Controls.Add(Me.txtFWpassword)
+        Me.KryptonPage2.Controls.Add(Me.cmbFirewall)
+        Me.KryptonPage2.Controls.Add(Me.picFWpassword)
+        Me.KryptonPage2.Controls.Add(Me.picFWhostname)
+        Me.KryptonPage2.Controls.Add(Me.KryptonLabel11)
+        Me.KryptonPage2.Controls.Add(Me.txtFWhostname)
+        Me.KryptonPage2.Controls.Add(Me.txtFWusername)
+        Me.KryptonPage2.Controls.Add(Me.KryptonLabel10)
+        Me.KryptonPage2.Controls.Add(Me.picFWusername)
+        Me.KryptonPage2.Flags = 65534
+        Me.KryptonPage2.ImageSmall = My.Resources.Resources.firewall
+        Me.KryptonPage2.LastVisibleSet = True
+        Me.KryptonPage2.MinimumSize = New System.Drawing.Size(50, 50)
+        Me.KryptonPage2.Name = "KryptonPage2"
+        Me.KryptonPage2.Size = New System.Drawing.Size(384, 273)
+        Me.KryptonPage2.Text = "Firewall"
+        Me.KryptonPage2.ToolTipTitle = "Page ToolTip"
+        Me.KryptonPage2.UniqueName = "42413D9847E04AFA86505360F3388108"
+        '
+        'KryptonLabel13
+        '
+        Me.KryptonLabel13.Location = New System.Drawing.Point(278, 92)
+        Me.KryptonLabel13.Name = "KryptonLabel13"
+        Me.KryptonLabel13.Size = New System.Drawing.Size(39, 20)
+        Me.KryptonLabel13.TabIndex = 158
+        Me.KryptonLabel13.Values.Text = "Port:"
+        '
+        'txtFWport
+        '
+        Me.txtFWport.Location = New System.Drawing.Point(282, 114)
+        Me.txtFWport.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtFWport.Name = "txtFWport"
+        Me.txtFWport.Size = New System.Drawing.Size(86, 20)
+        Me.txtFWport.TabIndex = 150
+        '
+        'chkFirewallAutodetect
+        '
+        Me.chkFirewallAutodetect.Checked = True
+        Me.chkFirewallAutodetect.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkFirewallAutodetect.Location = New System.Drawing.Point(28, 9)
+        Me.chkFirewallAutodetect.Name = "chkFirewallAutodetect"
+        Me.chkFirewallAutodetect.Size = New System.Drawing.Size(86, 20)
+        Me.chkFirewallAutodetect.TabIndex = 147
+        Me.chkFirewallAutodetect.Values.Text = "Autodetect"
+        '
+        'picFWport
+        '
+        Me.picFWport.BackColor = System.Drawing.Color.Transparent
+        Me.picFWport.Image = CType(resources.GetObject("picFWport.Image"), System.Drawing.Image)
+        Me.picFWport.Location = New System.Drawing.Point(260, 116)
+        Me.picFWport.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picFWport.Name = "picFWport"
+        Me.picFWport.Size = New System.Drawing.Size(16, 16)
+        Me.picFWport.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picFWport.TabIndex = 157
+        Me.picFWport.TabStop = False
+        '
+        'KryptonLabel9
+        '
+        Me.KryptonLabel9.Location = New System.Drawing.Point(24, 34)
+        Me.KryptonLabel9.Name = "KryptonLabel9"
+        Me.KryptonLabel9.Size = New System.Drawing.Size(85, 20)
+        Me.KryptonLabel9.TabIndex = 145
+        Me.KryptonLabel9.Values.Text = "Firewall type:"
+        '
+        'KryptonLabel12
+        '
+        Me.KryptonLabel12.Location = New System.Drawing.Point(211, 140)
+        Me.KryptonLabel12.Name = "KryptonLabel12"
+        Me.KryptonLabel12.Size = New System.Drawing.Size(68, 20)
+        Me.KryptonLabel12.TabIndex = 155
+        Me.KryptonLabel12.Values.Text = "Password"
+        '
+        'txtFWpassword
+        '
+        Me.txtFWpassword.Location = New System.Drawing.Point(215, 162)
+        Me.txtFWpassword.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtFWpassword.Name = "txtFWpassword"
+        Me.txtFWpassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
+        Me.txtFWpassword.Size = New System.Drawing.Size(153, 20)
+        Me.txtFWpassword.TabIndex = 152
+        Me.txtFWpassword.UseSystemPasswordChar = True
+        '
+        'cmbFirewall
+        '
+        Me.cmbFirewall.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbFirewall.DropDownWidth = 151
+        Me.cmbFirewall.Location = New System.Drawing.Point(28, 55)
+        Me.cmbFirewall.Name = "cmbFirewall"
+        Me.cmbFirewall.Size = New System.Drawing.Size(151, 21)
+        Me.cmbFirewall.TabIndex = 148
+        '
+        'picFWpassword
+        '
+        Me.picFWpassword.BackColor = System.Drawing.Color.Transparent
+        Me.picFWpassword.Image = CType(resources.GetObject("picFWpassword.Image"), System.Drawing.Image)
+        Me.picFWpassword.Location = New System.Drawing.Point(193, 164)
+        Me.picFWpassword.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picFWpassword.Name = "picFWpassword"
+        Me.picFWpassword.Size = New System.Drawing.Size(16, 16)
+        Me.picFWpassword.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picFWpassword.TabIndex = 154
+        Me.picFWpassword.TabStop = False
+        '
+        'picFWhostname
+        '
+        Me.picFWhostname.BackColor = System.Drawing.Color.Transparent
+        Me.picFWhostname.Image = CType(resources.GetObject("picFWhostname.Image"), System.Drawing.Image)
+        Me.picFWhostname.Location = New System.Drawing.Point(6, 116)
+        Me.picFWhostname.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picFWhostname.Name = "picFWhostname"
+        Me.picFWhostname.Size = New System.Drawing.Size(16, 16)
+        Me.picFWhostname.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picFWhostname.TabIndex = 148
+        Me.picFWhostname.TabStop = False
+        '
+        'KryptonLabel11
+        '
+        Me.KryptonLabel11.Location = New System.Drawing.Point(24, 140)
+        Me.KryptonLabel11.Name = "KryptonLabel11"
+        Me.KryptonLabel11.Size = New System.Drawing.Size(71, 20)
+        Me.KryptonLabel11.TabIndex = 152
+        Me.KryptonLabel11.Values.Text = "Hostname"
+        '
+        'txtFWhostname
+        '
+        Me.txtFWhostname.Location = New System.Drawing.Point(28, 114)
+        Me.txtFWhostname.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtFWhostname.Name = "txtFWhostname"
+        Me.txtFWhostname.Size = New System.Drawing.Size(224, 20)
+        Me.txtFWhostname.TabIndex = 149
+        '
+        'txtFWusername
+        '
+        Me.txtFWusername.Location = New System.Drawing.Point(28, 162)
+        Me.txtFWusername.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+        Me.txtFWusername.Name = "txtFWusername"
+        Me.txtFWusername.Size = New System.Drawing.Size(153, 20)
+        Me.txtFWusername.TabIndex = 151
+        '
+        'KryptonLabel10
+        '
+        Me.KryptonLabel10.Location = New System.Drawing.Point(24, 92)
+        Me.KryptonLabel10.Name = "KryptonLabel10"
+        Me.KryptonLabel10.Size = New System.Drawing.Size(72, 20)
+        Me.KryptonLabel10.TabIndex = 149
+        Me.KryptonLabel10.Values.Text = "Username"
+        '
+        'picFWusername
+        '
+        Me.picFWusername.BackColor = System.Drawing.Color.Transparent
+        Me.picFWusername.Image = CType(resources.GetObject("picFWusername.Image"), System.Drawing.Image)
+        Me.picFWusername.Location = New System.Drawing.Point(6, 164)
+        Me.picFWusername.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+        Me.picFWusername.Name = "picFWusername"
+        Me.picFWusername.Size = New System.Drawing.Size(16, 16)
+        Me.picFWusername.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picFWusername.TabIndex = 151
+        Me.picFWusername.TabStop = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox1.Image = My.Resources.Resources.is_rcp
+        Me.PictureBox1.Location = New System.Drawing.Point(46, 322)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(16, 16)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox1.TabIndex = 112
+        Me.PictureBox1.TabStop = False
+        Me.PictureBox1.Visible = False
+        '
+        'cmdCancel
+        '
+        Me.cmdCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdCancel.Location = New System.Drawing.Point(286, 329)
+        Me.cmdCancel.Name = "cmdCancel"
+        Me.cmdCancel.Size = New System.Drawing.Size(111, 25)
+        Me.cmdCancel.TabIndex = 12
+        Me.cmdCancel.Values.Text = "Cancel"
+        '
+        'cmdOk
+        '
+        Me.cmdOk.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdOk.Location = New System.Drawing.Point(46, 329)
+        Me.cmdOk.Name = "cmdOk"
+        Me.cmdOk.Size = New System.Drawing.Size(233, 25)
+        Me.cmdOk.TabIndex = 11
+        Me.cmdOk.Values.Text = "Ok"
+        '
+        'picIcon
+        '
+        Me.picIcon.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.picIcon.BackColor = System.Drawing.Color.Transparent
+        Me.picIcon.Image = My.Resources.Resources.il_rcp
+        Me.picIcon.Location = New System.Drawing.Point(10, 322)
+        Me.picIcon.Name = "picIcon"
+        Me.picIcon.Size = New System.Drawing.Size(32, 32)
+        Me.picIcon.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picIcon.TabIndex = 111
+        Me.picIcon.TabStop = False
+        '
+        'ErrorProvider1
+        '
+        Me.ErrorProvider1.ContainerControl = Me
+        '
+        'frmCommandRCP
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(411, 368)
+        Me.Controls.Add(Me.KryptonPanel)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Name = "frmCommandRCP"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Edit RCP command"
+        CType(Me.KryptonPanel, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonPanel.ResumeLayout(False)
+        CType(Me.KryptonGroup1.Panel, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonGroup1.Panel.ResumeLayout(False)
+        Me.KryptonGroup1.Panel.PerformLayout()
+        CType(Me.KryptonGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonGroup1.ResumeLayout(False)
+        CType(Me.KryptonNavigator1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonNavigator1.ResumeLayout(False)
+        CType(Me.KryptonPage1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonPage1.ResumeLayout(False)
+        Me.KryptonPage1.PerformLayout()
+        CType(Me.cmbProtocol, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picPassword, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picUsername, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picRemoteFile, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picTimeout, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picLocalFile, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picHostname, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.KryptonPage2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.KryptonPage2.ResumeLayout(False)
+        Me.KryptonPage2.PerformLayout()
+        CType(Me.picFWport, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cmbFirewall, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picFWpassword, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picFWhostname, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picFWusername, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picIcon, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents KryptonPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonGroup1 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmdOk As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picIcon As System.Windows.Forms.PictureBox
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtUsername As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picUsername As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel3 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtPassword As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picPassword As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtHostname As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picHostname As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel5 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtRemoteFile As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picRemoteFile As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel4 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtLocalFile As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picLocalFile As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdBrowseLocalFile As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtTimeout As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picTimeout As System.Windows.Forms.PictureBox
+    Friend WithEvents optPut As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents optGet As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents KryptonNavigator1 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage1 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonLabel8 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbProtocol As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel7 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonPage2 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents cmbFirewall As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel9 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel13 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtFWport As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picFWport As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel12 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtFWpassword As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picFWpassword As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel11 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtFWusername As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picFWusername As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel10 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtFWhostname As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picFWhostname As System.Windows.Forms.PictureBox
+    Friend WithEvents chkFirewallAutodetect As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandSMTPmail
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandPDFCompress
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

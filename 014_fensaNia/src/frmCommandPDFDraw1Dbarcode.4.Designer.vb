@@ -1,0 +1,4 @@
+Partial Class frmCommandPDFDraw1Dbarcode
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandPDFDraw2Dbarcode
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

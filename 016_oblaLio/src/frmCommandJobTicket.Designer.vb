@@ -1,0 +1,187 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCommandJobTicket
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents KryptonPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonGroup1 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmdOk As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picIcon As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdBrowseJobticket As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtJobticket As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picJobticket As System.Windows.Forms.PictureBox
+    Friend WithEvents navMain As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageRead As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageWrite As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageAdd As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageRemove As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageInteractive As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navAdd As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageAdd1 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageAdd2 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageAdd3 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageAdd4 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageAdd5 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navRead As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageReadVar1 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageReadVar2 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageReadVar3 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageReadVar4 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageReadVar5 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navWrite As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageWrite1 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageWrite2 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageWrite3 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageWrite4 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageWrite5 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navRemove As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageRemove1 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageRemove2 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageRemove3 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageRemove4 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents pageRemove5 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents picReadVar1 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadTicketVar1 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel3 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadVar1 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmdClearReadVar1 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmdClearReadVar2 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picReadVar2 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel4 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadJobticketVar2 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel5 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadVar2 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmdClearReadVar3 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picReadVar3 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadJobticketVar3 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel7 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadVar3 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmdClearReadVar4 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picReadVar4 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel8 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadJobticketVar4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel9 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadVar4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmdClearReadVar5 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picReadVar5 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel10 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadJobticketVar5 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel11 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbReadVar5 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmdWriteClear1 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picWriteVar1 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel12 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbWriteJobticketVar1 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel13 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtWriteValue1 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picWriteValue1 As System.Windows.Forms.PictureBox
+    Friend WithEvents txtWriteValue2 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picWriteValue2 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdWriteClear2 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picWriteVar2 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel14 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbWriteJobticketVar2 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel15 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtWriteValue3 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picWriteValue3 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdWriteClear3 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picWriteVar3 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel16 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbWriteJobticketVar3 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel17 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtWriteValue4 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picWriteValue4 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdWriteClear4 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picWriteVar4 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel18 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbWriteJobticketVar4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel19 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtWriteValue5 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picWriteValue5 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdWriteClear5 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picWriteVar5 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel20 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbWriteJobticketVar5 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel21 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtAddVar1 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents txtAddValue1 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picAddValue1 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdAddClear1 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picAddVar1 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel22 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel23 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtAddVar2 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents txtAddValue2 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picAddValue2 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdAddClear2 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picAddVar2 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel24 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel25 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtAddVar3 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents txtAddValue3 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picAddValue3 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdAddClear3 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picAddVar3 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel26 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel27 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtAddVar4 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents txtAddValue4 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picAddValue4 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdAddClear4 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picAddVar4 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel28 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel29 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtAddVar5 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents txtAddValue5 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picAddValue5 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdAddClear5 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picAddVar5 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel30 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel31 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmdRemoveClear1 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picRemoveVar1 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel32 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmdRemoveClear2 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picRemoveVar2 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel33 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmdRemoveClear3 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picRemoveVar3 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel34 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmdRemoveClear4 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picRemoveVar4 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel35 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmdRemoveClear5 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents picRemoveVar5 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonLabel36 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbRemoveVar1 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmbRemoveVar2 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmbRemoveVar3 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmbRemoveVar4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmbRemoveVar5 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents cmdInteractiveSave As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents txtInteractiveValue As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents KryptonLabel37 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmbInteractiveVariable As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents KryptonLabel38 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents cmdImportJobticket As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmdInteractiveRemove As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmdInteractiveAdd As ComponentFactory.Krypton.Toolkit.KryptonButton
+End Class

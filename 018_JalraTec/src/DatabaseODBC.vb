@@ -1,0 +1,434 @@
+Option Strict Off
+
+Imports System.Data.Odbc
+Imports System.Text.RegularExpressions
+<System.Runtime.InteropServices.ComVisible(False)> Friend Class DatabaseODBC
+	Private WithEvents dbCon As OdbcConnection
+	Private dbRead As OdbcDataReader
+    Private dbTrans As OdbcTransaction
+    Private dbConnectTimeout As Integer = 30
+    Private dbQueryTimeout As Integer = 300
+	
+	Private lOpen As Boolean = False
+	Private lDataSource As String = ""
+	Private lUsername As String = ""
+	Private lPassword As String = ""
+	Private lDatabase As String = ""
+	Private lErrorMessage As String = ""
+	Private lAffectedRecords As Integer = 0
+	Private lIsNonquery As Boolean
+	Private lLastTimeDuration As Integer
+	Private lTransaction As Boolean = False
+	Private lReadOpen As Boolean = False
+	
+	Public ReadOnly Property LastDuration() As Integer
+		Get
+			LastDuration = lLastTimeDuration
+		End Get
+	End Property
+	
+	Public ReadOnly Property isNonQuery() As Boolean
+		Get
+			isNonQuery = lIsNonquery
+		End Get
+	End Property
+	
+	Public ReadOnly Property AffectedRecords() As Integer
+		Get
+			AffectedRecords = lAffectedRecords
+		End Get
+	End Property
+	
+	Public ReadOnly Property ErrorMessage() As String
+		Get
+			ErrorMessage = lErrorMessage
+		End Get
+	End Property
+	
+	''' <summary>
+	''' Needs an open connection, because dbCon is created only by Open.
+	''' </summary>
+	Public ReadOnly Property SchemaTables() As DataTable
+		Get
+            SchemaTables = dbCon.GetSchema(OdbcMetaDataCollectionNames.Tables)
+		End Get
+	End Property
+	
+	Public ReadOnly Property SchemaColumns() As DataTable
+		Get
+            SchemaColumns = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
+		End Get
+	End Property
+	
+	Public ReadOnly Property Connection() As OdbcConnection
+		Get
+			Connection = dbCon
+		End Get
+	End Property
+	
+	Public WriteOnly Property DataSource() As String
+		Set(ByVal Value As String)
+			lDataSource = Value
+		End Set
+	End Property
+	
+	Public WriteOnly Property Username() As String
+		Set(ByVal Value As String)
+			lUsername = Value
+		End Set
+	End Property
+	
+	Public WriteOnly Property Password() As String
+		Set(ByVal Value As String)
+			lPassword = Value
+		End Set
+	End Property
+	
+	Public WriteOnly Property Database() As String
+		Set(ByVal Value As String)
+			lDatabase = Value
+		End Set
+	End Property
+	
+	Public ReadOnly Property isOpen() As Boolean
+		Get
+			isOpen = lOpen
+		End Get
+	End Property
+	
+	Public WriteOnly Property ConnectionTimeout() As Integer
+		Set(ByVal Value As Integer)
+            dbConnectTimeout = Value
+		End Set
+    End Property
+
+	Public WriteOnly Property QueryTimeout() As Integer
+		Set(ByVal Value As Integer)
+		    dbQueryTimeout = Value
+		End Set
+	End Property
+	
+	''' <summary>
+	''' Errors are swallowed here. Callers learn nothing if the connection is not open.
+	''' </summary>
+	Public Sub BeginTransaction()
+		On Error Resume Next
+		
+		dbTrans = dbCon.BeginTransaction()
+		lTransaction = True
+	End Sub
+	
+	Public Sub CommitTransaction()
+		On Error Resume Next
+		
+		dbTrans.Commit()
+		lTransaction = False
+	End Sub
+	
+	Public Sub RollbackTransaction()
+		On Error Resume Next
+		
+		dbTrans.Rollback()
+		lTransaction = False
+	End Sub
+	
+	Public Function Open() As Boolean
+
+        Try
+            ' reset the read open flag
+            lReadOpen = False
+            ' reset the time control
+            lLastTimeDuration = 0
+            ' get the start time
+            Dim startTime As DateTime = Now
+            ' initialize connect string
+            Dim connString As String = "DSN=" & lDataSource & ";"
+            ' add the new values
+            If lUsername <> "" Then connString &= "UID=" & lUsername & ";"
+            If lPassword <> "" Then connString &= "PWD=" & lPassword & ";"
+            If lDatabase <> "" Then connString &= "DATABASE=" & lDatabase & ";"
+            ' connect to the database
+            dbCon = New OdbcConnection(connString)
+            dbCon.ConnectionTimeout = dbConnectTimeout
+            dbCon.Open()
+            ' calculate the duration
+            Dim duration As TimeSpan = Now.Subtract(startTime)
+            ' finally save the connection time (milliseconds)
+            lLastTimeDuration= duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+        Catch ex As Exception
+            ' A failed open leaves lOpen as it was. ErrorMessage keeps the last failure text and
+            ' is never cleared on success.
+            lErrorMessage = ex.Message
+            Return False
+        End Try
+
+        ' everything went fine
+        lOpen = True
+        Return True
+    End Function
+	
+	Public Sub Close()
+        ' Errors are ignored so that a missing reader (dbRead Nothing) does not stop the
+        ' connection from being closed and disposed.
+        On Error Resume Next
+
+        dbRead.Close()
+        dbCon.Close()
+        dbCon.Dispose()
+    End Sub
+	
+	Public Function Query(ByVal sqlQuery As String) As Boolean
+
+        Try
+            ' reset the time control
+            lLastTimeDuration = 0
+            ' get the start time
+            Dim startTime As DateTime = Now
+
+            ' create the query command
+            Dim dbComm As New OdbcCommand(sqlQuery, dbCon)
+            ' set the connection default timeout
+            dbComm.CommandTimeout = dbQueryTimeout
+            ' set the transaction for further operations
+            If lTransaction Then dbComm.Transaction = dbTrans
+            ' close the eventually opened reading
+            If lReadOpen Then dbRead.Close()
+
+            ' determine the type of operation (using a RegExp on the statement start)
+            If Regex.IsMatch(sqlQuery, "^( *)(?i:insert|delete|update|alter)") Then
+                ' it is not a query
+                lIsNonquery = True
+                ' non-row returning, run the command
+                lAffectedRecords = dbComm.ExecuteNonQuery
+                ' set the reading flag off
+                lReadOpen = False
+            Else
+                ' it is a query
+                lIsNonquery = False
+                ' it's a row-returning query, run it
+                dbRead = dbComm.ExecuteReader
+                ' set the reading flag on
+                lReadOpen = True
+            End If
+
+            ' calculate the duration
+            Dim duration As TimeSpan = Now.Subtract(startTime)
+            ' finally save the execution time (milliseconds)
+            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+        Catch ex As Exception
+            lErrorMessage = ex.Message
+            Return False
+        End Try
+
+        ' everything went fine
+        Return True
+    End Function
+	
+	Public Function Read() As OdbcDataReader
+		Read = dbRead
+	End Function
+	
+	''' <summary>
+	''' The array arguments run in parallel by index, with colName setting the count. colType and
+	''' colDirection must be exact OdbcType and ParameterDirection member names: Enum.Parse is
+	''' case-sensitive here, and an unknown name throws, so the call returns False.
+	''' </summary>
+	Public Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
+
+        Try
+            ' reset the time control
+            lLastTimeDuration = 0
+            ' get the start time
+            Dim startTime As DateTime = Now
+
+            ' create the query command
+            Dim dbComm As New OdbcCommand(colSPname, dbCon)
+            ' set the command type
+            dbComm.CommandType = CommandType.StoredProcedure
+            ' --- define all parameter (INPUT and OUTPUT) ---
+            Dim i As Integer
+            Dim OdbcParameterType As OdbcType
+            For i = 0 To colName.Length - 1
+                OdbcParameterType = System.Enum.Parse(GetType(OdbcType), colType(i))
+                dbComm.Parameters.Add(colName(i), OdbcParameterType, Convert.ToInt32(colSize(i)))
+                dbComm.Parameters.Item(colName(i)).Direction = System.Enum.Parse(GetType(ParameterDirection), colDirection(i))
+                ' if INPUT, initialize the value
+                If colDirection(i) = "Input" Then
+                    ' log the parameter
+                    modManagerCommon.LogMessage("add parameter " & colName(i) & "=" & colValue(i), LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
+                    ' Types not listed here leave the parameter without a value. "Numeric" goes
+                    ' through Int32, so fractional text such as "1.5" is rounded by
+                    ' Convert.ToInt32.
+                    Select Case colType(i)
+                        Case "Char"
+                            dbComm.Parameters.Item(colName(i)).Value = CChar(colValue(i))
+                        Case "Date"
+                            dbComm.Parameters.Item(colName(i)).Value = Convert.ToDateTime(colValue(i))
+                        Case "Decimal"
+                            dbComm.Parameters.Item(colName(i)).Value = CDec(colValue(i))
+                        Case "Double"
+                            dbComm.Parameters.Item(colName(i)).Value = CDbl(colValue(i))
+                        Case "Int"
+                            dbComm.Parameters.Item(colName(i)).Value = Convert.ToInt32(colValue(i))
+                        Case "Numeric"
+                            dbComm.Parameters.Item(colName(i)).Value = Convert.ToInt32(colValue(i))
+                        Case "VarChar"
+                            dbComm.Parameters.Item(colName(i)).Value = colValue(i)
+                    End Select
+                End If
+            Next
+
+
+            ' it is not a query
+            lIsNonquery = True
+            ' non-row returning, run the command
+            lAffectedRecords = dbComm.ExecuteNonQuery
+
+            ' calculate the duration
+            Dim duration As TimeSpan = Now.Subtract(startTime)
+            ' finally save the execution time (milliseconds)
+            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+
+            ' read all output parameters and store them into UserVar
+            For i = 0 To colDirection.Length - 1
+                ' if OUTPUT, assign it to the UserVar
+                If colDirection(i) = "Output" Then
+                    ' log the output parameter
+                    modManagerCommon.LogMessage("output parameter " & colName(i) & "=" & dbComm.Parameters.Item(colName(i)).Value.ToString, LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
+                    ' refresh the user var with output variables values
+                    modManagerCommon.SetUserVar(colVariable(i), CStr(dbComm.Parameters.Item(colName(i)).Value))
+                End If
+            Next
+        Catch ex As Exception
+            lErrorMessage = ex.Message
+            Return False
+        End Try
+
+        ' everything went fine
+        Return True
+    End Function
+
+    Public Function CheckCreatePartnerTable(strTable As String) As Boolean
+        On Error GoTo L0
+        Dim strNames() As String
+        Dim allNames As String
+        Dim bFound As Boolean = False
+
+
+        ' get the structure
+        allNames = "STRSERVER_STRINSTANCE"
+        ' Splitting on "_" gives the required column names STRSERVER and STRINSTANCE.
+        strNames = allNames.Split("_".Chars(0))
+
+        ' check the ODBC schema of the columns
+        Dim dtColumns As DataTable = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
+        ' check if the table is in there
+        For Each row As DataRow In dtColumns.Rows
+            ' check 3rd column got table name
+            If row.Item(2).ToString = strTable Then
+                bFound = True
+                Exit For
+            End If
+        Next
+
+        ' if the table was found, check if the field exist
+        If bFound Then
+            ' A table that has all the listed columns counts as found even if it has extra
+            ' columns. The first missing column stops the check.
+            For Each tmpName As String In strNames
+                bFound = False
+                For Each row As DataRow In dtColumns.Rows
+                    ' check 3rd column got table name and 4th column got field name
+                    If row.Item(2).ToString = strTable AndAlso row.Item(3).ToString.ToUpper = tmpName.ToUpper Then
+                        bFound = True
+                        Exit For
+                    End If
+                Next
+                ' exit on first check failed
+                If bFound = False Then Exit For
+            Next
+        End If
+
+        ' if the table is not there, try to create it
+        If bFound = False Then
+            ' drop the old table, if any
+            Query("DROP TABLE " & strTable)
+            ' Query catches its own errors, so a failed CREATE returns False here without reaching
+            ' L0. L0 handles schema-read failures, such as a closed connection.
+            If Query("CREATE TABLE " & strTable & " (strServer VarChar(50), strInstance VarChar(2))") Then
+                modManagerCommon.LogMessage(">>> Created Pairing Partner table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
+                Return True
+            Else
+                Return False
+            End If
+        End If
+
+        Return True
+L0:
+        modManagerCommon.LogMessage(">>> ERROR in CheckCreatePartnerTable: " & Err.Description, LogMessageEnum.eSystemError, True)
+        Return False
+    End Function
+    Public Function CheckCreateHashingTable(strTable As String) As Boolean
+        On Error GoTo L0
+        Dim strNames() As String
+        Dim allNames As String
+        Dim bFound As Boolean = False
+
+
+        ' get the structure
+        allNames = "STRHASH_STRSERVER_STRINSTANCE"
+        ' Splitting on "_" gives the required column names STRHASH, STRSERVER and STRINSTANCE.
+        strNames = allNames.Split("_".Chars(0))
+
+        ' check the ODBC schema of the columns
+        Dim dtColumns As DataTable = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
+        ' check if the table is in there
+        For Each row As DataRow In dtColumns.Rows
+            ' check 3rd column got table name
+            If row.Item(2).ToString = strTable Then
+                bFound = True
+                Exit For
+            End If
+        Next
+
+        ' if the table was found, check if the field exist
+        If bFound Then
+            For Each tmpName As String In strNames
+                bFound = False
+                For Each row As DataRow In dtColumns.Rows
+                    ' check 3rd column got table name and 4th column got field name
+                    If row.Item(2).ToString = strTable AndAlso row.Item(3).ToString.ToUpper = tmpName.ToUpper Then
+                        bFound = True
+                        Exit For
+                    End If
+                Next
+                ' exit on first check failed
+                If bFound = False Then Exit For
+            Next
+        End If
+
+        ' if the table is not there, try to create it
+        If bFound = False Then
+            ' drop the old table, if any
+            Query("DROP TABLE " & strTable)
+            If Query("CREATE TABLE " & strTable & " (strHash VarChar(50), strServer VarChar(50), strInstance VarChar(2))") Then
+                modManagerCommon.LogMessage(">>> Created Pairing Hashing table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
+                Return True
+            Else
+                Return False
+            End If
+        End If
+
+        Return True
+L0:
+        modManagerCommon.LogMessage(">>> ERROR in CheckCreateHashingTable: " & Err.Description, LogMessageEnum.eSystemError, True)
+        Return False
+    End Function
+
+	''' <summary>
+	''' Logs the informational messages the driver sends through the InfoMessage event.
+	''' </summary>
+	Private Sub dbCon_InfoMessage(ByVal sender As Object, ByVal e As System.Data.Odbc.OdbcInfoMessageEventArgs) Handles dbCon.InfoMessage
+        modManagerCommon.LogMessage(e.Message, LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
+	End Sub
+End Class

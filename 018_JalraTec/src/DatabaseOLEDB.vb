@@ -1,0 +1,302 @@
+Imports System.Data.OleDb
+Imports System.Text.RegularExpressions
+Imports JalraTec.modManagerCommon
+Imports JalraTec.modCommonAll
+
+<System.Runtime.InteropServices.ComVisible(False)> _
+Friend Class DatabaseOLEDB
+
+    Private WithEvents dbCon As OleDbConnection
+    Private dbTrans As OleDbTransaction
+
+    Private dbAdapter As OleDbDataAdapter
+    Private dbDataset As DataSet
+
+    Private dbConnectTimeout As Integer
+    Private dbQueryTimeout As Integer
+    Private lOpen As Boolean
+    Private lDataSource As String
+
+    Private lErrorMessage As String
+    Private lAffectedRecords As Integer
+    Private lIsNonquery As Boolean
+
+    Private lLastTimeDuration As Integer
+    Private lTransaction As Boolean
+
+    Private Sub dbCon_InfoMessage(sender As Object, e As OleDbInfoMessageEventArgs) Handles dbCon.InfoMessage
+        ' Server info messages are logged only when the global switch is on.
+        If gDatabaseShowInfoMessage = True Then
+            LogMessage(e.Message, LogMessageEnum.eNormal, gAutoLog)
+        End If
+    End Sub
+
+    Public Sub BeginTransaction()
+        ' Begin transaction
+        Try
+            ' Needs an open connection; otherwise the error is stored and no transaction is
+            ' marked.
+            dbTrans = dbCon.BeginTransaction()
+            lTransaction = True
+        Catch ex As Exception
+            lErrorMessage = ex.Message
+            lTransaction = False
+        End Try
+    End Sub
+    Public Sub CommitTransaction()
+        ' Commit transaction
+        Try
+            dbTrans.Commit()
+        Catch ex As Exception
+            lErrorMessage = ex.Message
+        End Try
+        ' The flag is cleared even when the commit fails.
+        lTransaction = False
+    End Sub
+    Public Sub RollbackTransaction()
+        ' Rolback transaction
+        Try
+            dbTrans.Rollback()
+        Catch ex As Exception
+            lErrorMessage = ex.Message
+        End Try
+        lTransaction = False
+    End Sub
+
+    Public ReadOnly Property LastDuration() As Integer
+        Get
+            Return lLastTimeDuration
+        End Get
+    End Property
+    Public ReadOnly Property isNonQuery() As Boolean
+        Get
+            Return lIsNonquery
+        End Get
+    End Property
+    Public ReadOnly Property AffectedRecords() As Integer
+        Get
+            Return lAffectedRecords
+        End Get
+    End Property
+    Public ReadOnly Property ErrorMessage() As String
+        Get
+            Return lErrorMessage
+        End Get
+    End Property
+    Public ReadOnly Property SchemaTables() As DataTable
+        Get
+            ' Restrictions are catalog, schema, table name and type; "TABLE" leaves out views and
+            ' system tables.
+            Return dbCon.GetSchema(OleDbMetaDataCollectionNames.Tables, New String() {Nothing, Nothing, Nothing, "TABLE"})
+        End Get
+    End Property
+    Public ReadOnly Property SchemaColumns(Optional ByVal tableName As String = "") As DataTable
+        Get
+            If tableName = "" Then
+                Return dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)
+            End If
+            ' The third restriction is the table name, so only that table's columns are returned.
+            Return dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns, New String() {Nothing, Nothing, tableName, Nothing})
+        End Get
+    End Property
+    Public ReadOnly Property Connection() As OleDbConnection
+        Get
+            Return dbCon
+        End Get
+    End Property
+    Public WriteOnly Property DataSource() As String
+        Set(ByVal value As String)
+            ' Collapses doubled backslashes, e.g. "C:\\data\\a.mdb" becomes "C:\data\a.mdb".
+            lDataSource = Replace(value, "\\", "\")
+        End Set
+    End Property
+    Public ReadOnly Property isOpen() As Boolean
+        Get
+            Return lOpen
+        End Get
+    End Property
+    Public WriteOnly Property ConnectionTimeout() As Integer
+        Set(ByVal value As Integer)
+            dbConnectTimeout = value
+        End Set
+    End Property
+    Public WriteOnly Property QueryTimeout() As Integer
+        Set(ByVal value As Integer)
+            dbQueryTimeout = value
+        End Set
+    End Property
+
+    Public Function Open() As Boolean
+
+        Dim startTime As Date
+        Dim endTime As TimeSpan
+
+        Try
+            lLastTimeDuration = 0
+            startTime = Now()
+            dbCon = New OleDbConnection(lDataSource)
+            dbCon.Open()
+            endTime = Now().Subtract(startTime)
+            ' Hours are not counted: 1 min 2.5 s gives 62500 ms, but 1 h 0 min 5 s gives 5000.
+            lLastTimeDuration = endTime.Minutes * 60000 + endTime.Seconds * 1000 + endTime.Milliseconds
+        Catch ex As Exception
+            lErrorMessage = "Open : " & ex.Message
+            Return False
+        End Try
+
+        ' Set only after a successful open; nothing here sets it back to False.
+        lOpen = True
+        Return True
+    End Function
+
+    Public Function Query(ByVal sqlQuery As String) As Boolean
+
+        Dim startTime As Date
+        Dim endTime As TimeSpan
+
+        Try
+            lLastTimeDuration = 0
+
+            startTime = Now()
+
+            dbAdapter = New OleDbDataAdapter
+
+            ' Routing is case-sensitive: exactly "SELECT", or "SELECT" followed by whitespace
+            ' anywhere in the text (so "INSERT ... SELECT x" too), or either named routine goes
+            ' through Fill. Everything else, including lowercase "select", runs as a non-query.
+            If Regex.IsMatch(sqlQuery, "\ASELECT\Z|\s*SELECT\s|calceEvolDoc|getTaskDependencies") Then
+                lIsNonquery = False
+                dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
+                ' An unset query timeout stays 0, which lets the command wait without limit.
+                dbAdapter.SelectCommand.CommandTimeout = dbQueryTimeout
+                ' Nothing when no transaction has been started, so the command runs on its own.
+                dbAdapter.SelectCommand.Transaction = dbTrans
+
+                dbDataset = New DataSet
+                dbAdapter.Fill(dbDataset)
+                If dbDataset.Tables.Count > 0 Then
+                    ' With no result table the count keeps its previous value.
+                    lAffectedRecords = dbDataset.Tables(0).Rows.Count
+                End If
+            Else
+                lIsNonquery = True
+                dbAdapter.UpdateCommand = New OleDbCommand(sqlQuery, dbCon)
+                dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
+                dbAdapter.UpdateCommand.Transaction = dbTrans
+
+                lAffectedRecords = dbAdapter.UpdateCommand.ExecuteNonQuery()
+            End If
+
+            ' ExecuteNonQuery returns -1 for statements that change no rows; this reports 0
+            ' instead.
+            If lAffectedRecords < 0 Then
+                lAffectedRecords = 0
+            End If
+            endTime = Now().Subtract(startTime)
+            lLastTimeDuration = endTime.Minutes * 60000 + endTime.Seconds * 1000 + endTime.Milliseconds
+
+        Catch ex As Exception
+            lErrorMessage = "Query: " & ex.Message
+            Return False
+        End Try
+
+        Return True
+
+    End Function
+
+
+    Public Function XMLoutput(ByVal XMLfile As String) As Boolean
+
+        ' Always fails for this provider, leaving the message set.
+        lErrorMessage = "XMLoutput non può essere applicato per OLEDB"
+        Return False
+
+    End Function
+
+
+    Public Function ReadDataset() As DataSet
+
+        Return dbDataset
+
+    End Function
+
+    Public Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
+        Dim sdtcmd As OleDbCommand
+        Dim startTime As Date
+        Dim endTime As TimeSpan
+        Dim i As Integer
+        Dim j As Integer
+        Dim tipo As OleDbType
+        Dim sqlDBtype As String
+
+        Try
+            lLastTimeDuration = 0
+
+            startTime = Now()
+            sdtcmd = New OleDbCommand(colSPname, dbCon)
+            sdtcmd.CommandType = CommandType.StoredProcedure
+
+            ' All parameter arrays are indexed by position, so each must be at least as long as
+            ' colName.
+            For i = 0 To colName.Length - 1
+                ' This prefixed name is mapped directly; any other type must be a bare OleDbType
+                ' member name that Enum.Parse accepts.
+                If colType(i) = "OleDbType.Integer" Then
+                    tipo = OleDbType.Integer
+                Else
+                    tipo = CType([Enum].Parse(GetType(OleDbType), colType(i)), OleDbType)
+                End If
+                sdtcmd.Parameters.Add(colName(i), tipo, Convert.ToInt32(colSize(i)))
+                ' Direction must be a ParameterDirection member name; only an exact "Input" gets a
+                ' value below.
+                sdtcmd.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
+                If colDirection(i) = "Input" Then
+                    LogMessage("RunStoredProc PARAM Input  " + colName(i) + " - Value: " + colValue(i), LogMessageEnum.eNormal, gAutoLog)
+
+                    sqlDBtype = colType(i)
+                    If sqlDBtype = "OleDbType.Char" Then
+                        sdtcmd.Parameters(colName(i)).Value = CChar(colValue(i))
+                    ElseIf sqlDBtype = "OleDbType.DateTime" Then
+                        sdtcmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
+                    ElseIf sqlDBtype = "OleDbType.Decimal" Then
+                        sdtcmd.Parameters(colName(i)).Value = CDec(colValue(i))
+                    ElseIf sqlDBtype = "OleDbType.Double" Then
+                        sdtcmd.Parameters(colName(i)).Value = CDbl(colValue(i))
+                    ElseIf sqlDBtype = "OleDbType.Int32" Then
+                        sdtcmd.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
+                    ElseIf sqlDBtype = "OleDbType.Integer" Then
+                        sdtcmd.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
+                    ElseIf sqlDBtype = "OleDbType.String" Then
+                        sdtcmd.Parameters(colName(i)).Value = colValue(i)
+                    End If
+                End If
+            Next
+
+            lIsNonquery = True
+
+            ' Unlike Query, a -1 result is kept as is.
+            lAffectedRecords = sdtcmd.ExecuteNonQuery()
+            endTime = Now().Subtract(startTime)
+
+            lLastTimeDuration = endTime.Minutes * 60000 + endTime.Seconds * 1000 + endTime.Milliseconds
+
+            For j = 0 To colDirection.Length - 1
+                If colDirection(j) = "Output" Then
+                    LogMessage("RunStoredProc Param    Output " + colName(j) + " - Value: " + sdtcmd.Parameters(colName(j)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
+                    ' A null output arrives as DBNull.Value; converting it to String throws, so
+                    ' the method returns False after earlier outputs are already stored.
+                    SetUserVar(colVariable(j), CType(sdtcmd.Parameters(colName(j)).Value, String))
+                End If
+            Next
+
+        Catch ex As Exception
+            lErrorMessage = "RunStoredProcedure: " & ex.Message
+            Return False
+        End Try
+
+        Return True
+
+    End Function
+
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandJobTicket
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

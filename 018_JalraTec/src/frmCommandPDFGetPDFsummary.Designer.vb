@@ -1,0 +1,223 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCommandPDFGetPDFsummary
+  Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+  'Form overrides dispose to clean up the component list.
+  <System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    If disposing Then
+      If Not (components Is Nothing) Then
+        components.Dispose()
+      End If
+    End If
+    MyBase.Dispose(disposing)
+  End Sub
+
+  'Required by the Windows Form Designer
+  Private components As System.ComponentModel.IContainer
+
+  'NOTE: The following procedure is required by the Windows Form Designer
+  'It can be modified using the Windows Form Designer.  
+  'Do not modify it using the code editor.
+  <System.Diagnostics.DebuggerStepThrough()> _
+  Private Sub InitializeComponent()
+    Me.components = New System.ComponentModel.Container
+    Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCommandPDFGetPDFsummary))
+    Me.KryptonPanel = New ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Me.KryptonGroup1 = New ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Me.picHandle = New System.Windows.Forms.PictureBox
+    Me.KryptonLabel2 = New ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Me.cmbHandle = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Me.cmdBrowseSource = New ComponentFactory.Krypton.Toolkit.KryptonButton
+    Me.KryptonLabel1 = New ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Me.txtSourcefile = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Me.picSource = New System.Windows.Forms.PictureBox
+    Me.cmdCancel = New ComponentFactory.Krypton.Toolkit.KryptonButton
+    Me.cmdOk = New ComponentFactory.Krypton.Toolkit.KryptonButton
+    Me.picIcon = New System.Windows.Forms.PictureBox
+    Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+    Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
+    Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+    CType(Me.KryptonPanel, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.KryptonPanel.SuspendLayout()
+    CType(Me.KryptonGroup1, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.KryptonGroup1.Panel.SuspendLayout()
+    Me.KryptonGroup1.SuspendLayout()
+    CType(Me.picHandle, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.cmbHandle, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.picSource, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.picIcon, System.ComponentModel.ISupportInitialize).BeginInit()
+    CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.SuspendLayout()
+    '
+    'KryptonPanel
+    '
+    Me.KryptonPanel.Controls.Add(Me.KryptonGroup1)
+    Me.KryptonPanel.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.KryptonPanel.Location = New System.Drawing.Point(0, 0)
+    Me.KryptonPanel.Name = "KryptonPanel"
+    Me.KryptonPanel.Size = New System.Drawing.Size(412, 145)
+    Me.KryptonPanel.TabIndex = 0
+    '
+    'KryptonGroup1
+    '
+    Me.KryptonGroup1.Dock = System.Windows.Forms.DockStyle.Fill
+    Me.KryptonGroup1.Location = New System.Drawing.Point(0, 0)
+    Me.KryptonGroup1.Name = "KryptonGroup1"
+    Me.KryptonGroup1.Panel.Controls.Add(Me.picHandle)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.KryptonLabel2)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.cmbHandle)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.cmdBrowseSource)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.KryptonLabel1)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.txtSourcefile)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.picSource)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.cmdCancel)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.cmdOk)
+    Me.KryptonGroup1.Panel.Controls.Add(Me.picIcon)
+    Me.KryptonGroup1.Size = New System.Drawing.Size(412, 145)
+    Me.KryptonGroup1.TabIndex = 0
+    '
+    'picHandle
+    '
+    Me.picHandle.BackColor = System.Drawing.Color.Transparent
+    Me.picHandle.Image = CType(resources.GetObject("picHandle.Image"), System.Drawing.Image)
+    Me.picHandle.Location = New System.Drawing.Point(150, 66)
+    Me.picHandle.Name = "picHandle"
+    Me.picHandle.Size = New System.Drawing.Size(16, 16)
+    Me.picHandle.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+    Me.picHandle.TabIndex = 165
+    Me.picHandle.TabStop = False
+    '
+    'KryptonLabel2
+    '
+    Me.KryptonLabel2.Location = New System.Drawing.Point(32, 64)
+    Me.KryptonLabel2.Name = "KryptonLabel2"
+    Me.KryptonLabel2.Size = New System.Drawing.Size(119, 20)
+    Me.KryptonLabel2.TabIndex = 164
+    Me.KryptonLabel2.Values.Text = "Handle"
+    '
+    'cmbHandle
+    '
+    Me.cmbHandle.DropDownWidth = 207
+    Me.cmbHandle.Location = New System.Drawing.Point(172, 63)
+    Me.cmbHandle.Name = "cmbHandle"
+    Me.cmbHandle.Size = New System.Drawing.Size(196, 21)
+    Me.cmbHandle.Sorted = True
+    Me.cmbHandle.TabIndex = 3
+    '
+    'cmdBrowseSource
+    '
+    Me.cmdBrowseSource.AutoSize = True
+    Me.cmdBrowseSource.Location = New System.Drawing.Point(374, 27)
+    Me.cmdBrowseSource.Margin = New System.Windows.Forms.Padding(3, 3, 10, 3)
+    Me.cmdBrowseSource.Name = "cmdBrowseSource"
+    Me.cmdBrowseSource.Size = New System.Drawing.Size(25, 24)
+    Me.cmdBrowseSource.TabIndex = 2
+    Me.cmdBrowseSource.Values.Image = My.Resources.Resources.hotfolder_16xp
+    Me.cmdBrowseSource.Values.Text = ""
+    '
+    'KryptonLabel1
+    '
+    Me.KryptonLabel1.Location = New System.Drawing.Point(31, 9)
+    Me.KryptonLabel1.Name = "KryptonLabel1"
+    Me.KryptonLabel1.Size = New System.Drawing.Size(94, 20)
+    Me.KryptonLabel1.TabIndex = 137
+    Me.KryptonLabel1.Values.Text = "Source PDF:"
+    '
+    'txtSourcefile
+    '
+    Me.txtSourcefile.Location = New System.Drawing.Point(35, 31)
+    Me.txtSourcefile.Margin = New System.Windows.Forms.Padding(3, 10, 3, 3)
+    Me.txtSourcefile.Name = "txtSourcefile"
+    Me.txtSourcefile.Size = New System.Drawing.Size(333, 20)
+    Me.txtSourcefile.TabIndex = 1
+    '
+    'picSource
+    '
+    Me.picSource.BackColor = System.Drawing.Color.Transparent
+    Me.picSource.Image = My.Resources.Resources.pin_blue
+    Me.picSource.Location = New System.Drawing.Point(13, 33)
+    Me.picSource.Margin = New System.Windows.Forms.Padding(5, 3, 3, 3)
+    Me.picSource.Name = "picSource"
+    Me.picSource.Size = New System.Drawing.Size(16, 16)
+    Me.picSource.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+    Me.picSource.TabIndex = 136
+    Me.picSource.TabStop = False
+    '
+    'cmdCancel
+    '
+    Me.cmdCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.cmdCancel.Location = New System.Drawing.Point(288, 107)
+    Me.cmdCancel.Name = "cmdCancel"
+    Me.cmdCancel.Size = New System.Drawing.Size(111, 25)
+    Me.cmdCancel.TabIndex = 5
+    Me.cmdCancel.Values.Text = "Cancel"
+    '
+    'cmdOk
+    '
+    Me.cmdOk.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+          Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.cmdOk.Location = New System.Drawing.Point(49, 107)
+    Me.cmdOk.Name = "cmdOk"
+    Me.cmdOk.Size = New System.Drawing.Size(233, 25)
+    Me.cmdOk.TabIndex = 4
+    Me.cmdOk.Values.Text = "OK"
+    '
+    'picIcon
+    '
+    Me.picIcon.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+    Me.picIcon.BackColor = System.Drawing.Color.Transparent
+    Me.picIcon.Image = CType(resources.GetObject("picIcon.Image"), System.Drawing.Image)
+    Me.picIcon.Location = New System.Drawing.Point(11, 100)
+    Me.picIcon.Name = "picIcon"
+    Me.picIcon.Size = New System.Drawing.Size(32, 32)
+    Me.picIcon.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+    Me.picIcon.TabIndex = 135
+    Me.picIcon.TabStop = False
+    Me.ToolTip1.SetToolTip(Me.picIcon, "C:\sourcefiles\sourcefile.pdf")
+    '
+    'ErrorProvider1
+    '
+    Me.ErrorProvider1.ContainerControl = Me
+    '
+    'frmCommandPDFGetPDFsummary
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(412, 145)
+    Me.Controls.Add(Me.KryptonPanel)
+    Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+    Me.Name = "frmCommandPDFGetPDFsummary"
+    Me.ShowInTaskbar = False
+    Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+    Me.Text = "Get PDF Summary"
+    CType(Me.KryptonPanel, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.KryptonPanel.ResumeLayout(False)
+    Me.KryptonGroup1.Panel.ResumeLayout(False)
+    Me.KryptonGroup1.Panel.PerformLayout()
+    CType(Me.KryptonGroup1, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.KryptonGroup1.ResumeLayout(False)
+    CType(Me.picHandle, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.cmbHandle, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.picSource, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.picIcon, System.ComponentModel.ISupportInitialize).EndInit()
+    CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.ResumeLayout(False)
+
+  End Sub
+  Friend WithEvents KryptonPanel As ComponentFactory.Krypton.Toolkit.KryptonPanel
+  Friend WithEvents KryptonGroup1 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+  Friend WithEvents cmdBrowseSource As ComponentFactory.Krypton.Toolkit.KryptonButton
+  Friend WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+  Friend WithEvents txtSourcefile As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+  Friend WithEvents picSource As System.Windows.Forms.PictureBox
+  Friend WithEvents cmdCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
+  Friend WithEvents cmdOk As ComponentFactory.Krypton.Toolkit.KryptonButton
+  Friend WithEvents picIcon As System.Windows.Forms.PictureBox
+  Friend WithEvents KryptonLabel2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+  Friend WithEvents cmbHandle As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+  Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+  Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+  Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+  Friend WithEvents picHandle As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmCommandSelectCase
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents cmdSetup4 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmbPlugins4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optPlugins4 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents chkCommandsOnly4 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cmbWorkflows4 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optWorkflows4 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents picWorkflows4 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents KryptonLabel5 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtCase4 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picCase4 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonGroup6 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents cmdSetup5 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmbPlugins5 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optPlugins5 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents chkCommandsOnly5 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cmbWorkflows5 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optWorkflows5 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents picWorkflows5 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtCase5 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picCase5 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonGroup7 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents cmdSetup6 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmbPlugins6 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optPlugins6 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents chkCommandsOnly6 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cmbWorkflows6 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optWorkflows6 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents picWorkflows6 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents KryptonLabel7 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtCase6 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picCase6 As System.Windows.Forms.PictureBox
+    Friend WithEvents KryptonGroup8 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents cmdSetup7 As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents cmbPlugins7 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optPlugins7 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents chkCommandsOnly7 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents cmbWorkflows7 As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+    Friend WithEvents optWorkflows7 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents picWorkflows7 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents KryptonLabel8 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents txtCase7 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents picCase7 As System.Windows.Forms.PictureBox
+    Friend WithEvents navElse As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonGroup9 As ComponentFactory.Krypton.Toolkit.KryptonGroup
+    Friend WithEvents cmdSetupElse As ComponentFactory.Krypton.Toolkit.KryptonButton
+End Class

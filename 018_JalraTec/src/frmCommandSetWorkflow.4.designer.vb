@@ -1,0 +1,4 @@
+Partial Class frmCommandSetWorkflow
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

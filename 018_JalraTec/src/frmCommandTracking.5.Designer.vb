@@ -1,0 +1,4 @@
+Partial Class frmCommandTracking
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCommandrsOutput2File
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents mnuHelpAboutPlugins As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents statusMain As System.Windows.Forms.StatusStrip
+    Friend WithEvents tsMainLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsMainScriptVersion As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsMainRW As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents navDaemons As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageOther As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents kSplitMain As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
+    Friend WithEvents KryptonNavigator8 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage9 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents tsWorkflows As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsMainSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsMainNewWorklfow As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsMainOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMainReload As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMainSepPrint As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsMainPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsMainServices As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsMainFileQueues As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents navMain As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents navWorkflowScript As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navLogViewer As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navPrefs As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents lbWorkflows As LidorSystems.IntegralUI.Lists.ListBox
+    Friend WithEvents kSplitWorkflow As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
+    Friend WithEvents kSplitCommandList As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
+    Friend WithEvents navPluginLibrary As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pagePluginLibrary As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonNavigator2 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage3 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents ksDiagram As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
+    Friend WithEvents KryptonNavigator3 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage4 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents ksWorkflowInfo As ComponentFactory.Krypton.Toolkit.KryptonSplitContainer
+    Friend WithEvents KryptonNavigator4 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage5 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonNavigator5 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageProperties As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents tvCommandList As System.Windows.Forms.TreeView
+    Friend WithEvents diaOverview As MindFusion.Diagramming.WinForms.Overview
+    Friend WithEvents diaWorkflow As MindFusion.Diagramming.Diagram
+    Friend WithEvents dvWorkflow As MindFusion.Diagramming.WinForms.DiagramView
+End Class

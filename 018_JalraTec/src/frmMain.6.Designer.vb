@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents mnuWorkflowClear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ilSmall As System.Windows.Forms.ImageList
+    Friend WithEvents ilLarge As System.Windows.Forms.ImageList
+    Friend WithEvents fWatchLogfile As System.IO.FileSystemWatcher
+    Friend WithEvents tsWorkflow As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsLogviewer As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsLogSystem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsLogAll As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsLogOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsLogFind As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents tsLogFindNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsLogViewSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsWorkflowArrange As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsWorkflowArrangeLR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmWorklflowsNewSeparator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmWorkflowsSP5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsWorkflowPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmWorkflowsSP0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmWorkflowsEnable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsAutoTail As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tmrQueueInfo As System.Windows.Forms.Timer
+    Friend WithEvents tsWorkflowClearScript As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsWorkflowRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewWorkflowInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewCommandData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewNavigator As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents KryptonManagerMain As ComponentFactory.Krypton.Toolkit.KryptonManager
+    Friend WithEvents tmrLog As System.Windows.Forms.Timer
+    Friend WithEvents chkHideUnregistered As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents mnuFileReload As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWorkflowArrangeFromHere As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWorkflowArrangeTB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWorkflowArrangeLR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWorkflowArrangeBT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWorkflowArrangeRL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents tsMainWizard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMainService As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tmrRefreshStatus As System.Windows.Forms.Timer
+End Class

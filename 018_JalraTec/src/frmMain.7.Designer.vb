@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents chkVerboseLogging As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents panelLog As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents kbBrowseLogdir As ComponentFactory.Krypton.Toolkit.KryptonButton
+    Friend WithEvents txtLogDirectory As ComponentFactory.Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents KryptonLabel10 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents picLogDirectory As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuOptionsService As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents navSharedVariables As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonNavigator11 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage11 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents navMainLogviewer As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents pageLogViewer As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonLabel12 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents dataVariables As System.Data.DataSet
+    Friend WithEvents dtVariables As System.Data.DataTable
+    Friend WithEvents DataColumn1 As System.Data.DataColumn
+    Friend WithEvents DataColumn2 As System.Data.DataColumn
+    Friend WithEvents DataColumn3 As System.Data.DataColumn
+    Friend WithEvents dtSharedVariables As System.Data.DataTable
+    Friend WithEvents DataColumn4 As System.Data.DataColumn
+    Friend WithEvents DataColumn5 As System.Data.DataColumn
+    Friend WithEvents DataColumn6 As System.Data.DataColumn
+    Friend WithEvents gridSharedVariables As ComponentFactory.Krypton.Toolkit.KryptonDataGridView
+    Friend WithEvents gridVariables As ComponentFactory.Krypton.Toolkit.KryptonDataGridView
+    Friend WithEvents navDaemonVariables As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents KryptonNavigator6 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage8 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents chkValidate As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents dtACR As System.Data.DataTable
+    Friend WithEvents DataColumn9 As System.Data.DataColumn
+    Friend WithEvents gridACR As ComponentFactory.Krypton.Toolkit.KryptonDataGridView
+    Friend WithEvents DataColumn10 As System.Data.DataColumn
+    Friend WithEvents navACRlist As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage1 As ComponentFactory.Krypton.Navigator.KryptonPage
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditUndo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditRedo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEditCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEditPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataColumn11 As System.Data.DataColumn
+    Friend WithEvents DataColumn12 As System.Data.DataColumn
+    Friend WithEvents dtVarGroups As System.Data.DataTable
+    Friend WithEvents DataColumn13 As System.Data.DataColumn
+    Friend WithEvents navVariableGroups As ComponentFactory.Krypton.Navigator.KryptonNavigator
+    Friend WithEvents KryptonPage7 As ComponentFactory.Krypton.Navigator.KryptonPage
+End Class

@@ -1,0 +1,9 @@
+''' <summary>
+''' Pairs a trigger value with its description; both start as Nothing.
+''' </summary>
+Friend Class clsTrigger
+
+    Public varTrigger As String
+    Public varDescription As String
+
+End Class

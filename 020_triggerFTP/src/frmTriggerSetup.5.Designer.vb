@@ -1,0 +1,4 @@
+Partial Class frmTriggerSetup
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+End Class

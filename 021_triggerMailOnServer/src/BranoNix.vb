@@ -1,0 +1,2 @@
+Imports System.CodeDom.Compiler
+Imports System.Runtime.CompilerServices

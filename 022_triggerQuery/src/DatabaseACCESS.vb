@@ -1,0 +1,308 @@
+Imports System.Data.OleDb
+Imports System.Text.RegularExpressions
+Imports System.Data
+Imports System.Data.Odbc
+
+Imports Microsoft.VisualBasic
+
+<System.Runtime.InteropServices.ComVisible(False)> _
+Class DatabaseACCESS
+
+    Private dbAdapter As OdbcDataAdapter
+    Private dbTrans As OdbcTransaction
+    Private dbDataset As DataSet
+
+    Private dbConnectTimeout As Integer
+    Private dbQueryTimeout As Integer
+
+    Private lOpen As Boolean
+    Private lMDB As String
+
+    Private lErrorMessage As String
+    Private lAffectedRecords As Integer
+    Private lIsNonquery As Boolean
+
+    Private lLastTimeDuration As Integer
+    Private lTransaction As Boolean
+
+    Private WithEvents dbCon As OdbcConnection
+
+    ReadOnly Property LastDuration() As Integer
+        Get
+            Return lLastTimeDuration
+        End Get
+    End Property
+
+    Public ReadOnly Property isNonQuery() As Boolean
+        Get
+            Return lIsNonquery
+        End Get
+    End Property
+
+    Public ReadOnly Property AffectedRecords() As Integer
+        Get
+            Return lAffectedRecords
+        End Get
+    End Property
+
+    Public ReadOnly Property ErrorMessage() As String
+        Get
+            Return lErrorMessage
+        End Get
+    End Property
+
+    Public ReadOnly Property SchemaTables() As DataTable
+        Get
+            ' Requires a successful Open, because dbCon is Nothing until then.
+            Return dbCon.GetSchema(OdbcMetaDataCollectionNames.Tables)
+        End Get
+    End Property
+
+    Public ReadOnly Property SchemaColumns(Optional ByVal tableName As String = "") As DataTable
+        Get
+            If tableName = "" Then
+                Return dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
+            End If
+
+            ' ODBC column restrictions are ordered catalog, schema, table, column, so only the
+            ' table name filters.
+            Return dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns, New String() {Nothing, Nothing, tableName, Nothing})
+        End Get
+    End Property
+
+    Public ReadOnly Property Connection() As OdbcConnection
+        Get
+            Return dbCon
+        End Get
+    End Property
+
+    WriteOnly Property Database() As String
+        Set(ByVal Value As String)
+            lMDB = Value
+        End Set
+    End Property
+
+    Public ReadOnly Property isOpen() As Boolean
+        Get
+            Return lOpen
+        End Get
+    End Property
+
+
+    WriteOnly Property ConnectionTimeout() As Integer
+        Set(ByVal Value As Integer)
+            dbConnectTimeout = Value
+        End Set
+    End Property
+
+    WriteOnly Property QueryTimeout() As Integer
+        Set(ByVal Value As Integer)
+            dbQueryTimeout = Value
+        End Set
+    End Property
+
+    Public Sub BeginTransaction()
+        Try
+            dbTrans = dbCon.BeginTransaction()
+            lTransaction = True
+        Catch e As Exception
+            lErrorMessage = e.Message
+            lTransaction = False
+        End Try
+
+    End Sub
+
+    Public Sub CommitTransaction()
+        Try
+            dbTrans.Commit()
+        Catch e As Exception
+            lErrorMessage = e.Message
+        End Try
+        ' The flag is cleared even if Commit throws, so the class always treats the transaction as
+        ' ended.
+        lTransaction = False
+    End Sub
+
+    Public Sub RollbackTransaction()
+        Try
+            dbTrans.Rollback()
+        Catch e As Exception
+            lErrorMessage = e.Message
+        End Try
+        lTransaction = False
+
+    End Sub
+
+    Public Function Open() As Boolean
+        Dim lStartTime As Date
+        Dim lEndTime As Date
+
+        Try
+            lLastTimeDuration = 0
+
+            lStartTime = Now
+            ' Each Open creates a new connection from the current Database value, so Database must
+            ' be set first. WithEvents moves the InfoMessage handler to this new connection.
+            dbCon = New OdbcConnection("DRIVER={Microsoft Access Driver (*.mdb, *.accdb)};DBQ=" & lMDB & ";")
+            dbCon.ConnectionTimeout = dbConnectTimeout
+            dbCon.Open()
+            lEndTime = Now
+            ' Built only from the Minutes, Seconds and Milliseconds parts of the span. For
+            ' example, 1 min 2.5 s gives 60000 + 2000 + 500 = 62500.
+            lLastTimeDuration = (lEndTime.Subtract(lStartTime)).Minutes * 60000 + (lEndTime.Subtract(lStartTime)).Seconds * 1000 + (lEndTime.Subtract(lStartTime)).Milliseconds
+
+        Catch e As Exception
+            lErrorMessage = "DatabaseACCESS::Open> " & e.Message
+            Return False
+        End Try
+
+        ' lOpen is set only after a successful Open. A failed Open leaves its earlier value.
+        lOpen = True
+        Return True
+    End Function
+
+    Public Function Query(ByVal sqlQuery As String) As Boolean
+        Dim lStartTime As Date
+
+        Try
+            lLastTimeDuration = 0
+
+            lStartTime = Now
+            dbAdapter = New OdbcDataAdapter
+
+            If Not Regex.IsMatch(sqlQuery, "(^INSERT)|(^UPDATE)|(^CREATE)|(^ALTER)|(^DROP)|(^TRUNCATE)") Then
+
+                lIsNonquery = True
+
+                dbAdapter.UpdateCommand = New OdbcCommand(sqlQuery, dbCon)
+                dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
+                ' Enlists in the transaction from BeginTransaction. This is Nothing if none has
+                ' been started.
+                dbAdapter.UpdateCommand.Transaction = dbTrans
+
+                lAffectedRecords = dbAdapter.UpdateCommand.ExecuteNonQuery()
+            Else
+                lIsNonquery = False
+
+                dbAdapter.SelectCommand = New OdbcCommand(sqlQuery, dbCon)
+                dbAdapter.SelectCommand.CommandTimeout = dbQueryTimeout
+                dbAdapter.SelectCommand.Transaction = dbTrans
+
+                dbDataset = New DataSet
+                dbAdapter.Fill(dbDataset)
+
+                If dbDataset.Tables.Count > 0 Then lAffectedRecords = dbDataset.Tables(0).Rows.Count
+            End If
+
+            ' ExecuteNonQuery returns -1 for statements that report no row count, so negatives are
+            ' stored as 0. When Fill yields no table, the count from the previous call is kept.
+            If lAffectedRecords < 0 Then lAffectedRecords = 0
+
+            Dim lEndTime As Date = Now
+            Dim oTS As TimeSpan = lEndTime.Subtract(lStartTime)
+            lLastTimeDuration = (oTS.Minutes * 60000) + (oTS.Seconds * 1000) + oTS.Milliseconds
+
+        Catch e As Exception
+            lErrorMessage = "DatabaseACCESS::Query> " & e.Message
+            Return False
+        End Try
+
+        Return True
+    End Function
+
+    Function XMLoutput(ByVal XMLfile As String) As Boolean
+        lErrorMessage = "DatabaseACCESS::XMLoutput> not implement"
+        Return False
+    End Function
+
+    Function ReadDataset() As DataSet
+
+        Return dbDataset
+    End Function
+
+Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
+    Dim lCommand as OdbcCommand
+    Dim lStartTime as Date
+
+    Try
+        Dim i as Integer
+        Dim j as Integer
+        Dim lType as OdbcType
+        Dim lTimeSpan as TimeSpan
+        lLastTimeDuration = 0
+
+            Dim lEndTime As Date
+
+            lStartTime = Now
+            lCommand = New OdbcCommand(colSPname, dbCon)
+            lCommand.CommandType = CommandType.StoredProcedure
+
+            For i = 0 To colName.Length - 1
+
+                ' The type name must match an OdbcType member exactly, or Enum.Parse throws and
+                ' the call returns False.
+                lType = CType([Enum].Parse(GetType(OdbcType), colType(i)), OdbcType)
+                ' The name, type, size, value, direction and variable arrays are read by the same
+                ' index i, so none may be shorter than colName. Each size must parse as an Int32.
+                lCommand.Parameters.Add(colName(i), lType, Convert.ToInt32(colSize(i)))
+                lCommand.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
+                ' Only parameters marked exactly "Input" get a value, and each value is logged
+                ' before it is converted.
+                If colDirection(i) = "Input" Then
+
+                    modCommon.LogMessage("DatabaseACCESS.RunStoredProcedure parameter " & colName(i) & " = " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
+
+                    Select Case colType(i)
+
+                        Case "OdbcParameter"
+                            lCommand.Parameters(colName(i)).Value = CType(colValue(i), Char)
+                        Case "OdbcParameterCollection"
+                            lCommand.Parameters.Item(colName(i)).Value = Convert.ToDateTime(colValue(i))
+                        Case "OdbcProperty"
+                            lCommand.Parameters.Item(colName(i)).Value = CType(colValue(i), Decimal)
+                        Case "OdbcError"
+                            lCommand.Parameters(colName(i)).Value = CDbl(colValue(i))
+                        Case "OdbcConnection"
+                            lCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
+                        Case "OdbcCommand"
+                            lCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
+                        Case "OdbcDataReader"
+                            lCommand.Parameters(colName(i)).Value = colValue(i)
+                    End Select
+                End If
+            Next
+            lIsNonquery = True
+            lAffectedRecords = lCommand.ExecuteNonQuery()
+
+            lEndTime = Now
+            lTimeSpan = lEndTime.Subtract(lStartTime)
+            lLastTimeDuration = (lTimeSpan.Minutes * 60000) + (lTimeSpan.Seconds * 1000) + lTimeSpan.Milliseconds
+
+            ' Output values exist only after ExecuteNonQuery, so they are copied into user
+            ' variables here. Each one goes to the variable at the same index.
+            For j = 0 To colDirection.Length - 1
+                If colDirection(j) = "Output" Then
+                    modCommon.LogMessage("DatabaseACCESS.RunStoredProcedure output parameter " & colName(j) & " = " & lCommand.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
+                    modQuery.SetUserVar(colVariable(j), CStr(lCommand.Parameters(colName(j)).Value))
+                End If
+            Next
+
+    Catch e As Exception
+        lErrorMessage = "DatabaseACCESS::RunStoredProcedure> " & e.Message
+        RunStoredProcedure = False
+        Exit Function
+    End Try
+
+    RunStoredProcedure = True
+End Function
+
+    Private Sub dbCon_InfoMessage(ByVal sender As Object, ByVal e As System.Data.Odbc.OdbcInfoMessageEventArgs) Handles dbCon.InfoMessage
+
+        ' Server info messages are written to the log only while gDatabaseShowInfoMessage is True.
+        If gDatabaseShowInfoMessage = True Then
+            LogMessage(e.Message, LogMessageEnum.eNormal, gAutoLog)
+        End If
+
+    End Sub
+
+End Class

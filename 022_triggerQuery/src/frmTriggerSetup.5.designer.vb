@@ -1,0 +1,6 @@
+Partial Class frmTriggerSetup
+    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
+
+    Friend WithEvents KryptonLabel29 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+
+End Class
