@@ -6,8 +6,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' class, so setters must run before Init, SetupInit, PropertiesTrial or ExecuteTrial rely on that
 ''' state.
 ''' </summary>
-<ClassInterface(ClassInterfaceType.None)> _
-<Guid("1faa76d6-7f89-4166-9eb4-5b1a0674209f")> _
+<ProgId("ixvoloroblaLio.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
 #Region "COM GUIDs"

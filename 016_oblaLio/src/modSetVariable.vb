@@ -156,7 +156,7 @@ errHandler:
                     ' an optional format.
                     ProcesFunction = DateAdd(GetDateInterval(strData2), CDbl(strData3), CDate(strData1)).ToString
                 Else
-                    ProcesFunction = Format(DateAdd(GetDateInterval(strData2), CDbl(strData3), CDate(strData1)), strData4)
+                    ProcesFunction = Strings.Format(DateAdd(GetDateInterval(strData2), CDbl(strData3), CDate(strData1)), strData4)
                 End If
             Case "DateTimeDiff"
                 ' The count is Data2 minus Data1 in Data3 units, so it is negative when Data2
@@ -164,7 +164,7 @@ errHandler:
                 ProcesFunction = DateDiff(GetDateInterval(strData3), CDate(strData1), CDate(strData2))
 
             Case "DateTimeFormat"
-                ProcesFunction = Format(CDate(strData1), strData2)
+                ProcesFunction = Strings.Format(CDate(strData1), strData2)
 
             Case "Divide"
                 ' A zero divisor gives infinity or NaN as a Double, not an error.
@@ -298,9 +298,9 @@ errHandler:
     Private Function lTrialKeyExp() As String
         Dim l As Date
 
-        lTrialKeyExp = "20-" & Format(DateAdd(DateInterval.Month, 1, Now.Date), "MM-yyyy")
+        lTrialKeyExp = "20-" & Strings.Format(DateAdd(DateInterval.Month, 1, Now.Date), "MM-yyyy")
         If DateDiff(DateInterval.Day, Now.Date, CDate(lTrialKeyExp)) < 31 Then
-            lTrialKeyExp = "20-" & Format(DateAdd(DateInterval.Month, 2, Now.Date), "MM-yyyy")
+            lTrialKeyExp = "20-" & Strings.Format(DateAdd(DateInterval.Month, 2, Now.Date), "MM-yyyy")
         End If
 
     End Function

@@ -381,4 +381,11 @@ Friend Class clsConfiguration
 			MajorVersion = lMajorVersion
 		End Get
 	End Property
+
+	Friend Property ExcelPath() As String = ""
+
+	''' <summary>
+	''' Minutes the monitor waits for a ping from the main loop before it restarts the daemon.
+	''' </summary>
+	Friend Property MonitorDaemonDelay() As Integer = 5
 End Class

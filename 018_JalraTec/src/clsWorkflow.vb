@@ -66,7 +66,7 @@ Friend Class clsWorkflow
     Private lEnabled As enumEnabled = enumEnabled.eEnabled
     Private lEnabledOrg As enumEnabled = enumEnabled.eEnabled
     Private lRunnable As Boolean
-    Private lCommands() As CommandType
+    Private lCommands() As WorkflowCommandType
     Private lCommandsCounter As Short = 0
 	
 	''' <summary>
@@ -389,11 +389,11 @@ Friend Class clsWorkflow
 	''' Returns the stored array itself, so element changes made by a caller change this workflow.
 	''' The setter likewise keeps the caller's array rather than a copy.
 	''' </summary>
-	Public Property Commands() As CommandType()
+	Public Property Commands() As WorkflowCommandType()
 		Get
             Commands = lCommands
 		End Get
-		Set(ByVal Value As CommandType())
+		Set(ByVal Value As WorkflowCommandType())
             lCommands = Value
 		End Set
 	End Property
@@ -700,4 +700,8 @@ Friend Class clsWorkflow
             lName = Value
         End Set
     End Property
+
+    Public Property TrackingStep() As Integer
+
+    Public Property DOSfilter() As String
 End Class

@@ -25,7 +25,7 @@ Partial Public Class frmMain
     End Sub
 
 #Region " Declarations "
-    Dim bPaste As Boolean = False
+    Friend bPaste As Boolean = False
     ''' <summary>
     ''' This runs as a field initializer, once for each form, before the constructor body. It
     ''' returns the assembly that holds this form's code, not the one that called it.
@@ -34,7 +34,7 @@ Partial Public Class frmMain
     Dim bSelect As Boolean = False        ' record if a shape is currently selected
 
     ' Provide structure to handle the selected shape and its command properties
-    Dim selectedProps As New CommandProps
+    Friend selectedProps As New CommandProps
 
     ' Provide structures to handle the selected comment for adding/editing
     Dim commentProps As New CommentProps

@@ -608,6 +608,13 @@ Err_Save:
         chk23.Checked = bChecked
     End Sub
 
+    ''' <summary>
+    ''' Every hour starts selected, as in a new workflow; FormInit then applies the saved RunTime.
+    ''' </summary>
+    Private Sub initRunHours()
+        SetHours(True)
+    End Sub
+
     Private Sub cmRunHoursSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmRunHoursSelectAll.Click
         SetHours(True)
     End Sub

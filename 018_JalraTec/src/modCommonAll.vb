@@ -47,7 +47,7 @@ Module modCommonAll
         eShutdown 'runs once when plugin is shutting down
     End Enum
 
-    Friend Structure CommandType
+    Friend Structure WorkflowCommandType
         Dim iTag As Integer
         Dim Command As String
         Dim Tooltip As String
@@ -453,14 +453,14 @@ Module modCommonAll
                                 workflow.RejectFilter = values
                                 workflow.RejectFilterOrg = values
 
-                            ' For the three rejected-file keys only the key name counts, and its
-                            ' value is ignored. The last of these keys in the block wins.
+                            ' Save2Ini writes all three rejected-file keys, the chosen one with
+                            ' "1" and the others with "0"; a key with "0" is passed over.
                             Case "SKIPREJECTED"
-                                workflow.RejectedOption = enumRejectedOption.Skip
+                                If values <> "0" Then workflow.RejectedOption = enumRejectedOption.Skip
                             Case "REMOVEREJECTED"
-                                workflow.RejectedOption = enumRejectedOption.Remove
+                                If values <> "0" Then workflow.RejectedOption = enumRejectedOption.Remove
                             Case "MOVEREJECTED"
-                                workflow.RejectedOption = enumRejectedOption.Move
+                                If values <> "0" Then workflow.RejectedOption = enumRejectedOption.Move
 
                             Case "MOVEREJECTEDDIRECTORY"
                                 workflow.RejectedDirectory = values

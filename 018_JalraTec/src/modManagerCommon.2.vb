@@ -376,7 +376,7 @@ ReorderWorkflowsError:
         Dim iIndex As Integer = 0
         ' Commands is read from 1 to CommandsCounter; a counter of 0 skips the loop.
         For i As Integer = 1 To lWorkflow.CommandsCounter
-            If lWorkflow.Commands.Item(i).iTag > iIndex Then iIndex = lWorkflow.Commands.Item(i).iTag
+            If lWorkflow.Commands(i).iTag > iIndex Then iIndex = lWorkflow.Commands(i).iTag
         Next
 
         For Each aComment As CommentType In lWorkflow.Comments

@@ -17,7 +17,7 @@ Imports System.Text
 
 Partial Module modManagerCommon
 
-    Friend gSelectedWorkflow As FSTprocsCommon.clsWorkflow
+    Friend gSelectedWorkflow As clsWorkflow
 
 #Region " String Constants "
 
@@ -34,17 +34,6 @@ Partial Module modManagerCommon
 
 #End Region
 #Region " Declarations "
-    ''' <summary>
-    ''' Reset clears only isChanged. isCalculating and isReadOnly keep their values.
-    ''' </summary>
-    Public Class myDocument
-        Public isChanged As Boolean
-        Public isCalculating As Boolean
-        Public isReadOnly As Boolean
-        Public Overloads Sub Reset()
-            isChanged = False
-        End Sub
-    End Class
     Public gDocument As New myDocument
 
     Friend gBootup As Boolean = True            'True whem manager is starting up

@@ -148,9 +148,9 @@
             lLastTimeDuration = 0
             start = Now
             dbAdapter = New OleDb.OleDbDataAdapter
-            ' A statement that does not match gDatabaseQueryNonQuery runs through ExecuteNonQuery.
+            ' A statement that does not match __QUERYREG runs through ExecuteNonQuery.
             ' Only matching statements are filled into a dataset.
-            If Not Text.RegularExpressions.Regex.IsMatch(sqlQuery, gDatabaseQueryNonQuery) Then
+            If Not Text.RegularExpressions.Regex.IsMatch(sqlQuery, __QUERYREG) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OleDb.OleDbCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout

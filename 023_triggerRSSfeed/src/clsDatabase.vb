@@ -37,10 +37,6 @@ Class clsDatabase
 
     End Function
 
-    Public Sub ExportTo(oFormat As www.serviciipeweb.ro.iafblog.ExportDLL.ExportToFormat, strOutputfile As String)
-        www.serviciipeweb.ro.iafblog.ExportDLL.CollectionRenderProperties.ExportTo(rsTable1, oFormat, strOutputfile)
-    End Sub
-
     Public Sub Close()
         Try
             If Not dbCON Is Nothing Then

@@ -32,6 +32,17 @@ Public Class comClass
     Private lImageLarge As ImageList
     Private lSetupCanceled As Boolean
 
+    Public Sub New()
+        gInfo = New ProductInfo
+        modBranoNix.PluginInit()
+        gTriggerName = "RSSfeed"
+        gRegistered = True
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "RSS feed Trigger:native"
+        lImageSmall = New ImageList
+        lImageLarge = New ImageList
+    End Sub
+
     Public Sub OpenLogDatabase()
         'open DB logger if enabled
         If (gLog2Database Or gMonitorWarning Or gMonitorError) Then
@@ -277,11 +288,11 @@ Public Class comClass
             gACRlist = New Collection
 
             If strVarlist <> "" Then
-                varList = Split(strVarlist, ",", , CompareMethod.Text)
+                varList = Split(strVarlist, vN_DELIMITER, , CompareMethod.Text)
 
                 For ndx = 0 To varList.Length - 1
                     Select Case varList(ndx)
-                        ' Empty entries, such as one left by a trailing comma, are skipped.
+                        ' Empty entries, such as one left by a trailing delimiter, are skipped.
                         Case ""
                             'do nothing
                         Case Else
@@ -323,10 +334,10 @@ Public Class comClass
 
                 For Each Err In gErrorList
 
-                    ' Each error becomes six fields joined by vP_DELIMITER, and every record ends
-                    ' with vN_DELIMITER. The trailing delimiter is kept here, unlike in SetupData.
+                    ' Each error becomes six fields joined by vN_DELIMITER, and every record ends
+                    ' with vR_DELIMITER. The trailing delimiter is kept here, unlike in SetupData.
                     ' A field that contains either delimiter will break parsing on the host side.
-                    errData = errData + Err.Command + vP_DELIMITER + Err.ErrorID + vP_DELIMITER + Err.ErrorMessage + vP_DELIMITER + Err.Logfile + vP_DELIMITER + Err.Timestamp + vP_DELIMITER + Err.WorkflowName + vN_DELIMITER
+                    errData = errData + Err.Command + vN_DELIMITER + Err.ErrorID + vN_DELIMITER + Err.ErrorMessage + vN_DELIMITER + Err.Logfile + vN_DELIMITER + Err.Timestamp + vN_DELIMITER + Err.WorkflowName + vR_DELIMITER
 
                 Next
                 ErrorList = errData

@@ -1,6 +1,6 @@
 Public Class frmTriggerSetup
 
-    Private Sub frmTriggerSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmTriggerSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sFeedHasArticles As String
 
         With Me

@@ -9,6 +9,12 @@ Imports System.Text.RegularExpressions
 Partial Module modCommon
     Friend MAXDATA As Short = 50
     Public Const PWIDENT As String = "_$PW$_"
+    ' Separators of the host protocol: setup data, ACR records and DB presets "]|[", the two parts
+    ' of an ACR record "]~[", error records "}|{" (their fields "]|[").
+    Friend Const vN_DELIMITER As String = "]|["
+    Friend Const vP_DELIMITER As String = "]~["
+    Friend Const vDB_DELIMITER As String = "]|["
+    Friend Const vR_DELIMITER As String = "}|{"
 
     Friend gError As Boolean
     Friend gData() As String
@@ -372,5 +378,16 @@ BailOut:
         Dim tString As String = CStr(strData)
         Return tString
     End Function
+    Private Sub dbClose(ByVal strHandle As String)
+        ' Errors are ignored, so a handle that was never opened is simply skipped.
+        On Error Resume Next
+        gDatabase(strHandle).Close()
+        gDatabase.Remove(strHandle)
+    End Sub
+    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
+        ' Errors are ignored so a failed event log write never reaches the caller.
+        On Error Resume Next
+        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
+    End Sub
 
 End Module

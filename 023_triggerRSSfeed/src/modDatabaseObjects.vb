@@ -2,6 +2,7 @@ Module modDatabaseObjects
     Friend gDatabase As Collection
     Friend gDatabasePresets As Collection
     Friend gDatabaseError As String
+    Friend gDatabasePrefix As String = "Database: "
 
 
 #Region "Database public properties"

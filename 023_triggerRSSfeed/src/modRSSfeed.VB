@@ -19,8 +19,8 @@ Module modRSSfeed
                 'Gets the feeds
                 .GetFeed(Data(1))
 
-                'Monitor RSS "post-contains"
-                If Data(2) = "post-contains" Then
+                'Monitor RSS "feed has articles"
+                If Data(2) = "ArticlesQuery" Then
 
                     If .Items.Count > 0 Then
 
@@ -29,7 +29,7 @@ Module modRSSfeed
                     End If
 
                     'Monitor RSS feed changes
-                ElseIf Data(2) = "feed-changed" Then
+                ElseIf Data(2) = "NewArticlesQuery" Then
 
                     vHistoryFolder = (Environment.GetEnvironmentVariable("TEMP") & "\Workflow" & gInstance & "_" & gWorkflowID & ".tmp")
                     vLastTitle = ""
@@ -63,8 +63,8 @@ Module modRSSfeed
 
                     End If
 
-                    'Monitor RSS "post reply - more than"
-                ElseIf Data(2) = "post reply - more than" Then
+                    'Monitor RSS "feed has at least Data(3) articles"
+                ElseIf Data(2) = "ArticlesNumQuery" Then
 
                     If .Items.Count >= CInt(Data(3)) Then
 
@@ -72,8 +72,8 @@ Module modRSSfeed
 
                     End If
 
-                    'Monitor RSS "post-no posts"
-                ElseIf Data(2) = "post-no posts" Then
+                    'Monitor RSS "feed has no articles"
+                ElseIf Data(2) = "NoArticlesQuery" Then
 
                     If .Items.Count = 0 Then
 

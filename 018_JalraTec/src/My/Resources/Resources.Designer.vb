@@ -395,5 +395,108 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        Friend ReadOnly Property fontFamily() As String
+            Get
+                Return ResourceManager.GetString("fontFamily", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property il_ReadRSS() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("il_ReadRSS", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property il_trigger_workflow() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("il_trigger_workflow", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property is_ReadRSS() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("is_ReadRSS", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property is_trigger_workflow() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("is_trigger_workflow", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_jobticket_16xp() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_jobticket_16xp", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_jobticket_32xp() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_jobticket_32xp", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_jobticket_48() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_jobticket_48", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_process_16() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_process_16", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_process_32() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_process_32", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_process_48() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_process_48", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_syslog_16xp() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_syslog_16xp", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_syslog_32xp() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_syslog_32xp", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_syslog_481() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_syslog_481", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property trigger_workflow_48() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("trigger_workflow_48", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
