@@ -4,6 +4,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' <summary>
 ''' The ComClass attribute exposes the public members through the three GUIDs below.
 ''' </summary>
+<System.Runtime.InteropServices.ProgId("ixvolorobnoRio.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
 

@@ -69,7 +69,7 @@ Module modCommon
     '/// Message_Status = Selected from LogMessageEnum
     '/// Log_Message = boolean, if true message will be logged, if false message will only be displayed
 
-    Friend Sub LogMessage(ByVal strMessage As String, ByVal mStatus As LogMessageEnum, ByVal bDoLog As Boolean)
+    Friend Sub LogMessage(ByVal strMessage As String, Optional ByVal mStatus As LogMessageEnum = LogMessageEnum.eNormal, Optional ByVal bDoLog As Boolean = True, Optional ByVal bLog2WebMonitor As Boolean = False)
         On Error GoTo err_handler
 
         '/// Local Fields

@@ -47,4 +47,11 @@ Public Class ProductInfo
             Return rV
         End Get
     End Property
+
+    ' The product's key under the company's registry key, named as the licence hive.
+    Friend ReadOnly Property Product() As String
+        Get
+            Return lLicenseHive
+        End Get
+    End Property
 End Class

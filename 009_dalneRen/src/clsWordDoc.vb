@@ -4,6 +4,8 @@ Imports System.IO
 Imports System.Threading
 
 Public Class clsWordDoc
+  ' Registry key under which the company's key holds Word's AppPath.
+  Private Const ksSMKeyRoot As String = "HKEY_LOCAL_MACHINE\Software\"
   Private lProcess As Process
   Public Enum cwdFonts
     USE_DEFAULT

@@ -9,6 +9,7 @@ Imports dalneRen.modDatabaseObjectsPlugins
 ''' <summary>
 ''' COM entry point the host creates; the host reads and sets every public member here through COM.
 ''' </summary>
+<System.Runtime.InteropServices.ProgId("ixvolordalneRen.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> Public Class comClass
 
     ''' <summary>

@@ -12,6 +12,9 @@ Module modExportDOC2PDF
     Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lparam As String) As Long
     Private Const HWND_BROADCAST As Long = &HFFFF
     Private Const WM_WININICHANGE As Long = &H1A
+    ' Overwrite modes (Data(3)) as the Export*2PDF forms store "always overwrite" in gData(2).
+    Friend Const mckForcedCreatePDF As String = "True"
+    Friend Const mckCreateOnefilePDF As String = "False"
 
     ''' <summary>
     ''' Data(1) is the source, Data(2) the PDF path, Data(3) the overwrite mode, Data(4) the folder

@@ -219,7 +219,7 @@ ErrHandler:
         ' Compute the hash value from the source.
         ByteHash = Md5.ComputeHash(ByteSourceText)
 
-        Return (Convert.ToBase64String(ByteHash))
+        Return (System.Convert.ToBase64String(ByteHash))
     End Function
 	Private Function GetInfo(ByVal strDir As String, ByVal strIncludeSubdir As String, ByVal lType As String) As Long
 		' Files or subfolders that raise an error are skipped, so the total covers only what could

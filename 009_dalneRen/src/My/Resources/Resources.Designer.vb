@@ -117,9 +117,29 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
+        Friend ReadOnly Property il_DOC2PDF() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("il_DOC2PDF", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
         Friend ReadOnly Property il_ExportXLS2CSV() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("il_ExportXLS2CSV", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property il_ExportXLS2PDF() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("il_ExportXLS2PDF", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -150,6 +170,16 @@ Namespace My.Resources
         Friend ReadOnly Property il_LimitFileSize() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("il_LimitFileSize", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property il_MoveDirectory() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("il_MoveDirectory", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -237,6 +267,16 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
+        Friend ReadOnly Property il_SplitXLS() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("il_SplitXLS", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
         Friend ReadOnly Property il_SyncDirectories() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("il_SyncDirectories", resourceCulture)
@@ -317,9 +357,29 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
+        Friend ReadOnly Property is_DOC2PDF() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("is_DOC2PDF", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
         Friend ReadOnly Property is_ExportXLS2CSV() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("is_ExportXLS2CSV", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property is_ExportXLS2PDF() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("is_ExportXLS2PDF", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -350,6 +410,16 @@ Namespace My.Resources
         Friend ReadOnly Property is_LimitFileSize() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("is_LimitFileSize", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property is_MoveDirectory() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("is_MoveDirectory", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -430,6 +500,16 @@ Namespace My.Resources
         Friend ReadOnly Property is_SetFileAttribute() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("is_SetFileAttribute", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property is_SplitXLS() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("is_SplitXLS", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
