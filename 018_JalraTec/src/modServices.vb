@@ -8,17 +8,17 @@ Partial Module modManagerCommon
     ''' opened (not installed) disables both.
     ''' </summary>
     Friend Sub RefreshServiceStatus()
-        Dim sc As New ServiceController
         Dim bRunning As Boolean = False
         Dim bInstalled As Boolean = True
-        sc.MachineName = "."
-        sc.ServiceName = gInfo.ServiceName & dInstance
         Try
-            bRunning = (sc.Status = ServiceControllerStatus.Running)
+            Using sc As New ServiceController
+                sc.MachineName = "."
+                sc.ServiceName = gInfo.ServiceName & dInstance
+                bRunning = (sc.Status = ServiceControllerStatus.Running)
+            End Using
         Catch ex As Exception
             bInstalled = False
         End Try
-        sc.Dispose()
         With frmMain
             .tsMainService.Enabled = bInstalled
             .mnuOptionsService.Enabled = bInstalled

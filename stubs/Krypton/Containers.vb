@@ -27,6 +27,16 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
     End Class
 
+    ''' <summary>One side of a KryptonSplitContainer: a panel that fills the splitter panel it stands in.</summary>
+    Public Class KryptonSplitterPanel
+        Inherits KryptonPanel
+
+        Public Sub New(ByVal host As SplitterPanel)
+            Dock = DockStyle.Fill
+            host.Controls.Add(Me)
+        End Sub
+    End Class
+
     Friend Module GroupLayout
 
         ' Sizes a group's Panel as soon as the group is sized. The designers size a group after filling its Panel, with
@@ -276,7 +286,25 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Sub New()
             StateCommon = New PaletteState(Me)
+            lPanel1 = New KryptonSplitterPanel(MyBase.Panel1)
+            lPanel2 = New KryptonSplitterPanel(MyBase.Panel2)
         End Sub
+
+        Private ReadOnly lPanel1 As KryptonSplitterPanel
+        Private ReadOnly lPanel2 As KryptonSplitterPanel
+
+        ''' <summary>The two sides are KryptonPanels (the designers initialise them) filling the WinForms splitter panels.</summary>
+        Public Shadows ReadOnly Property Panel1 As KryptonSplitterPanel
+            Get
+                Return lPanel1
+            End Get
+        End Property
+
+        Public Shadows ReadOnly Property Panel2 As KryptonSplitterPanel
+            Get
+                Return lPanel2
+            End Get
+        End Property
 
         Public ReadOnly Property StateCommon As PaletteState
         Public Property PaletteMode As PaletteMode = PaletteMode.Global

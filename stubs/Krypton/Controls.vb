@@ -74,7 +74,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(value As LabelStyle)
                 _labelStyle = value
-                Font = StyledFont(value)
+                ApplyLabelStyle(Me, value)
             End Set
         End Property
     End Class
@@ -104,7 +104,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(value As LabelStyle)
                 _labelStyle = value
-                Font = StyledFont(value)
+                ApplyLabelStyle(Me, value)
             End Set
         End Property
     End Class
@@ -134,7 +134,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(value As LabelStyle)
                 _labelStyle = value
-                Font = StyledFont(value)
+                ApplyLabelStyle(Me, value)
             End Set
         End Property
     End Class
@@ -158,7 +158,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(value As LabelStyle)
                 _labelStyle = value
-                Font = StyledFont(value)
+                ApplyLabelStyle(Me, value)
             End Set
         End Property
 

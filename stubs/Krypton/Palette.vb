@@ -628,19 +628,19 @@ Namespace ComponentFactory.Krypton.Toolkit
     ' The look a LabelStyle or HeaderStyle gives a control's font.
     Friend Module KryptonStyles
 
-        Friend Function StyledFont(style As LabelStyle) As Font
+        Friend Sub ApplyLabelStyle(owner As Control, style As LabelStyle)
             Dim f As Font = Control.DefaultFont
             Select Case style
                 Case LabelStyle.BoldControl, LabelStyle.BoldPanel
-                    Return New Font(f, FontStyle.Bold)
+                    owner.Font = New Font(f, FontStyle.Bold)
                 Case LabelStyle.ItalicControl, LabelStyle.ItalicPanel
-                    Return New Font(f, FontStyle.Italic)
+                    owner.Font = New Font(f, FontStyle.Italic)
                 Case LabelStyle.TitleControl, LabelStyle.TitlePanel, LabelStyle.Title
-                    Return New Font(f.FontFamily, f.Size * 1.5F, FontStyle.Bold)
+                    owner.Font = New Font(f.FontFamily, f.Size * 1.5F, FontStyle.Bold)
                 Case Else
-                    Return f
+                    owner.ResetFont()
             End Select
-        End Function
+        End Sub
 
         ' Shows an image before the text, as the Krypton controls do.
         Friend Sub ShowImage(owner As Control, value As Image)
