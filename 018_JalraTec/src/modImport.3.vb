@@ -41,16 +41,16 @@ Partial Friend Module modImport
 
 
                 For Each objWorkflow In gWorkflows
-                    If objWorkflow.Commands(intCounter).Data IsNot Nothing Then
-                        For intCounter = 1 To objWorkflow.CommandsCounter
+                    For intCounter = 1 To objWorkflow.CommandsCounter
+                        If objWorkflow.Commands(intCounter).Data IsNot Nothing Then
                             ' A plain substring match, so a variable is kept if its name appears
                             ' anywhere in any command's Data.
                             If objWorkflow.Commands(intCounter).Data.Contains(clsDelVariable.varName) Then
                                 blnDelete = False
                             End If
 
-                        Next
-                    End If
+                        End If
+                    Next
                 Next
 
                 If blnDelete = True Then
@@ -69,14 +69,14 @@ Partial Friend Module modImport
                 Dim blnDelete As Boolean = True
 
                 For Each objWorkflow In gWorkflows
-                    If objWorkflow.Commands(intCounter).Data IsNot Nothing Then
-                        For intCounter = 1 To objWorkflow.CommandsCounter
+                    For intCounter = 1 To objWorkflow.CommandsCounter
+                        If objWorkflow.Commands(intCounter).Data IsNot Nothing Then
                             If objWorkflow.Commands(intCounter).Data.Contains(clsDelVariable.varName) Then
                                 blnDelete = False
                             End If
 
-                        Next
-                    End If
+                        End If
+                    Next
                 Next
 
                 If blnDelete = True Then
