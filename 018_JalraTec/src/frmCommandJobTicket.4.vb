@@ -67,7 +67,7 @@ Partial Public Class frmCommandJobTicket
     End Sub
 
     'Job Ticket functions
-    Private Sub cmdBrowseJobticket_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBrowseJobticket_Click(sender As Object, e As EventArgs) Handles cmdBrowseJobticket.Click
 
         ' This holds a reference to an existing dialog object, not a new one.
         Dim openfiletemplates As System.Windows.Forms.OpenFileDialog = OpenFileDialog
@@ -91,7 +91,7 @@ Partial Public Class frmCommandJobTicket
 
     End Sub
 
-    Private Sub cmbReadTicketVar1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbReadTicketVar1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbReadTicketVar1.SelectedIndexChanged
         ' Both this handler and the TextChanged handler write the same caption, so whichever runs
         ' last decides it.
         pageReadVar1.Text = "Data Variables"
@@ -108,7 +108,7 @@ Partial Public Class frmCommandJobTicket
         End If
     End Sub
 
-    Private Sub cmbReadJobticketVar2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbReadJobticketVar2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbReadJobticketVar2.SelectedIndexChanged
         pageReadVar2.Text = "Data Variables"
     End Sub
 
@@ -150,7 +150,7 @@ Partial Public Class frmCommandJobTicket
         cmbReadVar3.SelectedIndex = -1
     End Sub
 
-    Private Sub cmbReadJobticketVar4_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbReadJobticketVar4_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbReadJobticketVar4.SelectedIndexChanged
         Me.pageReadVar4.Text = "Data Variables"
     End Sub
 
@@ -167,7 +167,7 @@ Partial Public Class frmCommandJobTicket
         cmbReadVar4.SelectedIndex = -1
 
     End Sub
-    Private Sub cmbReadJobticketVar5_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbReadJobticketVar5_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbReadJobticketVar5.SelectedIndexChanged
         Me.pageReadVar5.Text = "Data Variables"
     End Sub
 
@@ -179,15 +179,15 @@ Partial Public Class frmCommandJobTicket
         End If
     End Sub
 
-    Private Sub cmdClearReadVar5_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdClearReadVar5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdClearReadVar5.Click
         cmbReadJobticketVar5.Text = ""
         cmbReadVar5.SelectedIndex = -1
     End Sub
-    Private Sub cmbWriteJobticketVar1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbWriteJobticketVar1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbWriteJobticketVar1.SelectedIndexChanged
         Me.pageWrite1.Text = "Data Variables"
     End Sub
 
-    Private Sub cmbWriteJobticketVar1_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cmbWriteJobticketVar1_TextChanged(sender As System.Object, e As System.EventArgs) Handles cmbWriteJobticketVar1.TextChanged
 
         If cmbWriteJobticketVar1.Text = "" Then
             Me.pageWrite1.Text = "Data Variables"
@@ -197,7 +197,7 @@ Partial Public Class frmCommandJobTicket
 
     End Sub
 
-    Private Sub cmdWriteClear1_Click(sender As Object, e As EventArgs)
+    Private Sub cmdWriteClear1_Click(sender As Object, e As EventArgs) Handles cmdWriteClear1.Click
         ' A SelectedIndex of -1 leaves no variable chosen; where the change handlers are wired,
         ' they reset the tab caption.
         cmbWriteJobticketVar1.SelectedIndex = -1
@@ -242,11 +242,11 @@ Partial Public Class frmCommandJobTicket
         txtWriteValue3.Text = ""
     End Sub
 
-    Private Sub cmbWriteJobticketVar4_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbWriteJobticketVar4_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbWriteJobticketVar4.SelectedIndexChanged
         Me.pageWrite4.Text = "Data Variables"
     End Sub
 
-    Private Sub cmbWriteJobticketVar4_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbWriteJobticketVar4_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbWriteJobticketVar4.TextChanged
         If cmbWriteJobticketVar4.Text = "" Then
             Me.pageWrite4.Text = "Data Variables"
         Else
@@ -254,7 +254,7 @@ Partial Public Class frmCommandJobTicket
         End If
     End Sub
 
-    Private Sub cmdWriteClear4_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdWriteClear4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdWriteClear4.Click
         cmbWriteJobticketVar4.SelectedIndex = -1
         txtWriteValue4.Text = ""
     End Sub

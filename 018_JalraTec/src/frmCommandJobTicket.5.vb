@@ -42,7 +42,7 @@ Partial Public Class frmCommandJobTicket
         End If
     End Sub
 
-    Private Sub txtAddVar4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtAddVar4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAddVar4.TextChanged
         If txtAddVar4.Text = "" Then
             pageAdd4.Text = "Variable 4  X"
         Else
@@ -77,12 +77,12 @@ Partial Public Class frmCommandJobTicket
         txtAddValue3.Text = ""
     End Sub
 
-    Private Sub cmdAddClear4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddClear4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddClear4.Click
         txtAddVar4.Text = ""
         txtAddValue4.Text = ""
     End Sub
 
-    Private Sub cmdAddClear5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddClear5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddClear5.Click
         txtAddVar5.Text = ""
         txtAddValue5.Text = ""
     End Sub
@@ -119,11 +119,11 @@ Partial Public Class frmCommandJobTicket
         End If
     End Sub
 
-    Private Sub cmbRemoveVar3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbRemoveVar3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbRemoveVar3.SelectedIndexChanged
         pageRemove3.Text = "Variable 3"
     End Sub
 
-    Private Sub cmbRemoveVar3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbRemoveVar3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbRemoveVar3.TextChanged
         If cmbRemoveVar3.Text = "" Then
             pageRemove3.Text = "Variable 3"
         Else
@@ -143,7 +143,7 @@ Partial Public Class frmCommandJobTicket
         End If
     End Sub
 
-    Private Sub cmbRemoveVar5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbRemoveVar5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbRemoveVar5.SelectedIndexChanged
         pageRemove5.Text = "Variable 5"
     End Sub
 
@@ -165,19 +165,19 @@ Partial Public Class frmCommandJobTicket
         cmbRemoveVar2.SelectedIndex = -1
     End Sub
 
-    Private Sub cmdRemoveClear3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdRemoveClear3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveClear3.Click
         cmbRemoveVar3.SelectedIndex = -1
     End Sub
 
-    Private Sub cmdRemoveClear4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdRemoveClear4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveClear4.Click
         cmbRemoveVar4.SelectedIndex = -1
     End Sub
 
-    Private Sub cmdRemoveClear5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdRemoveClear5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveClear5.Click
         cmbRemoveVar5.SelectedIndex = -1
     End Sub
 
-    Private Sub cmdImportJobticket_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdImportJobticket_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportJobticket.Click
 
         Dim sCount As Integer
 
@@ -195,7 +195,7 @@ Partial Public Class frmCommandJobTicket
         txtInteractiveValue.Text = GetTicketVariable(txtJobTicket.Text, cmbInteractiveVariable.Text, True)
     End Sub
 
-    Private Sub cmdInteractiveSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdInteractiveSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInteractiveSave.Click
         ' Any answer other than Yes cancels before anything is written, including closing the box.
         If MessageBox.Show("Are you sure you want to save the new value for the variable:" & vbCrLf & vbCrLf & cmbInteractiveVariable.Text & "?", "Save value", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
@@ -205,7 +205,7 @@ Partial Public Class frmCommandJobTicket
         ImportVarNames()
     End Sub
 
-    Private Sub cmdInteractiveAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdInteractiveAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInteractiveAdd.Click
         Dim sVariableValue As String
         Dim sVariableName As String
 
@@ -240,7 +240,7 @@ Partial Public Class frmCommandJobTicket
         txtInteractiveValue.Text = ""
     End Sub
 
-    Private Sub picReadVar1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picReadVar1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picReadVar1.MouseDown
         cmbReadTicketVar1.Focus()
         ' Giving a combo focus can highlight its whole text. A zero length leaves only the caret.
         cmbReadTicketVar1.SelectionLength = 0
@@ -249,19 +249,19 @@ Partial Public Class frmCommandJobTicket
         myPopup.Show(sender, e.Location)
     End Sub
 
-    Private Sub picReadVar2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picReadVar2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picReadVar2.MouseDown
         cmbReadJobticketVar2.Focus()
         cmbReadJobticketVar2.SelectionLength = 0
         myPopup.Show(sender, e.Location)
     End Sub
 
-    Private Sub picReadVar3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picReadVar3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picReadVar3.MouseDown
         cmbReadJobticketVar3.Focus()
         cmbReadJobticketVar3.SelectionLength = 0
         myPopup.Show(sender, e.Location)
     End Sub
 
-    Private Sub picReadVar4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picReadVar4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picReadVar4.MouseDown
         cmbReadJobticketVar4.Focus()
         cmbReadJobticketVar4.SelectionLength = 0
         myPopup.Show(sender, e.Location)

@@ -8,7 +8,7 @@ Partial Public Class frmCommandJobTicket
 
 #Region " --Windows Form Designer generated code-- "
 
-    Private Sub frmCommandJobTicket_Load(sender As Object, e As EventArgs)
+    Private Sub frmCommandJobTicket_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         With Me
 
             Dim varVariable As clsVariable
@@ -38,7 +38,7 @@ Partial Public Class frmCommandJobTicket
             ' Only the exact text "Update Job Ticket file" selects ticket mode. An empty or
             ' unknown value falls back to file mode.
             If modManagerCommon.garrData(36) = "Update Job Ticket file" Then
-                .optJT.Checked = True
+                .optDATABASE.Checked = True
                 If modManagerCommon.garrData(0) <> "" Then
                     ' In ticket mode a saved ticket is restored only if the list still holds it.
                     ' Otherwise the box keeps its designer value.
@@ -113,10 +113,10 @@ Partial Public Class frmCommandJobTicket
             .txtWEBfile.Text = modManagerCommon.garrData(40)
             .txtWEBfileDescription.Text = modManagerCommon.garrData(41)
             .txtWEBroot.Text = modManagerCommon.garrData(42)
-            myPopup = crearDropDownMenu()
+            myPopup = ManagerContextPopupMenu()
         End With
     End Sub
-    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOk.Click
         ' With no ticket path the dialog stays open, because DialogResult is not set and gData is
         ' not touched.
         If Me.txtJobTicket.Text = "" Then
