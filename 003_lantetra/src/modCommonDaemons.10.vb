@@ -264,7 +264,7 @@ ErrorHandler:
 
                         ElseIf .Interval.Contains(":") And .Interval.Contains("-") Then
                             .EventTimer = .Interval
-                            .EventTimer.AddSeconds(lGracePeriod)
+                            .EventTimer = .EventTimer.AddSeconds(lGracePeriod)
                             ' A date in the past leaves the workflow not runnable instead of
                             ' firing immediately.
                             If DateDiff(DateInterval.Second, Date.Now, .EventTimer) < 0 Then .Runnable = False
@@ -272,18 +272,18 @@ ErrorHandler:
                             .TriggerType = enumTriggerType.eDateTime
                         ElseIf .Interval.Contains("-") Then
                             .EventTimer = .Interval & " " & Format(Date.Now, "HH:mm")
-                            .EventTimer.AddSeconds(lGracePeriod)
+                            .EventTimer = .EventTimer.AddSeconds(lGracePeriod)
                             If DateDiff(DateInterval.Second, Date.Now, .EventTimer) < 0 Then .Runnable = False
                             .LastRun = Nothing
                             .TriggerType = enumTriggerType.eDate
                         ElseIf .Interval.Contains(":") Then
                             .EventTimer = Format(Date.Now, "dd-MMM-yyyy") & " " & .Interval
-                            .EventTimer.AddSeconds(lGracePeriod)
+                            .EventTimer = .EventTimer.AddSeconds(lGracePeriod)
                             ' A time already past today moves to tomorrow. At 08:00 an interval of
                             ' "06:30" becomes tomorrow 06:30.
                             If DateDiff(DateInterval.Second, Date.Now, .EventTimer) < 0 Then
-                                .EventTimer = DateAdd(DateInterval.Day, 1, (Format(Date.Now, "dd-MMM-yyyy") & " " & .Interval))
-                                .EventTimer.AddSeconds(lGracePeriod)
+                                .EventTimer = DateAdd(DateInterval.Day, 1, CDate(Format(Date.Now, "dd-MMM-yyyy") & " " & .Interval))
+                                .EventTimer = .EventTimer.AddSeconds(lGracePeriod)
                             End If
                             .LastRun = Nothing
                             .TriggerType = enumTriggerType.eTime

@@ -11,7 +11,7 @@ Partial Module modCommonDaemons
     ''' variables, file, date, workflow and error state, and the RS:, RE_, SF_, MF_ and OF_ function
     ''' families. A substituted value that itself holds a placeholder is expanded on a later pass.
     ''' </summary>
-    Private Function CommandInterpreter(ByVal strCommand As String) As String
+    Friend Function CommandInterpreter(ByVal strCommand As String) As String
         On Error GoTo errPROC
 
         ' Nothing also compares equal to "" here, so it returns "" too.

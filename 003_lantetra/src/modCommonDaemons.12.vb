@@ -415,6 +415,9 @@ errHandler:
 
         On Error GoTo errHandler
 
+        ' The lines logged here name the trigger, so they would match it again: recovery is
+        ' switched off for the rest of this run, and the restarted daemon reads it anew.
+        gConfiguration.AutomaticCrashRecovery = False
         LogMessage("Automatic Crash Recovery triggered by: " & strTriggerString, LogMessageEnum.eSystemError, True)
         LogEvent("Automatic Crash Recovery triggered by: " & strTriggerString, System.Diagnostics.EventLogEntryType.Warning)
 

@@ -442,6 +442,16 @@ ForceExit:
         gStopped = True
         LogMessage(">>> Daemon stopped", LogMessageEnum.eSystemNormal, True)
 
+        ' A LoadConfig command stopped the loop: gInifile now names the new file, so this reloads
+        ' the shared ini and it, keeping the edition's workflow limit, and runs the loop again.
+        If gLoadConfig Then
+            gLoadConfig = False
+            gStopped = False
+            LogMessage(">>> Loading configuration.....", LogMessageEnum.eSystemNormal, gAutoLog)
+            Reload()
+            RunMainEventLoop(True)
+        End If
+
         Exit Sub
 
 ' Any untrapped error ends here. Shutdown workflows and CloseAllHandles are not reached from this

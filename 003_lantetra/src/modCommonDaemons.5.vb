@@ -120,6 +120,8 @@ Err_Renamed:
         LogMessage(">>> ERROR in RestartDaemon: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
+    Private gLoadConfig As Boolean = False
+
     'Load another daemon-configuration
     Private Sub DoLoadConfig(ByVal ConfigFile As String)
         On Error GoTo Err_Renamed
@@ -135,19 +137,9 @@ Err_Renamed:
 
         'kill the the MainEventLoop
         gRunning = False
-        ' Blocks until the main event loop reports it has stopped, pumping window messages every
-        ' 250 ms so that loop can finish; the new configuration must not be loaded while the old
-        ' loop still runs.
-        Do While gStopped = False
-            System.Windows.Forms.Application.DoEvents()
-            Thread.Sleep(250)
-        Loop
-
-        LogMessage(">>> Loading configuration.....", LogMessageEnum.eSystemNormal, gAutoLog)
-        ' gInifile now names the new file, so this reloads from it and then restarts the loop
-        ' stopped above.
-        ConfigurationLoad(gInifile, False)
-        RunMainEventLoop(True)
+        ' This command runs inside the main event loop, which can only stop once it returns: the
+        ' loop loads the new configuration itself when it has stopped (RunMainEventLoop).
+        gLoadConfig = True
         Exit Sub
 Err_Renamed:
         LogMessage(">>> ERROR in LoadConfig: " & Err.Description, LogMessageEnum.eError, True)
@@ -174,9 +166,9 @@ Err_Renamed:
             Value = CommandInterpreter(Data(1))
             Value2 = CommandInterpreter(Data(4))
 
-            ' Data(6) "0" uppercases both values, making text comparisons ignore case;
+            ' Data(3) "0" uppercases both values, making text comparisons ignore case;
             ' ExecuteOperator receives Data(3) as strCS.
-            If Data(6) = "0" Then
+            If Data(3) = "0" Then
                 'if case-senstive-flag is not set convert strings to uppercase
                 Value = Value.ToUpper
                 Value2 = Value2.ToUpper
@@ -459,13 +451,13 @@ Err_Renamed:
         Exit Sub
 Err_Renamed:
         LogMessage(">>> ERROR in ForEach: " & Err.Description, LogMessageEnum.eError, True)
-        ' Errors during cleanup are ignored, so closing a reader that was never opened cannot
-        ' raise again.
+        ' An error raised here, inside the handler, would end the caller's run: a reader that was
+        ' never opened is not closed.
         On Error Resume Next
 
         Select Case Data(6)
             Case "file" 'iterate through all lines of a file
-                File.Close()
+                If Not File Is Nothing Then File.Close()
             Case "rs" 'iterate through all records of a recordset
         End Select
     End Sub

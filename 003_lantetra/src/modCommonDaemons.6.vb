@@ -57,11 +57,11 @@ Partial Module modCommonDaemons
         gActiveWorkflow.AbortCommands = False
         If ItsTrue = True Then   'True
             ' The true branch reads Data(4) to Data(9) and the false branch reads Data(10) to
-            ' Data(15); Data(21) and Data(22) carry each branch's extra workflow argument.
+            ' Data(15); Data(6) and Data(12) are each branch's commands-only flag.
             Select Case Data(4)
                 Case "WORKFLOW"
                     'Fork a workflow
-                    DoForkWorkflow(Data(5), Data(21))
+                    DoForkWorkflow(Data(5), Data(6))
                 Case "PLUGIN"
                     'Fork or run plugn based on ini entry
                     DoSetVarSub(Data(8), Data(7))
@@ -79,7 +79,7 @@ Partial Module modCommonDaemons
             Select Case Data(10)
                 Case "WORKFLOW"
                     'Fork a workflow
-                    DoForkWorkflow(Data(12), Data(22))
+                    DoForkWorkflow(Data(11), Data(12))
                 Case "PLUGIN"
                     'Fork or run plugn based on ini entry
                     DoSetVarSub(Data(14), Data(13))

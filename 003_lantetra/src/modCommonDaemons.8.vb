@@ -268,8 +268,9 @@ Partial Module modCommonDaemons
                     objInputFileQueue.FileSize = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString).FileQueue(1).FileSize
                     objInputFileQueue.Timestamp = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString).FileQueue(1).Timestamp
                     objInputFileQueue.SubDir = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString).FileQueue(1).SubDir
+                    gActiveWorkflow.FileQueue.Add(objInputFileQueue)
                     gActiveWorkflow.FileListCount = 1
-                    gActiveWorkflow.CurrentFile = 0
+                    gActiveWorkflow.CurrentFile = 1
                 End If
             End If
 

@@ -123,6 +123,11 @@ ErrHandler:
             LogMessage("Stopping daemon#" & DaemonIndex & ".....", LogMessageEnum.eNormal, gAutoLog)
         End If
 
+        ' The flags are set before the service is asked to stop, so a daemon that runs as no
+        ' service (in the foreground, where the service controller raises) stops too.
+        gAbort = True
+        gRunning = False
+
         objService = New ServiceProcess.ServiceController
 
         objService.MachineName = "."
@@ -132,11 +137,7 @@ ErrHandler:
             objService.ServiceName = gInfo.ServiceName & dInstance
         End If
 
-        ' If Stop raises, gAbort and gRunning keep their values because the handler does not set
-        ' them.
         objService.Stop()
-        gAbort = True
-        gRunning = False
         ' Gives the stop request two seconds before control returns.
         System.Threading.Thread.Sleep(2000)
 

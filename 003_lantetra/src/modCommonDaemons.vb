@@ -26,7 +26,7 @@ Partial Module modCommonDaemons
     Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
     Private Declare Function IsWindow Lib "user32" (ByVal hwnd As Integer) As Integer
 
-    Friend TaskCheckTimer As New Timers.Timer(54298.0#)
+    Friend WithEvents TaskCheckTimer As New Timers.Timer(54298.0#)
     Friend bRunMonitor As Boolean = True
     Private myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
     Private PWIDENT As String = "_$PW$_"
@@ -50,7 +50,7 @@ Partial Module modCommonDaemons
     Private gErrorList As New Collection
 
     ' Error-handling
-    Private gLastCommand As String = ""
+    Friend gLastCommand As String = ""
     Private gErrorID As String = ""
     Private gSaveErrors As Boolean = False
     Private gCommandID As String = ""
@@ -73,7 +73,7 @@ Partial Module modCommonDaemons
         Initialize()
     End Sub
 
-    Friend Sub TaskCheck()
+    Friend Sub TaskCheck() Handles TaskCheckTimer.Elapsed
         On Error Resume Next
 
         TaskCheckCount = TaskCheckCount + 1
@@ -145,7 +145,8 @@ ShutMeDown:
 
         ' Check license
         Dim crypt As New myCrypto.myEncryption
-        Dim reg As Object = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion", True).GetValue("MenuPos" & gInfo.ApplicationVersion)
+        ' CreateSubKey opens the key, and makes it where the system has none yet (Mono's registry).
+        Dim reg As Object = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion").GetValue("MenuPos" & gInfo.ApplicationVersion)
         If reg Is Nothing = True Or reg = "" Then
             My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion", "MenuPos" & gInfo.ApplicationVersion, crypt.EncryptData(System.DateTime.Now.ToString))
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion", True).GetValue("MenuPos" & gInfo.ApplicationVersion)
@@ -278,6 +279,7 @@ ErrorHandler:
 
         ' Load plugins
         LoadPlugins()
+        LoadTriggers()
 
         Dim intLoop As Integer
         Dim objWF As clsWorkflow

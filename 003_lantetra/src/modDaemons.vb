@@ -131,7 +131,13 @@ Partial Module modCommonDaemons
                 lFilename = lFile
 
                 'load plugin
+                ' A DLL without a comClass (a library that a plug-in uses) is passed over, so the
+                ' plug-ins after it still load.
+                oControl = Nothing
+                On Error Resume Next
                 oControl = CreateObject(Path.GetFileNameWithoutExtension(lFile) & ".comClass")
+                On Error GoTo LoadPlugins_Error
+                If oControl Is Nothing Then Continue For
 
                 oPlugin = New clsPlugin
                 oPlugin.Registered = True

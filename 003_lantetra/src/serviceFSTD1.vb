@@ -58,6 +58,16 @@ Public Class serviceFSTD1
         End Try
     End Sub
 
+    'Start this service: the daemon's main loop runs on a thread of its own, watched by the
+    'monitor, so that OnStart returns to the service control manager at once.
+    Protected Overrides Sub OnStart(ByVal args() As String)
+        Dim thWorker As New Thread(AddressOf myWorker.StartWork)
+        Dim thMonitor As New Thread(AddressOf myMonitor.StartWork)
+        myMonitor.mainThread = thWorker
+        thWorker.Start()
+        thMonitor.Start()
+    End Sub
+
     'Stop this service.
     'In addition to actions to stop your service, specify the status with
     'the system using SetServiceStatus().

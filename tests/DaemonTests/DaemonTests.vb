@@ -1,0 +1,257 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Xunit
+Imports lantetra
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The daemon's jobs run through its own code: the ini files are written as the manager saves
+''' them and run by the daemon's exe (Initialize, Reload with ConfigurationLoad, RunMainEventLoop);
+''' then the rules these jobs rest on, called in the daemon's assembly.
+''' </summary>
+Public Class DaemonTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "daemontest" & Guid.NewGuid.ToString("N"))
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Directory.Exists(dir) Then Directory.Delete(dir, True)
+    End Sub
+
+    Private Shared Function CallDaemon(name As String, ParamArray args() As Object) As Object
+        Return GetType(modCommonDaemons).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
+    ''' <summary>One workflow block with the keys in the manager's order; props override them.</summary>
+    Private Shared Function Block(name As String, trigger As String, props As String, conns As String, enabled As Integer, ParamArray cmds() As String) As String
+        Dim keys As New List(Of String) From {"Description=" & name, "Trigger=" & trigger, "TriggerProperties=", "Interval=20", "Fixed=111111111111",
+            "RunDays=1111111", "RunTime=" & New String("1"c, 24), "ScriptInfo=", "ScanDirectory=", "IncludeSubdir=0", "DirectoryTrigger=0",
+            "UseArchiveBit=0", "ArchiveBitOption=0", "IncludeHidden=0", "FileOrder=OLDEST", "InputFilter=.", "RejectFilter=", "SkipRejected=1",
+            "RemoveRejected=0", "MoveRejected=0", "MoveRejectedDirectory=", "StableTimer=20", "StopOnError=0", "AutoLog=1", "ProcessLocked=0",
+            "SingleFileHandling=0"}
+        For Each p In props.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            keys(keys.FindIndex(Function(k) k.StartsWith(p.Substring(0, p.IndexOf("="c) + 1)))) = p
+        Next
+        For Each c In cmds
+            keys.Add("Command=" & c)
+        Next
+        keys.AddRange({"Diagram=", "Connections=" & conns, "CommentConnections=", "Enabled=" & enabled.ToString})
+        Return "[" & name & "]" & vbCrLf & String.Join(vbCrLf, keys) & vbCrLf & vbCrLf
+    End Function
+
+    ''' <summary>
+    ''' Writes the ini files beside the daemon's exe (with this assembly as plug-in and trigger
+    ''' library and a DLL that is none), starts the daemon as its README does and stops it once its
+    ''' All.log holds doneText, or after 30 s.
+    ''' </summary>
+    Private Function RunDaemon(workflows As String, doneText As String, Optional config As String = "") As String
+        Dim exeDir As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim allLog As String = Path.Combine(dir, "log", "Daemon01", "All.log")
+        For Each d In {"Config", "Plugins", "Triggers"}
+            Directory.CreateDirectory(Path.Combine(exeDir, d))
+        Next
+        File.WriteAllText(Path.Combine(exeDir, "Plugins", "AJunk.dll"), "no plug-in")
+        File.Copy(Path.Combine(exeDir, "DaemonTests.dll"), Path.Combine(exeDir, "Plugins", "DaemonTests.dll"), True)
+        File.Copy(Path.Combine(exeDir, "DaemonTests.dll"), Path.Combine(exeDir, "Triggers", "triggerDaemonTest.dll"), True)
+        File.WriteAllText(Path.Combine(exeDir, "Config", "fstp7shared.ini"), "[CONFIGURATION]" & vbCrLf & "LogDirectory=" & dir & "/log" & vbCrLf)
+        File.WriteAllText(Path.Combine(exeDir, "Config", "fstp7d1.ini"), "[CONFIGURATION]" & vbCrLf & "EnableLogging=1" & vbCrLf & "VerboseLogging=1" & vbCrLf &
+            "UserDefinedVariable=line]~[]~[Default]~[0]~[" & vbCrLf & "UserDefinedVariable=seen]~[]~[Default]~[0]~[" & vbCrLf & config & vbCrLf & workflows)
+
+        Dim daemon As Process = Process.Start(New ProcessStartInfo("mono", "fstp7d1.exe") With {.WorkingDirectory = exeDir, .UseShellExecute = False})
+        Dim started As Date = Now
+        Do Until (File.Exists(allLog) AndAlso File.ReadAllText(allLog).Contains(doneText)) OrElse (Now - started).TotalSeconds > 30
+            Thread.Sleep(200)
+        Loop
+        If Not daemon.HasExited Then daemon.Kill()
+        daemon.WaitForExit()
+        Return File.ReadAllText(allLog)
+    End Function
+
+    <Fact>
+    Public Sub ScheduledWorkflowRunsInternalAndPluginCommands()
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(Path.Combine(dir, "in.txt"), "alpha" & vbCrLf & vbCrLf & "beta" & vbCrLf)
+        Dim export As String = Path.Combine(dir, "errors.txt")
+        Dim log As String = RunDaemon(
+            Block("Main", "TIME", "", "0#1:1#2:2#3:3#4:4#5", 1,
+                  "CollectErrors]~[1]~[]~[START]~[]~[0]~[;",
+                  "IfThenElse]~[2]~[]~[" & dir & "/in.txt]~[FileExists]~[]~[CONTINUE]~[]~[0]~[]~[]~[0]~[ABORT]~[]~[0]~[]~[]~[0]~[1",
+                  "ForEach]~[3]~[]~[WORKFLOW]~[Child]~[1]~[]~[]~[file]~[" & dir & "/in.txt]~[1]~[]~[]~[]~[]~[<line>",
+                  "CollectErrors]~[4]~[]~[EXPORT]~[" & export & "]~[1]~[;",
+                  "IfThenElse]~[5]~[]~[<seen>]~[EqualsString]~[BETA]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1") &
+            Block("Child", "TIME", "", "0#1", 2, "SetVariable]~[1]~[]~[<SF_UPPERCASE¦<line>>") &
+            Block("Extra", "TIME", "", "0#1", 1, "IfThenElse]~[1]~[]~[x]~[EqualsString]~[x]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
+            "[End.Workflow.Main]")
+
+        ' the edition keeps two workflows; the plug-in after a DLL that is none still loads
+        Assert.Contains(">>> 2 workflows loaded", log)
+        Assert.DoesNotContain("ERROR in LoadPlugins", log)
+        Assert.Contains("IfThenElse result is True (" & dir & "/in.txt {FileExists} )", log)
+        Assert.Contains("  -> ForEachValue : beta", log)
+        ' ExecuteTrial got the interpreted data; its user variable and error list came back
+        Assert.Contains("IfThenElse result is True (BETA {EqualsString} BETA)", log)
+        Assert.Equal({"7;ts;Child;SetVariable;failed on ALPHA;x.log", "7;ts;Child;SetVariable;failed on BETA;x.log"},
+                     File.ReadAllLines(export).Where(Function(l) l.StartsWith("7;")).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub HotfolderWorkflowFiresOnDroppedFile()
+        Dim hot As String = Path.Combine(dir, "hot")
+        Directory.CreateDirectory(hot)
+        File.WriteAllText(Path.Combine(hot, "a.txt"), "x")
+        File.WriteAllText(Path.Combine(hot, "b.dat"), "x")
+        ' the manager writes all three rejected-file keys; RemoveRejected=1 is the one chosen
+        Dim log As String = RunDaemon(
+            Block("Drop", "FILE", "Interval=1" & vbLf & "ScanDirectory=" & hot & vbLf & "InputFilter=\.txt$" & vbLf & "RejectFilter=." & vbLf &
+                  "SkipRejected=0" & vbLf & "RemoveRejected=1" & vbLf & "StableTimer=0", "0#1", 1,
+                  "IfThenElse]~[1]~[]~[<FILENAME>]~[EqualsString]~[b.txt]~[CONTINUE]~[]~[0]~[]~[]~[0]~[WORKFLOW]~[Child]~[1]~[]~[]~[0]~[1") &
+            Block("Child", "TIME", "", "0#1", 2, "IfThenElse]~[1]~[]~[<FILENAME>]~[EqualsString]~[a.txt]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
+            "IfThenElse result is True")
+
+        Assert.Contains("Found file: [" & hot & "/a.txt] (1 Bytes)", log)
+        ' the Else branch forks the child, which runs on the parent's file
+        Assert.Contains("IfThenElse result is False (a.txt {EqualsString} b.txt)", log)
+        Assert.Contains("IfThenElse result is True (a.txt {EqualsString} a.txt)", log)
+        Assert.False(File.Exists(Path.Combine(hot, "b.dat")))
+    End Sub
+
+    <Fact>
+    Public Sub ExternalWorkflowFiresThroughTriggerExecute()
+        Dim log As String = RunDaemon(
+            Block("Ext", "EXTERNAL", "Interval=1" & vbLf & "TriggerProperties=DaemonTest]|[go", "0#1", 1,
+                  "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Ext]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
+            "IfThenElse result")
+
+        Assert.Contains(">>> - found trigger [DaemonTest]", log)
+        Assert.Contains("[Trigger.External.DaemonTest]", log)
+        Assert.Contains("IfThenElse result is True (Ext {EqualsString} Ext)", log)
+    End Sub
+
+    <Fact>
+    Public Sub AcrRestartsOnceOnAMatchingLogLine()
+        Dim log As String = RunDaemon(
+            Block("Main", "TIME", "", "0#1", 1, "ForEach]~[1]~[]~[WORKFLOW]~[Main]~[1]~[]~[]~[file]~[" & dir & "/missing.txt]~[1]~[]~[]~[]~[]~[<line>"),
+            "Restarting daemon", "ACR=1" & vbCrLf & "ACRtrigger=Could not find]~[no input" & vbCrLf)
+
+        Assert.Contains(">>> *** Automatic Crash Recovery triggered by : Could not find [no input] ***", log)
+        Assert.Single(log.Split({vbCrLf, vbLf}, StringSplitOptions.None).Where(Function(l) l.Contains("Automatic Crash Recovery triggered by: Could not find")))
+    End Sub
+
+    <Fact>
+    Public Sub LoadConfigRestartsTheLoopWithTheOtherFile()
+        Dim other As String = Path.Combine(dir, "other.ini")
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(other, "[CONFIGURATION]" & vbCrLf & "EnableLogging=1" & vbCrLf & vbCrLf &
+            Block("Second", "TIME", "", "0#1", 1, "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Second]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"))
+        Dim log As String = RunDaemon(Block("First", "TIME", "", "0#1", 1, "LoadConfig]~[1]~[]~[" & other), "(Second {EqualsString} Second)")
+
+        Assert.Contains(">>> Loading configuration.....", log)
+        Assert.Contains("IfThenElse result is True (Second {EqualsString} Second)", log)
+    End Sub
+
+    <Fact>
+    Public Sub EventTimersFollowTheInterval()
+        gWorkflows = New Collection
+        For Each interval In {"00:00", "2099-01-01 10:00", "2000-01-01 10:00", "30"}
+            gWorkflows.Add(New clsWorkflow With {.IntervalOrg = interval, .Enabled = enumEnabled.eEnabled})
+        Next
+        CallDaemon("InitializeEventTimers")
+
+        ' a time of day already past runs tomorrow, a date-time gets the 2 s grace, a past one never runs
+        Assert.Equal(Date.Today.AddDays(1).AddSeconds(2), gWorkflows(1).EventTimer)
+        Assert.Equal(enumTriggerType.eTime, gWorkflows(1).TriggerType)
+        Assert.Equal(New Date(2099, 1, 1, 10, 0, 2), gWorkflows(2).EventTimer)
+        Assert.True(gWorkflows(2).Runnable)
+        Assert.False(gWorkflows(3).Runnable)
+        Assert.Equal(enumTriggerType.eNormal, gWorkflows(4).TriggerType)
+
+        ' run days start on Monday, run hours at 0
+        gActiveWorkflow = gWorkflows(4)
+        Dim today As Integer = (CInt(Date.Now.DayOfWeek) + 6) Mod 7
+        gActiveWorkflow.RunDays = New String("1"c, today) & "0" & New String("1"c, 6 - today)
+        Assert.False(CBool(CallDaemon("IsValidRunDay")))
+        gActiveWorkflow.RunDays = "1111111"
+        gActiveWorkflow.RunTime = New String("1"c, Date.Now.Hour) & "0" & New String("1"c, 23 - Date.Now.Hour)
+        Assert.False(CBool(CallDaemon("IsValidRunDay")))
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionsGiveTheNextStep()
+        gActiveWorkflow = New clsWorkflow With {.WorkflowConnections = "0#1:1#2T:1#3F:3#4"}
+        Assert.Equal(1S, CallDaemon("GetNextCommand", 0, False))
+        Assert.Equal(2S, CallDaemon("GetNextCommand", 1, True))
+        Assert.Equal(3S, CallDaemon("GetNextCommand", 1, False))
+        Assert.Equal(-1S, CallDaemon("GetNextCommand", 4, False))
+    End Sub
+
+    <Fact>
+    Public Sub CommandInterpreterExpandsVariablesAndFunctions()
+        gVariables = New Collection
+        gVariables.Add(New clsVariable With {.varName = "v", .varValue = "ab"}, "v")
+        gActiveWorkflow = New clsWorkflow With {.Name = "WF"}
+
+        Assert.Equal("AB_WF", CommandInterpreter("<SF_UPPERCASE¦<v>>_<WORKFLOWNAME>"))
+        Assert.Equal(Format(Date.Now, "yyyyMMdd") & ".txt", CommandInterpreter("<YYYYMMDD>.txt"))
+        ' no operator precedence: (2+3)*4
+        Assert.Equal("20", CommandInterpreter("<MF_CALCULATE¦2+3*4>"))
+        Assert.Equal("a+b+c", CommandInterpreter("<RE_REPLACE¦a-b-c¦-¦+¦I>"))
+        Assert.Equal("??SF_LEFT¦abc??", CommandInterpreter("<SF_LEFT¦abc>"))
+        ' an unknown name stops the expansion, also of the names left of it
+        Assert.Equal("<YYYY>_<nothing>", CommandInterpreter("<YYYY>_<nothing>"))
+    End Sub
+
+End Class
+
+''' <summary>
+''' A plug-in library as the daemon loads it from Plugins\ (CreateObject "DaemonTests.comClass"): one
+''' command, SetVariable, that sets %seen% and reports one error in the daemon's error-list format.
+''' </summary>
+Public Class comClass
+    Public Instance, LogDirectory, LastLogString, WorkflowName, WorkflowID, ErrorMessage, ErrorList As String
+    Public AutoLog, EnableLogging, ACR, LogAll, CollectErrors, RunError As Boolean
+    Public LastLogTime, ErrorCounter As Integer
+    Public UserVarName(), UserVarData() As String
+    Public ReadOnly ModCount As Short = 1
+
+    Public ReadOnly Property ModName(index As Integer) As String
+        Get
+            Return "SetVariable"
+        End Get
+    End Property
+
+    Public Sub SetACRlist(list As String)
+    End Sub
+
+    Public Sub ExecuteTrial(command As String, data() As String, dataOrg() As String)
+        UserVarName = {"%seen%", ""}
+        UserVarData = {data(1), ""}
+        RunError = True
+        ErrorCounter = 1
+        ErrorList = command & "]|[7]|[failed on " & data(1) & "]|[x.log]|[ts]|[" & WorkflowName & "}|{"
+    End Sub
+End Class
+
+''' <summary>A trigger library as the daemon loads it from Triggers\: it fires when its data says "go".</summary>
+<Runtime.InteropServices.ProgId("triggerDaemonTest.comClass")>
+Public Class TriggerDaemonTest
+    Public Instance, LogDirectory, LastLogString, WorkflowName, WorkflowID, ErrorMessage, ErrorList As String
+    Public AutoLog, EnableLogging, ACR, LogAll, CollectErrors As Boolean
+    Public LastLogTime, ErrorCounter As Integer
+    Public ReadOnly Registered As Boolean = True
+    Public ReadOnly Name As String = "DaemonTest"
+
+    Public Sub SetupInit()
+    End Sub
+
+    Public Sub SetACRlist(list As String)
+    End Sub
+
+    Public Sub SetPresetDatabases(preset As String)
+    End Sub
+
+    Public Function Execute(data() As String) As Boolean
+        Return data(1) = "go"
+    End Function
+End Class
