@@ -1,8 +1,7 @@
 Imports System.Runtime.InteropServices
 Imports ComponentFactory.Krypton.Toolkit
 
-<Guid("c797171e-7f80-42db-a45e-ede4f37c55bc"), _
-ClassInterface(ClassInterfaceType.None), _
+<ProgId("ixvolorrenroNo.comClass"), _
 ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
 #Region "COM GUIDs"
@@ -20,16 +19,37 @@ Public Class comClass
     ' via CreateObject.
     Public Sub New()
         MyBase.New()
+        gInfo = New ProductInfo
+        gInfo.ApplicationID = "Active Directory"
+        ' The arrays are 1-based: ModName and ModCat are read for 1 to ModCount.
+        lModCount = 5
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "Active Directory"
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "Active Directory Plugin Pack:native"
+
+        lModName(1) = "ADcreateGroup"
+        lModCat(1) = "Active Directory"
+        lModName(2) = "ADdeleteGroup"
+        lModCat(2) = "Active Directory"
+        lModName(3) = "ADdeleteUser"
+        lModCat(3) = "Active Directory"
+        lModName(4) = "ADcreateUser"
+        lModCat(4) = "Active Directory"
+        lModName(5) = "ADmodifyUser"
+        lModCat(5) = "Active Directory"
     End Sub
 
     Private lAuthor As String
     Private lInfo As String
     Private lModCount As Short
     Private lModName() As String
-    Private lIconsSmall As ImageList
-    Private lIconsLarge As ImageList
-    Private lCatIconsSmall As ImageList
-    Private lCatIconsLarge As ImageList
+    Private lIconsSmall As New ImageList
+    Private lIconsLarge As New ImageList
+    Private lCatIconsSmall As New ImageList
+    Private lCatIconsLarge As New ImageList
     Private lModCat() As String
     Private lSetupCanceled As Boolean
 

@@ -84,7 +84,7 @@ Module modActiveDirectory
             lDomain = strDomainPath
             lServer = strServer
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'GetDomainInfo': " & ex.Message, LogMessageEnum.eError,,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'GetDomainInfo': " & ex.Message, LogMessageEnum.eError, True,)
         Finally
             d = Nothing
         End Try
@@ -385,7 +385,7 @@ Module modActiveDirectory
             dsResult = Nothing
 
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'RemoveGroupMembers': " & ex.Message, LogMessageEnum.eError,,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'RemoveGroupMembers': " & ex.Message, LogMessageEnum.eError, True,)
         End Try
     End Sub
 
@@ -415,7 +415,7 @@ Module modActiveDirectory
             pUser = Nothing
             Return False
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'RemoveUserFromGroup': " & CStr(ex.Message), LogMessageEnum.eError,,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'RemoveUserFromGroup': " & CStr(ex.Message), LogMessageEnum.eError, True,)
             Return False
         End Try
     End Function
@@ -446,7 +446,7 @@ Module modActiveDirectory
 
             Return True
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error creating user: " & ex.Message, LogMessageEnum.eError,,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error creating user: " & ex.Message, LogMessageEnum.eError, True,)
             Return False
         End Try
     End Function
@@ -486,8 +486,8 @@ Module modActiveDirectory
                         Call lLogMessage("", LogMessageEnum.eNormal, gAutoLog)
                     Case ""
                         deUser.PasswordNeverExpires = False
-                        deUser.AccountExpirationDate = CDate(DateAdd("", Data(9), Now).ToString)
-                        Call LogMessage("" & DateAdd("", Data(9), Now).ToString, LogMessageEnum.eNormal, gAutoLog)
+                        deUser.AccountExpirationDate = CDate(DateAdd("d", CDbl(Data(9)), Now).ToString)
+                        Call LogMessage("" & DateAdd("d", CDbl(Data(9)), Now).ToString, LogMessageEnum.eNormal, gAutoLog)
                 End Select
 
                 If Data(10) = "" Then
@@ -714,7 +714,7 @@ Module modActiveDirectory
             Return True
 
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error setting property: " & CStr(ex.Message), LogMessageEnum.eError,,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error setting property: " & CStr(ex.Message), LogMessageEnum.eError, True,)
             Return False
         End Try
 

@@ -168,6 +168,12 @@ Friend Class DatabaseSQLSERVERexport
     Public Function Read() As OleDbDataReader
         Return dbRead
     End Function
+    Public Sub Close()
+        If lReadOpen Then dbRead.Close()
+        lReadOpen = False
+        If dbCon IsNot Nothing Then dbCon.Close()
+        lOpen = False
+    End Sub
 #End Region
 #Region " private functions calls "
     Private Sub dbCon_InfoMessage(ByVal sender As Object, ByVal e As System.Data.OleDb.OleDbInfoMessageEventArgs) Handles dbCon.InfoMessage

@@ -3,6 +3,7 @@ Imports System.Reflection
 Imports ComponentFactory.Krypton.Toolkit
 Imports MySql.Data.MySqlClient
 
+<System.Runtime.InteropServices.ProgId("ixvolorvalroTo.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
 
@@ -19,10 +20,10 @@ Public Class comClass
     Private lInfo As String 'local copy
     Private lModCount As Short 'local copy
     Private lModName() As String 'local copy
-    Private lIconsSmall As ImageList
-    Private lIconsLarge As ImageList
-    Private lCatIconsSmall As ImageList
-    Private lCatIconsLarge As ImageList
+    Private lIconsSmall As New ImageList
+    Private lIconsLarge As New ImageList
+    Private lCatIconsSmall As New ImageList
+    Private lCatIconsLarge As New ImageList
     Private lModCat() As String 'local copy
     Private lSetupCanceled As Boolean 'local copy
     'local variable(s) to hold property value(s)
@@ -524,6 +525,30 @@ Public Class comClass
             LogMessage("Execution aborted: " & ex.Message, LogMessageEnum.eError, True, False)
         End Try
 
+    End Sub
+
+    Public Sub New()
+        gInfo = New ProductInfo
+        gInfo.ApplicationID = "Database"
+        ' The arrays are 1-based: ModName and ModCat are read for 1 to ModCount.
+        lModCount = 5
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "Database"
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "Database Plugin Pack:native"
+
+        lModName(1) = "BulkImport"
+        lModCat(1) = "Database"
+        lModName(2) = "ExportTable"
+        lModCat(2) = "Database"
+        lModName(3) = "XMLexport"
+        lModCat(3) = "Database"
+        lModName(4) = "CompactDatabase"
+        lModCat(4) = "Database"
+        lModName(5) = "ScriptObject"
+        lModCat(5) = "Database"
     End Sub
 
 End Class

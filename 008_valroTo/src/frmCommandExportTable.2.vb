@@ -42,7 +42,7 @@ Partial Public Class frmCommandExportTable
             End If
 
             If File.Exists(Application.StartupPath & "\Scripts.xml") Then
-                edit.Document.LoadLanguageFromXml(Application.StartupPath & "\Scripts.xml", 0)
+                rtQuery.Document.LoadLanguageFromXml(Application.StartupPath & "\Scripts.xml", 0)
             End If
 
             'load dsn
@@ -155,7 +155,7 @@ Partial Public Class frmCommandExportTable
                         .chkSQLexportPersist.Checked = gData(20).Substring(1, 1)
                     End If
 
-                    navDBsql.SelectedPage = pageSQLnative
+                    navDBsql.SelectedPage = pageSQLsqlserver
                 Case Else
                     .cmbDSN2.Text = gData(16)
                     .cmbTable2.Text = gData(17)

@@ -197,7 +197,7 @@ Partial Public Class frmCommandExportTable
         navTable.Enabled = chkEnableTable.Checked
     End Sub
     Private Sub picDatabase2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        txtODBCdatabase2.Focus()
+        txtDatabase2.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
     Private Sub picDSN2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)

@@ -28,7 +28,7 @@ Partial Public Class frmCommandExportTable
                     database = New DatabaseSQLSERVERexport
                     database.Server = txtSQLserver.Text
                     database.username = txtSQLusername.Text
-                    database.password = Public_Variables.decrypt(txtSQLpassword)
+                    database.password = decrypt(txtSQLpassword)
                     database.Database = txtSQLcatalog.Text
                     database.TrustedConnection = chkSQLserverUseLogon.Checked
                     database.PersistSecurityInfo = chkSQLserverPersist.Checked

@@ -68,7 +68,7 @@ Partial Public Class frmCommandXMLexport
 
         End If
 
-        LoadConfigurationNodes()
+        LoadInternal()
 
         Dim frm As New frmXMLconfiguration
         frm.Text = "Export configuration ID=" & xmlDatabaseID.ToString() & " - " & xmlDatabaseDESC

@@ -55,7 +55,8 @@ Public Class ProductInfo
     Private lApplicationDATA As String
 
     Friend Shared Sub InitializeRuntime()
-        e1RlCAZENhFg7ngPa8.eGuiSFMLAeSD46WskY.UHhCH3mzG6hkM()
+        ' The obfuscator's runtime hook, which does not exist here: nothing to start.
+        ' e1RlCAZENhFg7ngPa8.eGuiSFMLAeSD46WskY.UHhCH3mzG6hkM()
     End Sub
 
     Friend Shared Function AlwaysTrue() As Boolean

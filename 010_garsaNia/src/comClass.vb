@@ -7,6 +7,7 @@ Imports System.Data.Odbc
 ''' The three GUIDs give the class its COM identity and must stay equal to the constants below.
 ''' Changing any of them changes the identity a host registered against.
 ''' </summary>
+<System.Runtime.InteropServices.ProgId("ixvolorgarsaNia.comClass")> _
 <ComClass("ce96dd6b-9d8a-4189-884b-e22c9e240456", "627380be-31e1-45e9-9b4b-84315dd4ec35", "d238ad65-32de-4b82-b40d-f263fda6fc1b")> Public Class comClass
 
     ''' <summary>
@@ -109,16 +110,15 @@ Imports System.Data.Odbc
         ' An empty list leaves gACRlist as a new empty collection, so each call replaces the
         ' previous list.
         If strVarlist <> "" Then
-            ' Entries are separated by Chr(12) and fields by Chr(13). This is the reverse of the
-            ' separators SetVariables uses.
-            myVars = Split(strVarlist, Chr(12), -1, CompareMethod.Text)
+            ' Entries are separated by "]|[" and fields by "]~[", as the daemon sends them.
+            myVars = Split(strVarlist, "]|[", -1, CompareMethod.Text)
             For i = 0 To myVars.Length - 1
                 strTemp = myVars(i)
                 ' Empty entries are skipped, such as the one after a trailing separator.
                 If strTemp = "" Then Continue For
-                ' A non-empty entry without a Chr(13) has only one field, so reading strDETAILS(1)
+                ' A non-empty entry without a "]~[" has only one field, so reading strDETAILS(1)
                 ' throws.
-                strDETAILS = Split(strTemp, Chr(13), -1, CompareMethod.Text)
+                strDETAILS = Split(strTemp, "]~[", -1, CompareMethod.Text)
                 'create new object
                 objTrigger = New clsTrigger
                 objTrigger.varTrigger = strDETAILS(0)
@@ -173,28 +173,28 @@ Imports System.Data.Odbc
         End Set
     End Property
 
-    Private lIconsSmall As ImageList
+    Private lIconsSmall As New ImageList
     Public ReadOnly Property IconsSmall() As System.Windows.Forms.ImageList
         Get
             Return lIconsSmall
         End Get
     End Property
 
-    Private lIconsLarge As ImageList
+    Private lIconsLarge As New ImageList
     Public ReadOnly Property IconsLarge() As System.Windows.Forms.ImageList
         Get
             Return lIconsLarge
         End Get
     End Property
 
-    Private lCatIconsSmall As ImageList
+    Private lCatIconsSmall As New ImageList
     Public ReadOnly Property CatIconsSmall() As System.Windows.Forms.ImageList
         Get
             Return lCatIconsSmall
         End Get
     End Property
 
-    Private lCatIconsLarge As ImageList
+    Private lCatIconsLarge As New ImageList
     Public ReadOnly Property CatIconsLarge() As System.Windows.Forms.ImageList
         Get
             Return lCatIconsLarge
@@ -576,6 +576,31 @@ Imports System.Data.Odbc
 
         End Try
 
+    End Sub
+
+    Public Sub New()
+        gInfo = New ProductInfo
+        gInfo.ApplicationID = "FTP"
+        ' The arrays are 1-based: ModName and ModCat are read for 1 to ModCount. Each name, upper-
+        ' cased, is a Case of ExecuteTrial and PropertiesTrial.
+        lModCount = 5
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "FTP"
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "FTP Plugin Pack:native"
+
+        lModName(1) = "FTP Download"
+        lModCat(1) = "FTP"
+        lModName(2) = "FTP Upload"
+        lModCat(2) = "FTP"
+        lModName(3) = "FTP Rename"
+        lModCat(3) = "FTP"
+        lModName(4) = "FTP Delete"
+        lModCat(4) = "FTP"
+        lModName(5) = "FTP Command"
+        lModCat(5) = "FTP"
     End Sub
 
 End Class

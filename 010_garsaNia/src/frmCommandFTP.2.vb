@@ -274,11 +274,11 @@ Partial Public Class frmCommandFTP
                 Me.pageDestinationUpload.Visible = True
                 ' The stored security value in gData(19) is written to cmbSecurity further down,
                 ' not to this control.
-                Me.cmbSecurityUploadSecure.Text = Security.TlsExplicit.ToString
+                Me.cmbSecurity.Text = Security.TlsExplicit.ToString
                 Me.chkUseControlAddress.Visible = True
                 Me.chkSecureMode.Visible = False
                 Me.lblTransferMode.Visible = True
-                Me.cmbTransferModeUploadSecure.Visible = True
+                Me.cmbTransferMode.Visible = True
                 Me.lblBlockSize.Visible = True
                 Me.picBlocksize.Visible = True
                 Me.txtBlocksize.Visible = True
@@ -485,7 +485,7 @@ Partial Public Class frmCommandFTP
         End If
         Me.txtTempfilename.Text = gData(37)
         If (gData(38) <> "") Then
-            Me.chkCreateDir.Checked = CBool(gData(38))
+            Me.chkGenerateTemp.Checked = CBool(gData(38))
         End If
         If (gData(39) <> "") Then
             Me.chkSkipExisting.Checked = CBool(gData(39))

@@ -141,7 +141,7 @@ Partial Public Class frmCommandFTP
 
                                 'Set tab to General page
 
-                                navMain.SelectedPage = pageGeneral
+                                navMain.SelectedPage = pageDestination
 
                                 'Set Error provider
 
@@ -320,7 +320,7 @@ Partial Public Class frmCommandFTP
                 gData(10) = txtBlocksize.Text
                 gData(11) = txtTimeout.Text
                 gData(12) = txtRetries.Text
-                gData(13) = cmbTransfer.Text
+                gData(13) = cmbTransferMode.Text
 
                 If chkPassive.Checked = True Then
 

@@ -130,7 +130,7 @@ Module modCommon
     ''' <param name="strMessage"> The message to log</param>
     ''' <param name="mStatus"> The status message </param>
     ''' <remarks></remarks>
-    Friend Sub LogMessage(ByVal strMessage As String, ByVal mStatus As LogMessageEnum, ByVal bDoLog As Boolean, Optional ByVal bLog2WebMonitor As Boolean = False)
+    Friend Sub LogMessage(ByVal strMessage As String, ByVal mStatus As LogMessageEnum, Optional ByVal bDoLog As Boolean = True, Optional ByVal bLog2WebMonitor As Boolean = False)
         Dim strLocation As String
         Dim strErrorMessage As String
         Dim strStat As String

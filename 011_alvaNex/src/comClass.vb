@@ -9,6 +9,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' The COM identity comes from these three constants, so changing any of them makes the host
 ''' see a different class.
 ''' </summary>
+<ProgId("ixvoloralvaNex.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
 
@@ -25,10 +26,10 @@ Public Class comClass
     Private lInfo As String
     Private lModCount As Short
     Private lModName() As String
-    Private lIconsSmall As ImageList
-    Private lIconsLarge As ImageList
-    Private lCatIconsSmall As ImageList
-    Private lCatIconsLarge As ImageList
+    Private lIconsSmall As New ImageList
+    Private lIconsLarge As New ImageList
+    Private lCatIconsSmall As New ImageList
+    Private lCatIconsLarge As New ImageList
     Private lModCat() As String
 
     Private lSetupCanceled As Boolean
@@ -136,10 +137,10 @@ Public Class comClass
         'Splits the list
         If strVarlist = "" Then Exit Sub
         ' Getting here means the list is not empty; an empty string has already left an empty
-        ' collection. Entries are separated by Chr(138), and trigger and description by
-        ' Chr(148). Empty entries are skipped, but an entry without Chr(148) throws on
+        ' collection. Entries are separated by "]|[", and trigger and description by "]~[", as
+        ' the daemon sends them. Empty entries are skipped, but an entry without "]~[" throws on
         ' varDetail(1) and leaves the list partly filled.
-        ArgArr = Split(strVarlist, Chr(138), -1, CompareMethod.Text)
+        ArgArr = Split(strVarlist, "]|[", -1, CompareMethod.Text)
 
 
         For i = 0 To ArgArr.Length - 1 Step 1
@@ -147,7 +148,7 @@ Public Class comClass
             If Arg = "" Then GoTo skipARG
 
             'Splits the variable and its value
-            Dim varDetail() As String = Split(Arg, Chr(148), -1, CompareMethod.Text)
+            Dim varDetail() As String = Split(Arg, "]~[", -1, CompareMethod.Text)
             Dim d As New clsTrigger()
             d.varTrigger = varDetail(0)
             d.varDescription = varDetail(1)
@@ -576,6 +577,24 @@ skipARG:
             LogMessage("Unsuccessful Entering ExecuteTrial():" & E.Message, LogMessageEnum.eError, True, False)
         End Try
 
+    End Sub
+
+    Public Sub New()
+        gInfo = New ProductInfo
+        gInfo.ApplicationID = "Imaging"
+        ' The arrays are 1-based: ModName and ModCat are read for 1 to ModCount.
+        lModCount = 2
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "Imaging"
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "Imaging Plugin Pack:native"
+
+        lModName(1) = "CMYK2Composite"
+        lModCat(1) = "Imaging"
+        lModName(2) = "SimpleImageConvert"
+        lModCat(2) = "Imaging"
     End Sub
 
 End Class
