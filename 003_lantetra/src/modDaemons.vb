@@ -149,7 +149,10 @@ Partial Module modCommonDaemons
                 oPlugin.Control.LogDirectory = gConfiguration.LogDirectory
                 oPlugin.Control.EnableLogging = gConfiguration.EnableLogging
                 oPlugin.Control.ACR = gConfiguration.AutomaticCrashRecovery
+                ' A plug-in that cannot take the list still loads, and so do the ones after it.
+                On Error Resume Next
                 oPlugin.Control.SetACRlist(lACRlist)
+                On Error GoTo LoadPlugins_Error
                 oPlugin.Control.LogAll = Not (gConfiguration.DisableAllLog)
                 oPlugin.isInternal = False
 

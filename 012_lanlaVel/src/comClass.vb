@@ -7,6 +7,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' <summary>
 ''' ComClass exposes the public members of this class to COM under the three GUIDs below.
 ''' </summary>
+<System.Runtime.InteropServices.ProgId("ixvolorlanlaVel.comClass")>
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)>
 Public Class comClass
 
@@ -119,13 +120,13 @@ Public Class comClass
         ' triggers.
         gACRlist = New Collection
         If strVarlist = "" Then Exit Sub
-        ' Text comparison has no effect on "||", which holds no letters.
-        For Each Varsplit As String In Split(strVarlist, "||", , CompareMethod.Text)
+        ' The daemon joins the entries with "]|[" and each trigger to its description with "]~[".
+        For Each Varsplit As String In Split(strVarlist, "]|[", , CompareMethod.Text)
             If Not Varsplit = "" Then
-                ' Each non-empty entry must hold "##", otherwise varData(1) throws
-                ' IndexOutOfRangeException. For example "A##first||B##second" gives two triggers,
-                ' and empty pieces such as a trailing "||" are skipped.
-                varData = Split(Varsplit, "##", , CompareMethod.Text)
+                ' Each non-empty entry must hold "]~[", otherwise varData(1) throws
+                ' IndexOutOfRangeException. For example "A]~[first]|[B]~[second]|[" gives two
+                ' triggers, and empty pieces such as the trailing one are skipped.
+                varData = Split(Varsplit, "]~[", , CompareMethod.Text)
                 varACR = New clsTrigger
                 varACR.varTrigger = varData(0)
                 varACR.varDescription = varData(1)
@@ -655,5 +656,41 @@ Public Class comClass
     End Sub
 
 #End Region
+
+    Public Sub New()
+        ' Sets what the hosts read when they list the plug-in (ModCount, ModName, ModCat, Info,
+        ' Author) and creates the image lists Init fills.
+        On Error Resume Next
+
+        gInfo = New ProductInfo
+        modBranoNix.PluginInit()
+
+        lIconsSmall = New ImageList
+        lIconsLarge = New ImageList
+        lCatIconsSmall = New ImageList
+        lCatIconsLarge = New ImageList
+
+        ' The names are those ExecuteTrial and PropertiesTrial test (in upper case) and Init keys
+        ' the icons by. The arrays are 1-based; slot 0 stays Nothing.
+        lModCount = 8
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "NetworkClients"
+        lAuthor = "Example Software"
+        lInfo = "Network Clients Plugin Pack:native"
+
+        lModName(1) = "RCP"
+        lModName(2) = "REXEC"
+        lModName(3) = "RSH"
+        lModName(4) = "IMAPreceiveMail"
+        lModName(5) = "TFTPdownload"
+        lModName(6) = "TFTPupload"
+        lModName(7) = "POPreceiveMail"
+        lModName(8) = "GetURL"
+        For i As Integer = 1 To lModCount
+            lModCat(i) = "NetworkClients"
+        Next
+    End Sub
 
 End Class

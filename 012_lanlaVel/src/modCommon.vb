@@ -419,7 +419,8 @@ CloseDB:
     End Sub
 
     Friend Sub InitializeRuntime()
-        e1RlCAZENhFg7ngPa8.eGuiSFMLAeSD46WskY.KhBwWhQz3xM30()
+        ' The obfuscator's runtime hook, which does not exist here: nothing to start.
+        ' e1RlCAZENhFg7ngPa8.eGuiSFMLAeSD46WskY.KhBwWhQz3xM30()
     End Sub
 
     Friend Function AlwaysTrue() As Boolean

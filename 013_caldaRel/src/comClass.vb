@@ -5,6 +5,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' These GUIDs fix the COM identity the host binds to. Changing any of them breaks existing
 ''' registrations.
 ''' </summary>
+<System.Runtime.InteropServices.ProgId("ixvolorcaldaRel.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> Public Class comClass
 	Public Const ClassId As String = "db95665d-3bac-4ca1-9a82-1fc28ea1e448"
 	Public Const InterfaceId As String = "6f631211-9edf-489d-8fce-0e630127e4b8"
@@ -316,12 +317,12 @@ Imports ComponentFactory.Krypton.Toolkit
 	'Info property - information about plugin
 	Public ReadOnly Property Info() As String
 		Get
-			' Returns lInfo, which nothing in this class assigns.
+			' Returns lInfo, set in Sub New.
 			Info = lInfo
 		End Get
 	End Property
 	''' <summary>
-	''' Returns lAuthor, which nothing in this class assigns.
+	''' Returns lAuthor, set in Sub New.
 	''' </summary>
 	Public ReadOnly Property Author() As String 'plugin authors
 		Get
@@ -596,5 +597,29 @@ Imports ComponentFactory.Krypton.Toolkit
 			Call LogMessage("Error occurred during command execution. Error: " & ex.Message, LogMessageEnum.eError, True, False)
 			
 		End Try
+	End Sub
+	Public Sub New()
+		' Sets what the hosts read when they list the plug-in (ModCount, ModName, ModCat, Info,
+		' Author). The names are those PropertiesTrial and ExecuteTrial test in upper case.
+		On Error Resume Next
+		
+		gInfo = New ProductInfo
+		modBranoNix.PluginInit()
+		
+		' The arrays are 1-based; slot 0 stays Nothing.
+		lModCount = 3
+		ReDim lModName(lModCount)
+		ReDim lModCat(lModCount)
+		
+		gPluginName = "Mail"
+		lAuthor = "Example Software"
+		lInfo = "Mail Plugin Pack:native"
+		
+		lModName(1) = "SMTPmail"
+		lModCat(1) = "Mail"
+		lModName(2) = "Outlook Receive Mail"
+		lModCat(2) = "Mail"
+		lModName(3) = "Outlook Send Mail"
+		lModCat(3) = "Mail"
 	End Sub
 End Class

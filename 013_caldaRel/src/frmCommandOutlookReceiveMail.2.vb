@@ -175,7 +175,7 @@ Partial Public Class frmCommandOutlookReceiveMail
     End Sub
 
     Private Sub picRecipients_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRecipients.MouseDown
-        txtRecipients.Focus()
+        txtForwardRecipients.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
@@ -185,7 +185,7 @@ Partial Public Class frmCommandOutlookReceiveMail
     End Sub
 
     Private Sub picSubject_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        txtSubject.Focus()
+        txtFilterSubject.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 

@@ -51,7 +51,7 @@ Partial Public Class frmCommandPDFCompress
         Else
             gData(9) += ",False"
         End If
-        If chkRemoveJavascripts.Checked = True Then
+        If chkRemoveAnnotations.Checked = True Then
             gData(9) += ",True"
         Else
             gData(9) += ",False"
@@ -71,7 +71,7 @@ Partial Public Class frmCommandPDFCompress
         Else
             gData(9) += ",False"
         End If
-        If chkRemoveEmbeddedFiles.Checked = True Then
+        If chkRemoveArticles.Checked = True Then
             gData(9) += ",True"
         Else
             gData(9) += ",False"
@@ -91,7 +91,7 @@ Partial Public Class frmCommandPDFCompress
         Else
             gData(11) = "False"
         End If
-        If chkRemoveMetadata.Checked = True Then
+        If chkPassword.Checked = True Then
             gData(12) = "True"
         Else
             gData(12) = "False"
@@ -122,7 +122,7 @@ Partial Public Class frmCommandPDFCompress
         gData(23) = cmbNavigationTab.Text
         gData(24) = cmbPageLayout.Text
         gData(25) = cmbMagnification.Text
-        gData(26) = txtPageNumber.Text
+        gData(26) = txtOpenToPage.Text
         If chkResizeWindow.Checked = True Then
             gData(27) = "True"
         Else

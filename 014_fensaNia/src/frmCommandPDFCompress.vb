@@ -20,7 +20,7 @@ Partial Public Class frmCommandPDFCompress
             .cmbPageLayout.Text = ""
             .cmbMagnification.Text = ""
             ' Input and output paths are always copied, even when empty.
-            .txtInput.Text = gData(0)
+            .txtSourcefile.Text = gData(0)
             .txtOutput.Text = gData(1)
             ' A string assigned to Checked goes through VB's implicit String-to-Boolean
             ' conversion. "True", "False" or a number work; any other text throws
@@ -32,7 +32,7 @@ Partial Public Class frmCommandPDFCompress
             ' Integer.Parse throws FormatException on non-numeric text. A value outside the
             ' TrackBar's Minimum..Maximum throws ArgumentOutOfRangeException.
             If gData(6) <> "" Then .tbImage.Value = Integer.Parse(gData(6))
-            If gData(7) <> "" Then .cmbHighRes.Text = gData(7)
+            If gData(7) <> "" Then .cmbMonochromeCompression.Text = gData(7)
             If gData(8) <> "" Then .tbImage.Value = Integer.Parse(gData(8))
             ' Slot 9 holds at least eight characters, one flag per checkbox in this order. Each
             ' "0" or "1" converts to False or True, so "10000001" checks only object streams and
@@ -43,19 +43,19 @@ Partial Public Class frmCommandPDFCompress
                 .chkRemoveAnnotations.Checked = gData(9).Substring(2, 1)
                 .chkRemoveForms.Checked = gData(9).Substring(3, 1)
                 .chkRemoveLabels.Checked = gData(9).Substring(4, 1)
-                .chkRemoveScripting.Checked = gData(9).Substring(5, 1)
+                .chkRemoveLayers.Checked = gData(9).Substring(5, 1)
                 .chkRemoveArticles.Checked = gData(9).Substring(6, 1)
                 .chkFastWebViewing.Checked = gData(9).Substring(7, 1)
             End If
             If gData(10) <> "" Then .chkEncrypt.Checked = gData(10)
             ' Only emptiness is tested here. Any non-empty value selects encrypt-all, whatever its
             ' content.
-            If gData(11) = "" Then .optEncryptDocMetaData.Checked = True Else .optEncryptAll.Checked = True
+            If gData(11) = "" Then .optEncryptExcept.Checked = True Else .optEncryptAll.Checked = True
             If gData(12) <> "" Then .chkPassword.Checked = gData(12)
             If gData(13) <> "" Then .txtOpenPassword.Text = gData(13)
             If gData(14) <> "" Then .txtChangePermissionPassword.Text = gData(14)
             If gData(15) <> "" Then .cmbPrinting.Text = gData(15)
-            If gData(16) <> "" Then .cmbChangesAllowed.Text = gData(16)
+            If gData(16) <> "" Then .cmbChanges.Text = gData(16)
             If gData(17) <> "" Then .chkEnableCopying.Checked = gData(17)
             If gData(18) <> "" Then .chkEnableTextAccess.Checked = gData(18)
             ' Document details are copied unconditionally, so an empty slot clears the field.
@@ -73,7 +73,7 @@ Partial Public Class frmCommandPDFCompress
             If gData(27) <> "" Then
                 chkResizeWindow.Checked = gData(27).Substring(0, 1)
                 chkCenterWindow.Checked = gData(27).Substring(1, 1)
-                .chkFitWindow.Checked = gData(27).Substring(2, 1)
+                .chkHideMenuBar.Checked = gData(27).Substring(2, 1)
                 chkHideToolbars.Checked = gData(27).Substring(3, 1)
                 chkHideWindowControls.Checked = gData(27).Substring(4, 1)
             End If

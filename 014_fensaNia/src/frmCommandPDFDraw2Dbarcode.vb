@@ -17,11 +17,11 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         ' The QR code encoding defaults to the first enum value.
         cmbEncodingQRCode.Text = CStr(cmbEncodingQRCode.Items().Item(0))
 
-        ' The DataMatrix encoding values fill both the DataMatrix and the PDF417 encoding lists.
+        ' The DataMatrix encoding values fill the DataMatrix encoding list (the PDF417 page has no
+        ' encoding list).
         lPdfPageSizes = System.Enum.GetValues(GetType(PDFTech.Barcodes.DataMatrixEncoding))
         For i = 0 To lPdfPageSizes.Length - 1
             cmbEncoding.Items.Add(lPdfPageSizes.GetValue(i).ToString)
-            cmbEncodingPDF417.Items.Add(lPdfPageSizes.GetValue(i).ToString)
         Next
         cmbEncoding.Text = "Enc.ASCII"
         cmbEncodingSemacode.Text = "Binary"

@@ -6,6 +6,7 @@ Imports System.Drawing
 ''' These three GUIDs identify the class to COM clients. Changing them breaks hosts that registered
 ''' the earlier values.
 ''' </summary>
+<System.Runtime.InteropServices.ProgId("ixvolorquanoVan.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
 
@@ -120,7 +121,7 @@ Public Class comClass
     End Property
 
     ''' <summary>
-    ''' Records are separated by Cr and fields by Lf. Every non-empty record needs at least two
+    ''' Records are separated by "]|[" and fields by "]~[". Every non-empty record needs at least two
     ''' fields, or arrVarDef(1) raises an index error. The previous list is always replaced, and
     ''' empty input leaves it empty.
     ''' </summary>
@@ -134,8 +135,8 @@ Public Class comClass
 
         If strVarlist <> "" Then
 
-            ' Split variables at row seperator
-            arrVariables = Split(strVarlist, ControlChars.Cr, -1, CompareMethod.Text)
+            ' Split triggers at the daemon's entry separator
+            arrVariables = Split(strVarlist, "]|[", -1, CompareMethod.Text)
 
             For ix = 0 To arrVariables.Length - 1
 
@@ -145,9 +146,9 @@ Public Class comClass
                         ' Ignore empty variable
 
                     Case Else
-                        ' Add variable to list
+                        ' Trigger and description are joined by "]~["
                         Dim arrVarDef() As String
-                        arrVarDef = Split(arrVariables(ix), ControlChars.Lf, -1, CompareMethod.Text)
+                        arrVarDef = Split(arrVariables(ix), "]~[", -1, CompareMethod.Text)
 
                         ' Add new variable definition to collection
                         Dim objTrigger As New clsTrigger
@@ -836,6 +837,48 @@ Public Class comClass
 
         End Try
 
+    End Sub
+
+    Public Sub New()
+        ' Sets what the hosts read when they list the plug-in (ModCount, ModName, ModCat, Info,
+        ' Author), creates the image lists Init fills and runs the licence check.
+        Dim objDongle As DongleCode
+        On Error Resume Next
+
+        gInfo = New ProductInfo
+        gInfo.ApplicationID = "SecureFTP"
+
+        objDongle = New DongleCode
+        gRegistered = objDongle.CheckLicense
+        objDongle = Nothing
+
+        lIconsSmall = New ImageList
+        lIconsLarge = New ImageList
+        lCatIconsSmall = New ImageList
+        lCatIconsLarge = New ImageList
+
+        ' The names are those PropertiesTrial and ExecuteTrial test in upper case, in Init's order.
+        ' The arrays are 1-based; slot 0 stays Nothing.
+        lModCount = 6
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "SecureFTP"
+        lAuthor = "Example Software"
+        lInfo = "Secure FTP Plugin Pack:native"
+
+        lModName(1) = "SecureFTPdownload"
+        lModCat(1) = "FTP"
+        lModName(2) = "SecureFTPupload"
+        lModCat(2) = "FTP"
+        lModName(3) = "FTPSrename"
+        lModCat(3) = "FTP"
+        lModName(4) = "FTPSupload"
+        lModCat(4) = "SFTP"
+        lModName(5) = "FTPSdownload"
+        lModCat(5) = "SFTP"
+        lModName(6) = "FTPSSdownload"
+        lModCat(6) = "SFTP"
     End Sub
 
 End Class

@@ -211,9 +211,9 @@ Partial Public Class frmCommandFTP
                 ' Only an exact match selects overwrite. Any other value, including empty, selects
                 ' skip.
                 If (gData(9) = esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(19762)) Then
-                    radOverwriteFiles.Checked = True
+                    optOverwriteOverwrite.Checked = True
                 Else
-                    radSkipFiles.Checked = True
+                    optOverwriteSkip.Checked = True
                 End If
 
             ' A non-empty gData(6) here replaces the create-directory flag already set from
@@ -235,7 +235,7 @@ Partial Public Class frmCommandFTP
 
         ' This is kept in a field rather than shown in a control.
         lCertificateInfo = gData(32)
-        txtCertificateStorage.Text = gData(33)
+        txtCertificate.Text = gData(33)
         If (gData(34) <> "") Then chkUseControlAddress.Checked = CBool(gData(34))
         If (gData(35) <> "") Then chkRename.Checked = CBool(gData(35))
         txtTempfile.Text = gData(36)

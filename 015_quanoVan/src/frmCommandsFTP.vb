@@ -99,7 +99,7 @@ Partial Public Class frmCommandsFTP
                 txtRenameDestination.Text = gData(7)
 
             Case esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(28422)
-                txtSource.Text = gData(6)
+                txtSourceUpload.Text = gData(6)
                 If gData(7) <> "" Then txtSearchPattern.Text = gData(7)
                 txtDestinationFolder.Text = gData(8)
 
@@ -114,7 +114,7 @@ Partial Public Class frmCommandsFTP
                 If overwriteOption = esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(28450) Then
                     optOverwriteSkip.Checked = True
                 Else
-                    optOverwriteReplace.Checked = True
+                    optOverwriteOverwrite.Checked = True
                 End If
 
                 If gData(12) <> "" Then chkAutoDelete.Checked = CBool(gData(12))
@@ -164,7 +164,7 @@ Partial Public Class frmCommandsFTP
             chkV5.Checked = CInt(gData(19).Substring(2, 1))
             chkV6.Checked = CInt(gData(19).Substring(3, 1))
         End If
-        If gData(20) <> "" Then chkAutoDetect.Checked = CBool(gData(20))
+        If gData(20) <> "" Then chkRename.Checked = CBool(gData(20))
         ' Assigned even when empty, so a blank slot clears any temp file name.
         txtTempfile.Text = gData(21)
         If gData(22) <> "" Then chkGenerateFilename.Checked = CBool(gData(22))

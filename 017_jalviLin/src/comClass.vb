@@ -8,6 +8,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' The three GUIDs are the COM identity that hosts register and bind to. Changing any of them makes
 ''' existing registrations point at a class that no longer exists.
 ''' </summary>
+<ProgId("ixvolorjalviLin.comClass")> _
 <ComClass(comClass.ClassId, comClass.InterfaceId, comClass.EventsId)> _
 Public Class comClass
     Public Const ClassId As String = "ed018afd-b48e-4fc8-9f79-79a8b4c706b7"
@@ -531,6 +532,35 @@ Public Class comClass
             ' Exceptions are always logged, even when AutoLog is off.
             LogMessage(MTLstr(33) & ex.Message, LogMessageEnum.eError, True, False)
         End Try
+    End Sub
+
+    Public Sub New()
+        ' Sets what the hosts read when they list the plug-in (ModCount, ModName, ModCat, Info,
+        ' Author) and creates the image lists Init fills.
+        On Error Resume Next
+
+        gInfo = New ProductInfo
+        gInfo.ApplicationID = "Windows"
+
+        lIconsSmall = New ImageList
+        lIconsLarge = New ImageList
+        lCatIconsSmall = New ImageList
+        lCatIconsLarge = New ImageList
+
+        ' The names are those the setup and run dispatch test in upper case (MTLstr 23/29 and 24/30).
+        ' The arrays are 1-based; slot 0 stays Nothing.
+        lModCount = 2
+        ReDim lModName(lModCount)
+        ReDim lModCat(lModCount)
+
+        gPluginName = "Windows"
+        lAuthor = "Example Software"
+        lInfo = "Windows Plugin Pack:native"
+
+        lModName(1) = "ServicesControl"
+        lModCat(1) = "Windows"
+        lModName(2) = "RegEdit"
+        lModCat(2) = "Windows"
     End Sub
 
 End Class

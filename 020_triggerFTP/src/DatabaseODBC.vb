@@ -225,7 +225,7 @@ Friend Class DatabaseODBC
 lFromHere:
             lTimeNow = Now
             dbAdapter = New OdbcDataAdapter
-            If Not Regex.IsMatch(sqlQuery, "^(Create|Update|Insert|Delete|Drop|Alter)") Then
+            If Regex.IsMatch(sqlQuery, "^(Create|Update|Insert|Delete|Drop|Alter)") Then
                 GoTo UpdateDB
             End If
             lIsNonquery = False

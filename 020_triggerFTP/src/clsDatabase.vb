@@ -41,10 +41,6 @@ Class clsDatabase
         Return False
     End Function
 
-    Sub ExportTo(ByVal oFormat As www.serviciipeweb.ro.iafblog.ExportDLL.ExportToFormat, ByVal strOutputfile As String)
-        www.serviciipeweb.ro.iafblog.ExportDLL.CollectionRenderProperties.ExportTo(rsTable1, oFormat, strOutputfile)
-    End Sub
-
     Sub Close()
         ' Errors are logged, not rethrown; callers carry on.
         Try

@@ -10,4 +10,6 @@ Public Class clsFileInfo
     Public isLink As Boolean
     Public isFolderLink As Boolean
     Public isRead As Boolean
+    ''' <summary>The directory's own entries have been listed.</summary>
+    Public SubDirectory As Boolean
 End Class

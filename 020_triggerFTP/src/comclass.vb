@@ -29,6 +29,16 @@ Public Class comClass
     Private lImageLarge As ImageList
     Private lSetupCanceled As Boolean
 
+    Public Sub New()
+        gInfo = New ProductInfo
+        gTriggerName = "FTP"
+        gRegistered = True
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "FTP Trigger:native"
+        lImageSmall = New ImageList
+        lImageLarge = New ImageList
+    End Sub
+
 #Region "Common Properties"
 
 #Region "Database properties (common)"
@@ -341,14 +351,14 @@ Public Class comClass
             ' Each call replaces the whole list, and an empty string leaves it empty.
             gACRlist = New Collection
             If strVarlist <> "" Then
-                strarList = Split(strVarlist, StringConstants.RecordDelimiter)
+                strarList = Split(strVarlist, StringConstants.Delimiter)
                 For intCount = 0 To strarList.Length - 1
                     strVarLine = strarList(intCount)
                     If strVarLine <> "" Then
                         ' The limit of 10 keeps any text after the ninth delimiter in the last
                         ' part. Only parts 0 and 1 are read, so a line without a delimiter throws
                         ' and ends the loop; entries already added stay in the list.
-                        strarEntry = Split(strVarLine, StringConstants.Delimiter, 10)
+                        strarEntry = Split(strVarLine, StringConstants.PairDelimiter, 10)
                         strVarEntry = New clsTrigger
                         strVarEntry.varTrigger = strarEntry(0)
                         strVarEntry.varDescription = strarEntry(1)

@@ -30,43 +30,43 @@ Partial Public Class frmTriggerSetup
         ' The suffix is added only when bNoPWIDENT is False. cmdTest passes True, so the login
         ' test gets the password exactly as typed.
         If Not bNoPWIDENT Then
-            gData(3) &= ""
+            gData(3) &= PWIDENT
         End If
         gData(4) = txtPort.Text
         gData(5) = txtRootPath.Text
         gData(6) = txtSearchPattern.Text
         If chkIncludeSubdir.Checked Then
-            gData(7) = ""
+            gData(7) = "YES"
         Else
-            gData(7) = ""
+            gData(7) = "NO"
         End If
         gData(8) = txtTimeout.Text
         If chkPassive.Checked Then
-            gData(9) = ""
+            gData(9) = "True"
         Else
-            gData(9) = ""
+            gData(9) = "False"
         End If
         If chkCreateLogfile.Checked Then
-            gData(10) = ""
+            gData(10) = "True"
         Else
-            gData(10) = ""
+            gData(10) = "False"
         End If
         gData(11) = txtLogfile.Text
         gData(12) = cmbSecurity.Text
         If chkIgnoreCA.Checked Then
-            gData(13) = ""
+            gData(13) = "True"
         Else
-            gData(13) = ""
+            gData(13) = "False"
         End If
         If chkIgnoreName.Checked Then
-            gData(14) = ""
+            gData(14) = "True"
         Else
-            gData(14) = ""
+            gData(14) = "False"
         End If
         If chkIgnoreDate.Checked Then
-            gData(15) = ""
+            gData(15) = "True"
         Else
-            gData(15) = ""
+            gData(15) = "False"
         End If
         ' This is set only by cmdSelectCertificate, as store location, a backslash, then store
         ' name. If no certificate was picked in this session, the old value is kept.
@@ -79,37 +79,37 @@ Partial Public Class frmTriggerSetup
         gData(22) = txtProxyPassword.Text
         ' This follows the same rule as slot 3: the suffix is skipped when bNoPWIDENT is True.
         If Not bNoPWIDENT Then
-            gData(22) &= ""
+            gData(22) &= PWIDENT
         End If
         If optFTP.Checked Then
-            gData(23) = ""
+            gData(23) = "FTP"
         Else
-            gData(23) = ""
+            gData(23) = "SFTP"
         End If
-        gData(24) = cmbAuthType.Text
+        gData(24) = cmbAuthenticationType.Text
         gData(25) = txtPrivateKeyFile.Text
         gData(26) = txtPassphrase.Text
         ' Slot 27 is built from four parts in the order V3, V4, V5, V6. Each box adds a part
         ' whether it is checked or not, so each version keeps a fixed position in the string.
         If chkV3.Checked Then
-            gData(27) = ""
+            gData(27) = "1"
         Else
-            gData(27) = ""
+            gData(27) = "0"
         End If
         If chkV4.Checked Then
-            gData(27) &= ""
+            gData(27) &= "1"
         Else
-            gData(27) &= ""
+            gData(27) &= "0"
         End If
         If chkV5.Checked Then
-            gData(27) &= ""
+            gData(27) &= "1"
         Else
-            gData(27) &= ""
+            gData(27) &= "0"
         End If
         If chkV6.Checked Then
-            gData(27) &= ""
+            gData(27) &= "1"
         Else
-            gData(27) &= ""
+            gData(27) &= "0"
         End If
 
 	End Sub
@@ -228,7 +228,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub picPort_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picPort_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPort.MouseDown
 
         txtPort.Focus()
         gCMmain.Show(sender, e.Location)
@@ -277,7 +277,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub picProxyPassword_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picProxyPassword_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picProxyPassword.MouseDown
 
         txtProxyPassword.Focus()
         gCMmain.Show(sender, e.Location)
@@ -321,7 +321,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub picLogfile_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picLogfile_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picLogfile.MouseDown
 
         txtLogfile.Focus()
         gCMmain.Show(sender, e.Location)
@@ -367,7 +367,7 @@ Partial Public Class frmTriggerSetup
 
     Private Sub cmdSelectCertificate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectCertificate.Click
 
-        With New CertificateListForm()
+        With New CertificateListForm(False, False, CertificateStoreLocation.CurrentUser, CertificateStoreName.My)
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' This is kept in a field so SaveSettings can store it in slot 16 next to the
                 ' certificate name.
@@ -381,7 +381,7 @@ Partial Public Class frmTriggerSetup
     Private Sub cmdTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTest.Click
 
         Me.Cursor = Cursors.WaitCursor
-        sStatus.Text = "Testing connection..."
+        txtStatusInfo.Text = "Testing connection..."
         ' The status bar is repainted now, because the test call below blocks the UI thread until
         ' it returns.
         sbStatus.Refresh()

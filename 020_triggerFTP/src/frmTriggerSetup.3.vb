@@ -32,7 +32,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub cmdBrowsePrivateKeyFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowsePrivateKeyFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowsePrivateKeyFile.Click
 
         Dim OFD As OpenFileDialog
 
@@ -77,6 +77,66 @@ Partial Public Class frmTriggerSetup
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Makes an RSA key pair: the private key (PEM, encrypted with AES-128-CBC under the passphrase
+    ''' when one is typed) goes to the file the user picks, the public key in OpenSSH form beside it (.pub).
+    ''' </summary>
+    Private Sub createSSHkeypair()
+
+        With SaveFileDialog1
+            .FileName = ""
+            .Filter = "Private key files (*.pem)|*.pem|All Files (*.*)|*.*"
+            If .ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+
+            Dim k As System.Security.Cryptography.RSAParameters
+            Using rsa As New System.Security.Cryptography.RSACryptoServiceProvider(2048)
+                rsa.PersistKeyInCsp = False
+                k = rsa.ExportParameters(True)
+            End Using
+            ' PKCS#1 RSAPrivateKey: version 0, n, e, d, p, q, d mod (p-1), d mod (q-1), q^-1 mod p
+            Dim der() As Byte = DerElement(&H30, {DerElement(2, {0}), DerInteger(k.Modulus), DerInteger(k.Exponent), DerInteger(k.D), DerInteger(k.P), DerInteger(k.Q), DerInteger(k.DP), DerInteger(k.DQ), DerInteger(k.InverseQ)}.SelectMany(Function(x) x).ToArray())
+            Dim header As String = ""
+            If txtPassphrase.Text <> "" Then
+                Dim iv(15) As Byte
+                System.Security.Cryptography.RandomNumberGenerator.Create().GetBytes(iv)
+                Using aes As System.Security.Cryptography.Aes = System.Security.Cryptography.Aes.Create()
+                    ' OpenSSL's key from passphrase and salt (the first 8 bytes of the IV): MD5(passphrase & salt)
+                    aes.Key = System.Security.Cryptography.MD5.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(txtPassphrase.Text).Concat(iv.Take(8)).ToArray())
+                    aes.IV = iv
+                    der = aes.CreateEncryptor().TransformFinalBlock(der, 0, der.Length)
+                End Using
+                header = "Proc-Type: 4,ENCRYPTED" & vbLf & "DEK-Info: AES-128-CBC," & BitConverter.ToString(iv).Replace("-", "") & vbLf & vbLf
+            End If
+            File.WriteAllText(.FileName, "-----BEGIN RSA PRIVATE KEY-----" & vbLf & header & Convert.ToBase64String(der, Base64FormattingOptions.InsertLineBreaks).Replace(vbCrLf, vbLf) & vbLf & "-----END RSA PRIVATE KEY-----" & vbLf)
+
+            ' OpenSSH public key: string "ssh-rsa", mpint e, mpint n
+            Dim blob() As Byte = {SshString(System.Text.Encoding.ASCII.GetBytes("ssh-rsa")), SshString(DerInteger(k.Exponent).Skip(2).ToArray()), SshString(DerInteger(k.Modulus).Skip(4).ToArray())}.SelectMany(Function(x) x).ToArray()
+            File.WriteAllText(.FileName & ".pub", "ssh-rsa " & Convert.ToBase64String(blob) & " " & Environment.UserName & vbLf)
+            txtPrivateKeyFile.Text = .FileName
+        End With
+
+    End Sub
+
+    Private Shared Function DerElement(ByVal tag As Byte, ByVal content() As Byte) As Byte()
+        Dim length() As Byte
+        If content.Length < &H80 Then
+            length = {CByte(content.Length)}
+        Else
+            length = {&H82, CByte(content.Length >> 8), CByte(content.Length And &HFF)}
+        End If
+        Return {tag}.Concat(length).Concat(content).ToArray()
+    End Function
+
+    ''' <summary>An unsigned big-endian number as a DER INTEGER (a leading 0 keeps it positive).</summary>
+    Private Shared Function DerInteger(ByVal value() As Byte) As Byte()
+        If (value(0) And &H80) <> 0 Then value = {CByte(0)}.Concat(value).ToArray()
+        Return DerElement(2, value)
+    End Function
+
+    Private Shared Function SshString(ByVal value() As Byte) As Byte()
+        Return {CByte(value.Length >> 24), CByte((value.Length >> 16) And &HFF), CByte((value.Length >> 8) And &HFF), CByte(value.Length And &HFF)}.Concat(value).ToArray()
+    End Function
 
     Private Sub picPassphrase_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPassphrase.MouseDown
 
@@ -130,7 +190,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub optSFTP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optSFTP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSFTP.CheckedChanged
 
         Me.pageSecurity.Visible = False
         Me.pageSecuritySFTP.Visible = True

@@ -7,7 +7,7 @@ Partial Public Class frmTriggerSetup
     ''' Fills every field from gData, indexes 1 to 27, where an empty entry usually means "keep the
     ''' default".
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cmbz As ComponentFactory.Krypton.Toolkit.KryptonComboBox
 
         With Me
@@ -44,32 +44,32 @@ Partial Public Class frmTriggerSetup
             .txtCertificate.Text = gData(17)
 
             If gData(18) <> "" Then .cmbProxyType.Text = gData(18)
-            .txtProxyPort.Text = gData(19)
+            .txtProxyHost.Text = gData(19)
             If gData(20) <> "" Then .txtProxyPort.Text = gData(20)
             .txtProxyUsername.Text = gData(21)
-            .txtProxyPassword.Text = gData(22)
+            .txtProxyPassword.Text = Replace(gData(22), PWIDENT, "")
 
             .txtHostname.Text = gData(1)
             .txtUsername.Text = gData(2)
-            .txtPassword.Text = gData(3)
+            .txtPassword.Text = Replace(gData(3), PWIDENT, "")
 
             If gData(4) <> "" Then .txtPort.Text = gData(4)
             .txtRootPath.Text = gData(5)
 
             If gData(6) <> "" Then .txtSearchPattern.Text = gData(6)
 
-            If gData(7) <> "" Then .chkIncludeSubdir.Checked = CBool(gData(7))
+            If gData(7) <> "" Then .chkIncludeSubdir.Checked = (gData(7) = "YES")
             If gData(8) <> "" Then .txtTimeout.Text = gData(8)
             If gData(9) <> "" Then .chkPassive.Checked = CBool(gData(9))
             If gData(10) <> "" Then .chkCreateLogfile.Checked = CBool(gData(10))
 
             .txtLogfile.Text = gData(11)
 
-            ' Anything other than "Ftp" or "Sftp", including an empty value, falls back to FTP.
+            ' Anything other than "FTP" or "SFTP", including an empty value, falls back to FTP.
             Select Case gData(23)
-                Case "Ftp"
+                Case "FTP"
                     .optFTP.Checked = True
-                Case "Sftp"
+                Case "SFTP"
                     .optSFTP.Checked = True
                 Case Else
                     .optFTP.Checked = True
@@ -79,7 +79,7 @@ Partial Public Class frmTriggerSetup
                 .cmbAuthenticationType.Text = gData(24)
             End If
 
-            .txtPassphrase.Text = gData(25)
+            .txtPrivateKeyFile.Text = gData(25)
             .txtPassphrase.Text = gData(26)
 
             ' Flags for SFTP versions 3 to 6, one character each in that order, e.g. "1100" checks

@@ -420,5 +420,37 @@ Module modCommon
         Return strData
     End Function
 
+    Private Sub dbClose(ByVal strHandle As String)
+        ' Errors are ignored, so a handle that was never opened is simply skipped.
+        On Error Resume Next
+        gDatabase(strHandle).Close()
+        gDatabase.Remove(strHandle)
+    End Sub
 
+    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
+        ' Errors are ignored so a failed event log write never reaches the caller.
+        On Error Resume Next
+        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
+    End Sub
+
+    ' Choices of the setup dialog's lists, as its designer fills them; element 0 is the default.
+    Friend sFtpauthenticationtypes() As String = {"Password authentication", "Key authentication"}
+    Friend sProxyTypes() As String = {"No proxy server", "Microsoft Internet Explorer", "Netscape/Mozilla", "SOCKS 4.x", "SOCKS 4A", "SOCKS 5", "Custom proxy server", "HTTP proxy"}
+
+    ' Registry value names of the licence fields (DongleCode)
+    Friend Const DONGLE_FEATURE_A As String = "FeatureA"
+    Friend Const DONGLE_FEATURE_B As String = "FeatureB"
+    Friend Const DONGLE_FEATURE_C As String = "FeatureC"
+    Friend Const DONGLE_FEATURE_D As String = "FeatureD"
+
+End Module
+
+''' <summary>
+''' Separators of the host protocol: setup data, DB presets, ACR records and the fields of an error
+''' record "]|["; the two parts of an ACR record "]~["; error records "}|{".
+''' </summary>
+Friend Module StringConstants
+    Friend Const Delimiter As String = "]|["
+    Friend Const PairDelimiter As String = "]~["
+    Friend Const RecordDelimiter As String = "}|{"
 End Module

@@ -90,7 +90,7 @@ Module modFTP
 
             lSearchPattern = Data(6)
 
-            If Data(10) = "" Then
+            If Data(10) = "True" Then
                 lTrace = True
             End If
             lTraceLogfile = Data(11)
@@ -147,7 +147,7 @@ Module modFTP
 
             If lFileList.Count > 0 Then
                 For Ctr As Integer = 1 To lFileList.Count
-                    If Not lFileList.Item(Ctr).exists Then
+                    If Not lFileList.Item(Ctr).isDirectory Then
                         lFileList = Nothing
                         Return True
                     End If
@@ -398,7 +398,7 @@ Module modFTP
                         For Ctr = 1 To lFileList.Count
 
                             'if Dir=True en subdir = false
-                            If lFileList(Ctr).Directory And Not lFileList(Ctr).SubDirectory Then
+                            If lFileList(Ctr).isDirectory And Not lFileList(Ctr).SubDirectory Then
                                 lFileList(Ctr).SubDirectory = True
 
                                 bSubDirExists = True
@@ -709,7 +709,7 @@ Module modFTP
                     bIsSubDir = False
 
                     For Ctr2 As Integer = 1 To lFileList.Count
-                        If lFileList.Item(Ctr2).Directory And Not lFileList.Item(Ctr2).SubDirectory Then
+                        If lFileList.Item(Ctr2).isDirectory And Not lFileList.Item(Ctr2).SubDirectory Then
                             lFileList.Item(Ctr2).SubDirectory = True
                             bIsSubDir = True
                             currentDir = sFTPclient.RequestAbsolutePath(lFileList.Item(Ctr2).Directory & "/" & lFileList.Item(Ctr2).FileName)

@@ -20,6 +20,17 @@ Public Class comClass
     Private lImageSmall As System.Windows.Forms.ImageList
     Private lImageLarge As System.Windows.Forms.ImageList
 
+    Public Sub New()
+        gInfo = New ProductInfo
+        modBranoNix.PluginInit()
+        gTriggerName = "MailOnServer"
+        gRegistered = True
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "Mail on server Trigger:native"
+        lImageSmall = New System.Windows.Forms.ImageList
+        lImageLarge = New System.Windows.Forms.ImageList
+    End Sub
+
 #Region "Interface DbObjectCom"
     Public Sub OpenLogDatabase()
         ' Opens the log database only if one of the three flags is set, so those setters must run
@@ -87,9 +98,9 @@ Public Class comClass
         Dim sDBpreset() As String
         Dim oDBpreset As clsDBpreset
         Try
-            ' Expects 13 tab-separated fields. Any parse failure skips Add, so the preset is lost
+            ' Expects 13 fields separated by vN_DELIMITER. Any parse failure skips Add, so the preset is lost
             ' and only logged.
-            sDBpreset = Split(lDBpreset, Chr(9), -1, CompareMethod.Text)  'Separator
+            sDBpreset = Split(lDBpreset, vN_DELIMITER, -1, CompareMethod.Text)  'Separator
             oDBpreset = New clsDBpreset
             oDBpreset.dbName = sDBpreset(0)
             oDBpreset.dbDescription = sDBpreset(1)
@@ -270,21 +281,21 @@ Public Class comClass
         Dim sVarADU() As String
         Dim oTrigger As clsTrigger
         Try
-            ' The list is replaced before parsing. An entry without a tab throws and ends the
-            ' loop, keeping only the entries added before it.
+            ' The list is replaced before parsing. An entry without vP_DELIMITER throws and ends
+            ' the loop, keeping only the entries added before it.
             gACRlist = New Collection
             If strVarlist <> "" Then
                 Dim i As Integer
                 Dim SplitVarAcr() As String
-                ' Entries are separated by Chr(8), and each entry holds trigger and description
-                ' separated by a tab. Empty entries, such as from a trailing separator, are
-                ' skipped.
-                SplitVarAcr = Split(strVarlist, Chr(8), -1, CompareMethod.Text)  'Separator
+                ' Entries are separated by vN_DELIMITER, and each entry holds trigger and
+                ' description separated by vP_DELIMITER. Empty entries, such as from a trailing
+                ' separator, are skipped.
+                SplitVarAcr = Split(strVarlist, vN_DELIMITER, -1, CompareMethod.Text)  'Separator
                 For i = 0 To SplitVarAcr.Length - 1
                     Dim Varl As String
                     Varl = SplitVarAcr(i)
                     If Varl <> "" Then
-                        sVarADU = Split(Varl, Chr(9), -1, CompareMethod.Text)  'separator
+                        sVarADU = Split(Varl, vP_DELIMITER, -1, CompareMethod.Text)  'separator
                         oTrigger = New clsTrigger
                         oTrigger.varTrigger = sVarADU(0)
                         oTrigger.varDescription = sVarADU(1)
@@ -309,9 +320,9 @@ Public Class comClass
             Try
                 Dim rs As String = ""
                 For Each oError As clsErrorList In gErrorList
-                    ' Each record holds six Chr(14)-separated fields and ends with Chr(13), the
-                    ' last record included. An empty list gives "".
-                    rs = String.Concat(New String() {rs, oError.Command, Chr(14), oError.ErrorID, Chr(14), oError.ErrorMessage, Chr(14), oError.Logfile, Chr(14), oError.Timestamp, Chr(14), oError.WorkflowName, Chr(13)})
+                    ' Each record holds six fields separated by vN_DELIMITER and ends with
+                    ' vR_DELIMITER, the last record included. An empty list gives "".
+                    rs = String.Concat(New String() {rs, oError.Command, vN_DELIMITER, oError.ErrorID, vN_DELIMITER, oError.ErrorMessage, vN_DELIMITER, oError.Logfile, vN_DELIMITER, oError.Timestamp, vN_DELIMITER, oError.WorkflowName, vR_DELIMITER})
                 Next
                 Return rs
             Catch ex As Exception
@@ -326,7 +337,7 @@ Public Class comClass
             Try
                 Dim rs As String = ""
                 For Each s As String In gData
-                    rs = rs & s & Chr(9)
+                    rs = rs & s & vN_DELIMITER
                 Next
                 If rs <> "" Then rs = rs.Substring(0, rs.Length - 3)
                 Return rs
@@ -362,10 +373,10 @@ Public Class comClass
                 ' 1 unset fields.
                 ReDim gData(MAXDATA)
             Else
-                ' Fields are tab-separated. ReDim Preserve then forces exactly MAXDATA + 1 slots:
-                ' extra fields are dropped and missing ones stay Nothing. For example, "a<tab>b"
-                ' with MAXDATA = 5 gives six slots, with slots 2 to 5 set to Nothing.
-                gData = Split(CommandData, Chr(9))  'Separator
+                ' Fields are separated by vN_DELIMITER. ReDim Preserve then forces exactly MAXDATA +
+                ' 1 slots: extra fields are dropped and missing ones stay Nothing. For example,
+                ' "a]|[b" with MAXDATA = 5 gives six slots, with slots 2 to 5 set to Nothing.
+                gData = Split(CommandData, vN_DELIMITER)  'Separator
                 ReDim Preserve gData(MAXDATA)
             End If
             lSetupCanceled = False

@@ -3,11 +3,12 @@ Public Class frmTriggerSetup
     Private Sub frmTriggerSetup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim frm As frmTriggerSetup = Me
 
-        ' An empty or unknown type falls back to POP.
-        If gData(1) = "POP" Then
+        ' An empty or unknown type falls back to POP. The protocol is stored as the name the
+        ' trigger compares it with.
+        If gData(1) = modLanguage.GetLang(21464) Then
             frm.optPOP.Checked = True
         Else
-            If gData(1) = "IMAP" Then
+            If gData(1) = modLanguage.GetLang(21514) Then
                 frm.optIMAP.Checked = True
             Else
                 frm.optPOP.Checked = True
@@ -15,14 +16,14 @@ Public Class frmTriggerSetup
         End If
         frm.txtServer.Text = gData(2)
         frm.txtUsername.Text = gData(3)
-        frm.txtPassword.Text = gData(4)
+        frm.txtPassword.Text = Replace(gData(4), PWIDENT, "")
         frm.txtMailbox.Text = gData(5)
         frm.txtFilterFrom.Text = gData(6)
         ' Empty stored values keep the designer defaults: "*" for subject, unchecked, and a count
         ' of "1".
         If gData(7) <> "" Then frm.txtFilterSubject.Text = gData(7)
-        ' SaveSettings writes only "True" or "False" here, which CBool accepts.
-        If gData(8) <> "" Then frm.chkUnread.Checked = CBool(gData(8))
+        ' SaveSettings writes the trigger's "unread only" or "all messages" choice here.
+        If gData(8) <> "" Then frm.chkUnread.Checked = (gData(8) = modLanguage.GetLang(21574))
         If gData(9) <> "" Then txtMatchCount.Text = gData(9)
 
         frm = Nothing
@@ -71,23 +72,23 @@ Public Class frmTriggerSetup
         ReDim gData(9)
         gData(0) = gTriggerName
         If Me.optPOP.Checked Then
-            gData(1) = "POP"
+            gData(1) = modLanguage.GetLang(21464)
         Else
-            gData(1) = "IMAP"
+            gData(1) = modLanguage.GetLang(21514)
         End If
         gData(2) = Me.txtServer.Text
         gData(3) = Me.txtUsername.Text
         gData(4) = Me.txtPassword.Text
-        ' The suffix gPWIDENT is appended for normal saves only; the connection test passes True,
+        ' The suffix PWIDENT is appended for normal saves only; the connection test passes True,
         ' so gData(4) then holds the password exactly as typed.
-        If Not bNoPWIDENT Then gData(4) &= gPWIDENT
+        If Not bNoPWIDENT Then gData(4) &= PWIDENT
         gData(5) = Me.txtMailbox.Text
         gData(6) = Me.txtFilterFrom.Text
         gData(7) = Me.txtFilterSubject.Text
         If Me.chkUnread.Checked Then
-            gData(8) = "True"
+            gData(8) = modLanguage.GetLang(21574)
         Else
-            gData(8) = "False"
+            gData(8) = modLanguage.GetLang(21594)
         End If
         gData(9) = Me.txtMatchCount.Text
 

@@ -7,6 +7,18 @@ Module modCommon
     Friend MAXDATA As Short = 50
 
     Public Const PWIDENT As String = "_$PW$_"
+    ' Separators of the host protocol: setup data, ACR records and DB presets "]|[", the two parts
+    ' of an ACR record "]~[", error records "}|{" (their fields "]|[").
+    Friend Const vN_DELIMITER As String = "]|["
+    Friend Const vP_DELIMITER As String = "]~["
+    Friend Const vR_DELIMITER As String = "}|{"
+    ' Prefixes of the messages comClass logs, and the caption of its setup error box
+    Friend Const c_SetupInit As String = "SetupInit: "
+    Friend Const c_SetupData As String = "SetupData: "
+    Friend Const c_ErrList As String = "ErrorList: "
+    Friend Const c_DBlog As String = "SetPresetDatabases: "
+    Friend Const c_ACR As String = "SetACRlist: "
+    Friend Const c_PropertiesMsg As String = "Error"
     Friend gError As Boolean
     Friend gData() As String
     Friend gCMmain As ContextMenuStrip
@@ -424,6 +436,19 @@ Module modCommon
     End Function
 
 #End Region
+
+    Private Sub dbClose(ByVal strHandle As String)
+        ' Errors are ignored, so a handle that was never opened is simply skipped.
+        On Error Resume Next
+        gDatabase(strHandle).Close()
+        gDatabase.Remove(strHandle)
+    End Sub
+
+    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
+        ' Errors are ignored so a failed event log write never reaches the caller.
+        On Error Resume Next
+        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
+    End Sub
 
 #Region "Device Functions"
     Friend Function Init() As Boolean

@@ -39,6 +39,7 @@ Module modDatabaseObjects
     Friend gDatabase As Collection = New Collection
     Friend gDatabasePresets As Collection = New Collection
     Friend gDatabaseError As String = ""
+    Friend gDatabasePrefix As String = "Database: "
     Friend gDatabaseShowInfoMessage As Boolean = True
 
 

@@ -38,10 +38,6 @@ Friend Class clsDatabase
         End If
     End Function
     ' Exportul datasetului
-    Public Sub ExportTo(oFormat As ExportDLL.ExportToFormat, strOutputfile As String)
-        ExportDLL.CollectionRenderProperties.ExportTo(rsTable1, oFormat, strOutputfile)
-    End Sub
-
     ' Inchiderea conexiunii
     Public Sub Close()
         Try

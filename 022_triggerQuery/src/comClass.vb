@@ -33,6 +33,16 @@ Public Class comClass
     Private lImageLarge As ImageList
     Private lSetupCanceled As Boolean
 
+    Public Sub New()
+        gInfo = New ProductInfo
+        gTriggerName = "Query"
+        gRegistered = True
+        lAuthor = "Example Vendor Ltd"
+        lInfo = "Query Trigger:native"
+        lImageSmall = New ImageList
+        lImageLarge = New ImageList
+    End Sub
+
 #Region "Public Properties"
     Public WriteOnly Property Title() As String
         Set(ByVal value As String)
@@ -338,7 +348,7 @@ Public Class comClass
                 lVarlist = Split(strVarlist, gsDelimiter, -1, CompareMethod.Text)
                 For Each lTmplist In lVarlist
                     If lTmplist <> "" Then
-                        lStr = Split(lTmplist, gsDelimiter, -1, CompareMethod.Text)
+                        lStr = Split(lTmplist, gsPairDelimiter, -1, CompareMethod.Text)
                         Dim lTrigger As New clsTrigger
                         lTrigger.varTrigger = lStr(0)
                         lTrigger.varDescription = lStr(1)
@@ -397,14 +407,14 @@ Public Class comClass
         Get
             Try
                 Dim lretList As String = ""
-                ' Each error adds six fields, each followed by gsDelimiter, so a non-empty result
-                ' ends with a delimiter. An empty collection yields "".
+                ' Each error adds six fields separated by gsDelimiter and ends with gsRecordDelimiter.
+                ' An empty collection yields "".
                 For Each lerror As clsErrorList In gErrorList
                     lretList = lretList & lerror.Command & gsDelimiter & "ID=" & lerror.ErrorID & gsDelimiter & _
                     "Message=" & lerror.ErrorMessage & gsDelimiter & _
                     "Logfile=" & lerror.Logfile & gsDelimiter & _
                     "Timestamp=" & lerror.Timestamp & gsDelimiter & _
-                    "WorkflowName=" & lerror.WorkflowName & gsDelimiter
+                    "WorkflowName=" & lerror.WorkflowName & gsRecordDelimiter
                 Next lerror
                 Return lretList
             Catch ex As Exception

@@ -444,6 +444,30 @@ Partial Public Class frmSchemaProperties
         bNoSave = False
     End Sub
 
+    ''' <summary>
+    ''' Writes the shown entry's format, separator, encoding and grid rows back into it. False when a
+    ''' named column has no whole-number width, so RowValidating keeps the user on that row.
+    ''' </summary>
+    Private Function SaveSchema() As Boolean
+        If bNoSave OrElse lEntry Is Nothing Then Return True
+        Dim cColumns As New Collection
+        For Each row As DataGridViewRow In gridColumns.Rows
+            If row.IsNewRow OrElse row.Cells("colName").Value Is Nothing Then Continue For
+            If Not IsNumeric(row.Cells("colWidth").Value) Then Return False
+            cColumns.Add(New clsColumn With {.colName = CStr(row.Cells("colName").Value), .colDataType = CStr(row.Cells("colDataType").Value), .colDataSize = CInt(row.Cells("colWidth").Value)})
+        Next
+        lEntry.strFormat = cmbFormat.Text
+        lEntry.strSeparator = txtSeparator.Text
+        lEntry.strEncoding = cmbTextEncoding.Text
+        lEntry.cColumns = cColumns
+        Return True
+    End Function
+
+    Private Sub gridColumns_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs)
+        ' A value the cell cannot take is refused, and the user stays in the cell.
+        e.Cancel = True
+    End Sub
+
     Private Sub gridColumns_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles gridColumns.UserDeletedRow
         SaveSchema()
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class frmTriggerSetup
     ''' Fills every control from gData, whose slots 1 to 39 each hold one stored setting as text.
     ''' Empty slots mostly leave the control's current value in place.
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(sender As Object, e As System.EventArgs)
+    Private Sub frmCommandFTPdownload_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         If File.Exists(Application.StartupPath & "") Then
             rtQuery.Document.LoadLanguageFromXml(Application.StartupPath & "", 0)
         End If
@@ -72,19 +72,19 @@ Partial Public Class frmTriggerSetup
 
         cmbDSN.Text = gData(2)
         txtODBCusername.Text = gData(3)
-        txtODBCpassword.Text = gData(4)
+        txtODBCpassword.Text = Replace(gData(4), PWIDENT, "")
         txtODBCdatabase.Text = gData(5)
         txtSQLserver.Text = gData(6)
         txtSQLcatalog.Text = gData(7)
-        txtMysqlServer.Text = gData(8)
-        txtMysqlDatabase.Text = gData(9)
+        txtSQLusername.Text = gData(8)
+        txtSQLpassword.Text = Replace(gData(9), PWIDENT, "")
         ' Flags are stored as text and converted only when present, because CBool on an empty
         ' string throws InvalidCastException.
         If gData(10) <> "" Then chkSQLserverUseLogon.Checked = CBool(gData(10))
         If gData(11) <> "" Then chkSQLserverPersist.Checked = CBool(gData(11))
-        txtODBCpassword.Text = gData(12)
+        txtOracleDatasource.Text = gData(12)
         txtOracleUsername.Text = gData(13)
-        txtOraclePassword.Text = gData(14)
+        txtOraclePassword.Text = Replace(gData(14), PWIDENT, "")
         If gData(15) <> "" Then chkMicrosoftOracleODBC.Checked = CBool(gData(15))
         txtMDB.Text = gData(16)
 
@@ -92,20 +92,20 @@ Partial Public Class frmTriggerSetup
         ' value with two markers loads as three lines.
         If gData(17) <> "" Then rtQuery.Text = Replace(gData(17), Chr(165), vbCrLf)
 
-        ' Any value other than "COL", including empty, selects the record-count rule.
-        If gData(18) = "COL" Then
+        ' Any value other than gQueryResultCON, including empty, selects the record-count rule.
+        If gData(18) = gQueryResultCON Then
             optColData.Checked = True
         Else
             optNumrec.Checked = True
         End If
 
-        ' An unrecognised operator is shown as "=".
+        ' An unrecognised operator is shown as equality.
         Select Case gData(19)
-            Case "="
+            Case gQueryEquals
                 optEQ.Checked = True
-            Case ">="
+            Case gQueryGreaterOrEquals
                 optGE.Checked = True
-            Case ""
+            Case gQueryLessOrEquals
                 optLE.Checked = True
             Case Else
                 optEQ.Checked = True
@@ -116,7 +116,7 @@ Partial Public Class frmTriggerSetup
 
         txtColName.Text = gData(21)
         txtColData.Text = gData(22)
-        If gData(23) <> "" Then chkMicrosoftOracleODBC.Checked = CBool(gData(23))
+        If gData(23) <> "" Then chkCheckAll.Checked = CBool(gData(23))
 
         If gData(24) <> "" Then txtConnectionTimeout.Text = gData(24)
 
@@ -130,7 +130,7 @@ Partial Public Class frmTriggerSetup
 
         ' getTextEntries must run before the gData(28) check so Contains sees the current entries.
         ' A stored entry that is not listed is ignored.
-        Call getTextEntries()
+        Call LoadSchemaEntries()
 
         If gData(28) <> "" AndAlso cmbTextSchemaEntry.Items.Contains(gData(28)) Then
             cmbTextSchemaEntry.Text = gData(28)

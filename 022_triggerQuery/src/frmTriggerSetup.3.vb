@@ -12,7 +12,7 @@ Partial Public Class frmTriggerSetup
     ''' anything listed before.
     ''' </summary>
     Private Sub LoadDSN()
-        Dim Env As Integer
+        Dim Env As IntPtr
         Dim RC As Short
         Dim ServerName As String, ServerNameLen As Short, _
             DsnLen As Short, DsnDesc As String
@@ -61,11 +61,11 @@ Partial Public Class frmTriggerSetup
         gData(2) = cmbDSN.Text
         gData(3) = txtODBCusername.Text
         gData(4) = txtODBCpassword.Text
-        ' The "{tqPID}" marker is added to the saved passwords in slots 4, 9 and 14, and only when
+        ' The PWIDENT marker is added to the saved passwords in slots 4, 9 and 14, and only when
         ' bNoPWIDENT is False. The connection test passes True, so it sends the passwords without
         ' the marker.
         If bNoPWIDENT = False Then
-            gData(4) &= "{tqPID}"
+            gData(4) &= PWIDENT
         End If
 
         gData(5) = txtODBCdatabase.Text
@@ -76,7 +76,7 @@ Partial Public Class frmTriggerSetup
         gData(8) = txtSQLusername.Text
         gData(9) = txtSQLpassword.Text
         If bNoPWIDENT = False Then
-            gData(9) &= "{tqPID}"
+            gData(9) &= PWIDENT
         End If
 
         If chkSQLserverUseLogon.Checked Then
@@ -96,18 +96,18 @@ Partial Public Class frmTriggerSetup
 
         gData(14) = txtOraclePassword.Text
         If bNoPWIDENT = False Then
-            gData(14) &= "{tqPID}"
+            gData(14) &= PWIDENT
         End If
 
-        If chkOracleTrusted.Checked Then
+        If chkMicrosoftOracleODBC.Checked Then
             gData(15) = "TRUE"
         Else
             gData(15) = "FALSE"
         End If
 
         gData(16) = txtMDB.Text
-        ' Line breaks are removed from the query, so a two-line query becomes one line.
-        gData(17) = Replace(rtQuery.Text, vbCrLf, "")
+        ' Each line break of the query is stored as Chr(165), so the query stays on one line.
+        gData(17) = Replace(rtQuery.Text, vbCrLf, Chr(165))
 
         If optNumrec.Checked Then
             gData(18) = "TRUE"
@@ -144,22 +144,22 @@ Partial Public Class frmTriggerSetup
 
         gData(28) = cmbTextSchemaEntry.Text
 
-        gData(29) = Me.txtTextDsn.Text
+        gData(29) = Me.txtSchemaFolder.Text
         gData(30) = txtXMLfile.Text
 
         gData(31) = txtMysqlServer.Text
         gData(32) = txtMysqlDatabase.Text
-        gData(33) = Me.txtMysqlPort.Text
+        gData(33) = Me.txtMysqlUsername.Text
         gData(34) = txtMysqlPassword.Text
 
         ' The marker is removed here rather than added, so the OLE DB connection string is always
         ' stored without it.
-        gData(35) = Replace(txtOLEDBconnectstring.Text, "{tqPID}", "")
+        gData(35) = Replace(txtOLEDBconnectstring.Text, PWIDENT, "")
 
         If chkXMLhorizontal.Checked Then
-            gData(36) = "XMLTABLE"
+            gData(36) = "TRUE"
         Else
-            gData(36) = "XMLSINGLE"
+            gData(36) = "FALSE"
         End If
 
         gData(37) = Me.txtSharePointServer.Text
@@ -186,7 +186,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub cmdCancel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 
     End Sub
@@ -299,7 +299,7 @@ Partial Public Class frmTriggerSetup
     End Sub
 
     Private Sub chkSQLserverUseLogon_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSQLserverUseLogon.CheckedChanged
-        Me.lblSQLusername.Enabled = Not chkUsePasswordforIdentification.Checked
+        Me.lblSQLusername.Enabled = Not chkSQLserverUseLogon.Checked
         Me.picSQLusername.Enabled = Not chkSQLserverUseLogon.Checked
         Me.txtSQLusername.Enabled = Not chkSQLserverUseLogon.Checked
         Me.lblSQLpassword.Enabled = Not chkSQLserverUseLogon.Checked
@@ -322,7 +322,7 @@ Partial Public Class frmTriggerSetup
     End Sub
 
     Private Sub cmdBrowseMDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseMDB.Click
-        Dim fdOpen As OpenFileDialog = Me.OpenFileDialog1
+        Dim fdOpen As OpenFileDialog = Me.OpenFileDialog
 
         ' The dialog is only preset from a plain path. In .NET Framework 4.0, "|" is an invalid
         ' path character and Path.GetDirectoryName would throw on it.
@@ -345,7 +345,7 @@ Partial Public Class frmTriggerSetup
 
     End Sub
 
-    Private Sub cmdTest_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdTest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTest.Click
         Dim bTest As Boolean
 
         Me.Cursor = Cursors.WaitCursor

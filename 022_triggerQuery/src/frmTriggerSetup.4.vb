@@ -24,7 +24,7 @@ Partial Public Class frmTriggerSetup
         txtOracleUsername.Enabled = Not chkOracleTrusted.Checked
         picOracleUsername.Enabled = Not chkOracleTrusted.Checked
         lblOracleUsername.Enabled = Not chkOracleTrusted.Checked
-        picOraclePassword.Enabled = Not KryptonCheckBox1.Checked
+        picOraclePassword.Enabled = Not chkOracleTrusted.Checked
 
     End Sub
 #End Region
@@ -107,13 +107,13 @@ Partial Public Class frmTriggerSetup
         ' result.
         frmProperties.Dispose()
     End Sub
-    Private Sub txtSchemaFolder_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtSchemaFolder_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSchemaFolder.TextChanged
         LoadSchemaEntries()
 
     End Sub
 
 
-    Private Sub cmdBrowseTextfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseTextfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseTextfile.Click
 
 
         With Me.FolderBrowserDialog1
@@ -146,7 +146,7 @@ Partial Public Class frmTriggerSetup
         gCMmain.Show(DirectCast(sender, Control), e.Location)
     End Sub
     Private Sub picXML_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picXML.MouseDown
-        Me.txtXMLstring.Focus()
+        Me.txtXMLfile.Focus()
         gCMmain.Show(DirectCast(sender, Control), e.Location)
     End Sub
     Private Sub picMysqlDatabase_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picMysqlDatabase.MouseDown

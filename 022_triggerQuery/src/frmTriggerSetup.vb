@@ -21,13 +21,13 @@ Partial Class frmTriggerSetup
     ''' SQL_FETCH_NEXT repeatedly until the result is no longer SQL_SUCCESS to walk every data
     ''' source name.
     ''' </summary>
-    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
+    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
     ''' <summary>
     ''' SQLAllocEnv must succeed before SQLDataSources is called, because the handle it returns in
-    ''' env is the henv that SQLDataSources takes. Test its result against SQL_SUCCESS before using
+    ''' env is the henv that SQLDataSources takes. The handle is pointer-sized. Test its result against SQL_SUCCESS before using
     ''' that handle.
     ''' </summary>
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

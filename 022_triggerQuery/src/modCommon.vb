@@ -33,6 +33,56 @@ Partial Module modCommon
 
     ' Declaration - A specific value for the password identifier prefix for encrypted strings.
     Public Const PWIDENT As String = "_$PW$_"
+    ' Separators of the host protocol: setup data, DB presets and ACR records "]|[", the two parts
+    ' of an ACR record "]~[", error records "}|{" (their fields "]|["); the remote schema details
+    ' use gsSeparator between entries and gcSeparator between names and definitions.
+    Friend Const gsDelimiter As String = "]|["
+    Friend Const gsPairDelimiter As String = "]~["
+    Friend Const gsRecordDelimiter As String = "}|{"
+    Friend Const gsSeparator As String = "]|["
+    Friend Const gcSeparator As String = "}|{"
+
+    ' Slot 1 of the setup data: the caption of the database page chosen in the setup dialog
+    Friend Const gQryTypeODBC As String = "ODBC"
+    Friend Const gQryTypeOLEDB As String = "OLEDB"
+    Friend Const gQryTypeSQLSERVER As String = "SQLserver"
+    Friend Const gQryTypeORACLE As String = "Oracle"
+    Friend Const gQryTypeMYSQL As String = "MySQL"
+    Friend Const gQryTypeACCESS As String = "MDB"
+    Friend Const gQryTypeTEXT As String = "Text"
+    Friend Const gQryTypeXML As String = "XML"
+    Friend Const gQryTypeSHAREPOINT As String = "sharepoint"
+    Friend Const gQryTypePRESET As String = "Preset"
+    ' Slots 18, 19, 23 and 15 as the setup dialog saves them
+    Friend Const gQueryResultREC As String = "TRUE"
+    Friend Const gQueryResultCON As String = "FALSE"
+    Friend Const gQueryEquals As String = "EQUAL"
+    Friend Const gQueryGreaterOrEquals As String = "GREATERTHAN"
+    Friend Const gQueryLessOrEquals As String = "LESSTHAN"
+    Friend Const gArrOne As String = "TRUE"
+    Friend Const gOraMS As String = "TRUE"
+    ' Each line of the query text (a line ending in "\" runs on) is one query.
+    Friend Const gQryCommand As String = vbCrLf
+    Friend Const gQueryDelimiter As String = vbCrLf
+    Friend Const gMsgBoxCaption As String = "Query trigger"
+    ' The query editor's language definition, beside the program
+    Friend Const gACTIPROxmlPath As String = "\SupportedFileTypes.xml"
+
+    ' Column types and directions of a stored procedure's parameters (DatabaseMYSQL.RunStoredProcedure)
+    Friend Enum Datatypes
+        CharType
+        VarCharType
+        DateTimeType
+        NumericType
+        FloatType
+        IntType
+        DoublePrecType
+    End Enum
+
+    Friend Enum ParameterDirEnum
+        Input
+        Output
+    End Enum
 
     'Custom logging
     Friend gRegistered As Boolean
@@ -380,5 +430,44 @@ Log2DBError:
         Return strData
     End Function
 
+    Private Sub dbClose(ByVal strHandle As String)
+        ' Errors are ignored, so a handle that was never opened is simply skipped.
+        On Error Resume Next
+        gDatabase(strHandle).Close()
+        gDatabase.Remove(strHandle)
+    End Sub
 
+    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
+        ' Errors are ignored so a failed event log write never reaches the caller.
+        On Error Resume Next
+        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
+    End Sub
+
+    ''' <summary>Enables or disables a panel of the setup dialog with all its controls.</summary>
+    Friend Sub FadeControls(ByVal panel As Control, ByVal enabled As Boolean)
+        panel.Enabled = enabled
+    End Sub
+
+    ''' <summary>Where a picture's context menu opens: at the click.</summary>
+    Friend Function PositionContextMenu(ByVal e As MouseEventArgs) As Point
+        Return e.Location
+    End Function
+
+    Friend Const CSIDL_COMMON_APPDATA As Integer = &H23
+
+    ''' <summary>The shell folder for all users' application data (CSIDL_COMMON_APPDATA).</summary>
+    Friend Function AOSRGetKeyValue(ByVal csidl As Integer) As String
+        Return Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
+    End Function
+
+
+End Module
+
+''' <summary>
+''' The remote server the manager works on: its name (comClass.RemoteServer) and its remote-control
+''' object, which no host hands to a trigger (Nothing: schemas are read and written locally).
+''' </summary>
+Friend Module frmMain
+    Friend lRemoteServer As String = ""
+    Friend server As Object
 End Module

@@ -5,6 +5,7 @@ Module modDatabaseObjects
     Friend gDatabase As Collection
     Friend gDatabasePresets As Collection
     Friend gDatabaseError As String
+    Friend gDatabasePrefix As String = "Database: "
     Friend gDatabaseShowInfoMessage As Boolean
     ''' <summary>
     ''' Matches text that begins with spaces only, then "select" or "exec" in any case. Tabs before

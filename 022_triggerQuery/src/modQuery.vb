@@ -80,10 +80,10 @@ Module modQuery
                 Return Nothing
             End If
             Dim qry As String = "", coll As New Collection
-            ' Carriage returns become line feeds, then one pass collapses doubled feeds. For
+            ' The line marks of stored setup data (Chr(165)) and carriage returns become line feeds, then one pass collapses doubled feeds. For
             ' example, "a" CR LF "b" becomes "a" LF LF "b" and then "a" LF "b". Three feeds in a
             ' row still leave two, and the blank line left behind is dropped below.
-            strQuery = strQuery.Replace(Chr(13), Chr(10)).Replace(Chr(10) & Chr(10), Chr(10))
+            strQuery = strQuery.Replace(Chr(165), Chr(10)).Replace(Chr(13), Chr(10)).Replace(Chr(10) & Chr(10), Chr(10))
             Dim sArray() As String = Split(QueryToRaw(strQuery, bInteractive, bXML), vbLf, -1, CompareMethod.Text)
 
             For Each sq As String In sArray
@@ -621,16 +621,16 @@ Module modQuery
             Select Case Data(18)
                 Case gQueryResultREC
                     Dim recordamount As Integer = dbRead.Tables(0).Rows.Count
-                    ' The expected value Data(20) sits on the left of each test. With
-                    ' gQueryLessOrEquals, a count of 5 against 3 passes, because 3 <= 5. An
+                    ' The record count is compared with the expected value Data(20). With
+                    ' gQueryLessOrEquals, a count of 3 against 5 passes, because 3 <= 5. An
                     ' unknown comparison falls back to equality.
                     Select Case Data(19)
                         Case gQueryEquals
                             If recordamount = CInt(Data(20)) Then bPass = True
                         Case gQueryLessOrEquals
-                            If recordamount >= CInt(Data(20)) Then bPass = True
-                        Case gQueryGreaterOrEquals
                             If recordamount <= CInt(Data(20)) Then bPass = True
+                        Case gQueryGreaterOrEquals
+                            If recordamount >= CInt(Data(20)) Then bPass = True
                         Case Else
                             If recordamount = CInt(Data(20)) Then bPass = True
                     End Select

@@ -92,6 +92,11 @@ Namespace Briderix.PowerTCP.Ftp
         Socks5
     End Enum
 
+    ''' <summary>The secure protocol of a connection.</summary>
+    Public Enum SecureProtocol
+        None
+    End Enum
+
     Public Enum FtpProxyType
         None
         Connect
@@ -119,22 +124,24 @@ Namespace Briderix.PowerTCP.Ftp
         Transparent
     End Enum
 
+    ''' <summary>Callers also cast numbers: 2 is a listing that could not be read.</summary>
     Public Enum ListingFormat
-        Unknown
-        Unix
-        Dos
-        Nlst
-        [Error]
+        Unknown = 0
+        Unix = 1
+        [Error] = 2
+        Dos = 3
+        Nlst = 4
     End Enum
 
+    ''' <summary>Callers also cast numbers: 1 a directory, 2 a link, 3 a volume.</summary>
     Public Enum EntryType
-        Unknown
-        File
-        Dir
+        File = 0
+        Dir = 1
         Directory = Dir
-        Link
-        File_Link
-        Vol
+        File_Link = 2
+        Vol = 3
+        Link = 4
+        Unknown = 5
     End Enum
 
     ''' <summary>Proxy settings of an Ftp object.</summary>

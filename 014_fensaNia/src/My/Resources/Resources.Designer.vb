@@ -86,5 +86,36 @@ Namespace My.Resources
 				Return CType(obj,System.Drawing.Bitmap)
 			End Get
 		End Property
+		
+		Friend ReadOnly Property _48x_PDFtools_Compress() As System.Drawing.Bitmap
+			Get
+				Dim obj As Object = ResourceManager.GetObject("_48x_PDFtools_Compress", resourceCulture)
+				Return CType(obj,System.Drawing.Bitmap)
+			End Get
+		End Property
+		
+		Friend ReadOnly Property cn() As String
+			Get
+				Return ResourceManager.GetString("cn", resourceCulture)
+			End Get
+		End Property
+		
+		Friend ReadOnly Property ep_notempty() As String
+			Get
+				Return ResourceManager.GetString("ep_notempty", resourceCulture)
+			End Get
+		End Property
+		
+		Friend ReadOnly Property filter_pdf() As String
+			Get
+				Return ResourceManager.GetString("filter_pdf", resourceCulture)
+			End Get
+		End Property
+		
+		Friend ReadOnly Property nominate() As String
+			Get
+				Return ResourceManager.GetString("nominate", resourceCulture)
+			End Get
+		End Property
 	End Module
 End Namespace

@@ -115,5 +115,17 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        Friend ReadOnly Property Core_Traffic6() As String
+            Get
+                Return ResourceManager.GetString("Core_Traffic6", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Core_Traffic7() As String
+            Get
+                Return ResourceManager.GetString("Core_Traffic7", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

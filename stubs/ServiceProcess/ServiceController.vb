@@ -1,0 +1,108 @@
+' Stand-in for System.ServiceProcess.ServiceController and ServiceControllerStatus (System.ServiceProcess.dll),
+' for the Windows service control manager, which this machine has not (Mono's ServiceController throws
+' NotImplementedException here). A service "<name>" is the program <name>.exe in the folder of this assembly
+' (the program folder): Start runs it with mono in the background and keeps its process id in <name>.pid there,
+' Stop ends that process, Status is Running while the process lives and Stopped otherwise. A service whose
+' program is missing is not installed: Status throws, as the real controller does for an unknown service.
+Imports System.Diagnostics
+Imports System.IO
+
+Namespace System.ServiceProcess
+
+    Public Enum ServiceControllerStatus
+        Stopped = 1
+        StartPending = 2
+        StopPending = 3
+        Running = 4
+        ContinuePending = 5
+        PausePending = 6
+        Paused = 7
+    End Enum
+
+    Public Class ServiceController
+        Implements IDisposable
+
+        Public Property MachineName As String = "."
+        Public Property ServiceName As String = ""
+
+        Public ReadOnly Property DisplayName As String
+            Get
+                Return ServiceName
+            End Get
+        End Property
+
+        Private ReadOnly Property Folder As String
+            Get
+                Return Path.GetDirectoryName(GetType(ServiceController).Assembly.Location)
+            End Get
+        End Property
+
+        Private ReadOnly Property PidFile As String
+            Get
+                Return Path.Combine(Folder, ServiceName & ".pid")
+            End Get
+        End Property
+
+        Public ReadOnly Property Status As ServiceControllerStatus
+            Get
+                If Not File.Exists(Path.Combine(Folder, ServiceName & ".exe")) Then
+                    Throw New InvalidOperationException("Service " & ServiceName & " was not found on computer '" & MachineName & "'.")
+                End If
+                If RunningProcess() Is Nothing Then Return ServiceControllerStatus.Stopped
+                Return ServiceControllerStatus.Running
+            End Get
+        End Property
+
+        ''' <summary>The process whose id the pid file holds, while it lives and still runs this service's program.</summary>
+        Private Function RunningProcess() As Process
+            If Not File.Exists(PidFile) Then Return Nothing
+            Try
+                Dim p As Process = Process.GetProcessById(CInt(File.ReadAllText(PidFile).Trim()))
+                If p.HasExited OrElse Not File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(ServiceName & ".exe") Then Return Nothing
+                Return p
+            Catch ex As Exception
+                Return Nothing
+            End Try
+        End Function
+
+        Public Sub Start()
+            If Status = ServiceControllerStatus.Running Then
+                Throw New InvalidOperationException("An instance of the service " & ServiceName & " is already running.")
+            End If
+            ' A detached background process that outlives the caller, as a service does; the shell prints its id.
+            Dim info As New ProcessStartInfo("/bin/sh", "-c ""mono '" & ServiceName & ".exe' </dev/null >/dev/null 2>&1 & echo $!""")
+            info.WorkingDirectory = Folder
+            info.UseShellExecute = False
+            info.RedirectStandardOutput = True
+            If Environment.GetEnvironmentVariable("MONO_IOMAP") Is Nothing Then info.EnvironmentVariables("MONO_IOMAP") = "all"
+            Using sh As Process = Process.Start(info)
+                File.WriteAllText(PidFile, sh.StandardOutput.ReadLine())
+                sh.WaitForExit()
+            End Using
+        End Sub
+
+        Public Sub [Stop]()
+            Dim p As Process = RunningProcess()
+            If p Is Nothing Then
+                Throw New InvalidOperationException("The service " & ServiceName & " has not been started.")
+            End If
+            p.Kill()
+            p.WaitForExit(10000)
+            File.Delete(PidFile)
+        End Sub
+
+        ''' <summary>A program run as a service cannot be paused, as a service that does not accept pausing.</summary>
+        Public Sub Pause()
+            Throw New InvalidOperationException("The service " & ServiceName & " cannot be paused.")
+        End Sub
+
+        ''' <summary>Status is read afresh on each call, so there is nothing to refresh.</summary>
+        Public Sub Refresh()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,153 @@
+' Calls triggerFTP.comClass the way the hosts do (CreateObject, late-bound members), against an
+' anonymous vsftpd that the fixture starts on 127.0.0.1 (vsftpd must be installed: .ci/run does it).
+Imports System.Windows.Forms
+
+Public Class FtpServer
+    Implements IDisposable
+
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ftptrigger" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Port As Integer
+    Private ReadOnly lServer As Process
+
+    Public Sub New()
+        Dim root As String = Path.Combine(Folder, "root")
+        Directory.CreateDirectory(Path.Combine(root, "sub"))
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim conf As String = Path.Combine(Folder, "vsftpd.conf")
+        File.WriteAllText(conf, String.Join(vbLf, "listen=YES", "listen_ipv6=NO", "listen_address=127.0.0.1", "listen_port=" & Port,
+            "background=NO", "anonymous_enable=YES", "no_anon_password=YES", "anon_root=" & root, "local_enable=NO",
+            "write_enable=NO", "seccomp_sandbox=NO") & vbLf)
+        lServer = Process.Start(New ProcessStartInfo("/usr/sbin/vsftpd", conf) With {.UseShellExecute = False})
+        For i As Integer = 1 To 50
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
+                    Exit For
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>Puts an empty file at path (relative to the served root).</summary>
+    Public Sub Put(ByVal name As String)
+        File.WriteAllText(Path.Combine(Folder, "root", name), "")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        lServer.Kill()
+        Directory.Delete(Folder, True)
+    End Sub
+End Class
+
+Public Class TriggerFTPTests
+    Implements IClassFixture(Of FtpServer)
+
+    Private ReadOnly lServer As FtpServer
+
+    Public Sub New(ByVal server As FtpServer)
+        lServer = server
+    End Sub
+
+    ' As the daemon's Trigger_EXTERNAL prepares the trigger before Execute.
+    Private Shared Function NewTrigger() As Object
+        Dim trigger As Object = CreateObject("triggerFTP.comClass")
+        trigger.SetupInit()
+        trigger.Instance = "1"
+        trigger.EnableLogging = False
+        trigger.CollectErrors = True
+        trigger.WorkflowName = "ftp"
+        trigger.WorkflowID = "7"
+        Return trigger
+    End Function
+
+    ' The stored setup data as the dialog writes it (28 slots), PWIDENT stripped as the daemon does.
+    Private Function Properties(ByVal port As Integer, ByVal pattern As String, ByVal subdirs As String) As String()
+        Return Split(Replace(StoredData(port, pattern, subdirs), "_$PW$_", ""), "]|[")
+    End Function
+
+    Private Shared Function StoredData(ByVal port As Integer, ByVal pattern As String, ByVal subdirs As String) As String
+        Return "FTP]|[127.0.0.1]|[anonymous]|[x_$PW$_]|[" & port & "]|[/]|[" & pattern & "]|[" & subdirs & "]|[10]|[True]|[False]|[]|[None]|[False]|[False]|[False]|[]|[]|[No proxy server]|[]|[80]|[]|[_$PW$_]|[FTP]|[Password authentication]|[]|[]|[1111"
+    End Function
+
+    <Theory>
+    <InlineData("^report.*\.csv$", "NO", True)>
+    <InlineData("^invoice.*\.csv$", "NO", False)>
+    <InlineData("^deep.*\.txt$", "NO", False)>
+    <InlineData("^deep.*\.txt$", "YES", True)>
+    Public Sub Execute_fires_when_a_file_matching_the_pattern_is_on_the_server(ByVal pattern As String, ByVal subdirs As String, ByVal expected As Boolean)
+        lServer.Put("report1.csv")
+        lServer.Put(Path.Combine("sub", "deep1.txt"))
+        Dim trigger As Object = NewTrigger()
+        Assert.Equal(expected, CBool(trigger.Execute(Properties(lServer.Port, pattern, subdirs))))
+        Assert.Equal(0, CInt(trigger.ErrorCounter))
+    End Sub
+
+    <Fact>
+    Public Sub Unreachable_server_gives_False_and_an_error_record_the_daemon_can_split()
+        Dim trigger As Object = NewTrigger()
+        Dim closed As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        closed.Start()
+        Dim port As Integer = CType(closed.LocalEndpoint, Net.IPEndPoint).Port
+        closed.Stop()
+        Assert.False(trigger.Execute(Properties(port, ".*", "NO")))
+        Dim records() As String = Split(CStr(trigger.ErrorList), "}|{").Where(Function(r) r <> "").ToArray()
+        Assert.NotEmpty(records)
+        Dim fields() As String = Split(records(0), "]|[")
+        Assert.Equal(6, fields.Length)
+        Assert.Equal("FTP", fields(0))
+    End Sub
+
+    <Fact>
+    Public Sub Hosts_list_it_registered_under_its_name_with_images_and_a_native_info()
+        ' As the manager's and the daemon's LoadTriggers.
+        Dim trigger As Object = CreateObject("triggerFTP.comClass")
+        Assert.True(trigger.Registered)
+        trigger.SetupInit()
+        Assert.Equal("FTP", trigger.Name)
+        Assert.NotNull(trigger.TriggerImageSmall)
+        Assert.NotNull(trigger.TriggerImageLarge)
+        Assert.Contains(":native", CStr(trigger.Info))
+    End Sub
+
+    <Fact>
+    Public Sub ACR_list_from_the_daemon_is_read_as_pattern_and_description_records()
+        Dim trigger As Object = NewTrigger()
+        trigger.ACR = True
+        trigger.EnableLogging = True
+        Dim logs As String = Path.Combine(lServer.Folder, "logs")
+        trigger.LogDirectory = logs
+        ' As the daemon builds it: trigger]~[description]|[ per entry.
+        trigger.SetACRlist("connect]~[restart the link]|[")
+        trigger.Execute(Properties(1, ".*", "NO"))
+        Dim logged As String = String.Concat(Directory.GetFiles(logs, "*.log", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f)))
+        Assert.Contains("ACR trigger matched: connect (restart the link)", logged)
+    End Sub
+
+    <Fact>
+    Public Sub Setup_dialog_shows_the_stored_settings_and_hands_them_back_on_Ok()
+        Dim stored As String = StoredData(2121, "^report.*\.csv$", "YES")
+        Dim trigger As Object = CreateObject("triggerFTP.comClass")
+        Dim ticks As Integer = 0
+        Dim timer As New Timer With {.Interval = 200}
+        ' As the manager's SetupTrigger: SetupInit, Popup, Properties(stored data), SetupCanceled, SetupData.
+        AddHandler timer.Tick, Sub()
+                                   ticks += 1
+                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       Dim ok As Control = dialog.Controls.Find("cmdOk", True).FirstOrDefault()
+                                       If ticks = 1 AndAlso ok IsNot Nothing Then CType(ok, IButtonControl).PerformClick() Else dialog.Close()
+                                   Next
+                               End Sub
+        trigger.SetupInit()
+        trigger.Popup = New ContextMenuStrip
+        timer.Start()
+        trigger.Properties(stored)
+        timer.Stop()
+        Assert.False(trigger.SetupCanceled)
+        Assert.Equal(stored, trigger.SetupData)
+    End Sub
+
+End Class
