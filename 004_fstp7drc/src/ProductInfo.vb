@@ -9,16 +9,16 @@
 Public Class ProductInfo
 
     ''' <summary>
-    ''' Fields stay Nothing, False or 0 until assigned. Read-only properties have no setter, so only
+    ''' Fields without a value here stay Nothing, False or 0. Read-only properties have no setter, so only
     ''' code inside this class can change those values.
     ''' </summary>
-    Private lTrial As Boolean
+    Private lTrial As Boolean = True
     Private lBeta As Boolean
 
     ''' <summary>
     ''' Int16 limits the daemon count and the dongle index to the range -32768 to 32767.
     ''' </summary>
-    Private lNumDaemons As Int16
+    Private lNumDaemons As Int16 = 1
     ''' <summary>
     ''' The expiration is kept as text. Nothing here parses or checks it as a date.
     ''' </summary>
@@ -29,19 +29,19 @@ Public Class ProductInfo
     ''' Versions are plain text. Ordinal comparison puts "10.0" before "9.0", so they must be parsed
     ''' before being ordered.
     ''' </summary>
-    Private lApplicationVersion As String
+    Private lApplicationVersion As String = "7.1.0"
 
     Private lVersion As String
 
-    Private lLicenseHive As String
-    Private lCompany As String
+    Private lLicenseHive As String = "FST-Pro.NET"
+    Private lCompany As String = "BranoNix"
 
 
     Private lProductName As String
-    Private lProductNameShort As String
-    Private lConfigIni As String
-    Private lSharedIni As String
-    Private lServiceName As String
+    Private lProductNameShort As String = "FST-Pro Lite"
+    Private lConfigIni As String = "fstp7d"
+    Private lSharedIni As String = "fstp7shared.ini"
+    Private lServiceName As String = "fstp7d"
 
     Private lPluginPrefix As String
     Private lTriggerPrefix As String
@@ -77,14 +77,14 @@ Public Class ProductInfo
     ''' LogDir and LogName can be replaced after creation. SharedIni has no setter, so the shared
     ''' ini location cannot be changed through this class.
     ''' </summary>
-    Private lLogDir As String
+    Private lLogDir As String = AppDomain.CurrentDomain.BaseDirectory & "Logging"
     Private lStartupDir As String
 
-    Private lRemoteControlService As String
+    Private lRemoteControlService As String = "fstp7drc"
     ''' <summary>
     ''' The port is kept as a string. Callers must convert it and handle text that is not a number.
     ''' </summary>
-    Private lRemoteControlPort As String
+    Private lRemoteControlPort As String = "8090"
 
     Friend ReadOnly Property RemoteControlService As String
         Get
@@ -97,6 +97,24 @@ Public Class ProductInfo
             Return lRemoteControlPort
         End Get
     End Property
+
+    ''' <summary>
+    ''' The running program's name (fstp7drc for the remote-control server): its key under
+    ''' SOFTWARE\Company holds the program's own settings.
+    ''' </summary>
+    Friend ReadOnly Property AssemblyNameIni As String
+        Get
+            Return Reflection.Assembly.GetEntryAssembly().GetName().Name
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The licence's serial number, kept by the licence manager; a trial has none and gets "".
+    ''' </summary>
+    Friend Shared Function SerialNumber(ByVal pi As ProductInfo) As String
+        If pi.isTrial Then Return ""
+        Return CStr(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\" & pi.Company & "\LicenseManager\" & pi.LicenseHive, "SerialNumber", ""))
+    End Function
 
     Friend ReadOnly Property ApplicationVersion As String
         Get

@@ -75,7 +75,7 @@ Public Class RCserver
                 Dim vAccount As String = ""
                 Dim roUserights As clsUserRights
 
-                roUserights = gClients.Item(strSessionID).userRights
+                roUserights = gClients.Item(strSessionID).Account
                 'Daemon rights
                 vAccount &= roUserights.AuthorizedDaemons & "fQ-"
                 If roUserights.CreateWorkflows = True Then

@@ -78,7 +78,7 @@ Friend Module modDatabaseObjects
                 lName = strName
                 For i = 0 To lName.Length - 1
                     lchr = lName(i)
-                    If Not strDisallowed.Contains(lchr.ToString.ToUpper) Then
+                    If strDisallowed.Contains(lchr.ToString.ToUpper) Then
                         strName = strName.Replace(lchr, "")
                         Continue Do
                     End If
@@ -99,81 +99,81 @@ Friend Module modDatabaseObjects
                 Case DatabaseDriver.dbSQLserver
                     lDatabase.dbCON = New DatabaseSQLSERVER
                     With lDatabase.dbCON
-                        .dbServer = lPreset.dbServer
-                        .dbUID = lPreset.dbUID
-                        .dbPWD = lPreset.dbPWD
-                        .dbDB = lPreset.dbDB
-                        .dbUseLogonIdentity = lPreset.dbUseLogonIdentity
-                        .dbPersistSecurityInfo = lPreset.dbPersistSecurityInfo
+                        .Server = lPreset.dbServer
+                        .Username = lPreset.dbUID
+                        .Password = lPreset.dbPWD
+                        .Database = lPreset.dbDB
+                        .UseLogonIdentity = lPreset.dbUseLogonIdentity
+                        .PersisSecurityInfo = lPreset.dbPersistSecurityInfo
                     End With
 
                 Case DatabaseDriver.dbOdbc
                     lDatabase.dbCON = New DatabaseODBC
                     With lDatabase.dbCON
-                        .dbDSN = lPreset.dbDSN
-                        .dbUID = lPreset.dbUID
-                        .dbPWD = lPreset.dbPWD
-                        .dbDB = lPreset.dbDB
+                        .DataSource = lPreset.dbDSN
+                        .Username = lPreset.dbUID
+                        .Password = lPreset.dbPWD
+                        .Database = lPreset.dbDB
                     End With
 
                 Case DatabaseDriver.dbOracle
                     lDatabase.dbCON = New DatabaseORACLEoledb
                     With lDatabase.dbCON
-                        .dbDB = lPreset.dbDB
-                        .dbUID = lPreset.dbUID
-                        .dbPWD = lPreset.dbPWD
-                        .dbTrustedConnection = lPreset.dbTrustedConnection
+                        .DataSource = lPreset.dbDB
+                        .Username = lPreset.dbUID
+                        .Password = lPreset.dbPWD
+                        .TrustedConnection = lPreset.dbTrustedConnection
                     End With
 
                 Case DatabaseDriver.dbOracleODP
                     lDatabase.dbCON = New DatabaseORACLE
                     With lDatabase.dbCON
-                        .dbDB = lPreset.dbDB
-                        .dbUID = lPreset.dbUID
-                        .dbPWD = lPreset.dbPWD
+                        .DataSource = lPreset.dbDB
+                        .Username = lPreset.dbUID
+                        .Password = lPreset.dbPWD
                     End With
 
                 Case DatabaseDriver.dbmsOracle
                     lDatabase.dbCON = New DatabaseORACLEmicrosoft
                     With lDatabase.dbCON
-                        .dbDB = lPreset.dbDB
-                        .dbUID = lPreset.dbUID
-                        .dbPWD = lPreset.dbPWD
+                        .DataSource = lPreset.dbDB
+                        .Username = lPreset.dbUID
+                        .Password = lPreset.dbPWD
                     End With
 
                 Case DatabaseDriver.dbOLEDB
                     lDatabase.dbCON = New DatabaseOLEDB
                     With lDatabase.dbCON
-                        .dbDB = lPreset.dbDB
+                        .DataSource = lPreset.dbDB
                     End With
 
                 Case DatabaseDriver.dbMYSQL
                     lDatabase.dbCON = New DatabaseMYSQL
                     With lDatabase.dbCON
-                        .dbServer = lPreset.dbServer
-                        .dbUID = lPreset.dbUID
-                        .dbPWD = lPreset.dbPWD
-                        .dbDB = lPreset.dbDB
+                        .Server = lPreset.dbServer
+                        .Username = lPreset.dbUID
+                        .Password = lPreset.dbPWD
+                        .Database = lPreset.dbDB
                     End With
 
                 Case DatabaseDriver.dbAccess
                     lDatabase.dbCON = New DatabaseACCESS
                     With lDatabase.dbCON
-                        .dbMDB = lPreset.dbMDB
+                        .Database = lPreset.dbMDB
                     End With
 
                 Case DatabaseDriver.dbText
                     lDatabase.dbCON = New DatabaseTEXT
                     With lDatabase.dbCON
-                        .dbDB = lPreset.dbDB
-                        .dbMDB = lPreset.dbMDB
+                        .Table = lPreset.dbDB
+                        .SchemaFolder = lPreset.dbMDB
                     End With
 
                 Case DatabaseDriver.dbXML
                     lDatabase.dbCON = New DatabaseXML
                     With lDatabase.dbCON
-                        .dbDB = lPreset.dbDB
-                        .dbUseLogonIdentity = lPreset.dbUseLogonIdentity
+                        .XMLfile = lPreset.dbDB
+                        .HorizontalOutput = lPreset.dbUseLogonIdentity
                     End With
 
                 Case DatabaseDriver.dbSharePointOLEDB
@@ -181,9 +181,9 @@ Friend Module modDatabaseObjects
                     lDatabase.dbCON = New DatabaseSHAREPOINT_OLEDB
 
                     With lDatabase.dbCON
-                        .dbServer = lPreset.dbServer
-                        .dbDB = lPreset.dbDB
-                        .dbMDB = lPreset.dbMDB
+                        .Server = lPreset.dbServer
+                        .List = lPreset.dbDB
+                        .Mode = lPreset.dbMDB
                     End With
 
             End Select
@@ -193,14 +193,14 @@ Friend Module modDatabaseObjects
             ' dbCON is left as it was. If it is Nothing, these lines throw, and the message lands
             ' in gDatabaseError.
             With lDatabase.dbCON
-                .dbConnectionTimeout = lPreset.dbConnectionTimeout
-                .dbQueryTimeout = lPreset.dbQueryTimeout
+                .ConnectionTimeout = lPreset.dbConnectionTimeout
+                .QueryTimeout = lPreset.dbQueryTimeout
             End With
 
             ' gDatabaseError is written only on failure. Callers should read it only after a False
             ' result.
-            If Not lDatabase.dbCON.OpenDatabase Then
-                gDatabaseError = lDatabase.dbCON.dbError
+            If Not lDatabase.dbCON.Open Then
+                gDatabaseError = lDatabase.dbCON.ErrorMessage
                 Return False
             End If
             Return True

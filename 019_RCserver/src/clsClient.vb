@@ -12,10 +12,9 @@ Class clsSchemaEntry
     Public strSeparator As String
     Public strEncoding As String
     ''' <summary>
-    ''' Not created here, so it stays Nothing until assigned and must be set before columns are
-    ''' added. A VB Collection is indexed from 1.
+    ''' A VB Collection is indexed from 1.
     ''' </summary>
-    Public cColumns As Collection
+    Public cColumns As New Collection
 End Class
 Class clsDirectory
     Public strDirectory As String

@@ -45,13 +45,6 @@ Friend Class clsDatabase
 
     End Function
 
-    Public Sub ExportTo(oFormat As www.serviciipeweb.ro.iafblog.ExportDLL.ExportToFormat, ByVal strOutputfile As String)
-
-        ' export
-        www.serviciipeweb.ro.iafblog.ExportDLL.CollectionRenderProperties.ExportTo(rsTable1, oFormat, strOutputfile)
-
-    End Sub
-
     ''' <summary>
     ''' Close a database connection.
     ''' </summary>

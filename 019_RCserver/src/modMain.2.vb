@@ -6,7 +6,7 @@ Partial Module modMain
     Friend Function ValidClient(ByVal strSessionID As String) As Boolean
         Try
             If (gClients.Item(strSessionID) IsNot Nothing) Then
-                Return CBool(gClients.Item(strSessionID).Authenticated)
+                Return CBool(gClients.Item(strSessionID).Verified)
             Else
                 LogMessage("ValidClient failed: Could not find client with session ID " & strSessionID, LogMessageEnum.eError, False)
             End If
@@ -92,7 +92,7 @@ Partial Module modMain
     End Function
 
     Private Function ServiceDisabled(ByVal strServiceName As String) As Boolean
-        If (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & strServiceName, "Start", "") = 4) Then
+        If (My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & strServiceName, "Start", 0) = 4) Then
             Return True
         End If
         Return False
@@ -181,11 +181,11 @@ Partial Module modMain
             Dim bSkipFirstLine As Boolean
             Dim strString As String = ""
             Dim hLogFile As New IO.FileInfo(strFilename)
-            If (Not bForce) AndAlso ((gClients.Item(strSessionID).LogLength = hLogFile.Length) And (gClients.Item(strSessionID).LogFilename = strFilename)) Then
+            If (Not bForce) AndAlso ((gClients.Item(strSessionID).logSize = hLogFile.Length) And (gClients.Item(strSessionID).LogFile = strFilename)) Then
                 Return "0"
             End If
-            gClients.Item(strSessionID).LogLength = hLogFile.Length
-            gClients.Item(strSessionID).LogFilename = strFilename
+            gClients.Item(strSessionID).logSize = hLogFile.Length
+            gClients.Item(strSessionID).LogFile = strFilename
             Dim hFileStream As FileStream = New FileStream(strFilename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             hReader = New StreamReader(hFileStream, System.Text.Encoding.Default)
             Dim iOffset As Long

@@ -136,8 +136,9 @@ KeepLoop:
                     Directory.CreateDirectory(strBackupdir & "\" & strSourceDir)
                 End If
             Else
-                ' An unprotected backup always writes the current files into folder "00".
-                strSourceDir = "00"
+                ' An unprotected backup writes the current files into folder "01", which the
+                ' rollover above has just emptied.
+                strSourceDir = "01"
             End If
 
             ' copy the configuration files into the backup
@@ -274,7 +275,7 @@ KeepLoop:
 
             ' The list is sorted ascending by full path, which for two-digit names gives 01, 02 …
             ' or #01, #02 ….
-            SortCollection(colDirs, "strDirectory", True, "")
+            SortCollection(colDirs, "strDirectory", True, "strDirectory")
 
             For Each objDirectory In colDirs
 

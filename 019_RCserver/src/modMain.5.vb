@@ -96,30 +96,30 @@ Partial Module modMain
                 aDB.intQueryTimeout = oDBPreset.dbQueryTimeout
                 If PresetOpenDatabase(oDBPreset, aDB) Then
                     '   Database is OK
-                    TestDatabase = vbCrLf & "Connection Time: " & GetDuration(aDB.dbCON.ConnectionTimeOut) & vbCrLf
+                    TestDatabase = vbCrLf & "Connection Time: " & GetDuration(aDB.dbCON.LastDuration) & vbCrLf
                     If Not isTextDB Then
                         '   open database schema for DBdriver
-                        aDB.dbCON.GetDBschema("Tables")
-                        If aDB.dbCON.GetDBschema("Views") Then
-                            TestDatabase &= vbCrLf & "Schema Time: " & GetDuration(aDB.dbCON.ConnectionTimeOut) & vbCrLf
-                            If aDB.dbCON.GetDBschema("Procedures") Then
-                                TestDatabase &= vbCrLf & "Procedures Time: " & GetDuration(aDB.dbCON.ConnectionTimeOut) & vbCrLf
+                        GetDBschema(aDB.dbCON, "Tables")
+                        If GetDBschema(aDB.dbCON, "Views") Then
+                            TestDatabase &= vbCrLf & "Schema Time: " & GetDuration(aDB.dbCON.LastDuration) & vbCrLf
+                            If GetDBschema(aDB.dbCON, "Procedures") Then
+                                TestDatabase &= vbCrLf & "Procedures Time: " & GetDuration(aDB.dbCON.LastDuration) & vbCrLf
                             Else
-                                TestDatabase &= vbCrLf & "Procedures Err:" & aDB.dbCON.GetErrString() & vbCrLf
+                                TestDatabase &= vbCrLf & "Procedures Err:" & gDatabaseError & vbCrLf
                             End If
-                            If aDB.dbCON.GetDBschema("Columns") Then
-                                TestDatabase &= vbCrLf & "Columns Time: " & GetDuration(aDB.dbCON.ConnectionTimeOut) & vbCrLf
+                            If GetDBschema(aDB.dbCON, "Columns") Then
+                                TestDatabase &= vbCrLf & "Columns Time: " & GetDuration(aDB.dbCON.LastDuration) & vbCrLf
                             Else
-                                TestDatabase &= vbCrLf & "Columns Err:" & aDB.dbCON.GetErrString() & vbCrLf
+                                TestDatabase &= vbCrLf & "Columns Err:" & gDatabaseError & vbCrLf
                             End If
                         Else
-                            TestDatabase &= vbCrLf & "Schema Err:" & aDB.dbCON.GetErrString() & vbCrLf
+                            TestDatabase &= vbCrLf & "Schema Err:" & gDatabaseError & vbCrLf
                         End If
                     End If
                 Else
                     ' This assigns rather than appends, so the report holds only the connect
                     ' error.
-                    TestDatabase = vbCrLf & "Connect Err:" & aDB.dbCON.GetErrString() & vbCrLf
+                    TestDatabase = vbCrLf & "Connect Err:" & gDatabaseError & vbCrLf
                 End If
             End If
         Catch ex As Exception
@@ -129,7 +129,7 @@ Partial Module modMain
         ' Close runs even after a caught exception. Its own exceptions are swallowed, so closing
         ' never changes the returned text.
         Try
-            aDB.dbCON.Close()
+            aDB.dbCON.Connection.Close()
         Catch ex As Exception
         Finally
             oDBPreset = Nothing
@@ -138,13 +138,13 @@ Partial Module modMain
 
     End Function
 
-    '   get connection time from connection timeOut
+    '   get connection time from the driver's last duration (ms)
     Private Function GetDuration(ByVal iDuration As Integer) As String
-        ' For example, 0 gives "connection aborted" and 3 gives "3 sec".
+        ' For example, 0 gives "connection aborted" and 3 gives "3 ms".
         If iDuration < 1 Then
             Return "connection aborted"
         Else
-            Return iDuration.ToString & " sec"
+            Return iDuration.ToString & " ms"
         End If
     End Function
 

@@ -116,9 +116,6 @@ Partial Module modMain
                                 'check if enough elements in record
                                 asz = Split(strValue, ";", -1, CompareMethod.Text)
                                 If asz.Length <= 6 Then Continue For
-                                ' Only records whose first field is exactly DB_LIST are kept, and
-                                ' that field then becomes the preset name.
-                                If asz(0) <> strKey Then Continue For
 
                                 'create a new entry
                                 DBname = New clsDBpreset

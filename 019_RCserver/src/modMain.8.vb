@@ -37,16 +37,16 @@ Partial Module modMain
                     '--- hide preset open errors ---
                     If modDatabaseObjects.PresetOpenDatabase(dbPreset, db) Then
                         With db
-                            .dbCON.Execute("DROP TABLE IF EXISTS `aircraft`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `aircraftdef`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `aircraftextent`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `groupdef`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `oldaircraft`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `oldaircraftdef`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `oldaircraftextent`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `oldgroupdef`;")
-                            .dbCON.Execute("DROP TABLE IF EXISTS `trackingversion`;")
-                            .dbCON.Close()
+                            .dbCON.Query("DROP TABLE IF EXISTS `aircraft`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `aircraftdef`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `aircraftextent`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `groupdef`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `oldaircraft`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `oldaircraftdef`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `oldaircraftextent`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `oldgroupdef`;")
+                            .dbCON.Query("DROP TABLE IF EXISTS `trackingversion`;")
+                            .dbCON.Connection.Close()
                         End With
                         RecreateTrackingTables = TestTrackingDatabase()
                     End If

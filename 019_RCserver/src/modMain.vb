@@ -11,7 +11,6 @@ Imports System.Data.SqlClient
 Imports System.Management
 Imports System.ServiceProcess
 Imports System.Windows.Forms
-Imports IRCinterface.IRCinterface
 #End Region
 
 Partial Module modMain
@@ -34,7 +33,7 @@ Partial Module modMain
 
     Private Declare Function SQLDataSources _
         Lib "ODBC32.DLL" _
-        (ByVal henv As Integer, _
+        (ByVal henv As IntPtr, _
          ByVal fDirection As Short, _
          ByVal szDSN As String, _
          ByVal cbDSNMax As Short, _
@@ -45,7 +44,7 @@ Partial Module modMain
 
     Private Declare Function SQLAllocEnv _
         Lib "ODBC32.DLL" _
-        (ByRef env As Integer) As Short
+        (ByRef env As IntPtr) As Short
 
 #End Region
 
@@ -59,7 +58,7 @@ Partial Module modMain
         Dim DSNLen As Short
 
         Dim Ret As Short
-        Dim Env As Integer
+        Dim Env As IntPtr
         Dim strReturn As String
 
         strReturn = ""
@@ -325,10 +324,10 @@ NextAccount:
             strLine = fReader.ReadLine
             If strLine = "#THIS FILE IS CURRENTLY ENCRYPTED" Then
                 fReader.Close()
-                Return False
+                Return True
             Else
                 fReader.Close()
-                Return True
+                Return False
             End If
 
         Catch ex As Exception
@@ -400,7 +399,7 @@ NextAccount:
             Dim strValue As String
             ' Collection lookup by key throws when the id is unknown or gClients is Nothing. Both
             ' cases return False.
-            strValue = gClients(strSessionID).sessionid
+            strValue = gClients(strSessionID).clientName
             Return True
 
         Catch
