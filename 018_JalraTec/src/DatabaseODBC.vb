@@ -15,6 +15,7 @@ Imports System.Text.RegularExpressions
 	Private lPassword As String = ""
 	Private lDatabase As String = ""
 	Private lErrorMessage As String = ""
+	Private lConnString As String = ""
 	Private lAffectedRecords As Integer = 0
 	Private lIsNonquery As Boolean
 	Private lLastTimeDuration As Integer
@@ -50,16 +51,83 @@ Imports System.Text.RegularExpressions
 	''' </summary>
 	Public ReadOnly Property SchemaTables() As DataTable
 		Get
-            SchemaTables = dbCon.GetSchema(OdbcMetaDataCollectionNames.Tables)
+            Try
+                SchemaTables = dbCon.GetSchema(OdbcMetaDataCollectionNames.Tables)
+            Catch ex As ArgumentNullException
+                SchemaTables = CatalogTable(False)
+            End Try
 		End Get
 	End Property
 	
 	Public ReadOnly Property SchemaColumns() As DataTable
 		Get
-            SchemaColumns = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
+            Try
+                SchemaColumns = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
+            Catch ex As ArgumentNullException
+                SchemaColumns = CatalogTable(True)
+            End Try
 		End Get
 	End Property
 	
+	' Mono's System.Data holds no ODBC metadata, so GetSchema throws there (ArgumentNullException,
+	' xmlStream); the tables and columns are then read with the driver manager's catalog calls.
+	Private Declare Ansi Function SQLAllocHandle Lib "odbc32.dll" (ByVal HandleType As Short, ByVal InputHandle As IntPtr, ByRef OutputHandle As IntPtr) As Short
+	Private Declare Ansi Function SQLSetEnvAttr Lib "odbc32.dll" (ByVal env As IntPtr, ByVal attribute As Integer, ByVal value As IntPtr, ByVal length As Integer) As Short
+	Private Declare Ansi Function SQLDriverConnect Lib "odbc32.dll" (ByVal dbc As IntPtr, ByVal hwnd As IntPtr, ByVal inConn As String, ByVal inLen As Short, ByVal outConn As IntPtr, ByVal outMax As Short, ByRef outLen As Short, ByVal completion As UShort) As Short
+	Private Declare Ansi Function SQLTables Lib "odbc32.dll" (ByVal stmt As IntPtr, ByVal cat As IntPtr, ByVal catLen As Short, ByVal schem As IntPtr, ByVal schemLen As Short, ByVal table As IntPtr, ByVal tableLen As Short, ByVal type As IntPtr, ByVal typeLen As Short) As Short
+	Private Declare Ansi Function SQLColumns Lib "odbc32.dll" (ByVal stmt As IntPtr, ByVal cat As IntPtr, ByVal catLen As Short, ByVal schem As IntPtr, ByVal schemLen As Short, ByVal table As IntPtr, ByVal tableLen As Short, ByVal column As IntPtr, ByVal columnLen As Short) As Short
+	Private Declare Ansi Function SQLFetch Lib "odbc32.dll" (ByVal stmt As IntPtr) As Short
+	Private Declare Ansi Function SQLGetData Lib "odbc32.dll" (ByVal stmt As IntPtr, ByVal column As UShort, ByVal targetType As Short, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPArray)> ByVal buffer As Byte(), ByVal bufferLen As IntPtr, ByRef indicator As IntPtr) As Short
+	Private Declare Ansi Function SQLDisconnect Lib "odbc32.dll" (ByVal dbc As IntPtr) As Short
+	Private Declare Ansi Function SQLFreeHandle Lib "odbc32.dll" (ByVal HandleType As Short, ByVal handle As IntPtr) As Short
+
+	''' <summary>
+	''' SQLTables (TABLE_CAT, TABLE_SCHEM, TABLE_NAME, TABLE_TYPE) or SQLColumns (TABLE_CAT,
+	''' TABLE_SCHEM, TABLE_NAME, COLUMN_NAME) of the open data source, as GetSchema names them.
+	''' </summary>
+	Private Function CatalogTable(ByVal lColumns As Boolean) As DataTable
+		Dim dt As New DataTable
+		For Each strName As String In {"TABLE_CAT", "TABLE_SCHEM", "TABLE_NAME", If(lColumns, "COLUMN_NAME", "TABLE_TYPE")}
+			dt.Columns.Add(strName)
+		Next
+		Dim env, dbc, stmt As IntPtr
+		Dim outLen As Short
+		Dim indicator As IntPtr
+		Dim buffer(1023) As Byte
+		SQLAllocHandle(1, IntPtr.Zero, env)
+		SQLSetEnvAttr(env, 200, New IntPtr(3), 0)
+		SQLAllocHandle(2, env, dbc)
+		Try
+			If SQLDriverConnect(dbc, IntPtr.Zero, lConnString, -3, IntPtr.Zero, 0, outLen, 0) < 0 Then Throw New InvalidOperationException("ODBC catalog: cannot connect to " & lDataSource)
+			SQLAllocHandle(3, dbc, stmt)
+			If lColumns Then
+				SQLColumns(stmt, IntPtr.Zero, 0, IntPtr.Zero, 0, IntPtr.Zero, 0, IntPtr.Zero, 0)
+			Else
+				SQLTables(stmt, IntPtr.Zero, 0, IntPtr.Zero, 0, IntPtr.Zero, 0, IntPtr.Zero, 0)
+			End If
+			' SQL_SUCCESS (0) or SQL_SUCCESS_WITH_INFO (1) per row; SQL_NO_DATA (100) or an error ends it.
+			Dim rc As Short = SQLFetch(stmt)
+			While rc = 0 Or rc = 1
+				Dim row As DataRow = dt.NewRow
+				For i As Integer = 0 To 3
+					' SQL_C_CHAR (1); a negative indicator is NULL.
+					rc = SQLGetData(stmt, CUShort(i + 1), 1, buffer, New IntPtr(buffer.Length), indicator)
+					If (rc = 0 Or rc = 1) AndAlso indicator.ToInt64 >= 0 Then
+						row(i) = System.Text.Encoding.UTF8.GetString(buffer, 0, CInt(Math.Min(indicator.ToInt64, buffer.Length - 1)))
+					End If
+				Next
+				dt.Rows.Add(row)
+				rc = SQLFetch(stmt)
+			End While
+		Finally
+			SQLFreeHandle(3, stmt)
+			SQLDisconnect(dbc)
+			SQLFreeHandle(2, dbc)
+			SQLFreeHandle(1, env)
+		End Try
+		Return dt
+	End Function
+
 	Public ReadOnly Property Connection() As OdbcConnection
 		Get
 			Connection = dbCon
@@ -149,6 +217,7 @@ Imports System.Text.RegularExpressions
             If lDatabase <> "" Then connString &= "DATABASE=" & lDatabase & ";"
             ' connect to the database
             dbCon = New OdbcConnection(connString)
+            lConnString = connString
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
             ' calculate the duration

@@ -32,7 +32,7 @@ Public Class frmDatabaseProperties
     Const SQL_FETCH_NEXT As Integer = 1
 
     Private Declare Function SQLDataSources Lib "ODBC32.DLL" _
-                            (ByVal henv As Integer, _
+                            (ByVal henv As IntPtr, _
                              ByVal fDirection As Short, _
                              ByVal szDSN As String, _
                              ByVal cbDSNMax As Short, _
@@ -41,7 +41,7 @@ Public Class frmDatabaseProperties
                              ByVal cbDescriptionMax As Short, _
                              ByRef pcbDescription As Short) As Short
 
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
 
 
     ''' <summary>
@@ -50,7 +50,7 @@ Public Class frmDatabaseProperties
     ''' </summary>
     Private Sub LoadDSN()
 
-        Dim hEnv As Integer         'storage location for the environmental handle, from VB
+        Dim hEnv As IntPtr          'storage location for the environmental handle, from VB
         Dim rtn As Short            'Return code from functions, from VB
         Dim DSN As String           'Return parameter from ODBC, from VB
         Dim DSNLen As Short         'Return parameter from ODBC, from VB

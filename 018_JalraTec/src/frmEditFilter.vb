@@ -1,8 +1,8 @@
 Public Class frmEditFilter
 
     ''' <summary>
-    ''' Only Cancel sets isCanceled, and only Ok sets strData, so closing the window another way
-    ''' leaves isCanceled False.
+    ''' Cancel sets isCanceled and Ok clears it and sets strData. The dialog is reused through its
+    ''' default instance, so closing the window another way keeps the last answer.
     ''' </summary>
     Friend isCanceled As Boolean
     Friend strData As String
@@ -22,6 +22,7 @@ Public Class frmEditFilter
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+        Me.isCanceled = False
         Me.strData = txtFilter.Text
         Me.Close()
     End Sub

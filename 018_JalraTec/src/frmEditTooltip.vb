@@ -11,6 +11,7 @@ Public Class frmEditTooltip
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         lNode.ToolTip = txtTooltip.Text
+        gDocument.Changed()
         Me.Close()
     End Sub
 End Class

@@ -26,6 +26,7 @@ Partial Public Class frmMain
                 mnuFileSave.Enabled = False
                 tsMainSave.Enabled = False
                 tsMainRW.Text = "RO"
+                roMode = True
 
             Else
                 ' Answering No ends the whole application at once, so nothing below runs and
@@ -327,6 +328,33 @@ ErrorHandler:
             Me.DoDragDrop(e.Item, DragDropEffects.Copy)
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' The toolbar button and the Options menu item: start the selected daemon's service when it
+    ''' does not run, stop it when it runs, then show the new status.
+    ''' </summary>
+    Private Sub tsMainService_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsMainService.Click, mnuOptionsService.Click
+        On Error GoTo ErrorHandler
+
+        Using sc As New System.ServiceProcess.ServiceController
+            sc.MachineName = "."
+            sc.ServiceName = gInfo.ServiceName & dInstance
+            If sc.Status = System.ServiceProcess.ServiceControllerStatus.Running Then
+                sc.Stop()
+            Else
+                sc.Start()
+            End If
+        End Using
+        RefreshServiceStatus()
+        Exit Sub
+
+ErrorHandler:
+        MessageBox.Show(Err.Description, "Service", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Sub
+
+    Private Sub tmrRefreshStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrRefreshStatus.Tick
+        RefreshServiceStatus()
     End Sub
 
 End Class

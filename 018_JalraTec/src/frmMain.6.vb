@@ -312,7 +312,8 @@ Partial Public Class frmMain
     Private Sub diaWorkflow_NodeDeleting(ByVal sender As System.Object, ByVal e As MindFusion.Diagramming.NodeValidationEventArgs) Handles diaWorkflow.NodeDeleting
         ' Capture connecting links...
         If e.Node.IncomingLinks.Count = 1 And e.Node.OutgoingLinks.Count = 1 Then
-            orgOrigin = e.Node.IncomingLinks(0).Origin
+            ' A comment box can be the origin; it is not reconnected.
+            orgOrigin = TryCast(e.Node.IncomingLinks(0).Origin, IconNode)
             orgDestination = e.Node.OutgoingLinks(0).Destination
         Else
             orgOrigin = Nothing
@@ -384,6 +385,7 @@ Partial Public Class frmMain
         ' the source.
         pasteDX = 0
         pasteDY = 0
+        bPaste = True
         mnuEditPaste.Enabled = True
         dvWorkflow.Focus()
     End Sub
@@ -405,8 +407,204 @@ Partial Public Class frmMain
             pasteDY += 16
             diaWorkflow.Selection.Clear()
             dvWorkflow.PasteFromClipboard(pasteDX, pasteDY)
+            ' The pasted items come selected. Each command and comment box takes the next UpperIndex,
+            ' as a dropped command does, so that SaveDiagram/LoadDiagram keep them apart from the source.
+            For Each pasted As DiagramItem In diaWorkflow.Selection.Items
+                If TypeOf pasted Is IconNode Then
+                    CType(pasted, IconNode).CommandIndex = gSelectedWorkflow.UpperIndex
+                    If gShowIdent Then CType(pasted, IconNode).Label = Split(CType(pasted, IconNode).Label, ":")(0) & ":" & gSelectedWorkflow.UpperIndex.ToString
+                    gSelectedWorkflow.UpperIndex += 1
+                ElseIf TypeOf pasted Is ShapeNode Then
+                    pasted.HyperLink = gSelectedWorkflow.UpperIndex.ToString
+                    gSelectedWorkflow.UpperIndex += 1
+                End If
+            Next
+            gDocument.Changed()
         End If
         dvWorkflow.Focus()
+    End Sub
+
+    Private Sub mnuEditCut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditCut.Click
+        ItemsCut()
+        gDocument.Changed()
+        UpdateEditMenu()
+    End Sub
+
+    Private Sub mnuEditCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditCopy.Click
+        ItemsCopy()
+    End Sub
+
+    Private Sub mnuEditPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditPaste.Click
+        ItemsPaste()
+        UpdateEditMenu()
+    End Sub
+
+    ''' <summary>
+    ''' UpdateEditMenu only ever switches Redo off, so an undone step switches it on here.
+    ''' </summary>
+    Private Sub mnuEditUndo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditUndo.Click
+        diaWorkflow.UndoManager.Undo()
+        gDocument.Changed()
+        UpdateEditMenu()
+        mnuEditRedo.Enabled = True
+    End Sub
+
+    Private Sub mnuEditRedo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditRedo.Click
+        diaWorkflow.UndoManager.Redo()
+        gDocument.Changed()
+        UpdateEditMenu()
+    End Sub
+
+    ' The Edit menu applies to the diagram only while it has the focus (UpdateEditMenu).
+    Private Sub dvWorkflow_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles dvWorkflow.GotFocus
+        UpdateEditMenu()
+    End Sub
+
+    Private Sub dvWorkflow_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles dvWorkflow.LostFocus
+        UpdateEditMenu()
+    End Sub
+
+    ' The view itself deletes the selection on Delete (DelKeyAction); the document is marked changed.
+    Private Sub dvWorkflow_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dvWorkflow.KeyDown
+        If e.KeyCode = Keys.Delete And diaWorkflow.Selection.Items.Count > 0 Then gDocument.Changed()
+    End Sub
+
+    ' Checked, a drag on empty canvas draws a comment box (diaWorkflow_NodeCreated styles it).
+    Private Sub cmWorkflowDrawCommentbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmWorkflowDrawCommentbox.Click
+        If cmWorkflowDrawCommentbox.Checked Then
+            dvWorkflow.Behavior = Behavior.DrawShapes
+        Else
+            dvWorkflow.Behavior = Behavior.Modify
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A drawn comment box gets the look LoadDiagram gives a stored one, and the next UpperIndex in
+    ''' HyperLink, which SaveDiagram stores as its index.
+    ''' </summary>
+    Private Sub diaWorkflow_NodeCreated(ByVal sender As Object, ByVal e As MindFusion.Diagramming.NodeEventArgs) Handles diaWorkflow.NodeCreated
+        If TypeOf e.Node Is ShapeNode And gSelectedWorkflow IsNot Nothing Then
+            Dim newBox As ShapeNode = CType(e.Node, ShapeNode)
+            newBox.Shape = Shape.FromId("myShape")
+            newBox.Font = New Font("Tahoma", 9, FontStyle.Bold, GraphicsUnit.Point)
+            newBox.TextColor = Color.DarkGreen
+            newBox.TextFormat.Alignment = StringAlignment.Near
+            newBox.TextFormat.LineAlignment = StringAlignment.Near
+            newBox.AllowIncomingLinks = False
+            newBox.AllowOutgoingLinks = True
+            newBox.ShadowOffsetX = 0
+            newBox.ShadowOffsetY = 0
+            newBox.HyperLink = gSelectedWorkflow.UpperIndex.ToString
+            gSelectedWorkflow.UpperIndex += 1
+            SetCommentColor(newBox, 0)
+            newBox.ZBottom()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Colour codes 0 to 4 (Blue, Gray, Green, Red, Yellow, as CommentProps.enumColor) go into Tag,
+    ''' which SaveDiagram stores; the brushes are LoadDiagram's.
+    ''' </summary>
+    Private Sub SetCommentColor(ByVal lShape As ShapeNode, ByVal iColor As Integer)
+        If lShape Is Nothing Then Exit Sub
+        lShape.Tag = CShort(iColor)
+        Select Case iColor
+            Case 1
+                lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 250, 250, 250)
+            Case 2
+                lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 220, 255, 220)
+            Case 3
+                lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 255, 220, 220)
+            Case 4
+                lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 255, 255, 220)
+            Case Else
+                lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 220, 220, 255)
+        End Select
+        diaWorkflow.Invalidate()
+        If lShape Is selectedShape Then UpdateCommentProps(selectedShape)
+        gDocument.Changed()
+    End Sub
+
+    Private Sub cmDiagramColorBlue_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorBlue.Click
+        SetCommentColor(selectedShape, 0)
+    End Sub
+
+    Private Sub cmDiagramColorGray_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorGray.Click
+        SetCommentColor(selectedShape, 1)
+    End Sub
+
+    Private Sub cmDiagramColorGreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorGreen.Click
+        SetCommentColor(selectedShape, 2)
+    End Sub
+
+    Private Sub cmDiagramColorRed_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorRed.Click
+        SetCommentColor(selectedShape, 3)
+    End Sub
+
+    Private Sub cmDiagramColorYellow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorYellow.Click
+        SetCommentColor(selectedShape, 4)
+    End Sub
+
+    ''' <summary>
+    ''' Sets the comment box's text alignment; Nothing leaves that direction as it is.
+    ''' </summary>
+    Private Sub SetCommentAlignment(ByVal horizontal As StringAlignment?, ByVal vertical As StringAlignment?)
+        If selectedShape Is Nothing Then Exit Sub
+        If horizontal.HasValue Then selectedShape.TextFormat.Alignment = horizontal.Value
+        If vertical.HasValue Then selectedShape.TextFormat.LineAlignment = vertical.Value
+        diaWorkflow.Invalidate()
+        UpdateCommentProps(selectedShape)
+        gDocument.Changed()
+    End Sub
+
+    Private Sub cmAlignHorLeft_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmAlignHorLeft.Click
+        SetCommentAlignment(StringAlignment.Near, Nothing)
+    End Sub
+
+    Private Sub cmAlignHorCenter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmAlignHorCenter.Click
+        SetCommentAlignment(StringAlignment.Center, Nothing)
+    End Sub
+
+    Private Sub cmAlignHorRight_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmAlignHorRight.Click
+        SetCommentAlignment(StringAlignment.Far, Nothing)
+    End Sub
+
+    Private Sub cmAlignVerTop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmAlignVerTop.Click
+        SetCommentAlignment(Nothing, StringAlignment.Near)
+    End Sub
+
+    Private Sub cmAlignVerCenter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmAlignVerCenter.Click
+        SetCommentAlignment(Nothing, StringAlignment.Center)
+    End Sub
+
+    Private Sub cmAlignVerBottom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmAlignVerBottom.Click
+        SetCommentAlignment(Nothing, StringAlignment.Far)
+    End Sub
+
+    ''' <summary>
+    ''' Writes an edit in the property grid back to what it shows: a comment box's text, alignment
+    ''' and colour (CommentProps), or a command's settings, where a "{password}" placeholder keeps
+    ''' the stored value.
+    ''' </summary>
+    Private Sub PropertyGridCommand_PropertyValueChanged(ByVal s As Object, ByVal e As PropertyValueChangedEventArgs) Handles PropertyGridCommand.PropertyValueChanged
+        If PropertyGridCommand.SelectedObject Is commentProps Then
+            If selectedShape Is Nothing Then Exit Sub
+            ' enumHorizontal/enumVertical are ordered Left/Top, Right/Bottom, Center. The values are
+            ' read first, as both setters refill commentProps from the shape.
+            Dim aligns() As StringAlignment = {StringAlignment.Near, StringAlignment.Far, StringAlignment.Center}
+            Dim iColor As Integer = commentProps.Color
+            selectedShape.Text = Join(commentProps.Text, vbNewLine)
+            SetCommentAlignment(aligns(commentProps.TextAlignHorizontal), aligns(commentProps.TextAlignVertical))
+            SetCommentColor(selectedShape, iColor)
+        ElseIf selectedNode IsNot Nothing And selectedProps.Settings IsNot Nothing Then
+            Dim arrData() As String = Split(selectedNode.CommandData, "]|[", , CompareMethod.Text)
+            ReDim Preserve arrData(selectedProps.Settings.Length - 1)
+            For i As Integer = 0 To selectedProps.Settings.Length - 1
+                If selectedProps.Settings(i) <> "{password}" Then arrData(i) = selectedProps.Settings(i)
+            Next
+            selectedNode.CommandData = Join(arrData, "]|[")
+            gDocument.Changed()
+        End If
     End Sub
 
     Private Sub mnuWorkflowProperties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWorkflowProperties.Click
@@ -687,6 +885,7 @@ Partial Public Class frmMain
             ' a removed workflow.
             gWorkflows = New Collection
             gSelectedWorkflow = Nothing
+            gDocument.Changed()
             LoadWorkflows("")
             SetButtonState()
         End If

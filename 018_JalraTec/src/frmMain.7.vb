@@ -694,6 +694,29 @@ Partial Public Class frmMain
         CheckWebUpdate(True)
     End Sub
 
+    Private Sub mnuHelpHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles mnuHelpHelp.Click
+
+        ' As the License Manager item: the help file stands beside the executable.
+        If File.Exists(gInfo.StartupDir & "\" & gInfo.HelpFile) = True Then
+            Help.ShowHelp(Me, gInfo.StartupDir & "\" & gInfo.HelpFile)
+        Else
+            MessageBox.Show("Help file not found!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+    End Sub
+
+    Private Sub mnuHelpBuyOnline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles mnuHelpBuyOnline.Click
+
+        ' Opens the web shop in the default browser, as the trial reminder's link does.
+        On Error GoTo PROC_ERR
+        Process.Start(gInfo.BuyURL)
+        Exit Sub
+
+PROC_ERR:
+        MessageBox.Show(Err.Description, "Buy Online", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Sub
+
 #End Region
 
 #Region "Common - combined Events"

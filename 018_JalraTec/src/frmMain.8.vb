@@ -39,6 +39,14 @@ Partial Public Class frmMain
         gDocument.Changed()
     End Sub
 
+    ''' <summary>
+    ''' The toolbar's Open and the instance bar's "Open Inifile" browse for an ini file, as
+    ''' File > Open does.
+    ''' </summary>
+    Private Sub tsMainOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsMainOpen.Click, cmInstanceOpenini.Click
+        SelectDaemonPage(0)
+    End Sub
+
 #End Region
 
 #Region "Diagrams"
@@ -198,6 +206,63 @@ Partial Public Class frmMain
     End Sub
     Private Sub mnuStyle7_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle7.Click
         SetMainStyle(7)
+    End Sub
+
+#End Region
+
+#Region "Preferences"
+
+    ''' <summary>
+    ''' ValidateWorkflows and the shared file read gConfiguration.Validation, so the box is copied
+    ''' there.
+    ''' </summary>
+    Private Sub chkValidate_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkValidate.CheckedChanged
+        gConfiguration.Validation = chkValidate.Checked
+        gDocument.Changed()
+    End Sub
+
+    Private Sub chkVerboseLogging_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkVerboseLogging.CheckedChanged
+        gDocument.Changed()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the revision back to 0; the next save that has changes counts on from there.
+    ''' </summary>
+    Private Sub cmdClearRevision_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdClearRevision.Click
+        txtRevision.Text = "0"
+        gDocument.Changed()
+    End Sub
+
+    Private Sub kbBrowseLogdir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles kbBrowseLogdir.Click
+        On Error Resume Next
+
+        With FolderBrowserDialog
+            ' With no directory entered, browsing starts at the Logging folder under the startup
+            ' directory. txtLogDirectory_TextChanged copies the choice to gConfiguration.
+            If txtLogDirectory.Text <> "" Then
+                .SelectedPath = txtLogDirectory.Text
+            Else
+                .SelectedPath = gInfo.StartupDir & "\Logging"
+            End If
+            .Description = "Select the daemons' log directory..."
+
+            If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                txtLogDirectory.Text = .SelectedPath
+            End If
+
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A variable whose group is no longer in the group list cannot be shown in the group column.
+    ''' The grid's own error dialog would come back at every repaint, so the cell stays blank
+    ''' instead until a group is chosen; other errors are shown once.
+    ''' </summary>
+    Private Sub gridVariables_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles gridVariables.DataError, gridSharedVariables.DataError, gridVariableGroups.DataError
+        e.ThrowException = False
+        If (e.Context And DataGridViewDataErrorContexts.Display) = 0 Then
+            MessageBox.Show(e.Exception.Message, "Attention", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
     End Sub
 
 #End Region

@@ -50,7 +50,7 @@ Public Class frmManageBackups
             ' as regular.
             If (bProtected And myDir.Name.Substring(0, 1) = "P") Or (bProtected = False And myDir.Name.Substring(0, 1) <> "P") Then
                 ' Only directories containing an Info file are shown as backups.
-                If File.Exists(myDir.FullName & "\Info") Then
+                If File.Exists(myDir.FullName & "\info") Then
                     oItem = New clsBackup
                     oItem.strDirectory = myDir.FullName
                     gDirs.Add(oItem)
@@ -64,10 +64,10 @@ Public Class frmManageBackups
 
             myFile = New FileInfo(oItem.strDirectory)
             If (bProtected And myFile.Name.Substring(0, 1) = "P") Or (bProtected = False And myFile.Name.Substring(0, 1) <> "P") Then
-                If File.Exists(myFile.FullName & "\Info") Then
+                If File.Exists(myFile.FullName & "\info") Then
 
                     'Fill items
-                    oReader = New StreamReader(myFile.FullName & "\Info", System.Text.Encoding.Default)
+                    oReader = New StreamReader(myFile.FullName & "\info", System.Text.Encoding.Default)
                     ' The Info file holds the description on its first line and the timestamp on
                     ' its second. A missing first line reads as Nothing, which VB treats as equal
                     ' to "", so CreateContent shows it as autobackup.
@@ -184,7 +184,7 @@ Public Class frmManageBackups
                 MessageBox.Show("Description must not contain the ~ sign!", "Attention", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 'Save new description
-                writer = New StreamWriter(gConfiguration.BackupDirectory & "\" & strBackupID & "\Info", False, System.Text.Encoding.Default)
+                writer = New StreamWriter(gConfiguration.BackupDirectory & "\" & strBackupID & "\info", False, System.Text.Encoding.Default)
                 writer.WriteLine(gUserInput)
                 writer.WriteLine(split(3))
                 writer.Close()

@@ -132,7 +132,7 @@ ErrorHandler:
 
     Private Function ServiceDisabled(ByVal strServiceName As String) As Boolean
         ' A Start value of 4 in a service's registry key marks the service as disabled in Windows.
-        If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & strServiceName, "Start", "") = 4 Then Return True
+        If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & strServiceName, "Start", 0) = 4 Then Return True
         Return False
     End Function
 

@@ -8,6 +8,15 @@ Partial Public Class frmProperties
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Each trigger LoadTriggers found gets a page after Scheduled and Hotfolder. Its caption is
+        ' the gTriggers key and its Tag tells UpdateTriggersProps whether it is registered.
+        For Each lTrigger As clsTrigger In gTriggers
+            Dim lPage As New ComponentFactory.Krypton.Navigator.KryptonPage
+            lPage.Text = lTrigger.Name
+            lPage.ImageSmall = lTrigger.TriggerImageSmall
+            lPage.Tag = lTrigger.Registered.ToString
+            navMain.Pages.Add(lPage)
+        Next
     End Sub
 
     ''' <summary>

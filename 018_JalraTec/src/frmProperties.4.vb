@@ -225,6 +225,7 @@ Partial Public Class frmProperties
         'Setup Filter and Rejects
         txtFilter.Text = gSelectedWorkflow.InputFilter
         txtRejectFilter.Text = gSelectedWorkflow.RejectFilter
+        txtRejectDir.Text = gSelectedWorkflow.RejectedDirectory
 
         Select Case gSelectedWorkflow.RejectedOption
             Case enumRejectedOption.Skip

@@ -1,9 +1,6 @@
 Public Class frmWebUpdate
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Const MB_ICONEXCLAMATION = 48
-    Private Declare Auto Function MessageBeep Lib "user32.dll" (ByVal wType As Integer) As Boolean
-
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.Close()
     End Sub
@@ -26,7 +23,7 @@ Public Class frmWebUpdate
         If Not IsNothing(blnCheck) Then
             chkDisable.Checked = Not (CBool(blnCheck))
         End If
-        MessageBeep(MB_ICONEXCLAMATION)
+        My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Exclamation)
     End Sub
 
     Private Sub chkDisable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDisable.Click

@@ -383,12 +383,12 @@ Module modCommonAll
                                 ' For example, the third workflow gets Index 3 and, later, the key
                                 ' "I3".
                                 workflow.Index = gWorkflows.Count + 1
-                                ' The comments array starts with one empty element. The first
-                                ' COMMENT fills element 0, so after n comments the array has n
-                                ' elements, or 1 empty element when there are none.
+                                ' The comments array starts with one empty element 0, as SaveDiagram
+                                ' and Save2Ini keep it. The first COMMENT fills element 1, so after n
+                                ' comments the array has n + 1 elements.
                                 Dim rComments(0) As CommentType
                                 workflow.Comments = rComments
-                                commentIndex = 1
+                                commentIndex = 2
                             Case "TRIGGER"
                                 ' Only TIME, FILE and EXTERNAL are mapped. Other text leaves
                                 ' Trigger unchanged.

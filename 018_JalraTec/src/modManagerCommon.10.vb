@@ -110,9 +110,12 @@ ErrorHandler:
             lWork.Name = gUserInput
             lWork.ArchiveBitOption = gSelectedWorkflow.ArchiveBitOption
             lWork.AutoLog = gSelectedWorkflow.AutoLog
-            lWork.Commands = gSelectedWorkflow.Commands
+            ' Copies of the arrays, so editing one workflow's commands leaves the other's alone.
+            lWork.Commands = gSelectedWorkflow.Commands.Clone
             lWork.CommandsCounter = gSelectedWorkflow.CommandsCounter
-            lWork.Comments = gSelectedWorkflow.Comments
+            If gSelectedWorkflow.Comments IsNot Nothing Then lWork.Comments = gSelectedWorkflow.Comments.Clone
+            lWork.CommentConnections = gSelectedWorkflow.CommentConnections
+            lWork.Fixed = gSelectedWorkflow.Fixed
             lWork.TriggerProperties = gSelectedWorkflow.TriggerProperties
             lWork.Description = gSelectedWorkflow.Description
             lWork.DirectoryTrigger = gSelectedWorkflow.DirectoryTrigger

@@ -249,6 +249,7 @@ PROC_ERR:
 
     Friend Sub myContextMenuCopyTo_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim aSplit() As String, newDaemon As Short, myWF As clsWorkflow
+        Dim strOldName As String = gSelectedWorkflow.Name
 
         aSplit = sender.Text.Split("#")
         ' "03" converts to 3, so the comparison and the ini file name use the unpadded number,
@@ -264,14 +265,16 @@ PROC_ERR:
         Do
             If Not GetUserInput("Copy Workflow to " & sender.Text, "Workflow Name :", gSelectedWorkflow.Name) Then Exit Sub
             myWF = gSelectedWorkflow
-            myWF.Name = gUserInput
             If WorkflowExists(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & newDaemon.ToString & ".ini", gUserInput) Then
                 MessageBox.Show("Workflow [" & gUserInput & "] already exists in " & sender.Text & "!", "Attention", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 Exit Do
             End If
         Loop
+        myWF.Name = gUserInput
         Save2Ini(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & newDaemon.ToString & ".ini", myWF)
+        ' myWF is gSelectedWorkflow itself, so it carries the new name only while it is written.
+        myWF.Name = strOldName
     End Sub
 
     Private Function WorkflowExists(ByVal strInifile As String, ByVal strName As String) As Boolean
@@ -294,6 +297,7 @@ PROC_ERR:
 
     Friend Sub myContextMenuMoveTo_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim aSplit() As String, newDaemon As Short, myWF As clsWorkflow
+        Dim strOldName As String = gSelectedWorkflow.Name
 
         aSplit = sender.Text.Split("#")
         newDaemon = CType(aSplit(1), Short)
@@ -305,14 +309,15 @@ PROC_ERR:
         Do
             If Not GetUserInput("Assign Workflow to " & sender.Text, "Workflow Name :", gSelectedWorkflow.Name) Then Exit Sub
             myWF = gSelectedWorkflow
-            myWF.Name = gUserInput
             If WorkflowExists(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & newDaemon.ToString & ".ini", gUserInput) Then
                 MessageBox.Show("Workflow [" & gUserInput & "] already exists in " & sender.Text & "!", "Attention", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 Exit Do
             End If
         Loop
+        myWF.Name = gUserInput
         Save2Ini(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & newDaemon.ToString & ".ini", myWF)
+        myWF.Name = strOldName
         ' The workflow is removed from the current instance only after it has been written to the
         ' target file.
         WorkflowDelete(True)

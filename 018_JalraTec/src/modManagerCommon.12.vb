@@ -52,12 +52,12 @@ Partial Module modManagerCommon
 
         ' DownloadFile refuses to overwrite an existing file by default, so any file left from an
         ' earlier run must go first.
-        If System.IO.File.Exists("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then System.IO.File.Delete("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
-        My.Computer.Network.DownloadFile(gInfo.WebUpdateCheck, "c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
+        If System.IO.File.Exists(System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then System.IO.File.Delete(System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
+        My.Computer.Network.DownloadFile(gInfo.WebUpdateCheck, System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
 
         Dim sArr() As String
-        If System.IO.File.Exists("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then
-            sArr = System.IO.File.ReadAllLines("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
+        If System.IO.File.Exists(System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then
+            sArr = System.IO.File.ReadAllLines(System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
             If sArr.Length > 0 Then
                 ' hier wordt de webupdate.dat eruit gehaald, worin de versie en url van de laatste manager staat.
                 Dim sArr2() As String = sArr(0).Split("|")
@@ -96,7 +96,7 @@ exit_Routine:
         ' form or a missing file from raising.
         On Error Resume Next
         frmMessage.Close()
-        If System.IO.File.Exists("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then System.IO.File.Delete("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
+        If System.IO.File.Exists(System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then System.IO.File.Delete(System.IO.Path.GetTempPath() & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
 
     End Sub
 

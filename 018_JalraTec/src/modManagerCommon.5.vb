@@ -562,6 +562,8 @@ ErrorHandler:
 
                 .selectedProps.Settings = arrTmp
 
+                .PropertyGridCommand.SelectedObject = .selectedProps
+
                 .PropertyGridCommand.Refresh()
 
                 .PropertyGridCommand.Visible = True

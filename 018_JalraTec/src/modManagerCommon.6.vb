@@ -154,6 +154,8 @@ ERR_TBButton_Click:
 		Dim acrItem As clsACRlist
 		Dim variableItem As clsVariable
 		Dim workflowItem As clsWorkflow
+		Dim presetItem As clsDBpreset
+		Dim strDriver As String
 		Dim objWriter As StreamWriter
 		
 		On Error GoTo ERR_Handler
@@ -167,6 +169,8 @@ ERR_TBButton_Click:
 		End If
 		
 		'check variables
+		If Not CheckSaveVarGroups() Then Exit Sub
+		If Not CheckSaveACRtriggers() Then Exit Sub
 		If Not CheckSaveUserDefinedVariables(UserDefType.optLocal) Then Exit Sub
 		If Not CheckSaveUserDefinedVariables(UserDefType.optShared) Then Exit Sub
 		
@@ -260,6 +264,13 @@ ERR_TBButton_Click:
 		Else
 			objWriter.WriteLine("FilterCase=0")
 		End If
+		' Database logging and the web daemon switch are kept per instance.
+		objWriter.WriteLine("EnableWebDaemon=" & If(gConfiguration.EnableWebDaemon, "1", "0"))
+		objWriter.WriteLine("Log2Database=" & If(gConfiguration.Log2Database, "1", "0"))
+		objWriter.WriteLine("LogTable=" & gConfiguration.LogTable)
+		objWriter.WriteLine("LogQueryTable=" & gConfiguration.LogQueryTable)
+		objWriter.WriteLine("LogErrors=" & If(gConfiguration.LogErrors, "1", "0"))
+		objWriter.WriteLine("LogQueries=" & If(gConfiguration.LogQueries, "1", "0"))
 		
 		If gVariables Is Nothing = False Then
 			For Each variableItem In gVariables
@@ -311,6 +322,12 @@ ERR_TBButton_Click:
 		Else
 			objWriter.WriteLine("ShowCommandIdentifiers=0")
 		End If
+		objWriter.WriteLine("Pairing=" & If(gConfiguration.Pairing, "1", "0"))
+		objWriter.WriteLine("PairedDaemons=" & gConfiguration.PairedDaemons)
+		objWriter.WriteLine("PairedHashingTable=" & gConfiguration.PairedHashingTable)
+		objWriter.WriteLine("PairedPartnerTable=" & gConfiguration.PairedPartnerTable)
+		objWriter.WriteLine("PairedFailOption=" & gConfiguration.PairedFailOption.ToString)
+		objWriter.WriteLine("PairedRestartDelay=" & gConfiguration.PairedRestartDelay.ToString)
 		For Each varGroupItem In gVarGroups
 			' The "Default" group is never written to the file.
 			If varGroupItem.varName <> "Default" Then
@@ -323,6 +340,21 @@ ERR_TBButton_Click:
 				objWriter.WriteLine("UserDefinedVariable=" & variableItem.varName & "]~[" & variableItem.varValue & "]~[" & variableItem.varGroup & "]~[" & (CInt(variableItem.varReadOnly)).ToString & "]~[" & variableItem.varDescription)
 			Next
 		End If
+		
+		' The database presets serve every instance, so they are written once, to the shared file,
+		' in the field order ConfigurationLoad reads.
+		objWriter.WriteLine("[DATABASES]")
+		For Each presetItem In gDatabasePresets
+			Select Case presetItem.dbDriver
+				Case DatabaseDriver.dbOdbc : strDriver = "ODBC"
+				Case DatabaseDriver.dbSQLserver : strDriver = "SQLSERVER"
+				Case DatabaseDriver.dbOracle : strDriver = "ORACLE"
+				Case DatabaseDriver.dbmsOracle : strDriver = "MSORACLE"
+				Case DatabaseDriver.dbAccess : strDriver = "MS-ACCESS"
+				Case Else : strDriver = ""
+			End Select
+			objWriter.WriteLine("Database=" & String.Join("}|{", New String() {presetItem.dbName, strDriver, presetItem.dbMDB, presetItem.dbDSN, presetItem.dbUID, presetItem.dbPWD, presetItem.dbDB, presetItem.dbConnectionTimeout.ToString, presetItem.dbQueryTimeout.ToString, presetItem.dbDescription, presetItem.dbServer, CInt(presetItem.dbUseLogonIdentity).ToString, CInt(presetItem.dbPersistSecurityInfo).ToString, CInt(presetItem.dbTrustedConnection).ToString}))
+		Next
 		
 		'end the file (close the stream)
 		objWriter.Close()

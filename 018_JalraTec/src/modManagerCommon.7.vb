@@ -271,7 +271,7 @@ PROC_ERR:
 
                 ' Rotation runs only when the slot holds a first config file, so an empty slot
                 ' never pushes files down over the next one.
-                If File.Exists(strDirectory & "\" & strNewDir & "\" & gInfo.ConfigIni & "1.INI") = True Then
+                If File.Exists(strDirectory & "\" & strNewDir & "\" & gInfo.ConfigIni & "1.ini") = True Then
                     For jLoop = 1 To gInfo.NumDaemons
                         ' The target file is deleted first because File.Move fails when the
                         ' destination already exists.
@@ -387,11 +387,12 @@ PROC_ERR:
         Else
             outFile.WriteLine("UseArchiveBit=0")
         End If
+        ' As ConfigurationLoad reads it: "0" is ArchiveBitOn and "1" ArchiveBitOff.
         Select Case lWorkflow.ArchiveBitOption
             Case enumArchiveBitOption.ArchiveBitOff
-                outFile.WriteLine("ArchiveBitOption=0")
-            Case enumArchiveBitOption.ArchiveBitOn
                 outFile.WriteLine("ArchiveBitOption=1")
+            Case enumArchiveBitOption.ArchiveBitOn
+                outFile.WriteLine("ArchiveBitOption=0")
         End Select
         If lWorkflow.IncludeHiddenFiles = True Then
             outFile.WriteLine("IncludeHidden=1")

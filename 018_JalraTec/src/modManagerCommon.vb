@@ -549,6 +549,7 @@ PROC_ERR:
         End If
 
         LoadPlugins()
+        LoadTriggers()
         LoadFormConfig()
         LoadVariableGroups()
         LoadWorkflows("")

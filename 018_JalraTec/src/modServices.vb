@@ -5,7 +5,7 @@ Partial Module modManagerCommon
     ''' <summary>
     ''' Shows whether the selected daemon's service runs: the toolbar button and the Options menu
     ''' item offer to stop a running service and to start a stopped one. A service that cannot be
-    ''' opened (not installed) disables both.
+    ''' opened (not installed) disables both. Once called, the status timer repeats it.
     ''' </summary>
     Friend Sub RefreshServiceStatus()
         Dim bRunning As Boolean = False
@@ -20,6 +20,7 @@ Partial Module modManagerCommon
             bInstalled = False
         End Try
         With frmMain
+            .tmrRefreshStatus.Enabled = True
             .tsMainService.Enabled = bInstalled
             .mnuOptionsService.Enabled = bInstalled
             If bRunning Then

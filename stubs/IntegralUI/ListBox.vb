@@ -33,7 +33,17 @@ Namespace LidorSystems.IntegralUI.Lists
         Friend Owner As ListBox
         Private lSelected As Boolean
 
-        Public Property Content As String = ""
+        Private lContent As String = ""
+        Public Property Content() As String
+            Get
+                Return lContent
+            End Get
+            Set(ByVal value As String)
+                lContent = value
+                ' A changed content shows at once, as the real list repaints its items.
+                If Owner IsNot Nothing Then Owner.Inner.Invalidate()
+            End Set
+        End Property
         Public Property Key As String = ""
         Public Property TagString As String = ""
         Public Property ToolTip As String = ""

@@ -38,8 +38,46 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Private Sub DataSourceInitialized(ByVal sender As Object, ByVal e As EventArgs)
             If sender IsNot Nothing Then RemoveHandler CType(sender, ISupportInitializeNotification).Initialized, AddressOf DataSourceInitialized
+            ' Mono puts the row of an item added to the list after the new-row placeholder, so the
+            ' grid's rows stop matching the list (the last item reads as the new row) and code that
+            ' reads the rows loses it. Until the grid has a window there is no placeholder.
+            If Not IsHandleCreated AndAlso MyBase.AllowUserToAddRows Then
+                lHeldBack = True
+                MyBase.AllowUserToAddRows = False
+            End If
             MyBase.DataMember = lDataMember
             MyBase.DataSource = lDataSource
+            If BindingContext IsNot Nothing AndAlso lDataSource IsNot Nothing Then lManager = TryCast(BindingContext(lDataSource, lDataMember), CurrencyManager)
+            If lManager IsNot Nothing Then AddHandler lManager.ListChanged, AddressOf ManagerListChanged
+        End Sub
+
+        Private lHeldBack As Boolean
+        Private lManager As CurrencyManager
+        Private lResyncPending As Boolean
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If lHeldBack Then
+                lHeldBack = False
+                MyBase.AllowUserToAddRows = True
+                Resync()
+            End If
+        End Sub
+
+        ' Items the code adds while the grid has its window (and the user is not typing in it) are
+        ' shown by reading the list anew once the code is done.
+        Private Sub ManagerListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
+            If e.ListChangedType <> ListChangedType.ItemAdded OrElse Not IsHandleCreated OrElse ContainsFocus OrElse lResyncPending Then Return
+            lResyncPending = True
+            BeginInvoke(New MethodInvoker(AddressOf Resync))
+        End Sub
+
+        ' Drops a new row left pending in the list and reads the list anew.
+        Private Sub Resync()
+            lResyncPending = False
+            If lManager Is Nothing Then Return
+            lManager.CancelCurrentEdit()
+            lManager.Refresh()
         End Sub
 
         Public Shadows Property DataSource() As Object

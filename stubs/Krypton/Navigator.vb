@@ -214,6 +214,18 @@ Namespace ComponentFactory.Krypton.Navigator
             End Get
             Set(value As KryptonPage)
                 If value IsNot Nothing AndAlso TabPages.Contains(value) Then SelectedTab = value
+                ' Mono raises no SelectedIndexChanged for a navigator that is not shown yet
+                If Not _syncing Then RaiseIfChanged()
+            End Set
+        End Property
+
+        ' As Krypton's: the index in Pages, hidden pages counted (the tabs hold only the visible pages).
+        Public Shadows Property SelectedIndex As Integer
+            Get
+                Return Pages.IndexOf(SelectedPage)
+            End Get
+            Set(value As Integer)
+                If value >= 0 AndAlso value < Pages.Count Then SelectedPage = Pages(value)
             End Set
         End Property
 
@@ -276,6 +288,18 @@ Namespace ComponentFactory.Krypton.Navigator
             RaiseIfChanged()
         End Sub
 
+        ' Mono's TabControl raises the old page's Leave here and again when the focus leaves the page; a Krypton
+        ' page raises it once, when the focus leaves it.
+        Protected Overrides Sub OnDeselected(e As TabControlEventArgs)
+            Dim page As KryptonPage = TryCast(e.TabPage, KryptonPage)
+            If page IsNot Nothing Then page.SkipLeave = True
+            Try
+                MyBase.OnDeselected(e)
+            Finally
+                If page IsNot Nothing Then page.SkipLeave = False
+            End Try
+        End Sub
+
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
             If Not _syncing Then RaiseIfChanged()
@@ -315,6 +339,7 @@ Namespace ComponentFactory.Krypton.Navigator
         Implements ISupportInitialize
 
         Friend Navigator As KryptonNavigator
+        Friend SkipLeave As Boolean
         Private _visible As Boolean = True
         Private _imageSmall As Image
 
@@ -358,6 +383,10 @@ Namespace ComponentFactory.Krypton.Navigator
                 If Navigator IsNot Nothing Then Navigator.SyncPages()
             End Set
         End Property
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            If Not SkipLeave Then MyBase.OnLeave(e)
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

@@ -32,6 +32,7 @@ Namespace MindFusion.Diagramming
         Public Event NodeDeselected As EventHandler(Of NodeEventArgs)
         Public Event NodeDeleting As EventHandler(Of NodeValidationEventArgs)
         Public Event NodeDeleted As EventHandler(Of NodeEventArgs)
+        Public Event NodeCreated As EventHandler(Of NodeEventArgs)
         Public Event LinkClicked As EventHandler(Of LinkEventArgs)
         Public Event LinkCreating As EventHandler(Of LinkValidationEventArgs)
         Public Event LinkCreated As EventHandler(Of LinkEventArgs)
@@ -295,6 +296,14 @@ Namespace MindFusion.Diagramming
             Dirty = True
             RaiseEvent LinkCreated(Me, New LinkEventArgs(link))
             Return link
+        End Function
+
+        ''' <summary>Adds a ShapeNode the user drew at the bounds, then NodeCreated.</summary>
+        Friend Function CreateShapeByUser(bounds As RectangleF) As ShapeNode
+            Dim node As ShapeNode = mFactory.CreateShapeNode(bounds.X, bounds.Y, bounds.Width, bounds.Height)
+            Dirty = True
+            RaiseEvent NodeCreated(Me, New NodeEventArgs(node))
+            Return node
         End Function
 
         ''' <summary>Moves one end of the link to the node: LinkModifying (cancelable), then LinkModified.</summary>

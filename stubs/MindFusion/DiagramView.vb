@@ -10,6 +10,7 @@
 '   drag a handle of a selected ShapeNode  resize it
 '   drag an end of a selected link  reconnect it: LinkModifying, LinkModified
 '   drag on empty space             select the nodes inside the rectangle
+'                                   (Behavior.DrawShapes: draw a ShapeNode there, then NodeCreated)
 '   double-click a node             NodeDoubleClicked
 ' Right button: NodeClicked / LinkClicked / Clicked on press (before the context menu opens); with
 ' RightButtonActions.Scroll a drag scrolls the view. Keys: Delete deletes the selection (NodeDeleting,
@@ -47,6 +48,7 @@ Namespace MindFusion.Diagramming.WinForms
             Linking
             Relinking
             Rubber
+            Creating
             Panning
         End Enum
 
@@ -76,6 +78,8 @@ Namespace MindFusion.Diagramming.WinForms
         Private relinkOrigin As Boolean
         Private moveStart As Dictionary(Of DiagramNode, RectangleF)
         Private panStart As PointF
+        ''' <summary>When the left button was last pressed here (UTC).</summary>
+        Private lastPress As DateTime
 
         Private editor As TextBox
         Private editItem As ShapeNode
@@ -390,7 +394,7 @@ Namespace MindFusion.Diagramming.WinForms
                         If target IsNot Nothing AndAlso target IsNot pressed Then
                             g.DrawRectangle(p, target.Bounds.X, target.Bounds.Y, target.Bounds.Width, target.Bounds.Height)
                         End If
-                    Case DragMode.Rubber
+                    Case DragMode.Rubber, DragMode.Creating
                         Dim r As RectangleF = RubberRect()
                         g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height)
                 End Select
@@ -437,7 +441,12 @@ Namespace MindFusion.Diagramming.WinForms
             End If
             If e.Button <> MouseButtons.Left Then Exit Sub
 
-            If e.Clicks >= 2 Then
+            ' Mono also reports two clicks for the first press after a dialog that a double-click opened,
+            ' so the press before must have been in this view, within the double-click time.
+            Dim sincePress As Double = (DateTime.UtcNow - lastPress).TotalMilliseconds
+            lastPress = DateTime.UtcNow
+            If e.Clicks >= 2 AndAlso sincePress <= SystemInformation.DoubleClickTime Then
+                lastPress = DateTime.MinValue
                 If TypeOf hit Is DiagramNode Then mDiagram.RaiseNodeDoubleClicked(DirectCast(hit, DiagramNode), e.Button)
                 Exit Sub
             End If
@@ -510,7 +519,7 @@ Namespace MindFusion.Diagramming.WinForms
                         mode = DragMode.None
                     End If
                 Case DragMode.PressEmpty
-                    If Dragged(e.Location) Then mode = DragMode.Rubber
+                    If Dragged(e.Location) Then mode = If(Behavior = Behavior.DrawShapes, DragMode.Creating, DragMode.Rubber)
                 Case DragMode.PressLink
                     If Dragged(e.Location) Then mode = DragMode.None
                 Case DragMode.PressPan
@@ -580,6 +589,11 @@ Namespace MindFusion.Diagramming.WinForms
                         mDiagram.ReconnectByUser(DirectCast(pressed, DiagramLink), target, relinkOrigin)
                         mDiagram.UndoManager.EndAction("Modify link")
                     End If
+                Case DragMode.Creating
+                    mDiagram.UndoManager.BeginAction()
+                    mDiagram.CreateShapeByUser(RubberRect())
+                    mDiagram.GrowToFitItems(4)
+                    mDiagram.UndoManager.EndAction("Draw")
                 Case DragMode.Rubber
                     Dim r As RectangleF = RubberRect()
                     If Not toggle Then mDiagram.Selection.Clear()

@@ -6,9 +6,11 @@ Imports System.Windows.Forms
 Namespace MindFusion.Diagramming
 
     ''' <summary>What the left mouse button does in a DiagramView. Modify: select, move, resize and draw
-    ''' links; nodes are created by code only.</summary>
+    ''' links; nodes are created by code only. DrawShapes: as Modify, but dragging on empty space draws a
+    ''' ShapeNode (the diagram's DefaultShape and ShapeBrush), then NodeCreated.</summary>
     Public Enum Behavior
         Modify
+        DrawShapes
     End Enum
 
     ''' <summary>How the selection handles of a node look; the stand-in draws every style as a dashed frame
