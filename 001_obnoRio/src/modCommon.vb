@@ -374,7 +374,7 @@ open_failed:
         ' the restart ends this process.
         LogEvent("Automatic Crash Recovery triggered by: " & strTriggerString, EventLogEntryType.Warning)
 
-        Shell(Application.StartupPath & "\Utilities.exe -restart " & gInfo.ServiceName & gInstance, AppWinStyle.Hide)
+        Shell(IO.Path.Combine(Application.StartupPath, "Utilities.exe") & " -restart " & gInfo.ServiceName & gInstance, AppWinStyle.Hide)
 
         Exit Sub
 err_handler:

@@ -110,7 +110,7 @@ Err_Renamed:
         End If
         ' Service name and index are joined with no space, e.g. service "Svc" with index "2" gives
         ' "-restart Svc2".
-        System.Diagnostics.Process.Start(gInfo.StartupDir & "\Utilities.exe", "-restart " & gInfo.ServiceName & DaemonIndex)
+        System.Diagnostics.Process.Start(IO.Path.Combine(gInfo.StartupDir, "Utilities.exe"), "-restart " & gInfo.ServiceName & DaemonIndex)
         ' Set only after the helper process started; both flags make the loops in this module
         ' stop. If Process.Start raises, the handler runs and the flags stay unchanged.
         gAbort = True

@@ -165,7 +165,7 @@ Public Class serviceFSTD1
                 LogEvent(">>> MAIN THREAD HAS DIED! <<<", EventLogEntryType.Error)
                 LogEvent(">>> ATTEMPTING RESTART...", EventLogEntryType.Error)
                 ' dInstance is appended to the service name with no separator.
-                Process.Start(gInfo.StartupDir & "\Utilities.exe", "-restart " & gInfo.ServiceName & dInstance)
+                Process.Start(IO.Path.Combine(gInfo.StartupDir, "Utilities.exe"), "-restart " & gInfo.ServiceName & dInstance)
             End If
 
         End Sub

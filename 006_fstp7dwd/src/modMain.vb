@@ -75,7 +75,7 @@ Module modMain
 
             ' OpenSubKey returns Nothing when the key is missing, so GetValue then throws; the
             ' Catch below logs it and ends the process.
-            Dim pvoid As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "", False).GetValue("Path")
+            Dim pvoid As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "", False).GetValue("Port")
 
             If pvoid Is Nothing Then
                 Log("")

@@ -271,7 +271,7 @@ Module modEncryption
             ' -- Loop through string and remove nulls. 
             Do While intPosition > 0
 
-                intPosition = InStr(intPosition, vstrStringWithNulls, "00", CompareMethod.Binary)
+                intPosition = InStr(intPosition, vstrStringWithNulls, vbNullChar, CompareMethod.Binary)
                 If intPosition > 0 Then
                     strStringWithOutNulls = Left(strStringWithOutNulls, intPosition - 1) & Right(strStringWithOutNulls, Len(strStringWithOutNulls) - intPosition)
                 End If

@@ -94,6 +94,8 @@ Module modMain
                     RestartService(My.Application.CommandLineArgs(1))
                 Case "WEBLOGIN"
                     Return WebLoginTest()
+                Case "-install", "-restart" 'Switches of frmMain (installer; RestartDaemon and ACR of the daemon)
+                    Application.Run(frmMain)
             End Select
         Catch ex As Exception
             LogMessage("Main: Error: " & ex.Message, True)
