@@ -1,9 +1,8 @@
 Option Explicit On
 
 ''' <summary>
-''' What this part's code uses from the common module beside modCommon.vb: the event-log and close helpers
-''' that modCommon calls, the password suffix the setup forms append, and the named texts of the log
-''' messages and the POP command.
+''' What this part's code uses from the common module beside modCommon.vb: the password suffix the
+''' setup forms append, and the named texts of the log messages and the POP command.
 ''' </summary>
 Partial Module modCommon
 
@@ -59,19 +58,5 @@ Partial Module modCommon
     Friend Const MsgStart As String = "MsgStart"
     Friend Const MsgStartFstp As String = "MsgStartFstp"
     Friend Const ErrorMessageStart As String = "ErrorMessageStart"
-
-    Private Sub dbClose(ByVal strHandle As String)
-        ' The wrappers own their connection, so dropping the object and its handle closes it.
-        ' Errors are ignored, so a handle that was never opened is simply skipped.
-        On Error Resume Next
-        gDatabase(strHandle).dbCON = Nothing
-        gDatabase.Remove(strHandle)
-    End Sub
-
-    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
-        ' Errors are ignored so a failed event log write never reaches the caller.
-        On Error Resume Next
-        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
-    End Sub
 
 End Module

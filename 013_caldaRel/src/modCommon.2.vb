@@ -2,7 +2,7 @@ Option Explicit On
 
 ''' <summary>
 ''' What this part's code uses from the common module beside modCommon.vb: the separators of the hosts'
-''' data strings and the event-log and close helpers that modCommon calls.
+''' data strings (the event-log and close helpers are in 015's modCommon.2.vb).
 ''' </summary>
 Partial Module modCommon
 
@@ -14,19 +14,5 @@ Partial Module modCommon
     Friend Const gVar As String = "]~["
     ' Fields of the DBlogConfig string.
     Friend Const gDB As String = "#:#"
-
-    Private Sub dbClose(ByVal strHandle As String)
-        ' The wrappers own their connection, so dropping the object and its handle closes it.
-        ' Errors are ignored, so a handle that was never opened is simply skipped.
-        On Error Resume Next
-        gDatabase(strHandle).dbCON = Nothing
-        gDatabase.Remove(strHandle)
-    End Sub
-
-    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
-        ' Errors are ignored so a failed event log write never reaches the caller.
-        On Error Resume Next
-        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
-    End Sub
 
 End Module

@@ -2,27 +2,13 @@ Option Explicit On
 
 ''' <summary>
 ''' What this part's code uses from the common module beside modCommon.vb (which 016 also compiles): the
-''' event-log and close helpers that modCommon calls, the PDF file filter, the volume serial of the
-''' licence hive, and the decryption of the encrypted resource text.
+''' PDF file filter, the volume serial of the licence hive, and the decryption of the encrypted
+''' resource text.
 ''' </summary>
 Partial Module modCommon
 
     ' File-dialog filter of the PDF pickers.
     Friend ReadOnly cPDF As String = My.Resources.filter_pdf
-
-    Private Sub dbClose(ByVal strHandle As String)
-        ' The wrappers own their connection, so dropping the object and its handle closes it.
-        ' Errors are ignored, so a handle that was never opened is simply skipped.
-        On Error Resume Next
-        gDatabase(strHandle).dbCON = Nothing
-        gDatabase.Remove(strHandle)
-    End Sub
-
-    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
-        ' Errors are ignored so a failed event log write never reaches the caller.
-        On Error Resume Next
-        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
-    End Sub
 
     ''' <summary>
     ''' The product's encrypted resource text: nothing here decrypts it, so the text comes back as it is.

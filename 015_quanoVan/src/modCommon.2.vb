@@ -1,7 +1,8 @@
 Option Explicit On
 
 ''' <summary>
-''' The event-log and close helpers modCommon calls, which no file of this part held.
+''' The event-log and close helpers modCommon calls, which no file of this part held (012, 013, 014,
+''' 016 and 017 compile this file too).
 ''' </summary>
 Partial Module modCommon
 

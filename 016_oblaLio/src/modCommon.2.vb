@@ -1,9 +1,8 @@
 Option Explicit On
 
 ''' <summary>
-''' What this part's code uses from the common module beside the linked modCommon.vb: the event-log
-''' and close helpers that modCommon calls, and the constants, delimiter and resources the tool
-''' forms and modules name.
+''' What this part's code uses from the common module beside the linked modCommon.vb: the constants,
+''' delimiter and resources the tool forms and modules name.
 ''' </summary>
 Partial Module modCommon
 
@@ -27,19 +26,5 @@ Partial Module modCommon
     Friend Const CCM153 As String = "CCM153"
     Friend Const CCM154 As String = "CCM154"
     Friend Const CCM155 As String = "CCM155"
-
-    Private Sub dbClose(ByVal strHandle As String)
-        ' The wrappers own their connection, so dropping the object and its handle closes it.
-        ' Errors are ignored, so a handle that was never opened is simply skipped.
-        On Error Resume Next
-        gDatabase(strHandle).dbCON = Nothing
-        gDatabase.Remove(strHandle)
-    End Sub
-
-    Friend Sub LogEvent(ByVal Message As String, ByVal logType As EventLogEntryType)
-        ' Errors are ignored so a failed event log write never reaches the caller.
-        On Error Resume Next
-        EventLog.WriteEntry(gInfo.ServiceName & gInstance, Message, logType)
-    End Sub
 
 End Module
