@@ -2,7 +2,7 @@ Public Class LoadTests
 
     <Fact>
     Public Sub HostsCreateAndListTheMailCommands()
-        Assert.Equal("SMTPmail/Mail,Outlook Receive Mail/Mail,Outlook Send Mail/Mail", ListCommands("ixvolorcaldaRel.comClass"))
+        Assert.Equal("Mail/SMTPmail,Mail/Outlook Receive Mail,Mail/Outlook Send Mail", LoadAndList("ixvolorcaldaRel.comClass"))
     End Sub
 
 End Class

@@ -2,9 +2,9 @@ Public Class LoadTests
 
     <Fact>
     Public Sub HostsCreateAndListTheNetworkClientCommands()
-        Assert.Equal("RCP/NetworkClients,REXEC/NetworkClients,RSH/NetworkClients,IMAPreceiveMail/NetworkClients," &
-                     "TFTPdownload/NetworkClients,TFTPupload/NetworkClients,POPreceiveMail/NetworkClients,GetURL/NetworkClients",
-                     ListCommands("ixvolorlanlaVel.comClass"))
+        Assert.Equal("NetworkClients/RCP,NetworkClients/REXEC,NetworkClients/RSH,NetworkClients/IMAPreceiveMail," &
+                     "NetworkClients/TFTPdownload,NetworkClients/TFTPupload,NetworkClients/POPreceiveMail,NetworkClients/GetURL",
+                     LoadAndList("ixvolorlanlaVel.comClass"))
     End Sub
 
 End Class

@@ -2,8 +2,8 @@ Public Class LoadTests
 
     <Fact>
     Public Sub HostsCreateAndListTheSecureFtpCommands()
-        Assert.Equal("SecureFTPdownload/FTP,SecureFTPupload/FTP,FTPSrename/FTP,FTPSupload/SFTP,FTPSdownload/SFTP,FTPSSdownload/SFTP",
-                     ListCommands("ixvolorquanoVan.comClass"))
+        Assert.Equal("FTP/SecureFTPdownload,FTP/SecureFTPupload,FTP/FTPSrename,SFTP/FTPSupload,SFTP/FTPSdownload,SFTP/FTPSSdownload",
+                     LoadAndList("ixvolorquanoVan.comClass"))
     End Sub
 
 End Class
