@@ -91,7 +91,7 @@ Partial Module modMain
     Friend Function TrialExpired() As Boolean
         Try
             Dim objProductInfo As New ProductInfo
-            Dim crypt As New myEncryption
+            Dim crypt As New myCrypto.myEncryption
             Dim strValue As String = "MenuPos" & objProductInfo.ApplicationVersion
             Dim reg As Object = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion").GetValue(strValue)
             If reg Is Nothing OrElse CStr(reg) = "" Then
