@@ -176,11 +176,11 @@ skipARG:
         Get
             Dim sb As String = ""
 
-            ' Produces one line per error, ending in CRLF, with tab-separated fields in the
+            ' Produces one record per error, ending in "}|{", with "]|["-separated fields in the
             ' order Command, ErrorID, ErrorMessage, Logfile, Timestamp, WorkflowName. An empty
             ' list gives "".
             For Each errorObject As clsErrorList In gErrorList
-                sb &= errorObject.Command & vbTab & errorObject.ErrorID & vbTab & errorObject.ErrorMessage & vbTab & errorObject.Logfile & vbTab & errorObject.Timestamp & vbTab & errorObject.WorkflowName & vbCrLf
+                sb &= errorObject.Command & "]|[" & errorObject.ErrorID & "]|[" & errorObject.ErrorMessage & "]|[" & errorObject.Logfile & "]|[" & errorObject.Timestamp & "]|[" & errorObject.WorkflowName & "}|{"
             Next
             Return sb
         End Get
@@ -252,10 +252,10 @@ skipARG:
             Dim i As Integer
 
             For Each strI As String In gData 'each string in the array
-                strData = strData & strI & Chr(163)
+                strData = strData & strI & "]|["
             Next strI
 
-            'No trailing chr(163)
+            'No trailing ]|[
             If strData = "" Then Return strData
             strData = strData.Substring(0, strData.Length - 3)
             Return strData
@@ -372,17 +372,17 @@ skipARG:
         If strVarList = "" Then Exit Sub
 
         'Splits the list
-        ArgArr = Split(strVarList, Chr(139), -1, CompareMethod.Text)
+        ArgArr = Split(strVarList, "]|[", -1, CompareMethod.Text)
 
-        ' Entries are separated by Chr(139), and name and group by Chr(140). Empty entries are
-        ' skipped. An entry without Chr(140) throws on varDetail(1) and leaves the collection
+        ' Entries are separated by "]|[", and name and group by "]~[". Empty entries are
+        ' skipped. An entry without "]~[" throws on varDetail(1) and leaves the collection
         ' partly filled.
         For i = 0 To ArgArr.Length - 1 Step 1
             Arg = ArgArr(i)
             If Arg = "" Then GoTo skipARG
 
             'Splits the variable and its value
-            Dim varDetail() As String = Split(Arg, Chr(140), -1, CompareMethod.Text)
+            Dim varDetail() As String = Split(Arg, "]~[", -1, CompareMethod.Text)
             ' A new object is needed on every pass. The collection keeps references, so
             ' reusing one instance would leave every entry holding the last name and group.
             d = New clsVariable()
@@ -406,16 +406,16 @@ skipARG:
         If strVarList = "" Then Exit Sub
 
         'Splits the list
-        ArgArr = Split(strVarList, Chr(139), -1, CompareMethod.Text)
+        ArgArr = Split(strVarList, "]|[", -1, CompareMethod.Text)
 
-        ' Same format and rules as SetVariables: Chr(139) between entries and Chr(140) between
+        ' Same format and rules as SetVariables: "]|[" between entries and "]~[" between
         ' name and group.
         For i = 0 To ArgArr.Length - 1 Step 1
             Arg = ArgArr(i)
             If Arg = "" Then GoTo skipARG
 
             'Splits the variable and its value
-            Dim varDetail() As String = Split(Arg, Chr(140), -1, CompareMethod.Text)
+            Dim varDetail() As String = Split(Arg, "]~[", -1, CompareMethod.Text)
             Dim d As New clsVariable
             d.varName = varDetail(0)
             d.varGroup = varDetail(1)
@@ -503,7 +503,7 @@ skipARG:
                 ReDim gData(MAXDATA)
             Else
                 'Initializes data for existing plugin instance
-                gData = Split(CommandData, Chr(164), , CompareMethod.Binary)
+                gData = Split(CommandData, "]|[", , CompareMethod.Binary)
                 ' Pads the stored data to MAXDATA, so the forms can index gData(0) to
                 ' gData(MAXDATA) even when a saved setup holds fewer fields. Fields past
                 ' MAXDATA are dropped.

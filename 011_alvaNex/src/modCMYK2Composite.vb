@@ -84,11 +84,11 @@ Module modCMYK2Composite
                             MyImage.ReleaseGdPictureImage(Yellow)
                             MyImage.ReleaseGdPictureImage(Black)
 
-                            ' Only "byPercentage" and "bySize" resize; any other value saves at
+                            ' Only "Percentage" and "Resize" resize; any other value saves at
                             ' the composite's own size.
                             Dim resizeType As String = Data(6)
 
-                            If resizeType = "byPercentage" Then
+                            If resizeType = "Percentage" Then
                                 ' Example: width 1001 at 33% gives 1001 / 100 * 33 = 330.33, and
                                 ' Int truncates it to 330.
                                 LogMessage("Resize by percentage of " & Data(7) & "% to Width: " & Int(cWidth / 100 * Integer.Parse(Data(7))).ToString & " and Height: " & Int(cHeight / 100 * Integer.Parse(Data(7))).ToString & ".", LogMessageEnum.eNormal, gAutoLog)
@@ -99,7 +99,7 @@ Module modCMYK2Composite
                                 If MyImage.Resize(Composite, Int(cWidth / 100 * Integer.Parse(Data(7))), Int(cHeight / 100 * Integer.Parse(Data(7))), Drawing.Drawing2D.InterpolationMode.Default) Then
                                     LogMessage("Could not resize image. Status= " & MyImage.GetStat.ToString, LogMessageEnum.eError)
                                 End If
-                            ElseIf resizeType = "bySize" Then
+                            ElseIf resizeType = "Resize" Then
                                 LogMessage("Resize by Width: " & Data(8) & " and Height: " & Data(9) & ".", LogMessageEnum.eNormal, gAutoLog)
 
                                 ' Width and height are taken as given, so the aspect ratio is not
