@@ -601,7 +601,7 @@ Public Class RCserver
     Function EncryptData(ByVal strSessionID As String, ByVal strData As String) As String Implements IRCinterface.IRCinterface.EncryptData
         Try
             If modmain.ValidClient(strSessionID) Then
-                Return ""
+                Return New myCrypto.myEncryption().EncryptData(strData)
             End If
         Catch ex As Exception
             LogMessage("Error encrypting client data: " & ex.Message, LogMessageEnum.eError, False)

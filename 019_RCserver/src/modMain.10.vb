@@ -21,8 +21,8 @@ Partial Module modMain
             If LoadConfiguration() = False Then Exit Try
 
             '------- Open Database -------------
-            If isValidDBpreset("_TRACKING") Then
-                dbTrackpreset = GetPresetDatabase("_TRACKING")
+            If isValidDBpreset(TRACKING_DATABASE) Then
+                dbTrackpreset = GetPresetDatabase(TRACKING_DATABASE)
                 If Not dbTrackpreset Is Nothing Then
                     clsDataFlow.dbDriver = dbTrackpreset.dbDriver
                     clsDataFlow.strHandle = dbTrackpreset.dbName
@@ -34,16 +34,16 @@ Partial Module modMain
                 If Not PresetOpenDatabase(dbTrackpreset, clsDataFlow) Then Exit Try
 
                 '-------- Deletes a flow (Flow definition and statistic table ) --------
-                clsDataFlow.dbCON.ExecuteNonQuery("DROP TABLE IF EXISTS " & _
+                clsDataFlow.dbCON.Query("DROP TABLE IF EXISTS " & _
                                 "RCSTAT_" & DR(strGroup) & "_" & DR(strFlow) & " ")
-                clsDataFlow.dbCON.ExecuteNonQuery("DELETE FROM RCCONF_TRACKFLOWS WHERE GROUPNAME = " & _
+                clsDataFlow.dbCON.Query("DELETE FROM RCCONF_TRACKFLOWS WHERE GROUPNAME = " & _
                                DR(strGroup) & " AND FLOWNAME = " & DR(strFlow) & " ")
                 '------- Done Remove Tracking flow -------------
 
                 strMessage = ("Tracking flow removed")
 
             Else
-                strMessage = ("No database preset with name _TRACKING defined. Please define one first.")
+                strMessage = ("No database preset with name " & TRACKING_DATABASE & " defined. Please define one first.")
             End If
 
         Catch ex As Exception
@@ -52,7 +52,7 @@ Partial Module modMain
         End Try
 
         Try
-            clsDataFlow.dbCON.Close()
+            clsDataFlow.dbCON.Connection.Close()
         Catch exx As Exception
 
         End Try
@@ -86,8 +86,8 @@ Partial Module modMain
             If LoadConfiguration() = False Then Exit Try
 
             '------- Open Database -------------
-            If isValidDBpreset("_TRACKING") Then
-                dbTrackpreset = GetPresetDatabase("_TRACKING")
+            If isValidDBpreset(TRACKING_DATABASE) Then
+                dbTrackpreset = GetPresetDatabase(TRACKING_DATABASE)
                 If Not dbTrackpreset Is Nothing Then
                     clsDataFlow.dbDriver = dbTrackpreset.dbDriver
                     clsDataFlow.strHandle = dbTrackpreset.dbName
@@ -121,15 +121,15 @@ Partial Module modMain
                  " AND " & _
                     "GROUPNAME = " & DR(strGroup) & " "
 
-                If clsDataFlow.dbCON.ExecuteNonQuery(pTmp) Then
+                If clsDataFlow.dbCON.Query(pTmp) Then
                     strMessage = "Tracking flow modified"
                 Else
-                    strMessage = clsDataFlow.dbCON.Error_MSG
+                    strMessage = clsDataFlow.dbCON.ErrorMessage
                 End If
                 '------- Done Edit Tracking flow -------------
 
             Else
-                strMessage = "No database preset with name _TRACKING defined. Please define one first."
+                strMessage = "No database preset with name " & TRACKING_DATABASE & " defined. Please define one first."
             End If
 
         Catch ex As Exception
@@ -138,7 +138,7 @@ Partial Module modMain
         End Try
 
         Try
-            clsDataFlow.dbCON.Close()
+            clsDataFlow.dbCON.Connection.Close()
         Catch exx As Exception
 
         End Try
@@ -167,9 +167,9 @@ Partial Module modMain
             If LoadConfiguration() = False Then Exit Try
 
             '------- Open Database -------------
-            If isValidDBpreset("_TRACKING") = False Then Exit Try
+            If isValidDBpreset(TRACKING_DATABASE) = False Then Exit Try
 
-            dbTrackpreset = GetPresetDatabase("_TRACKING")
+            dbTrackpreset = GetPresetDatabase(TRACKING_DATABASE)
             If Not dbTrackpreset Is Nothing Then
                 clsDataFlow.dbDriver = dbTrackpreset.dbDriver
                 clsDataFlow.strHandle = dbTrackpreset.dbName
@@ -181,14 +181,14 @@ Partial Module modMain
             If Not PresetOpenDatabase(dbTrackpreset, clsDataFlow) Then Exit Try
 
             '--- get flow details ----
-            If clsDataFlow.dbCON.OpenRecordSet("SELECT * FROM RCSTAT_" & _
+            If clsDataFlow.dbCON.Query("SELECT * FROM RCSTAT_" & _
                                         DR(strGroup) & "_" & DR(strFlow) & ";") Then
-                If clsDataFlow.dbCON.Recordset.DataSet.Tables(0).Rows.Count > 0 Then
-                    strMessage = clsDataFlow.dbCON.Recordset.DataSet.Tables(0).Rows.Item(0).Item("FLOWNAME") & ", "
-                    strMessage &= clsDataFlow.dbCON.Recordset.DataSet.Tables(0).Rows.Item(0).Item("FLOWDESCRIPTION") & ", "
-                    strMessage &= clsDataFlow.dbCON.Recordset.DataSet.Tables(0).Rows.Item(0).Item("STEPS").ToString & ", "
-                    strMessage &= clsDataFlow.dbCON.Recordset.DataSet.Tables(0).Rows.Item(0).Item("ENABLED").ToString & ", "
-                    strMessage &= clsDataFlow.dbCON.Recordset.DataSet.Tables(0).Rows.Item(0).Item("LASTDELETED").ToString
+                If clsDataFlow.dbCON.ReadDataset().Tables(0).Rows.Count > 0 Then
+                    strMessage = clsDataFlow.dbCON.ReadDataset().Tables(0).Rows.Item(0).Item("FLOWNAME") & ", "
+                    strMessage &= clsDataFlow.dbCON.ReadDataset().Tables(0).Rows.Item(0).Item("FLOWDESCRIPTION") & ", "
+                    strMessage &= clsDataFlow.dbCON.ReadDataset().Tables(0).Rows.Item(0).Item("STEPS").ToString & ", "
+                    strMessage &= clsDataFlow.dbCON.ReadDataset().Tables(0).Rows.Item(0).Item("ENABLED").ToString & ", "
+                    strMessage &= clsDataFlow.dbCON.ReadDataset().Tables(0).Rows.Item(0).Item("LASTDELETED").ToString
                 End If
             End If
 
@@ -199,7 +199,7 @@ Partial Module modMain
         End Try
 
         Try
-            clsDataFlow.dbCON.Close()
+            clsDataFlow.dbCON.Connection.Close()
         Catch ddd As Exception
 
         End Try

@@ -32,9 +32,9 @@ Partial Module modMain
 
 			If LoadConfiguration() Then
 
-				If isValidDBpreset("STEPS") Then
+				If isValidDBpreset(TRACKING_DATABASE) Then
 
-					Dim preset As clsDBpreset = modDatabaseObjects.GetPresetDatabase("STEPS")
+					Dim preset As clsDBpreset = modDatabaseObjects.GetPresetDatabase(TRACKING_DATABASE)
 
 					If Not preset Is Nothing Then
 						StepsDB.dbDriver = preset.dbDriver
@@ -49,23 +49,23 @@ Partial Module modMain
 
 						If StepsDB.dbCON.Query("SELECT * FROM tracking WHERE `group`=" & DR(strGroup) & " and flow=" & DR(strFlow)) Then
 
-							If StepsDB.dbCON.records.Tables.Item(0).Rows.Count > 0 Then
-								TrackingLoadSteps = StepsDB.dbCON.records.Tables.Item(0).Rows.Item(0).Item("flow").ToString & vbTab
+							If StepsDB.dbCON.ReadDataset().Tables.Item(0).Rows.Count > 0 Then
+								TrackingLoadSteps = StepsDB.dbCON.ReadDataset().Tables.Item(0).Rows.Item(0).Item("flow").ToString & vbTab
 								'select next the steps a flow is registered to contain
 								If StepsDB.dbCON.Query("SELECT CONCAT(desc1,' ',desc2) FROM flowsteps WHERE `Group`=" & DR(strFlow) & " ORDER BY id") Then
 									Dim OneRecord As DataRow
-									For Each OneRecord In StepsDB.dbCON.records.Tables.Item(0).Rows
+									For Each OneRecord In StepsDB.dbCON.ReadDataset().Tables.Item(0).Rows
 										TrackingLoadSteps = TrackingLoadSteps & OneRecord("id").ToString & vbTab
 										TrackingLoadSteps &= OneRecord("CONCAT") & vbCrLf
 									Next
 								Else
 									'error
-									TrackingLoadSteps = StepsDB.dbCON.strError
+									TrackingLoadSteps = StepsDB.dbCON.ErrorMessage
 								End If
 							End If
 						Else
 							'error
-							TrackingLoadSteps = StepsDB.dbCON.strError
+							TrackingLoadSteps = StepsDB.dbCON.ErrorMessage
 						End If
 
 					End If
@@ -80,7 +80,7 @@ Partial Module modMain
 		End Try
 
 		Try
-			StepsDB.dbCON.Close()
+			StepsDB.dbCON.Connection.Close()
 		Catch ex As Exception
 
 		End Try
@@ -106,14 +106,14 @@ Partial Module modMain
 		Try
 			If LoadConfiguration() Then
 				'
-				If isValidDBpreset("STEPS") Then
+				If isValidDBpreset(TRACKING_DATABASE) Then
 					Dim preset As clsDBpreset
 					Dim strStepLine As String
 					'each line corresponds to one step
 					'check if the step was already performed. if it wasn't, add to db else update
 					'
 
-					preset = modDatabaseObjects.GetPresetDatabase("STEPS")
+					preset = modDatabaseObjects.GetPresetDatabase(TRACKING_DATABASE)
 
 					If Not preset Is Nothing Then
 						StepsDB.dbDriver = preset.dbDriver
@@ -137,21 +137,21 @@ Partial Module modMain
 							'
 							If StepsDB.dbCON.Query("SELECT * FROM stepstatus WHERE `group`=" & DR(strGroup) & " AND flow=" & DR(strFlow) & " AND stepnumber=" & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(0)) & ";") Then
 								'
-								If StepsDB.dbCON.records.Tables.Item(0).Rows.Count > 0 Then
+								If StepsDB.dbCON.ReadDataset().Tables.Item(0).Rows.Count > 0 Then
 									'
-									If Not StepsDB.dbCON.Execute("UPDATE stepstatus SET datetime=" & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(1)) & " WHERE flow=" & DR(strFlow) & " AND stepnumber=" & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(0)) & " AND `group`=" & DR(strGroup) & ";") Then
-										TrackingSaveSteps = modDatabaseObjects.gDatabase("STEPS").dbCON.strError
+									If Not StepsDB.dbCON.Query("UPDATE stepstatus SET datetime=" & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(1)) & " WHERE flow=" & DR(strFlow) & " AND stepnumber=" & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(0)) & " AND `group`=" & DR(strGroup) & ";") Then
+										TrackingSaveSteps = StepsDB.dbCON.ErrorMessage
 										Exit For
 									End If
 									'
 								Else
-									If Not StepsDB.dbCON.Execute("INSERT INTO stepstatus (`group`,flow,stepnumber,datetime,ws) VALUES (" & DR(strGroup) & "," & DR(strFlow) & "," & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(0)) & "," & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(1)) & ",'" & System.Environment.MachineName & "');") Then
-										TrackingSaveSteps = modDatabaseObjects.gDatabase("STEPS").dbCON.strError
+									If Not StepsDB.dbCON.Query("INSERT INTO stepstatus (`group`,flow,stepnumber,datetime,ws) VALUES (" & DR(strGroup) & "," & DR(strFlow) & "," & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(0)) & "," & DR(Split(strStepLine, vbTab, -1, CompareMethod.Text)(1)) & ",'" & System.Environment.MachineName & "');") Then
+										TrackingSaveSteps = StepsDB.dbCON.ErrorMessage
 										Exit For
 									End If
 								End If
 							Else
-								TrackingSaveSteps = modDatabaseObjects.gDatabase("STEPS").dbCON.strError
+								TrackingSaveSteps = StepsDB.dbCON.ErrorMessage
 							End If
 
 						Next
@@ -167,7 +167,7 @@ Partial Module modMain
 		End Try
 
 		Try
-			StepsDB.dbCON.Close()
+			StepsDB.dbCON.Connection.Close()
 		Catch ex As Exception
 
 		End Try
@@ -193,11 +193,11 @@ Partial Module modMain
 		Try
 			If LoadConfiguration() Then
 				'
-				If isValidDBpreset("STEPS") Then
+				If isValidDBpreset(TRACKING_DATABASE) Then
 
 					Dim preset As clsDBpreset
 
-					preset = modDatabaseObjects.GetPresetDatabase("STEPS")
+					preset = modDatabaseObjects.GetPresetDatabase(TRACKING_DATABASE)
 
 					If Not preset Is Nothing Then
 
@@ -212,10 +212,10 @@ Partial Module modMain
 					If PresetOpenDatabase(preset, StepsDB) Then
 
 						'
-						If StepsDB.dbCON.Execute("DELETE FROM tracking WHERE `group`=" & DR(strGroup) & " AND flow=" & DR(strFlow) & " AND stepNumber=" & iStep.ToString & ";") Then
+						If StepsDB.dbCON.Query("DELETE FROM tracking WHERE `group`=" & DR(strGroup) & " AND flow=" & DR(strFlow) & " AND stepNumber=" & iStep.ToString & ";") Then
 							TrackingStepDelete = ""
 						Else
-							TrackingStepDelete = StepsDB.dbCON.strError
+							TrackingStepDelete = StepsDB.dbCON.ErrorMessage
 						End If
 
 					End If
@@ -226,7 +226,7 @@ Partial Module modMain
 			LogMessage("problem w/ removing a steps for flow - (local database) - " & ex.Message, LogMessageEnum.eError, False)
 		End Try
 		Try
-			StepsDB.dbCON.Close()
+			StepsDB.dbCON.Connection.Close()
 		Catch ex As Exception
 
 		End Try

@@ -16,7 +16,7 @@ Partial Module modMain
     Friend Const gstrPASSWORD_KEY As String = "nK3vF-Xmm!@mJ6Bj"
     Friend Const gstrMESSAGEHEADER As String = "RCserver: "
 
-    ' TestDatabase's descriptor: the driver's name (as in the shared ini's DB_LIST) and its fields
+    ' TestDatabase's descriptor: the driver's name and its fields, as a client sends them
     Friend Const sSPLIT_SEPARATOR As String = "]|["
     Friend Const gstrODBC As String = "OdbcDriver"
     Friend Const gstrOLEDB As String = "OleDb"
@@ -40,18 +40,18 @@ Partial Module modMain
     Friend Const TRACKING_INFORMATION_ERROR As String = "Error reading tracking information: "
     Friend Const TRACKING_EVENTS_ERROR As String = "Error reading tracking events: "
 
-    ' the tracking log tables: destinations (groups) and the protocol of their events (flows)
-    Friend Const cLogsDestinationTable As String = "logdestination"
-    Friend Const cLogsProtocolTable As String = "logprotocol"
-    Friend Const cLogDestinationIdField As String = "destinationid"
-    Friend Const cLogDestinationField As String = "destination"
-    Friend Const cLogEventField As String = "event"
-    Friend Const cTaskNameField As String = "taskname"
-    Friend Const cInformationField As String = "information"
+    ' the tracking tables that the group and flow calls write: groups (groupdef) and their flows
+    Friend Const cLogsDestinationTable As String = "groupdef"
+    Friend Const cLogsProtocolTable As String = "RCCONF_TRACKFLOWS"
+    Friend Const cLogDestinationIdField As String = "groupName"
+    Friend Const cLogDestinationField As String = "groupName"
+    Friend Const cLogEventField As String = "FLOWNAME"
+    Friend Const cTaskNameField As String = "timestamp"
+    Friend Const cInformationField As String = "description"
     Friend Const cOtherSubmitForm As String = GLOBALS_OK
     Friend Const cMessageBetweenDatabaseOperationInformation As String = "SELECT * FROM " & cLogsDestinationTable
     ' TrackingFlowAdd appends the enabled and delete flags, then name, description, group and steps
-    Friend Const cMessageBetweenDatabaseOperationETA As String = "INSERT INTO " & cLogsProtocolTable & " (enabled, deletejobs, " & cLogEventField & ", description, " & cLogDestinationField & ", steps) VALUES ("
+    Friend Const cMessageBetweenDatabaseOperationETA As String = "INSERT INTO " & cLogsProtocolTable & " (ENABLED, DELETEJOBS, FLOWNAME, FLOWDESCRIPTION, GROUPNAME, STEPS) VALUES ("
     Friend Const cMessageBetweenDatabaseOperationEnabled As String = "1, "
     Friend Const cMessageBetweenDatabaseOperationDisabled As String = "0, "
     Friend Const cMessageBetweenDatabaseOperationDelete As String = "1, "

@@ -144,14 +144,14 @@ KeepLoop:
             ' copy the configuration files into the backup
             For intConfig As Integer = 1 To objProductInfo.NumDaemons
 
-                If File.Exists(objProductInfo.StartupDir & "\" & objProductInfo.ConfigIni & intConfig.ToString & ".ini") Then
-                    File.Copy(objProductInfo.StartupDir & "\" & objProductInfo.ConfigIni & intConfig.ToString & ".ini", strBackupdir & "\" & strSourceDir & "\" & objProductInfo.ConfigIni & intConfig.ToString & ".ini")
+                If File.Exists(objProductInfo.StartupDir & "\Config\" & objProductInfo.ConfigIni & intConfig.ToString & ".ini") Then
+                    File.Copy(objProductInfo.StartupDir & "\Config\" & objProductInfo.ConfigIni & intConfig.ToString & ".ini", strBackupdir & "\" & strSourceDir & "\" & objProductInfo.ConfigIni & intConfig.ToString & ".ini")
                 End If
 
             Next intConfig
 
-            If File.Exists(objProductInfo.StartupDir & "\" & objProductInfo.SharedIni) Then
-                Call FileCopy(objProductInfo.StartupDir & "\" & objProductInfo.SharedIni, strBackupdir & "\" & strSourceDir & "\" & objProductInfo.SharedIni)
+            If File.Exists(objProductInfo.StartupDir & "\Config\" & objProductInfo.SharedIni) Then
+                Call FileCopy(objProductInfo.StartupDir & "\Config\" & objProductInfo.SharedIni, strBackupdir & "\" & strSourceDir & "\" & objProductInfo.SharedIni)
             End If
 
             ' write description

@@ -18,10 +18,11 @@ Partial Module modMain
             Dim oFileInfo As FileInfo
             For i As Integer = 0 To Files.Length - 1
                 oFileInfo = Files(i)
-                ' Overwrites any same-named file in the Data folder. Only top-level files are
-                ' copied, and an empty folder still returns True.
-                System.IO.File.Copy(oFileInfo.FullName, Application.StartupPath & "\Data\" & oFileInfo.Name, True)
-                If Not System.IO.File.Exists(Application.StartupPath & "\Data\" & oFileInfo.Name) Then
+                ' Overwrites any same-named file in the Config folder, where the manager and the
+                ' daemon read them. Only top-level files are copied, and an empty folder still
+                ' returns True.
+                System.IO.File.Copy(oFileInfo.FullName, Application.StartupPath & "\Config\" & oFileInfo.Name, True)
+                If Not System.IO.File.Exists(Application.StartupPath & "\Config\" & oFileInfo.Name) Then
                     ' Encrypts the same-named file under the Databackup folder, not the folder
                     ' passed in.
                     EncryptFile(Application.StartupPath & "\Databackup\" & CStr(oFileInfo.Name))
@@ -155,7 +156,7 @@ Partial Module modMain
                             'Check the table to see if there
                             'is a record.
                             pBolFound = False
-                            pdtTable = mdb.dbCON.GetDataTable()
+                            If mdb.dbCON.Query("SELECT * FROM " & pHashingTable) Then pdtTable = mdb.dbCON.ReadDataset().Tables(0) Else pdtTable = New DataTable
                             For i = 0 To pdtTable.Rows.Count() - 1
                                 ' Session ID must equal "Test" exactly, while TableID is compared
                                 ' without regard to case. pHashingTable must be set before this
@@ -170,8 +171,8 @@ Partial Module modMain
                                 'if the data is found then go on
                             Else
                                 'if the data is not found check
-                                If Not (mdb.dbCON.TableExists("[" & pHashingTable & "]")) Then
-                                    strResults &= vbTab & "Creating Data Table(" & mdb.dbCON.TableName & ")"
+                                If Not (mdb.dbCON.Query("SELECT COUNT(*) FROM " & pHashingTable)) Then
+                                    strResults &= vbTab & "Creating Data Table(" & pHashingTable & ")"
                                     ' Exit Try jumps straight to the close block below and skips
                                     ' the partner-table check.
                                     Exit Try
@@ -184,7 +185,7 @@ Partial Module modMain
                             'Check the table to see if there
                             'is a record.
                             pBolFound = False
-                            pdtTable = mdb.dbCON.GetDataTable
+                            If mdb.dbCON.Query("SELECT * FROM " & pPartnerTable) Then pdtTable = mdb.dbCON.ReadDataset().Tables(0) Else pdtTable = New DataTable
                             For i = 0 To pdtTable.Rows.Count() - 1
                                 ' A match here adds " Confirmed" to the report line started by the
                                 ' first check.
@@ -198,8 +199,8 @@ Partial Module modMain
                                 'if the data is found then return
                             Else
                                 'if the data is not found check
-                                If Not (mdb.dbCON.TableExists("[" & pPartnerTable & "]")) Then
-                                    strResults &= vbTab & "Creating Data Table(" & mdb.dbCON.TableName & ")"
+                                If Not (mdb.dbCON.Query("SELECT COUNT(*) FROM " & pPartnerTable)) Then
+                                    strResults &= vbTab & "Creating Data Table(" & pPartnerTable & ")"
                                     Exit Try
                                 Else
                                     strResults += vbTab & "Table Found"
@@ -227,7 +228,7 @@ Partial Module modMain
         ' Close is always attempted, even if the open failed or never ran, and any error from it
         ' is ignored.
         Try
-            mdb.dbCON.Close()
+            mdb.dbCON.Connection.Close()
         Catch ex As Exception
         Finally
             'attempt to free up resources

@@ -16,7 +16,7 @@ Partial Module modMain
         Try
 
             Dim AppProductInfo As New ProductInfo
-            Dim iniFileName As String = Application.StartupPath & "\" & AppProductInfo.SharedIni
+            Dim iniFileName As String = Application.StartupPath & "\Config\" & AppProductInfo.SharedIni
             ' A missing file counts as success, so all settings keep their current values and the
             ' preset collections are not recreated.
             If Not File.Exists(iniFileName) Then Return True
@@ -37,14 +37,14 @@ Partial Module modMain
 
             If isEncrypted(iniFileName) Then
                 textFile = New StreamReader(iniFileName, System.Text.Encoding.Default)
-                ' Split on vbNewLine (CR LF) only, so a file with bare LF line ends arrives as one
-                ' line and no section header matches.
-                lines = Split(DecryptString128Bit(textFile.ReadToEnd(), GetMachineID()), vbNewLine, -1, CompareMethod.Text)
+                ' Split on LF, so lines that end in CR LF or, as the manager writes them under Mono,
+                ' in LF alone are read alike (the patterns below skip the trailing CR).
+                lines = Split(DecryptString128Bit(textFile.ReadToEnd(), GetMachineID()), vbLf, -1, CompareMethod.Text)
                 textFile.Close()
                 textFile = Nothing
             Else
                 textFile = New StreamReader(iniFileName, System.Text.Encoding.Default)
-                lines = Split(textFile.ReadToEnd(), vbNewLine, -1, CompareMethod.Text)
+                lines = Split(textFile.ReadToEnd(), vbLf, -1, CompareMethod.Text)
                 textFile.Close()
                 textFile = Nothing
             End If
@@ -69,9 +69,9 @@ Partial Module modMain
 
                 ' Section names are compared case-sensitively, and unknown sections are skipped.
                 Select Case strCurrentSection
-                    Case "Pairing"
+                    Case "CONFIGURATION"
                         Select Case strKey
-                            Case "FAILOPTION"
+                            Case "PAIREDFAILOPTION"
                                 ' A value matching no enum name leaves pFailOption unchanged.
                                 Select Case strValue
                                     Case enumPairedFailOption.optionStop.ToString
@@ -83,7 +83,7 @@ Partial Module modMain
                                 End Select
                                 Continue For
 
-                            Case "FAILRESTART"
+                            Case "PAIREDRESTARTDELAY"
                                 ' A non-numeric or out-of-range value throws and the load returns
                                 ' False.
                                 pRestartDelay = CShort(strValue)
@@ -94,27 +94,27 @@ Partial Module modMain
                                 pPairing = CBool(strValue)
                                 Continue For
 
-                            Case "DAEMONS"
+                            Case "PAIREDDAEMONS"
                                 pDaemons = strValue
                                 Continue For
 
-                            Case "HASHINGTABLE"
+                            Case "PAIREDHASHINGTABLE"
                                 pHashingTable = strValue
                                 Continue For
 
-                            Case "PARTNERTABLE"
+                            Case "PAIREDPARTNERTABLE"
                                 pPartnerTable = strValue
                                 Continue For
                         End Select
                         Continue For
 
-                    Case "DBPresets"
+                    Case "DATABASES"
                         'read record
                         Select Case strKey
-                            Case "DB_LIST"
+                            Case "DATABASE"
 
                                 'check if enough elements in record
-                                asz = Split(strValue, ";", -1, CompareMethod.Text)
+                                asz = Split(strValue, "}|{", -1, CompareMethod.Text)
                                 If asz.Length <= 6 Then Continue For
 
                                 'create a new entry
@@ -122,16 +122,16 @@ Partial Module modMain
                                 DBname.dbName = asz(0)
                                 ' An unlisted driver name leaves dbDriver at its default.
                                 Select Case asz(1)
-                                    Case "OdbcDriver" : DBname.dbDriver = DatabaseDriver.dbOdbc
+                                    Case "ODBC" : DBname.dbDriver = DatabaseDriver.dbOdbc
                                     Case "OleDb" : DBname.dbDriver = DatabaseDriver.dbOLEDB
-                                    Case "SqlClient" : DBname.dbDriver = DatabaseDriver.dbSQLserver
-                                    Case "Oracle" : DBname.dbDriver = DatabaseDriver.dbOracle
+                                    Case "SQLSERVER" : DBname.dbDriver = DatabaseDriver.dbSQLserver
+                                    Case "ORACLE" : DBname.dbDriver = DatabaseDriver.dbOracle
                                     Case "OracleClient" : DBname.dbDriver = DatabaseDriver.dbOracleODP
-                                    Case "OracleDataAccessClient" : DBname.dbDriver = DatabaseDriver.dbmsOracle
+                                    Case "MSORACLE" : DBname.dbDriver = DatabaseDriver.dbmsOracle
                                     Case Else
                                         Select Case asz(1)
                                             Case "MySQL" : DBname.dbDriver = DatabaseDriver.dbMYSQL
-                                            Case "Access" : DBname.dbDriver = DatabaseDriver.dbAccess
+                                            Case "MS-ACCESS" : DBname.dbDriver = DatabaseDriver.dbAccess
                                             Case "Text" : DBname.dbDriver = DatabaseDriver.dbText
                                             Case "XML" : DBname.dbDriver = DatabaseDriver.dbXML
                                             Case "SharePointOLEDB" : DBname.dbDriver = DatabaseDriver.dbSharePointOLEDB

@@ -60,16 +60,18 @@ Partial Module modMain
                     For Each Schema As clsSchemaEntry In colSchemaEntries
                         ' Column numbering restarts at 1 for each entry.
                         Dim intColNumber As Integer = 1
-                        stwSchemaFile.WriteLine("ENTRY: " & Schema.strName & ":")
-                        ' FIXED entries record their separator instead of a FORMAT line.
-                        If Schema.strFormat = "FIXED" Then
-                            stwSchemaFile.WriteLine("SEPARATOR: " & Schema.strSeparator & vbCrLf)
+                        ' The Schema.ini form that LoadSchema and GetSchemaEntries read: [name], Format=,
+                        ' CharSet= and one "ColN=name type Width size" line per column.
+                        stwSchemaFile.WriteLine("[" & Schema.strName & "]")
+                        ' Delimited entries carry their separator in the format, as Delimited(;).
+                        If Schema.strFormat = "Delimited" Then
+                            stwSchemaFile.WriteLine("Format=Delimited(" & Schema.strSeparator & ")")
                         Else
-                            stwSchemaFile.WriteLine("FORMAT: " & Schema.strFormat)
+                            stwSchemaFile.WriteLine("Format=" & Schema.strFormat)
                         End If
-                        stwSchemaFile.WriteLine("ENCODING: " & Schema.strEncoding)
+                        stwSchemaFile.WriteLine("CharSet=" & Schema.strEncoding)
                         For Each Column As clsColumn In Schema.cColumns
-                            stwSchemaFile.WriteLine("COLUMN" & intColNumber.ToString & ": " & Column.colName & vbCrLf & "TYPE: " & Column.colDataType & vbCrLf & "LEN: " & Column.colDataSize.ToString)
+                            stwSchemaFile.WriteLine("Col" & intColNumber.ToString & "=" & Column.colName & " " & Column.colDataType & " Width " & Column.colDataSize.ToString)
                             intColNumber += 1
                         Next
                         stwSchemaFile.WriteLine()

@@ -61,7 +61,7 @@ Partial Module modMain
             RecreateTrackingTables = ex.Message
         End Try
         Try
-            db.dbCON.Close()
+            db.dbCON.Connection.Close()
         Catch ex As Exception
         End Try
         db = Nothing
@@ -75,7 +75,7 @@ Partial Module modMain
         Try
             If LoadConfiguration() Then
                 If isValidDBpreset(TRACKING_DATABASE) Then
-                    dbPreset = GetPresetDatabase("RC Tracking")
+                    dbPreset = GetPresetDatabase(TRACKING_DATABASE)
                     If Not (dbPreset Is Nothing) Then
                         With db
                             .dbDriver = dbPreset.dbDriver
@@ -87,11 +87,11 @@ Partial Module modMain
                     End If
                     If PresetOpenDatabase(dbPreset, db) Then
                         '--- add the group definition now ---
-                        If Not db.dbCON.Execute("INSERT INTO groupdef SET " & _
-                        "group = " & DR(strGroup) & "," & _
+                        If Not db.dbCON.Query("INSERT INTO groupdef SET " & _
+                        "groupName = " & DR(strGroup) & "," & _
                         "description = " & DR(strDescription) & "," & _
                         "timestamp = Now();") Then
-                            TrackingGroupAdd = CStr(db.dbCON.LastError)
+                            TrackingGroupAdd = CStr(db.dbCON.ErrorMessage)
                         Else
                             TrackingGroupAdd = GLOBALS_OK
                         End If
@@ -105,7 +105,7 @@ Partial Module modMain
             TrackingGroupAdd = ex.Message
         End Try
         Try
-            db.dbCON.Close()
+            db.dbCON.Connection.Close()
         Catch ex As Exception
         End Try
         db = Nothing
@@ -119,7 +119,7 @@ Partial Module modMain
         Try
             If LoadConfiguration() Then
                 If isValidDBpreset(TRACKING_DATABASE) Then
-                    dbPreset = modDatabaseObjects.GetPresetDatabase("RC Tracking")
+                    dbPreset = modDatabaseObjects.GetPresetDatabase(TRACKING_DATABASE)
                     If Not (dbPreset Is Nothing) Then
                         With db
                             .dbDriver = dbPreset.dbDriver
@@ -131,14 +131,14 @@ Partial Module modMain
                     End If
                     If PresetOpenDatabase(dbPreset, db) Then
                         '--- update the group definition now ---
-                        db.dbCON.Execute("UPDATE groupdef SET " & _
+                        db.dbCON.Query("UPDATE groupdef SET " & _
                                     "groupName = " & DR(strNewName) & "," & _
                                     "description = " & DR(strDescription) & " " & _
                                     "WHERE groupName=" & DR(strGroup) & ";")
-                        db.dbCON.Execute("UPDATE aircraftdef SET " & _
+                        db.dbCON.Query("UPDATE aircraftdef SET " & _
                             "groupName = " & DR(strNewName) & " " & _
                             "WHERE groupName = " & DR(strGroup) & ";")
-                        db.dbCON.Execute("UPDATE oldaircraftdef SET " & _
+                        db.dbCON.Query("UPDATE oldaircraftdef SET " & _
                             "groupName = " & DR(strNewName) & " " & _
                             "WHERE groupName = " & DR(strGroup) & ";")
                         TrackingGroupEdit = GLOBALS_OK ' success
@@ -152,7 +152,7 @@ Partial Module modMain
             TrackingGroupEdit = ex.Message
         End Try
         Try
-            db.dbCON.Close()
+            db.dbCON.Connection.Close()
         Catch ex As Exception
         End Try
         db = Nothing
@@ -178,12 +178,12 @@ Partial Module modMain
                     End If
                     If PresetOpenDatabase(dbPreset, db) Then
                         '--- remove data now ---
-                        db.dbCON.Execute("DELETE FROM groupdef WHERE " & _
-                                "`group` = " & DR(strGroup) & ";")
-                        db.dbCON.Execute("DELETE FROM aircraftdef WHERE " & _
-                                "`group` = " & DR(strGroup) & ";")
-                        db.dbCON.Execute("DELETE FROM oldaircraftdef WHERE " & _
-                                "`group` = " & DR(strGroup) & ";")
+                        db.dbCON.Query("DELETE FROM groupdef WHERE " & _
+                                "groupName = " & DR(strGroup) & ";")
+                        db.dbCON.Query("DELETE FROM aircraftdef WHERE " & _
+                                "groupName = " & DR(strGroup) & ";")
+                        db.dbCON.Query("DELETE FROM oldaircraftdef WHERE " & _
+                                "groupName = " & DR(strGroup) & ";")
                         TrackingGroupRemove = NO_ERRORS
                     End If
                 Else
@@ -195,7 +195,7 @@ Partial Module modMain
             TrackingGroupRemove = ex.Message
         End Try
         Try
-            db.dbCON.Close()
+            db.dbCON.Connection.Close()
         Catch ex As Exception
         End Try
         db = Nothing

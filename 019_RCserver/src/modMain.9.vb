@@ -37,16 +37,16 @@ Partial Module modMain
                     End If
 
                     If PresetOpenDatabase(objPreset, dbLocal) Then
-                        If dbLocal.dbCON.Execute(cMessageBetweenDatabaseOperationInformation & " where " & cLogDestinationField & " = '" & DR(strGroup) & "'") Then
+                        If dbLocal.dbCON.Query(cMessageBetweenDatabaseOperationInformation & " where " & cLogDestinationField & " = '" & DR(strGroup) & "'") Then
                             ' Only the first matching row is read, giving "<information>: <task
                             ' name>". For example, "Orders" and "Import" yield "Orders: Import".
-                            If dbLocal.dbCON.objDataSet.Tables.Item(0).Rows.Count > 0 Then
+                            If dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows.Count > 0 Then
 
                                 ' get form name
-                                TrackingGroupInfo = dbLocal.dbCON.objDataSet.Tables.Item(0).Rows.Item(0).Item(cInformationField) & ": "
+                                TrackingGroupInfo = dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows.Item(0).Item(cInformationField) & ": "
 
                                 ' get task name
-                                TrackingGroupInfo &= dbLocal.dbCON.objDataSet.Tables.Item(0).Rows.Item(0).Item(cTaskNameField)
+                                TrackingGroupInfo &= dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows.Item(0).Item(cTaskNameField)
                             End If
                         End If
                     End If
@@ -65,7 +65,7 @@ Partial Module modMain
         Try
             ' Close may throw when the connection never opened, so any exception here is discarded
             ' and never changes the return value.
-            dbLocal.dbCON.Close()
+            dbLocal.dbCON.Connection.Close()
         Catch e As Exception
 
         End Try
@@ -95,8 +95,8 @@ Partial Module modMain
                         ' The inner join keeps only destinations with at least one protocol row. A
                         ' destination with several protocol rows appears once per row, so the list
                         ' can hold duplicates.
-                        If dbLocal.dbCON.Execute("SELECT " & cLogsDestinationTable & ".* FROM " & cLogsDestinationTable & " INNER JOIN " & cLogsProtocolTable & " ON " & cLogsProtocolTable & "." & cLogDestinationIdField & " = " & cLogsDestinationTable & "." & cLogDestinationIdField & " order by " & cLogDestinationField & " ASC") Then
-                            For Each drRow As DataRow In dbLocal.dbCON.objDataSet.Tables.Item(0).Rows
+                        If dbLocal.dbCON.Query("SELECT " & cLogsDestinationTable & ".* FROM " & cLogsDestinationTable & " INNER JOIN " & cLogsProtocolTable & " ON " & cLogsProtocolTable & "." & cLogDestinationIdField & " = " & cLogsDestinationTable & "." & cLogDestinationIdField & " order by " & cLogDestinationField & " ASC") Then
+                            For Each drRow As DataRow In dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows
                                 ' Appending "" turns a null field into an empty string before it
                                 ' is added without a key.
                                 objCollection.Add(drRow.Item(cLogDestinationField) & "", , , )
@@ -112,7 +112,7 @@ Partial Module modMain
         End Try
 
         Try
-            dbLocal.dbCON.Close()
+            dbLocal.dbCON.Connection.Close()
         Catch e As Exception
         End Try
 
@@ -154,8 +154,8 @@ Partial Module modMain
                     If PresetOpenDatabase(objPreset, dbLocal) Then
                         ' Flows are matched by group name, not id, and come back sorted by event
                         ' name.
-                        If dbLocal.dbCON.Execute("SELECT " & cLogEventField & " FROM " & cLogsProtocolTable & " INNER JOIN " & cLogsDestinationTable & " ON " & cLogsDestinationTable & "." & cLogDestinationIdField & " = " & cLogsProtocolTable & "." & cLogDestinationIdField & " WHERE " & cLogDestinationField & " = '" & DR(strGroup) & "' order by " & cLogEventField & " ASC") Then
-                            For Each drRow As DataRow In dbLocal.dbCON.objDataSet.Tables.Item(0).Rows
+                        If dbLocal.dbCON.Query("SELECT " & cLogEventField & " FROM " & cLogsProtocolTable & " INNER JOIN " & cLogsDestinationTable & " ON " & cLogsDestinationTable & "." & cLogDestinationIdField & " = " & cLogsProtocolTable & "." & cLogDestinationIdField & " WHERE " & cLogDestinationField & " = '" & DR(strGroup) & "' order by " & cLogEventField & " ASC") Then
+                            For Each drRow As DataRow In dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows
                                 objCollection.Add(drRow.Item(cLogEventField) & "", , , )
                             Next
                             Return objCollection
@@ -170,7 +170,7 @@ Partial Module modMain
         End Try
 
         Try
-            dbLocal.dbCON.Close()
+            dbLocal.dbCON.Connection.Close()
         Catch e As Exception
 
         End Try
@@ -228,10 +228,10 @@ Partial Module modMain
                         strQuery &= "'" & DR(strFlowName) & "', '" & DR(strFlowDescription) & "', '" & DR(strGroup) & "', '" & iSteps.ToString & "')"
 
                         ' insert 
-                        If dbLocal.dbCON.Execute(strQuery) Then
+                        If dbLocal.dbCON.Query(strQuery) Then
                             TrackingFlowAdd = cOtherSubmitForm
                         Else
-                            TrackingFlowAdd = dbLocal.dbCON.strLastError
+                            TrackingFlowAdd = dbLocal.dbCON.ErrorMessage
                         End If
                     End If
 
@@ -248,7 +248,7 @@ Partial Module modMain
 
         ' close database
         Try
-            dbLocal.dbCON.Close()
+            dbLocal.dbCON.Connection.Close()
         Catch e As Exception
         End Try
         dbLocal = Nothing
