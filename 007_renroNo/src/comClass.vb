@@ -165,14 +165,14 @@ Public Class comClass
             Dim strErrors As String = ""
             Dim varData As clsErrorList
             For Each varData In gErrorList
-                ' Each error becomes six CRLF-terminated lines, with the command first. No errors
-                ' yields "".
+                ' Fields are joined with "]|[", and every record, including the last, ends with
+                ' "}|{". No errors yields "".
                 strErrors = strErrors & varData.Command & CHARcrlf _
-                                      & "Errorid: " & varData.ErrorID & CHARcrlf _
-                                      & "Message: " & varData.ErrorMessage & CHARcrlf _
-                                      & "Logfile: " & varData.Logfile & CHARcrlf _
-                                      & "Timestamp: " & varData.Timestamp & CHARcrlf _
-                                      & "WorkflowName: " & varData.WorkflowName & CHARcrlf
+                                      & varData.ErrorID & CHARcrlf _
+                                      & varData.ErrorMessage & CHARcrlf _
+                                      & varData.Logfile & CHARcrlf _
+                                      & varData.Timestamp & CHARcrlf _
+                                      & varData.WorkflowName & "}|{"
             Next
             ErrorList = strErrors
         End Get

@@ -189,7 +189,7 @@ Partial Public Class frmCommandADcreateUser
 		End If
 
 		'Password.
-		gData(6) = txtPassword.Text & " "
+		gData(6) = txtPassword.Text
 
 		If optPasswordExpires.Checked = True Then
 			gData(7) = "PASSWORD_EXPIRES"

@@ -37,8 +37,8 @@ Module modActiveDirectory
             ' With no domain given, the naming context is read from rootDSE and lServer is left
             ' empty.
             If strDomain = "" Then
-                d = GetObject("LDAP://rootDSE/" & strDomain)
-                strDomainPath = d.Get("defaultNamingContext")
+                d = New DirectoryEntry("LDAP://rootDSE/" & strDomain)
+                strDomainPath = d.Properties("defaultNamingContext").Value
                 lDomainOrg = ""
                 arrServer = strDomainPath.Split(".")
                 For Each strTemp In arrServer
@@ -67,18 +67,18 @@ Module modActiveDirectory
             ' the domain.
             If strOU = "" Then
                 lDomain2 = "OU=groups," & strDomainPath
-                lDomainLDAP = "LDAP://OU=Users," & strDomainPath
-                lDomainLDAP2 = strDomainPath
+                lDomainLDAP = "LDAP://" & strServer & "/OU=Users," & strDomainPath
+                lDomainLDAP2 = "LDAP://" & strServer & "/" & strDomainPath
             Else
                 lDomain2 = strOU & "," & strDomainPath
                 ' When a group name is given, lDomainLDAP points at that object inside the OU
                 ' rather than at the OU itself.
                 If strGroup <> "" Then
-                    lDomainLDAP = "LDAP://" & strGroup & "," & strOU & "," & strDomainPath
+                    lDomainLDAP = "LDAP://" & strServer & "/CN=" & strGroup & "," & strOU & "," & strDomainPath
                 Else
-                    lDomainLDAP = "LDAP://OU=" & strOU & "," & strDomainPath
+                    lDomainLDAP = "LDAP://" & strServer & "/OU=" & strOU & "," & strDomainPath
                 End If
-                lDomainLDAP2 = "OU=" & strOU & "," & strDomainPath
+                lDomainLDAP2 = "LDAP://" & strServer & "/" & strOU & "," & strDomainPath
             End If
 
             lDomain = strDomainPath
@@ -136,7 +136,7 @@ Module modActiveDirectory
     Private Function getUser(strUsername As String) As DirectoryEntry
         Dim dirSearcher As System.DirectoryServices.DirectorySearcher
         Try
-            Dim dirEntry = New System.DirectoryServices.DirectoryEntry("LDAP://" & lDomain)
+            Dim dirEntry = New System.DirectoryServices.DirectoryEntry("LDAP://" & lServer & "/" & lDomain)
 
             Dim strSearchString = "(&(ObjectClass=user)(SAMAccountName=" & EscapeLdapFilter(strUsername) & "))"
 
@@ -154,7 +154,7 @@ Module modActiveDirectory
     Private Function userExists(strUser As String) As Boolean
         Dim dirSearcher As System.DirectoryServices.DirectorySearcher
         Try
-            Dim deUserSearch = New DirectoryEntry("LDAP://" & lDomain)
+            Dim deUserSearch = New DirectoryEntry("LDAP://" & lServer & "/" & lDomain)
 
             Dim strSearchString = "(&(ObjectClass=user)(SAMAccountName=" & EscapeLdapFilter(strUser) & "))"
 
@@ -263,10 +263,10 @@ Module modActiveDirectory
                 deGroup.Name = Data(4)
                 deGroup.Description = Data(7)
 
-                ' Any scope other than "Local" or "Universal", including an empty one, produces a
-                ' Global group.
+                ' Any scope other than "DomainLocal" or "Universal", including an empty one, produces
+                ' a Global group.
                 Select Case Data(5)
-                    Case "Local"
+                    Case "DomainLocal"
                         deGroup.GroupScope = GroupScope.Local
                         strType = "Domain local"
                     Case "Universal"
@@ -317,19 +317,19 @@ Module modActiveDirectory
             End If
 
             Call lLogMessage("Deleting group: " & Data(4), LogMessageEnum.eNormal, gAutoLog)
-            dePrincipal = GetObject(lDomainLDAP)
+            dePrincipal = New DirectoryEntry(lDomainLDAP)
 
             If dePrincipal Is Nothing Then
                 Call lLogMessage("specified OU not found.", LogMessageEnum.eWarning, True)
-            ElseIf Data(5) = "Permanent" Then
+            ElseIf Data(5) = "1" Then
                 Call lLogMessage("Deleting group: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
 
                 Call RemoveGroupMembers(Data, dePrincipal)
             Else
                 Call lLogMessage("Unsupported Group delete type: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
 
-                domainGroup = GetObject(lDomainLDAP2)
-                domainGroup.Invoke("Delete", "CN=" & Data(4))
+                domainGroup = New DirectoryEntry(lDomainLDAP2)
+                domainGroup.Children.Remove(domainGroup.Children.Find("CN=" & Data(4)))
                 domainGroup = Nothing
 
                 Call lLogMessage("Group deleted.", LogMessageEnum.eNormal, gAutoLog)
@@ -357,19 +357,20 @@ Module modActiveDirectory
 
                 ' FindOne returns Nothing when no entry matches, so the chained call throws and
                 ' the error is logged by the Catch below.
-                Dim members As Object = dsResult.FindOne.GetDirectoryEntry().Invoke("Member", Nothing)
+                Dim members As Object = dsResult.FindOne.GetDirectoryEntry().Properties("member")
 
                 If members Is Nothing = False Then
                     For Each member As Object In members
-                        Dim userToDelete As DirectoryEntry = New DirectoryEntry(member)
+                        Dim userToDelete As DirectoryEntry = New DirectoryEntry("LDAP://" & CStr(member))
 
                         If Not userToDelete Is Nothing Then
-                            domainGroup.Remove(userToDelete.Path)
+                            domainGroup.Properties("member").Remove(member)
 
                             i += 1
                             Call lLogMessage("Removed User " & userToDelete.Path.Remove(0, 7) & ".", LogMessageEnum.eNormal, gAutoLog)
                         End If
                     Next
+                    domainGroup.CommitChanges()
                 End If
 
                 If i = 0 Then
