@@ -31,7 +31,7 @@ Module modRSSfeed
                     'Monitor RSS feed changes
                 ElseIf Data(2) = "NewArticlesQuery" Then
 
-                    vHistoryFolder = (Environment.GetEnvironmentVariable("TEMP") & "\Workflow" & gInstance & "_" & gWorkflowID & ".tmp")
+                    vHistoryFolder = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Workflow" & gInstance & "_" & gWorkflowID & ".tmp")
                     vLastTitle = ""
                     vCurrTitle = ""
 

@@ -36,12 +36,10 @@ Public Class TriggerRSSfeedTests
 
     Public Sub New(ByVal server As FeedServer)
         lServer = server
-        ' the "feed changed" history file goes to %TEMP%
-        Environment.SetEnvironmentVariable("TEMP", server.Folder)
     End Sub
 
     ' As the daemon's Trigger_EXTERNAL prepares the trigger before Execute.
-    Private Shared Function NewTrigger() As Object
+    Friend Shared Function NewTrigger() As Object
         Dim trigger As Object = CreateObject("triggerRSSfeed.comClass")
         trigger.SetupInit()
         trigger.Instance = "1"
@@ -70,12 +68,32 @@ Public Class TriggerRSSfeedTests
     End Sub
 
     <Fact>
-    Public Sub Feed_changed_fires_on_the_first_look_and_then_only_when_the_guids_change()
+    Public Sub Feed_changed_fires_on_the_first_look_and_then_only_when_the_guids_change_also_for_a_user_other_than_root()
+        ' Each poll is a process of its own (Runner) run as nobody, whose temp folder is TMPDIR; the
+        ' history file there keeps the hash from one poll to the next. The runner and the trigger
+        ' are copied where nobody can read them.
+        Dim temp As String = Path.Combine(lServer.Folder, "tmp")
+        Dim runnerDir As String = Directory.CreateDirectory(Path.Combine(lServer.Folder, "runner")).FullName
+        Directory.CreateDirectory(temp)
+        For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+            File.Copy(f, Path.Combine(runnerDir, Path.GetFileName(f)))
+        Next
+        Process.Start("chown", "nobody " & temp).WaitForExit()
+        Dim poll As Func(Of Boolean) =
+            Function()
+                Dim start As New ProcessStartInfo("runuser", "-u nobody -- mono " & Path.Combine(runnerDir, "TriggerRSSfeedTests.exe") & " ""RSSfeed]|[" &
+                                                  lServer.Url & "changing.xml]|[NewArticlesQuery]|[""") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                start.EnvironmentVariables("TMPDIR") = temp
+                Using runner As Process = Process.Start(start)
+                    Return CBool(runner.StandardOutput.ReadToEnd())
+                End Using
+            End Function
         lServer.Serve("changing.xml", "a", "b")
-        Assert.True(NewTrigger().Execute(Properties("changing.xml", "NewArticlesQuery", "")))
-        Assert.False(NewTrigger().Execute(Properties("changing.xml", "NewArticlesQuery", "")))
+        Assert.True(poll())
+        Assert.False(poll())
         lServer.Serve("changing.xml", "a", "c")
-        Assert.True(NewTrigger().Execute(Properties("changing.xml", "NewArticlesQuery", "")))
+        Assert.True(poll())
+        Assert.True(File.Exists(Path.Combine(temp, "Workflow1_7.tmp")))
     End Sub
 
     <Fact>
@@ -114,3 +132,10 @@ Public Class TriggerRSSfeedTests
     End Sub
 
 End Class
+
+''' <summary>One poll as the daemon makes it, in a process of its own: TriggerRSSfeedTests.exe "RSSfeed]|[url]|[mode]|[n" prints Execute's result.</summary>
+Module Runner
+    Sub Main(ByVal args() As String)
+        Console.Write(TriggerRSSfeedTests.NewTrigger().Execute(Split(args(0), "]|[")))
+    End Sub
+End Module
