@@ -32,7 +32,8 @@ Public Class comClass
     Public Sub New()
         gInfo = New ProductInfo
         gTriggerName = "FTP"
-        gRegistered = True
+        Dim objDongle As New DongleCode
+        gRegistered = objDongle.CheckLicense
         lAuthor = "Example Vendor Ltd"
         lInfo = "FTP Trigger:native"
         lImageSmall = New ImageList

@@ -24,7 +24,8 @@ Public Class comClass
         gInfo = New ProductInfo
         modBranoNix.PluginInit()
         gTriggerName = "MailOnServer"
-        gRegistered = True
+        Dim objDongle As New DongleCode
+        gRegistered = objDongle.CheckLicense
         lAuthor = "Example Vendor Ltd"
         lInfo = "Mail on server Trigger:native"
         lImageSmall = New System.Windows.Forms.ImageList

@@ -36,7 +36,8 @@ Public Class comClass
     Public Sub New()
         gInfo = New ProductInfo
         gTriggerName = "Query"
-        gRegistered = True
+        Dim objDongle As New DongleCode
+        gRegistered = objDongle.CheckLicense
         lAuthor = "Example Vendor Ltd"
         lInfo = "Query Trigger:native"
         lImageSmall = New ImageList

@@ -36,7 +36,8 @@ Public Class comClass
         gInfo = New ProductInfo
         modBranoNix.PluginInit()
         gTriggerName = "RSSfeed"
-        gRegistered = True
+        Dim objDongle As New DongleCode
+        gRegistered = objDongle.CheckLicense
         lAuthor = "Example Vendor Ltd"
         lInfo = "RSS feed Trigger:native"
         lImageSmall = New ImageList

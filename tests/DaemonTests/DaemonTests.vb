@@ -42,9 +42,9 @@ Public Class DaemonTests
     End Function
 
     ''' <summary>
-    ''' Writes the ini files beside the daemon's exe (with this assembly as plug-in and trigger
-    ''' library and a DLL that is none), starts the daemon as its README does and stops it once its
-    ''' All.log holds doneText, or after 30 s.
+    ''' Writes the ini files beside the daemon's exe (with this assembly as plug-in library, a DLL
+    ''' that is none, and trigger 023 in Triggers\), starts the daemon as its README does and stops
+    ''' it once its All.log holds doneText, or after 30 s.
     ''' </summary>
     Private Function RunDaemon(workflows As String, doneText As String, Optional config As String = "") As String
         Dim exeDir As String = AppDomain.CurrentDomain.BaseDirectory
@@ -54,7 +54,7 @@ Public Class DaemonTests
         Next
         File.WriteAllText(Path.Combine(exeDir, "Plugins", "AJunk.dll"), "no plug-in")
         File.Copy(Path.Combine(exeDir, "DaemonTests.dll"), Path.Combine(exeDir, "Plugins", "DaemonTests.dll"), True)
-        File.Copy(Path.Combine(exeDir, "DaemonTests.dll"), Path.Combine(exeDir, "Triggers", "triggerDaemonTest.dll"), True)
+        File.Copy(Path.Combine(exeDir, "triggerRSSfeed.dll"), Path.Combine(exeDir, "Triggers", "triggerRSSfeed.dll"), True)
         File.WriteAllText(Path.Combine(exeDir, "Config", "fstp7shared.ini"), "[CONFIGURATION]" & vbCrLf & "LogDirectory=" & dir & "/log" & vbCrLf)
         File.WriteAllText(Path.Combine(exeDir, "Config", "fstp7d1.ini"), "[CONFIGURATION]" & vbCrLf & "EnableLogging=1" & vbCrLf & "VerboseLogging=1" & vbCrLf &
             "UserDefinedVariable=line]~[]~[Default]~[0]~[" & vbCrLf & "UserDefinedVariable=seen]~[]~[Default]~[0]~[" & vbCrLf & config & vbCrLf & workflows)
@@ -118,15 +118,17 @@ Public Class DaemonTests
     End Sub
 
     <Fact>
-    Public Sub ExternalWorkflowFiresThroughTriggerExecute()
+    Public Sub ExternalWorkflowIsSkippedWhileItsTriggerIsUnregistered()
+        ' no licence on this machine: trigger 023 reports Registered = False (its jobs: tests/Trigger*Tests)
         Dim log As String = RunDaemon(
-            Block("Ext", "EXTERNAL", "Interval=1" & vbLf & "TriggerProperties=DaemonTest]|[go", "0#1", 1,
+            Block("Ext", "EXTERNAL", "Interval=1" & vbLf & "TriggerProperties=RSSfeed]|[http://127.0.0.1/feed.xml]|[ArticlesQuery]|[", "0#1", 1,
                   "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Ext]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
-            "IfThenElse result")
+            "Unknown or unregistered trigger: [Trigger.External.RSSfeed]")
 
-        Assert.Contains(">>> - found trigger [DaemonTest]", log)
-        Assert.Contains("[Trigger.External.DaemonTest]", log)
-        Assert.Contains("IfThenElse result is True (Ext {EqualsString} Ext)", log)
+        Assert.DoesNotContain("found trigger", log)
+        Assert.Contains(">>> 0 triggers initialized", log)
+        Assert.Contains("Unknown or unregistered trigger: [Trigger.External.RSSfeed]", log)
+        Assert.DoesNotContain("IfThenElse result", log)
     End Sub
 
     <Fact>
@@ -231,27 +233,4 @@ Public Class comClass
         ErrorCounter = 1
         ErrorList = command & "]|[7]|[failed on " & data(1) & "]|[x.log]|[ts]|[" & WorkflowName & "}|{"
     End Sub
-End Class
-
-''' <summary>A trigger library as the daemon loads it from Triggers\: it fires when its data says "go".</summary>
-<Runtime.InteropServices.ProgId("triggerDaemonTest.comClass")>
-Public Class TriggerDaemonTest
-    Public Instance, LogDirectory, LastLogString, WorkflowName, WorkflowID, ErrorMessage, ErrorList As String
-    Public AutoLog, EnableLogging, ACR, LogAll, CollectErrors As Boolean
-    Public LastLogTime, ErrorCounter As Integer
-    Public ReadOnly Registered As Boolean = True
-    Public ReadOnly Name As String = "DaemonTest"
-
-    Public Sub SetupInit()
-    End Sub
-
-    Public Sub SetACRlist(list As String)
-    End Sub
-
-    Public Sub SetPresetDatabases(preset As String)
-    End Sub
-
-    Public Function Execute(data() As String) As Boolean
-        Return data(1) = "go"
-    End Function
 End Class

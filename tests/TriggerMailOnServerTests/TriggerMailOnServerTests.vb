@@ -100,10 +100,10 @@ Public Class TriggerMailOnServerTests
     End Sub
 
     <Fact>
-    Public Sub Hosts_list_it_registered_under_its_name_with_images_and_a_native_info()
-        ' As the manager's and the daemon's LoadTriggers.
+    Public Sub Hosts_find_it_unregistered_without_a_licence_under_its_name_with_images_and_a_native_info()
+        ' As the manager's and the daemon's LoadTriggers; this machine holds no licence, so the daemon skips it.
         Dim trigger As Object = CreateObject("triggerMailOnServer.comClass")
-        Assert.True(trigger.Registered)
+        Assert.False(trigger.Registered)
         trigger.SetupInit()
         Assert.Equal("MailOnServer", trigger.Name)
         Assert.NotNull(trigger.TriggerImageSmall)

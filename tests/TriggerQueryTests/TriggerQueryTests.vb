@@ -110,10 +110,10 @@ Public Class TriggerQueryTests
     End Sub
 
     <Fact>
-    Public Sub Hosts_list_it_registered_under_its_name_with_images_and_a_native_info()
-        ' As the manager's and the daemon's LoadTriggers.
+    Public Sub Hosts_find_it_unregistered_without_a_licence_under_its_name_with_images_and_a_native_info()
+        ' As the manager's and the daemon's LoadTriggers; this machine holds no licence, so the daemon skips it.
         Dim trigger As Object = CreateObject("triggerQuery.comClass")
-        Assert.True(trigger.Registered)
+        Assert.False(trigger.Registered)
         trigger.SetupInit()
         Assert.Equal("Query", trigger.Name)
         Assert.NotNull(trigger.TriggerImageSmall)
