@@ -7,7 +7,7 @@ Public Class ProductInfo
 
     Dim lCompany As String = "BranoNix"
     Dim lLicenseHive As String = "FST-Pro.NET"
-    Dim lServiceName As String = "fstd"
+    Dim lServiceName As String = "fstp7d"
 
     Dim lApplicationID As String
     Dim lApplicationDATA As String

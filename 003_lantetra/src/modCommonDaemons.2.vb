@@ -377,8 +377,8 @@ MainLoop:
                 Application.DoEvents()
                 Call System.Threading.Thread.Sleep(100)
                 ' DateDiff counts minute boundaries from gStartTime, so the daemon stops a little
-                ' over an hour after it started.
-                If DateDiff(DateInterval.Minute, gStartTime, Date.Now) > 61 Then     '1 hour time out
+                ' over an hour after it started; the shutdown pass that follows runs to its end.
+                If DateDiff(DateInterval.Minute, gStartTime, Date.Now) > 61 And Not bShutdownPass Then     '1 hour time out
                     LogMessage(">>> Maxmimum runtime exceeded, daemon shutting down.....", LogMessageEnum.eSystemWarning, True)
                     ' The service is stopped after 30 seconds. Exit While then goes on to
                     ' ForceExit, so shutdown workflows still run.

@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Public Class ProductInfo
     Private lCompany As String = "BranoNix"
     Private lLicenseHive As String = "FST-Pro.NET"
-    Private lServiceName As String = "fstd"
+    Private lServiceName As String = "fstp7d"
     ''' <summary>
     ''' ApplicationID and ApplicationDATA stay Nothing until something assigns them.
     ''' </summary>

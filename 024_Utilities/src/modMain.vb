@@ -106,6 +106,8 @@ Module modMain
     'Check presence P:API.dll 
     Private Function CheckNeeviaPDF() As Boolean
         Try
+            ' COM servers exist on Windows only: elsewhere the server is not installed, and no COM call is made.
+            If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Return False
             Dim MyNeeviaAPI As New Guid("60C82D40-0CEB-4BAE-ACB6-9FB61AB94498")
             Dim myApi As Neevia.PDFcompress = CType(Activator.CreateInstance(Type.GetTypeFromCLSID(MyNeeviaAPI)), Neevia.PDFcompress)
             Return True
@@ -413,8 +415,6 @@ Module modMain
         Try
             Dim sControl As New ServiceProcess.ServiceController
 
-            ' The service is matched by process name, so the executable must be named exactly like
-            ' the service, without ".exe".
             If ProcesRunning(ServiceName) = True Then
                 LogMessage("Stopping Service: " & ServiceName & " was running...")
                 Try
@@ -516,7 +516,12 @@ Module modMain
 
     Private Function ProcesRunning(ByVal ProcesName As String) As Boolean
         Try
-            If Process.GetProcessesByName(ProcesName).Count > 0 Then
+            ' The service controller's status, as frmMain reads it: a service's process need not carry
+            ' its name (under Mono it is "mono").
+            Dim sControl As New ServiceProcess.ServiceController
+            sControl.MachineName = "."
+            sControl.ServiceName = ProcesName
+            If sControl.Status = ServiceProcess.ServiceControllerStatus.Running Then
                 Return True
             Else
                 Return False

@@ -2,7 +2,9 @@
 ' for the Windows service control manager, which this machine has not (Mono's ServiceController throws
 ' NotImplementedException here). A service "<name>" is the program <name>.exe in the folder of this assembly
 ' (the program folder): Start runs it with mono in the background and keeps its process id in <name>.pid there,
-' Stop ends that process, Status is Running while the process lives and Stopped otherwise. A service whose
+' Stop ends that process, Status is Running while the process lives and Stopped otherwise. A program started in
+' the foreground (no pid file) is its service's process while it runs: Stop from that very process asks it to end
+' its own run (as the control manager hands a service its stop request) and kills nothing. A service whose
 ' program is missing is not installed: Status throws, as the real controller does for an unknown service.
 Imports System.Diagnostics
 Imports System.IO
@@ -31,7 +33,7 @@ Namespace System.ServiceProcess
             End Get
         End Property
 
-        Private ReadOnly Property Folder As String
+        Private Shared ReadOnly Property Folder As String
             Get
                 Return Path.GetDirectoryName(GetType(ServiceController).Assembly.Location)
             End Get
@@ -53,16 +55,24 @@ Namespace System.ServiceProcess
             End Get
         End Property
 
-        ''' <summary>The process whose id the pid file holds, while it lives and still runs this service's program.</summary>
+        ''' <summary>
+        ''' The process whose id the pid file holds, while it lives and still runs this service's program; else this
+        ''' process, where it runs that program itself (started in the foreground).
+        ''' </summary>
         Private Function RunningProcess() As Process
-            If Not File.Exists(PidFile) Then Return Nothing
             Try
                 Dim p As Process = Process.GetProcessById(CInt(File.ReadAllText(PidFile).Trim()))
-                If p.HasExited OrElse Not File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(ServiceName & ".exe") Then Return Nothing
-                Return p
+                If Not p.HasExited AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(ServiceName & ".exe") Then Return p
             Catch ex As Exception
-                Return Nothing
             End Try
+            Dim program As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
+            If program IsNot Nothing AndAlso program.Location = Path.Combine(Folder, ServiceName & ".exe") Then Return Process.GetCurrentProcess()
+            Return Nothing
+        End Function
+
+        ''' <summary>The services of this machine: the programs of the program folder.</summary>
+        Public Shared Function GetServices(ByVal machineName As String) As ServiceController()
+            Return Array.ConvertAll(Directory.GetFiles(Folder, "*.exe"), Function(f) New ServiceController With {.MachineName = machineName, .ServiceName = Path.GetFileNameWithoutExtension(f)})
         End Function
 
         Public Sub Start()
@@ -86,6 +96,7 @@ Namespace System.ServiceProcess
             If p Is Nothing Then
                 Throw New InvalidOperationException("The service " & ServiceName & " has not been started.")
             End If
+            If p.Id = Process.GetCurrentProcess().Id Then Return
             p.Kill()
             p.WaitForExit(10000)
             File.Delete(PidFile)

@@ -202,6 +202,73 @@ Public Class DaemonTests
         Assert.Equal("<YYYY>_<nothing>", CommandInterpreter("<YYYY>_<nothing>"))
     End Sub
 
+    ''' <summary>
+    ''' The service fstp7d2 as the service stand-in runs it (the program fstp7d2.exe beside the daemon's): this
+    ''' edition builds one daemon, so the second instance is a program that runs until it is stopped.
+    ''' </summary>
+    Private Shared Sub WriteRunningProgram(file As String)
+        Dim name As New AssemblyName(Path.GetFileNameWithoutExtension(file))
+        Dim asm As Emit.AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(name, Emit.AssemblyBuilderAccess.Save, Path.GetDirectoryName(file))
+        Dim main As Emit.MethodBuilder = asm.DefineDynamicModule(name.Name, Path.GetFileName(file)).DefineType("Program").DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
+        Dim il As Emit.ILGenerator = main.GetILGenerator()
+        il.Emit(Emit.OpCodes.Ldc_I4_M1)
+        il.Emit(Emit.OpCodes.Call, GetType(Thread).GetMethod("Sleep", {GetType(Integer)}))
+        il.Emit(Emit.OpCodes.Ret)
+        CType(main.DeclaringType, Emit.TypeBuilder).CreateType()
+        asm.SetEntryPoint(main)
+        asm.Save(Path.GetFileName(file))
+    End Sub
+
+    <Theory>
+    <InlineData("this", "Stopping daemon.....")>
+    <InlineData("other]~[2", "Stopping daemon#2.....")>
+    Public Sub StopDaemonEndsThroughTheShutdownWorkflows(target As String, stopping As String)
+        Dim other As New ServiceProcess.ServiceController With {.ServiceName = "fstp7d2"}
+        If target <> "this" Then
+            WriteRunningProgram(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fstp7d2.exe"))
+            other.Start()
+        End If
+        Try
+            Dim log As String = RunDaemon(
+                Block("Main", "TIME", "", "0#1:1#2", 1,
+                      "IfThenElse]~[1]~[]~[fstp7d2]~[ServiceRunning]~[]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1",
+                      "StopDaemon]~[2]~[]~[" & target) &
+                Block("Bye", "TIME", "Interval=*ON-SHUTDOWN*", "0#1", 1, "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Bye]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
+                ">>> Daemon stopped")
+
+            Assert.Contains("IfThenElse result is " & (target <> "this").ToString & " (fstp7d2 {ServiceRunning} )", log)
+            Assert.Contains(stopping, log)
+            Assert.Contains("IfThenElse result is True (Bye {EqualsString} Bye)", log)
+            Assert.Contains(">>> Daemon stopped", log)
+            Assert.DoesNotContain("ERROR", log)
+            If target <> "this" Then Assert.Equal(ServiceProcess.ServiceControllerStatus.Stopped, other.Status)
+        Finally
+            If target <> "this" AndAlso other.Status = ServiceProcess.ServiceControllerStatus.Running Then other.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MaximumRuntimeEndsThroughTheShutdownWorkflows()
+        Dim exeDir As String = AppDomain.CurrentDomain.BaseDirectory
+        Directory.CreateDirectory(Path.Combine(exeDir, "Config"))
+        File.WriteAllText(Path.Combine(exeDir, "Config", "fstp7shared.ini"), "[CONFIGURATION]" & vbCrLf & "LogDirectory=" & dir & "/log" & vbCrLf)
+        File.WriteAllText(Path.Combine(exeDir, "Config", "fstp7d1.ini"), "[CONFIGURATION]" & vbCrLf & "EnableLogging=1" & vbCrLf & vbCrLf &
+            Block("Bye", "TIME", "Interval=*ON-SHUTDOWN*", "0#1", 1, "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Bye]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"))
+        ' the daemon's clock (the wall clock it reads) moves 62 minutes on once it has started (package faketime)
+        Dim info As New ProcessStartInfo("faketime", "-m --exclude-monotonic -f +62m mono fstp7d1.exe") With {.WorkingDirectory = exeDir, .UseShellExecute = False}
+        info.EnvironmentVariables("FAKETIME_START_AFTER_SECONDS") = "8"
+
+        Using daemon As Process = Process.Start(info)
+            Assert.True(daemon.WaitForExit(90000), "the daemon did not stop")
+        End Using
+
+        Dim log As String = File.ReadAllText(Path.Combine(dir, "log", "Daemon01", "All.log"))
+        Assert.Contains(">>> Maxmimum runtime exceeded, daemon shutting down.....", log)
+        Assert.Contains("IfThenElse result is True (Bye {EqualsString} Bye)", log)
+        Assert.Contains(">>> Daemon stopped", log)
+        Assert.DoesNotContain("ERROR", log)
+    End Sub
+
 End Class
 
 ''' <summary>
