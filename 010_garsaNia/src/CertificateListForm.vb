@@ -16,7 +16,19 @@ Public Class CertificateListForm
     Private startLocation As String
     Private startName As String
 
-    Private Sub CertificateListForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' allLocations and allNames decide whether the extra menu options start checked; the
+    ''' location and name give the store to select on load.
+    ''' </summary>
+    Public Sub New(ByVal allLocations As Boolean, ByVal allNames As Boolean, ByVal location As Briderix.PowerTCP.Ftp.CertificateStoreLocation, ByVal name As Briderix.PowerTCP.Ftp.CertificateStoreName)
+        InitializeComponent()
+        Me.allLocations = allLocations
+        Me.allNames = allNames
+        startLocation = location.ToString()
+        startName = name.ToString()
+    End Sub
+
+    Private Sub CertificateListForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' lblStatus spans x 0 to 636 and overlaps the bottom of panelListView, so it is raised
         ' above the panel. It stops just left of cmdOK, which sits at x 640.

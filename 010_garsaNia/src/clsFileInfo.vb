@@ -41,6 +41,10 @@ Public Class clsFileInfo
     ''' la risorsa è stata cancellata?
     ''' </summary>
     Public isDeleted As Boolean
+    ''' <summary>
+    ''' la risorsa è stata trasferita? (una directory: il suo elenco è stato letto)
+    ''' </summary>
+    Public transfered As Boolean
 
     ''' <summary>
     ''' NoInlining stops the JIT from folding callers down to the constant, so each use stays a real

@@ -146,10 +146,9 @@ Imports System.Data.Odbc
             Dim strERROR As String = ""
             Dim objError As clsErrorList
             For Each objError In gErrorList
-                ' Each error adds six fields, each followed by Chr(12), so the result ends with a
-                ' separator. For example, two errors give 12 fields and 12 separators. No errors
-                ' give "".
-                strERROR = strERROR & objError.Command & Chr(12) & objError.ErrorID & Chr(12) & objError.ErrorMessage & Chr(12) & objError.Logfile & Chr(12) & objError.Timestamp & Chr(12) & objError.WorkflowName & Chr(12)
+                ' Each error is six fields joined by "]|[" and ends with "}|{", as the daemon splits
+                ' them. No errors give "".
+                strERROR = strERROR & objError.Command & "]|[" & objError.ErrorID & "]|[" & objError.ErrorMessage & "]|[" & objError.Logfile & "]|[" & objError.Timestamp & "]|[" & objError.WorkflowName & "}|{"
             Next objError
             Return strERROR
         End Get
@@ -236,11 +235,11 @@ Imports System.Data.Odbc
             'create temp string
             strTemp = ""
             myData = gData
-            ' Every element of gData is followed by Chr(12). A Nothing element adds an empty
+            ' Every element of gData is followed by "]|[". A Nothing element adds an empty
             ' field.
             For intIndex = 0 To myData.Length - 1
                 Dim strData As String = myData(intIndex)
-                strTemp = strTemp & strData & Chr(12)
+                strTemp = strTemp & strData & "]|["
             Next
             'remove last separator
             If Not strTemp = "" Then strTemp = strTemp.Substring(0, strTemp.Length - 3)
@@ -359,13 +358,13 @@ Imports System.Data.Odbc
         'create copy list
         gVariables = New Collection
         If strVarList <> "" Then
-            ' Records are separated by Chr(13), and name and group by Chr(12). Empty records are
-            ' skipped. A record without Chr(12) throws on strVAR(1).
-            arrVar = Split(strVarList, Chr(13), -1, CompareMethod.Text)
+            ' Records are separated by "]|[", and name and group by "]~[", as the manager sends
+            ' them. Empty records are skipped. A record without "]~[" throws on strVAR(1).
+            arrVar = Split(strVarList, "]|[", -1, CompareMethod.Text)
             For i = 0 To arrVar.Length - 1
                 strVars = arrVar(i)
                 If strVars <> "" Then
-                    Dim strVAR() As String = Split(strVars, Chr(12), -1, CompareMethod.Text)
+                    Dim strVAR() As String = Split(strVars, "]~[", -1, CompareMethod.Text)
                     varVar = New clsVariable
                     varVar.varName = strVAR(0)
                     varVar.varGroup = strVAR(1)
@@ -385,11 +384,11 @@ Imports System.Data.Odbc
         gVariablesShared = New Collection
         If strVarList <> "" Then
             ' Same format and rules as SetVariables, but this fills the shared collection.
-            arrVar = Split(strVarList, Chr(13), -1, CompareMethod.Text)
+            arrVar = Split(strVarList, "]|[", -1, CompareMethod.Text)
             For i = 0 To arrVar.Length - 1
                 strVars = arrVar(i)
                 If strVars <> "" Then
-                    Dim strVAR() As String = Split(strVars, Chr(12), -1, CompareMethod.Text)
+                    Dim strVAR() As String = Split(strVars, "]~[", -1, CompareMethod.Text)
                     varVar = New clsVariable
                     varVar.varName = strVAR(0)
                     varVar.varGroup = strVAR(1)
@@ -423,30 +422,30 @@ Imports System.Data.Odbc
         lCatIconsLarge.ColorDepth = ColorDepth.Depth32Bit
         'add icons
         'download
-        lIconsSmall.Images.Add("ftpdownload", My.Resources.is_FTPdownload)
-        lIconsLarge.Images.Add("ftpdownload", My.Resources.il_FTPdownload)
-        lCatIconsSmall.Images.Add("ftpdownload", imgCategory)
-        lCatIconsLarge.Images.Add("ftpdownload", imgCategory)
+        lIconsSmall.Images.Add("FTP Download", My.Resources.is_FTPdownload)
+        lIconsLarge.Images.Add("FTP Download", My.Resources.il_FTPdownload)
+        lCatIconsSmall.Images.Add("FTP Download", imgCategory)
+        lCatIconsLarge.Images.Add("FTP Download", imgCategory)
         'upload
-        lIconsSmall.Images.Add("ftpupload", My.Resources.is_FTPupload)
-        lIconsLarge.Images.Add("ftpupload", My.Resources.il_FTPupload)
-        lCatIconsSmall.Images.Add("ftpupload", imgCategory)
-        lCatIconsLarge.Images.Add("ftpupload", imgCategory)
+        lIconsSmall.Images.Add("FTP Upload", My.Resources.is_FTPupload)
+        lIconsLarge.Images.Add("FTP Upload", My.Resources.il_FTPupload)
+        lCatIconsSmall.Images.Add("FTP Upload", imgCategory)
+        lCatIconsLarge.Images.Add("FTP Upload", imgCategory)
         'delete
-        lIconsSmall.Images.Add("ftpdelete", My.Resources.is_FTPdelete)
-        lIconsLarge.Images.Add("ftpdelete", My.Resources.il_FTPdelete)
-        lCatIconsSmall.Images.Add("ftpdelete", imgCategory)
-        lCatIconsLarge.Images.Add("ftpdelete", imgCategory)
+        lIconsSmall.Images.Add("FTP Delete", My.Resources.is_FTPdelete)
+        lIconsLarge.Images.Add("FTP Delete", My.Resources.il_FTPdelete)
+        lCatIconsSmall.Images.Add("FTP Delete", imgCategory)
+        lCatIconsLarge.Images.Add("FTP Delete", imgCategory)
         'rename
-        lIconsSmall.Images.Add("ftprename", My.Resources.is_ftprename)
-        lIconsLarge.Images.Add("ftprename", My.Resources.il_ftprename)
-        lCatIconsSmall.Images.Add("ftprename", imgCategory)
-        lCatIconsLarge.Images.Add("ftprename", imgCategory)
+        lIconsSmall.Images.Add("FTP Rename", My.Resources.is_ftprename)
+        lIconsLarge.Images.Add("FTP Rename", My.Resources.il_ftprename)
+        lCatIconsSmall.Images.Add("FTP Rename", imgCategory)
+        lCatIconsLarge.Images.Add("FTP Rename", imgCategory)
         'command
-        lIconsSmall.Images.Add("ftpcommand", My.Resources.is_FTPcommand)
-        lIconsLarge.Images.Add("ftpcommand", My.Resources.il_FTPcommand)
-        lCatIconsSmall.Images.Add("ftpcommand", imgCategory)
-        lCatIconsLarge.Images.Add("ftpcommand", imgCategory)
+        lIconsSmall.Images.Add("FTP Command", My.Resources.is_FTPcommand)
+        lIconsLarge.Images.Add("FTP Command", My.Resources.il_FTPcommand)
+        lCatIconsSmall.Images.Add("FTP Command", imgCategory)
+        lCatIconsLarge.Images.Add("FTP Command", imgCategory)
 
     End Sub
 
@@ -473,7 +472,7 @@ Imports System.Data.Odbc
             'load values
             If CommandData <> "" Then
                 'set data
-                modCommon.gData = Split(CommandData, Chr(13))
+                modCommon.gData = Split(CommandData, "]|[")
                 ReDim Preserve gData(MAXDATA)
             Else
                 'set data

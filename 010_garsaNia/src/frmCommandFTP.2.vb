@@ -10,7 +10,7 @@ Partial Public Class frmCommandFTP
     ''' read at indexes 0 through 42, so it must hold at least 43 entries. A gCommandName that
     ''' matches no case keeps the designer visibility, and the fields are still filled.
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmCommandFTPdownload_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim myCommandColumn As DataGridViewComboBoxCell
         Dim myCommand As DataGridViewComboBoxCell
         Dim myVariable As String
@@ -36,7 +36,7 @@ Partial Public Class frmCommandFTP
         ' Each case sets every visibility flag explicitly rather than relying on defaults. A
         ' control added to one step type must be set in all six cases.
         Select Case gCommandName
-            Case "command"
+            Case "FTP Command"
                 Me.picIcon.Visible = False
                 Me.picSecure.Visible = False
                 Me.picUpload.Visible = False
@@ -81,16 +81,16 @@ Partial Public Class frmCommandFTP
                 ' list that is Nothing adds nothing.
                 If gVariables Is Nothing = False Then
                     For Each strVariable In gVariables
-                        myCommand.Items.Add("$" & strVariable.ToString)
+                        myCommand.Items.Add("$" & strVariable.varName)
                     Next
                 End If
 
                 If gVariablesShared Is Nothing = False Then
                     For Each strVariable In gVariablesShared
-                        myCommand.Items.Add("$." & strVariable.ToString)
+                        myCommand.Items.Add("$." & strVariable.varName)
                     Next
                 End If
-            Case "rename"
+            Case "FTP Rename"
                 Me.picIcon.Visible = False
                 Me.picSecure.Visible = False
                 Me.picUpload.Visible = False
@@ -154,7 +154,7 @@ Partial Public Class frmCommandFTP
                 Me.lblThrottle2.Visible = False
                 Me.picThrottle.Visible = False
                 Me.txtThrottle.Visible = False
-            Case "download"
+            Case "FTP Download"
                 Me.picIcon.Visible = True
                 Me.picSecure.Visible = False
                 Me.picUpload.Visible = False
@@ -220,7 +220,7 @@ Partial Public Class frmCommandFTP
                 Me.lblThrottle2.Visible = True
                 Me.picThrottle.Visible = True
                 Me.txtThrottle.Visible = True
-            Case "upload"
+            Case "FTP Upload"
                 Me.picIcon.Visible = False
                 Me.picSecure.Visible = False
                 Me.picUpload.Visible = True
@@ -293,19 +293,18 @@ Partial Public Class frmCommandFTP
         Me.cmbTransferMode.Text = ""
         Me.cmbProxyType.Text = ""
         ' Each optional value replaces the current text only when non-empty, so an empty entry
-        ' keeps the default set above. CBool accepts "True"/"False" or numeric text, and any other
-        ' non-empty text throws InvalidCastException.
+        ' keeps the default set above. A check box is stored as "yes" or "no".
         If (gData(19) <> "") Then
             Me.cmbSecurity.Text = gData(19)
         End If
         If (gData(20) <> "") Then
-            Me.chkIgnoreCA.Checked = CBool(gData(20))
+            Me.chkIgnoreCA.Checked = (gData(20) = "yes")
         End If
         If (gData(21) <> "") Then
-            Me.chkIgnoreName.Checked = CBool(gData(21))
+            Me.chkIgnoreName.Checked = (gData(21) = "yes")
         End If
         If (gData(22) <> "") Then
-            Me.chkIgnoreDate.Checked = CBool(gData(22))
+            Me.chkIgnoreDate.Checked = (gData(22) = "yes")
         End If
 
         ' The index for each setting is fixed by the stored layout, not by the order of these
@@ -324,19 +323,19 @@ Partial Public Class frmCommandFTP
             Me.cmbTransferMode.Text = gData(13)
         End If
         If (gData(14) <> "") Then
-            Me.chkPassive.Checked = CBool(gData(14))
+            Me.chkPassive.Checked = (gData(14) = "yes")
         End If
         If (gData(15) <> "") Then
-            Me.chkUploadMulti.Checked = CBool(gData(15))
+            Me.chkUploadMulti.Checked = (gData(15) = "yes")
         End If
         If (gData(16) <> "") Then
-            Me.chkAutoDelete.Checked = CBool(gData(16))
+            Me.chkAutoDelete.Checked = (gData(16) = "yes")
         End If
         If (gData(17) <> "") Then
-            Me.chkKeepDirs.Checked = CBool(gData(17))
+            Me.chkKeepDirs.Checked = (gData(17) = "yes")
         End If
         If (gData(18) <> "") Then
-            Me.chkCreateLogfile.Checked = CBool(gData(18))
+            Me.chkCreateLogfile.Checked = (gData(18) = "yes")
         End If
 
         If (gData(28) <> "") Then
@@ -353,13 +352,13 @@ Partial Public Class frmCommandFTP
             Me.txtProxyPort.Text = gData(25)
         End If
         Me.txtProxyUsername.Text = gData(26)
-        Me.txtProxyPassword.Text = gData(27)
+        Me.txtProxyPassword.Text = Replace(gData(27), PWIDENT, "")
 
         ' Host, user name and password are always copied. The port is copied only when set, so the
         ' designer default stays otherwise.
         Me.txtHostname.Text = gData(0)
         Me.txtUsername.Text = gData(1)
-        Me.txtPassword.Text = gData(2)
+        Me.txtPassword.Text = Replace(gData(2), PWIDENT, "")
         If (gData(3) <> "") Then
             Me.txtPort.Text = gData(3)
         End If
@@ -367,7 +366,7 @@ Partial Public Class frmCommandFTP
         ' Indexes 4 to 9 mean different things for each step type, so only the branch for
         ' gCommandName reads them.
         Select Case gCommandName
-            Case "command"
+            Case "FTP Command"
                 If (gData(4) <> "") Then
                     ' The command list is stored as rows separated by "," with fields separated by
                     ' "^": command^argument^variable. "Cwd^/in^$Dir,List^^" gives two rows, the
@@ -399,13 +398,13 @@ Partial Public Class frmCommandFTP
                             myCommandTextbox.Value = array(1)
                             If gVariables Is Nothing = False Then
                                 For Each strVariable In gVariables
-                                    myCommandCombo.Items.Add("$" & strVariable.ToString)
+                                    myCommandCombo.Items.Add("$" & strVariable.varName)
                                 Next
                             End If
 
                             If gVariablesShared Is Nothing = False Then
                                 For Each strVariable In gVariablesShared
-                                    myCommandCombo.Items.Add("$." & strVariable.ToString)
+                                    myCommandCombo.Items.Add("$." & strVariable.varName)
                                 Next
                             End If
                             ' The same rule applies to the variable: a saved variable that is no
@@ -422,12 +421,12 @@ Partial Public Class frmCommandFTP
                         End If
                     Next
                 End If
-            Case "rename", "renamesecure"
+            Case "FTP Rename", "renamesecure"
                 ' Rename steps keep the source name in gData(4) and the target name in gData(5),
                 ' both copied even when empty.
                 Me.txtRenameSource.Text = gData(4)
                 Me.txtRenameDestination.Text = gData(5)
-            Case "download", "downloadsecure"
+            Case "FTP Download", "downloadsecure"
                 ' For download steps, gData(4) is the remote root path and gData(8) the local
                 ' destination folder, both copied even when empty.
                 Me.txtRootPath.Text = gData(4)
@@ -435,25 +434,24 @@ Partial Public Class frmCommandFTP
                     Me.txtSearchPattern.Text = gData(5)
                 End If
                 If (gData(6) <> "") Then
-                    Me.chkIncludeSubdir.Checked = CBool(gData(6))
+                    Me.chkIncludeSubdir.Checked = (gData(6) = "yes")
                 End If
                 If (gData(7) <> "") Then
-                    Me.chkProcesAllFiles.Checked = CBool(gData(7))
+                    Me.chkProcesAllFiles.Checked = (gData(7) = "yes")
                 End If
                 Me.txtDestinationFolder.Text = gData(8)
-                If gData(9) = "error" Then
-                    Me.optOverwriteSkip.Checked = True
+                If gData(9) = "overwrite" Then
+                    Me.optOverwriteOverwrite.Checked = True
                 Else
                     Me.optOverwriteSkip.Checked = True
                 End If
-            Case "upload", "uploadsecure"
-                ' For upload steps, gData(4) is the local source and gData(5) the remote
-                ' destination. gData(6) sets include-subdirectories here, but a non-empty
-                ' gData(41) further down overrides it.
+            Case "FTP Upload", "uploadsecure"
+                ' For upload steps, gData(4) is the local source, gData(5) the remote destination
+                ' and gData(6) whether to create it.
                 Me.txtSourceUpload.Text = gData(4)
                 Me.txtDestinationUpload.Text = gData(5)
                 If (gData(6) <> "") Then
-                    Me.chkIncludeSubdirUpload.Checked = CBool(gData(6))
+                    Me.chkCreateDirUpload.Checked = (gData(6) = "yes")
                 End If
                 Me.txtDestinationFilename.Text = gData(7)
         End Select
@@ -463,7 +461,7 @@ Partial Public Class frmCommandFTP
         Me.txtLogfile.Text = gData(29)
 
         If (gData(30) <> "") Then
-            Me.chkCheckStableTime.Checked = CBool(gData(30))
+            Me.chkCheckStableTime.Checked = (gData(30) = "yes")
         End If
         If (gData(31) <> "") Then
             Me.txtStableTime.Text = gData(31)
@@ -475,31 +473,29 @@ Partial Public Class frmCommandFTP
         Me.txtCertificate.Text = gData(33)
 
         If (gData(34) <> "") Then
-            Me.chkUseControlAddress.Checked = CBool(gData(34))
+            Me.chkUseControlAddress.Checked = (gData(34) = "yes")
         End If
         If (gData(35) <> "") Then
-            Me.chkSecureMode.Checked = CBool(gData(35))
+            Me.chkSecureMode.Checked = (gData(35) = "yes")
         End If
         If (gData(36) <> "") Then
-            Me.chkRename.Checked = CBool(gData(36))
+            Me.chkRename.Checked = (gData(36) = "yes")
         End If
         Me.txtTempfilename.Text = gData(37)
         If (gData(38) <> "") Then
-            Me.chkGenerateTemp.Checked = CBool(gData(38))
+            Me.chkGenerateTemp.Checked = (gData(38) = "yes")
         End If
         If (gData(39) <> "") Then
-            Me.chkSkipExisting.Checked = CBool(gData(39))
+            Me.chkSkipExisting.Checked = (gData(39) = "yes")
         End If
         If (gData(40) <> "") Then
             Me.txtUploadMask.Text = gData(40)
         End If
-        ' This runs after the per-type branch, so for upload steps a non-empty gData(41) decides
-        ' chkIncludeSubdirUpload over gData(6).
         If (gData(41) <> "") Then
-            Me.chkIncludeSubdirUpload.Checked = CBool(gData(41))
+            Me.chkIncludeSubdirUpload.Checked = (gData(41) = "yes")
         End If
         If (gData(42) <> "") Then
-            Me.chkRemoveDir.Checked = CBool(gData(42))
+            Me.chkRemoveDir.Checked = (gData(42) = "yes")
         End If
 
     End Sub

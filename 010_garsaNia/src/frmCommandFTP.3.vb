@@ -60,10 +60,10 @@ Partial Public Class frmCommandFTP
                 spCommand = gCommandName
 
 
-                ' Commands not listed here, such as ftp_command, need only a host and a port.
+                ' Commands not listed here, such as FTP Command, need only a host and a port.
                 Select Case spCommand
 
-                    Case "ftp_rename", "ftp_move"
+                    Case "FTP Rename", "ftp_move"
 
                         'Do some error checking first
 
@@ -113,7 +113,7 @@ Partial Public Class frmCommandFTP
 
                         End If
 
-                    Case "ftp_download", "ftp_selectivedownload"
+                    Case "FTP Download", "ftp_selectivedownload"
 
                         'Do some error checking first
 
@@ -160,7 +160,7 @@ Partial Public Class frmCommandFTP
 
                         End If
 
-                    Case "ftp_upload", "ftp_selectiveupload"
+                    Case "FTP Upload", "ftp_selectiveupload"
 
 
                         'Do some error checking first
@@ -192,20 +192,18 @@ Partial Public Class frmCommandFTP
 
                 gData(0) = txtHostname.Text
                 gData(1) = txtUsername.Text
-                ' The stored value always ends in four percent signs, so an empty password is
-                ' stored as just those four characters.
-                gData(2) = txtPassword.Text & "%%%%"
+                ' The stored value always ends in PWIDENT, which the daemon strips before the run.
+                gData(2) = txtPassword.Text & PWIDENT
                 gData(3) = txtPort.Text
 
 
                 'Now determine what command we're dealing with
                 Select Case gCommandName
 
-                    ' Each row becomes first cell, "</command>", second cell, " expected='", third
-                    ' cell and "'", with no separator between rows. For example, rows (CWD, /in,
-                    ' 250) and (PWD, empty, 257) give "CWD</command>/in
-                    ' expected='250'PWD</command> expected='257'".
-                    Case "ftp_command"
+                    ' Each row becomes command^argument^variable followed by ",", as Load reads it.
+                    ' For example, rows (Cwd, /in, $Dir) and (Pwd, empty, empty) give
+                    ' "Cwd^/in^$Dir,Pwd^^,".
+                    Case "FTP Command"
 
 
                         gData(4) = ""
@@ -219,29 +217,29 @@ Partial Public Class frmCommandFTP
                             ' keep the surrounding markers.
                             If Not gridRow.Cells(0).Value Is Nothing Then
 
-                                gData(4) = gData(4) & gridRow.Cells(0).Value.ToString() & "</command>"
+                                gData(4) = gData(4) & gridRow.Cells(0).Value.ToString() & "^"
 
                                 If Not gridRow.Cells(1).Value Is Nothing Then gData(4) = gData(4) & gridRow.Cells(1).Value.ToString()
 
-                                gData(4) = gData(4) & " expected='"
+                                gData(4) = gData(4) & "^"
 
                                 If Not gridRow.Cells(2).Value Is Nothing Then gData(4) = gData(4) & gridRow.Cells(2).Value.ToString()
 
-                                gData(4) = gData(4) & "'"
+                                gData(4) = gData(4) & ","
 
                             End If
 
                         Next
 
-                    Case "ftp_rename", "ftp_move"
+                    Case "FTP Rename", "ftp_move"
 
                         gData(4) = txtRenameSource.Text
                         gData(5) = txtRenameDestination.Text
 
 
-                    Case "ftp_download", "ftp_selectivedownload"
+                    Case "FTP Download", "ftp_selectivedownload"
 
-                        gData(4) = txtSourceUpload.Text
+                        gData(4) = txtRootPath.Text
 
                         gData(5) = txtSearchPattern.Text
 
@@ -265,7 +263,7 @@ Partial Public Class frmCommandFTP
 
                         End If
 
-                    Case "ftp_upload", "ftp_selectiveupload"
+                    Case "FTP Upload", "ftp_selectiveupload"
 
                         gData(4) = txtSourceUpload.Text
 
@@ -277,13 +275,13 @@ Partial Public Class frmCommandFTP
                 Select Case gCommandName
 
                     ' Slots 8 and 9 are written only for download commands.
-                    Case "ftp_download", "ftp_selectivedownload"
+                    Case "FTP Download", "ftp_selectivedownload"
 
                         'Now save the fields of the Advanced page
 
                         gData(8) = txtDestinationFolder.Text
 
-                        If optOverwriteSkip.Checked = True Then
+                        If optOverwriteOverwrite.Checked = True Then
 
                             gData(9) = "overwrite"
 
@@ -293,7 +291,7 @@ Partial Public Class frmCommandFTP
 
                         End If
 
-                    Case "ftp_upload", "ftp_selectiveupload"
+                    Case "FTP Upload", "ftp_selectiveupload"
 
                         ' Upload writes slots 5 to 7, which download uses for pattern, subfolders
                         ' and all files. The meaning of slots 4 to 9 therefore depends on
@@ -407,7 +405,7 @@ Partial Public Class frmCommandFTP
 
                 End If
 
-                If chkUseProxy.Checked = True Then
+                If chkIgnoreDate.Checked = True Then
 
                     gData(22) = "yes"
 
@@ -421,9 +419,8 @@ Partial Public Class frmCommandFTP
                 gData(24) = txtProxyHost.Text
                 gData(25) = txtProxyPort.Text
                 gData(26) = txtProxyUsername.Text
-                ' The proxy password gets the same four-character suffix as the login password in
-                ' slot 2.
-                gData(27) = txtProxyPassword.Text & "%%%%"
+                ' The proxy password gets the same suffix as the login password in slot 2.
+                gData(27) = txtProxyPassword.Text & PWIDENT
 
                 'Now save the Misc tab
 
@@ -530,7 +527,7 @@ Partial Public Class frmCommandFTP
 
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         'Handle cancel
 
@@ -546,7 +543,7 @@ Partial Public Class frmCommandFTP
 
     End Sub
 
-    Private Sub cmdBrowseDestination_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseDestination_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseDestination.Click
 
         With FolderBrowserDialog
 
@@ -572,5 +569,182 @@ Partial Public Class frmCommandFTP
         End With
 
     End Sub
+
+    Private Sub chkCheckStableTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCheckStableTime.CheckedChanged
+
+        ' The stable time is used only while the check is on.
+        picStableTime.Enabled = chkCheckStableTime.Checked
+        txtStableTime.Enabled = chkCheckStableTime.Checked
+        lblStableTime.Enabled = chkCheckStableTime.Checked
+
+    End Sub
+
+    Private Sub chkGenerateTemp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkGenerateTemp.CheckedChanged
+
+        ' A generated temporary name takes the place of a typed one.
+        picTempfilename.Enabled = Not chkGenerateTemp.Checked
+        txtTempfilename.Enabled = Not chkGenerateTemp.Checked
+
+    End Sub
+
+    Private Sub chkUploadMulti_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUploadMulti.CheckedChanged
+
+        ' The mask, subfolder and skip options apply to an upload of several files only.
+        lblMask.Enabled = chkUploadMulti.Checked
+        picUploadMask.Enabled = chkUploadMulti.Checked
+        txtUploadMask.Enabled = chkUploadMulti.Checked
+        chkIncludeSubdirUpload.Enabled = chkUploadMulti.Checked
+        chkSkipExisting.Enabled = chkUploadMulti.Checked
+
+    End Sub
+
+    Private Sub cmbProxyType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProxyType.SelectedIndexChanged
+
+        Dim bServer As Boolean = True
+        Dim bLogin As Boolean = True
+
+        ' Shows only the proxy fields that the chosen type uses: none without a proxy, host and
+        ' port for SOCKS 4, all of them for the others. Hidden fields keep their text.
+        Select Case cmbProxyType.Text
+            Case "NONE", ""
+                bServer = False
+                bLogin = False
+            Case "Socks4", "Socks4a"
+                bLogin = False
+        End Select
+
+        picProxyHost.Visible = bServer
+        txtProxyHost.Visible = bServer
+        lblProxyHost.Visible = bServer
+        picProxyPort.Visible = bServer
+        txtProxyPort.Visible = bServer
+        lblProxyPort.Visible = bServer
+        picProxyUsername.Visible = bLogin
+        txtProxyUsername.Visible = bLogin
+        lblProxyUsername.Visible = bLogin
+        picProxyPassword.Visible = bLogin
+        txtProxyPassword.Visible = bLogin
+        lblProxyPassword.Visible = bLogin
+
+    End Sub
+
+    Private Sub cmdBrowseSourceUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseSourceUpload.Click
+
+        With OpenFileDialog
+
+            .FileName = ""
+            If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then txtSourceUpload.Text = .FileName
+
+        End With
+
+    End Sub
+
+    Private Sub cmdSelectCertificate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectCertificate.Click
+
+        With New CertificateListForm(False, False, Briderix.PowerTCP.Ftp.CertificateStoreLocation.CurrentUser, Briderix.PowerTCP.Ftp.CertificateStoreName.My)
+            If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                ' Kept in a field, so OK stores it in slot 32 next to the certificate name.
+                lCertificateInfo = .storeLocation & "\" & .storeName
+                txtCertificate.Text = .SelectedCertificate.Name
+            End If
+        End With
+
+    End Sub
+
+#Region "main mouse down"
+
+    ' Each pin focuses its text box, then opens the variables menu at the click point.
+    Private Sub picDestinationFilename_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDestinationFilename.MouseDown
+
+        txtDestinationFilename.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picHostname_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picHostname.MouseDown
+
+        txtHostname.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picPassword_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPassword.MouseDown
+
+        txtPassword.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picProxyHost_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picProxyHost.MouseDown
+
+        txtProxyHost.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picProxyPassword_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picProxyPassword.MouseDown
+
+        txtProxyPassword.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picProxyPort_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picProxyPort.MouseDown
+
+        txtProxyPort.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picRenameDestination_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRenameDestination.MouseDown
+
+        txtRenameDestination.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picRootPath_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRootPath.MouseDown
+
+        txtRootPath.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picSearchPattern_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSearchPattern.MouseDown
+
+        txtSearchPattern.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picStableTime_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picStableTime.MouseDown
+
+        txtStableTime.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picTempfilename_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picTempfilename.MouseDown
+
+        txtTempfilename.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picThrottle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picThrottle.MouseDown
+
+        txtThrottle.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+    Private Sub picUsername_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picUsername.MouseDown
+
+        txtUsername.Focus()
+        gCMmain.Show(sender, e.Location)
+
+    End Sub
+
+#End Region
 
 End Class

@@ -3,6 +3,4 @@ Partial Class frmCommandFTP
 
     Friend WithEvents picDestinationFolder As System.Windows.Forms.PictureBox
     Private components As System.ComponentModel.IContainer
-    ' Read by OK; the designer places no such box, so it stays off the form.
-    Friend WithEvents chkUseProxy As New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
 End Class

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmCommandFTP
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 

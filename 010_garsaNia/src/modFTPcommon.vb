@@ -178,7 +178,7 @@ Module modFTPcommon
             l.Timeout = CInt(Data(12)) * 1000
             l.MaxTransferRate = CInt(Data(29)) * 1024
             l.ServerPort = CInt(Data(4))
-            l.Passive = CBool(Data(15))
+            l.Passive = (Data(15) = "yes")
 
             If Data(35) = ts(26288) Then
                 l.UseControlAddressForPassive = True
@@ -479,7 +479,7 @@ skip2:
                     briderixFTP.Rename(lstrBefore, lstrRemote)
                 ElseIf lblnOverwrite Then
                     Call LogMessage(ts(27832), LogMessageEnum.eNormal, gAutoLog)
-                    lFTPfiles = briderixFTP.Put(Data(5), Data(41), Data(6), CBool(Data(42)), CBool(Data(40)), True)
+                    lFTPfiles = briderixFTP.Put(Data(5), Data(41), Data(6), (Data(42) = "yes"), (Data(40) = "yes"), True)
                     For Each lFTPfile In lFTPfiles
                         lstrSize = lFTPfile.Length.ToString & ts(27876)
                         If Int(lFTPfile.Length / 1024) > 0 Then
@@ -776,7 +776,7 @@ skip2:
             End If
 
             lTraceLogfile = Data(30)
-            lCheckStableTime = CBool(Data(31))
+            lCheckStableTime = (Data(31) = "yes")
             lStableTime = CLng(Data(32))
 
             If FTPconnect(Data, DataOrg) = False Then

@@ -117,7 +117,7 @@ Module modFTPdelete
 
             If Not GetListing(mydir, lCurrentDirectory) Then Return False
 
-            If Subdir = "" Then
+            If Subdir = "1" Then
 
                 If lFileList.Count > 0 Then
                     Dim FlagAgain As Boolean = True
@@ -128,7 +128,7 @@ Module modFTPdelete
                                 lFileList(i).isLink = True
 
                                 FlagAgain = True
-                                DoCwd(lFileList(i).directory & "/" & lFileList(i).name)
+                                DoCwd(lFileList(i).Directory & "/" & lFileList(i).FileName)
                                 Try
                                     mydir = briderixFTP.List("", True)
                                 Catch ex As Exception
@@ -311,8 +311,8 @@ Module modFTPdelete
                 .ServerPort = Data(2)
                 .Passive = CBool(Data(9)) 'passive mode?
 
-                ' Set using control address for data
-                If Data(10) = "Yes" Then
+                ' Set using control address for data (the dialog stores 1 or 0)
+                If Data(10) = "1" Then
                     .UseControlAddressForPassive = True
                 End If
 

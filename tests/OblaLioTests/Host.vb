@@ -10,8 +10,8 @@ Public Module Host
     End Function
 
     ' The daemon's instance: created by name, then given its log settings.
-    Public Function NewPlugin(ByVal logDir As String) As Object
-        Dim p As Object = CreateObject("ixvoloroblaLio.comClass")
+    Public Function NewPlugin(ByVal logDir As String, Optional ByVal progId As String = "ixvoloroblaLio.comClass") As Object
+        Dim p As Object = CreateObject(progId)
         p.Instance = "1"
         p.AutoLog = True
         p.LogDirectory = logDir
@@ -31,12 +31,12 @@ Public Module Host
         Return data
     End Function
 
-    ' ExecuteTrial with the stored data split after a leading "]|[" and padded to MAXDATA; returns
-    ' the variables the daemon reads back.
-    Public Function Run(ByVal p As Object, ByVal data As String) As Dictionary(Of String, String)
-        Dim d() As String = Split("]|[" & data, "]|[")
+    ' ExecuteTrial with the stored data, password marks (PWIDENT) removed, split after a leading "]|["
+    ' and padded to MAXDATA, as the daemon does; returns the variables the daemon reads back.
+    Public Function Run(ByVal p As Object, ByVal data As String, Optional ByVal cmd As String = "SetVariable") As Dictionary(Of String, String)
+        Dim d() As String = Split("]|[" & Replace(data, "_$PW$_", ""), "]|[")
         ReDim Preserve d(50)
-        p.ExecuteTrial("SetVariable", d, d)
+        p.ExecuteTrial(cmd, d, d)
         Dim vars As New Dictionary(Of String, String)
         Dim names() As String = p.UserVarName
         Dim values() As String = p.UserVarData
