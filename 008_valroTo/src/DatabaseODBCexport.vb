@@ -120,17 +120,17 @@ Friend Class DatabaseODBCexport
             lReadOpen = False
             lLastTimeDuration = 0
             lStartTime = Now
-            conString = "Provider=" & lDataSource & ";"
+            conString = "DSN=" & lDataSource & ";"
             ' Each of the user, password and catalog keys is added only when its value is
             ' non-empty.
             If lUsername <> "" Then
-                conString &= "User ID=" & lUsername & ";"
+                conString &= "UID=" & lUsername & ";"
             End If
             If lPassword <> "" Then
-                conString &= "Password=" & lPassword & ";"
+                conString &= "PWD=" & lPassword & ";"
             End If
             If lDatabase <> "" Then
-                conString &= "Initial Catalog=" & lDatabase & ";"
+                conString &= "DATABASE=" & lDatabase & ";"
             End If
 
             dbCon = New OdbcConnection(conString)

@@ -199,7 +199,7 @@ Partial Friend Class DatabaseODBCxml
             tStart = Now
 
             'Creo la stringa di connessione
-            sConnectionString = "Data Source=" & lDataSource & ";"
+            sConnectionString = "DSN=" & lDataSource & ";"
 
             ' Empty values are left out of the string, so the driver or data source defaults
             ' apply.

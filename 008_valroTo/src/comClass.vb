@@ -140,10 +140,9 @@ Public Class comClass
         Get
             Dim errstr As String = ""
             For Each o As clsErrorList In gErrorList
-                ' Each error is written as Command, then a line break, then ID, message, log file,
-                ' timestamp and workflow name. Each of these is followed by ListSep, the last one
-                ' included.
-                errstr = errstr & o.Command & vbCrLf & o.ErrorID & ListSep & o.ErrorMessage & ListSep & o.Logfile & ListSep & o.Timestamp & ListSep & o.WorkflowName & ListSep
+                ' Each error is one row of Command, ID, message, log file, timestamp and workflow
+                ' name joined by ListSep, and every row ends with "}|{", as the daemon reads it.
+                errstr = errstr & o.Command & ListSep & o.ErrorID & ListSep & o.ErrorMessage & ListSep & o.Logfile & ListSep & o.Timestamp & ListSep & o.WorkflowName & "}|{"
             Next
             Return errstr
         End Get

@@ -13,7 +13,7 @@ Partial Public Class frmCommandExportTable
 
 #Region "Form Events"
 
-    Private Sub frmCommandExportTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmCommandExportTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With Me
             Dim prop As clsVariable
 
@@ -70,7 +70,7 @@ Partial Public Class frmCommandExportTable
                             .txtTimeout.Text = gData(4)
                         End If
                         navDBtable.SelectedPage = pageDBtableODBC
-                    Case "MS SQL SERVER"
+                    Case "MICROSOFT SQL SERVER"
                         .txtSQLserver.Text = gData(0)
                         .txtSQLcatalog.Text = gData(1)
                         .txtSQLusername.Text = gData(2)
@@ -173,7 +173,7 @@ Partial Public Class frmCommandExportTable
                 .cmbTable2.Text = gData(28)
             End If
             If gData(21) <> "" Then
-                .chkIndexFields.Checked = CInt(gData(21))
+                .chkEnableTable.Checked = CInt(gData(21))
             End If
             ' A saved variable is restored only if it still appears in the list built above.
             ' Otherwise the combo stays blank.
@@ -215,7 +215,7 @@ Partial Public Class frmCommandExportTable
 #End Region
 #Region "Form Buttons"
 
-    Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
 
 #Region "Save Information"
         ' ReDim without Preserve drops all earlier values. Every one of the 32 slots, 0 to 31, is
@@ -225,7 +225,7 @@ Partial Public Class frmCommandExportTable
         If chkUseBCP.Checked Then
             gData(0) = txtServer.Text
             gData(1) = txtUsernameBCP.Text
-            gData(2) = txtPasswordBCP.Text & "|"
+            gData(2) = txtPasswordBCP.Text & PWIDENT
             ' Bulk copy has no database field, so slot 3 is stored empty to keep the positions
             ' fixed.
             gData(3) = ""
@@ -236,14 +236,14 @@ Partial Public Class frmCommandExportTable
             If navDBtable.SelectedPage.Text = "ODBC" Then
                 gData(0) = cmbDSN.Text
                 gData(1) = txtODBCusername.Text
-                gData(2) = txtODBCpassword.Text & "|"
+                gData(2) = txtODBCpassword.Text & PWIDENT
                 gData(3) = txtODBCdatabase.Text
                 gData(4) = txtTimeout.Text
             Else
                 gData(0) = txtSQLserver.Text
                 gData(1) = txtSQLcatalog.Text
                 gData(2) = txtSQLusername.Text
-                gData(3) = txtSQLpassword.Text & "|"
+                gData(3) = txtSQLpassword.Text & PWIDENT
                 '1 = 1st bit (use login)
                 '0 = use trusted
                 If chkSQLserverUseLogon.Checked Then
@@ -312,13 +312,13 @@ Partial Public Class frmCommandExportTable
             ' An ODBC target keeps no value here. Its table name is saved in slot 28.
             gData(17) = ""
             gData(18) = txtUsername2.Text
-            gData(19) = txtPassword2.Text & "|"
+            gData(19) = txtPassword2.Text & PWIDENT
             gData(20) = txtDatabase2.Text
         Else
             gData(16) = txtSQLexportServer.Text
             gData(17) = txtSQLexportDatabase.Text
             gData(18) = txtSQLexportUsername.Text
-            gData(19) = txtSQLexportPassword.Text & "|"
+            gData(19) = txtSQLexportPassword.Text & PWIDENT
             If chkSQLexportTrusted.Checked Then
                 gData(20) = "1"
             Else
@@ -335,7 +335,7 @@ Partial Public Class frmCommandExportTable
 
 #Region "Export Options"
 
-        If chkIndexFields.Checked Then
+        If chkEnableTable.Checked Then
             gData(21) = "1"
         Else
             ' Unchecked is stored as empty rather than "0". The Load handler skips empty values,

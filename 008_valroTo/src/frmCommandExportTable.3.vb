@@ -1,7 +1,7 @@
 Partial Public Class frmCommandExportTable
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Setting DialogResult on a modal form closes it and returns Cancel to the caller.
         DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
@@ -15,7 +15,7 @@ Partial Public Class frmCommandExportTable
         Dim sDSN As String
         Dim sDescription As String
         Dim iLENDSN As Short, iReturn As Short
-        Dim iEnv As Integer
+        Dim iEnv As IntPtr
         'Clear lists
         cmbDSN.Items.Clear()
         cmbDSN2.Items.Clear()

@@ -35,7 +35,7 @@ Partial Public Class frmCommandExportTable
     ''' The environment handle comes back through env. Any result other than SQL_SUCCESS means no
     ''' usable handle was made, so SQLDataSources must not be called with it.
     ''' </summary>
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Int32) As Int16
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Int16
 
     ''' <summary>
     ''' SQLDataSources fills szDSN and szDescription in place, so each string must already hold at
@@ -45,7 +45,7 @@ Partial Public Class frmCommandExportTable
     ''' buffer is too small, the call returns SQL_SUCCESS_WITH_INFO (1), not SQL_SUCCESS.
     ''' </summary>
     Private Declare Function SQLDataSources Lib "ODBC32.DLL" ( _
-    ByVal henv As Int32, _
+    ByVal henv As IntPtr, _
     ByVal fDirection As Int16, _
     <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szDSN As String, _
     ByVal cbDSNMax As Int16, ByRef pcbDSN As Int16, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef szDescription As String, _

@@ -3,7 +3,7 @@ Imports ActiproSoftware.SyntaxEditor
 Partial Public Class frmCommandScriptObject
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Sub frmCommandScriptObject_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmCommandScriptObject_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         cmbVarTable.Items.Clear()
         cmbVarView.Items.Clear()
@@ -109,7 +109,7 @@ Partial Public Class frmCommandScriptObject
 
     End Sub
 
-    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOk.Click
 
         ' ReDim without Preserve throws away the old array and makes 19 empty slots, 0 through 18.
         ' Every slot is rewritten below, which keeps the layout the load handler reads back.

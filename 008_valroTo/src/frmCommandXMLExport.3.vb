@@ -15,7 +15,7 @@ Partial Public Class frmCommandXMLexport
         Dim pcbDescription As Int16
         Dim szDescription As String
         Dim ReturnCode As Int16
-        Dim henv As Int32
+        Dim henv As IntPtr
         Const SQL_SUCCESS As Integer = 0
 
         ' Fill DSN

@@ -1,15 +1,15 @@
 Partial Public Class frmCommandXMLexport
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Sub frmCommandXMLexport_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmCommandXMLexport_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If xmlInternal Is Nothing = False Then
-            xmlInternal.Close()
+            xmlInternal.Connection.Close()
         End If
         xmlInternal = Nothing
 
     End Sub
 
-    Private Sub frmCommandXMLexport_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmCommandXMLexport_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         With Me
             .txtXMLOutputFile.Text = gData(4)
             'SELECT SOURCEindex OUTPUT CONFIG

@@ -6,7 +6,7 @@ Imports ixvolorDatafile
 Partial Public Class frmCommandXMLexport
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Sub cmdXMLconfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdXMLconfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXMLconfig.Click
 
         Dim arr() As String
 
@@ -62,7 +62,7 @@ Partial Public Class frmCommandXMLexport
             End If
 
             If Not OpenExternal(arr) Then
-                MessageBox.Show("Unable to connect to SQL server with supplied information. Error: " & xmlExternal.errMessage, "Connection failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Unable to connect to SQL server with supplied information. Error: " & xmlExternal.ErrorMessage, "Connection failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
 
@@ -82,7 +82,7 @@ Partial Public Class frmCommandXMLexport
         ' The connection closes whether the editor returned OK or not, even if it was already open
         ' before this click.
         If xmlExternal.IsOpen Then
-            xmlExternal.CloseConnection()
+            xmlExternal.Connection.Close()
         End If
 
         ' A fresh instance makes the next click reconnect with whatever the fields then hold.

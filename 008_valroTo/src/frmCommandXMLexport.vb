@@ -51,7 +51,7 @@ Partial Public Class frmCommandXMLexport
     ''' driver manager writes into them. pcbDSN and pcbDescription receive the lengths actually
     ''' written, which are used to trim the padded buffers.
     ''' </summary>
-    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Short, _
+    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, _
     ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, _
     ByVal szDescription As String, ByVal cbDescriptionMax As Short, _
     ByRef pcbDescription As Short) As Short
@@ -60,7 +60,7 @@ Partial Public Class frmCommandXMLexport
     ''' Fills env with the environment handle that SQLDataSources needs as henv, so this must
     ''' succeed before any data source can be listed.
     ''' </summary>
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -4,7 +4,8 @@ Imports System.Data.SqlClient
 
 Module modBulkImport
     ''' <summary>
-    ''' Ticks once a second while a PAUSE run waits, and each tick adds one to intTimer.
+    ''' Ticks once a second while a run with logging disabled waits, and each tick adds one to
+    ''' intTimer.
     ''' </summary>
     Private WithEvents lTimer As New System.Timers.Timer(1000)
     Private intTimer As Integer = 0
@@ -20,7 +21,7 @@ Module modBulkImport
             Command(1) = Data(5)          'Table
             Command(2) = " in "           'Argument
             Command(3) = Data(7)          'DataFile
-            Command(4) = ".txt"
+            Command(4) = ""
             LogMessage(String.Concat(Command), LogMessageEnum.eNormal, gAutoLog, False)
 
             LogMessage("Opening specified text file.", LogMessageEnum.eNormal, gAutoLog, False)
@@ -45,32 +46,33 @@ Module modBulkImport
             Dim intTimeout As Integer
             myProcess = New Process
             myProcess.StartInfo.FileName = "bcp.exe" 'executable to run
-            myProcess.StartInfo.Arguments = Data(5) + " in " + Data(7) + ".txt -d " + Data(1)
-            ' TRUSTED adds -T for a trusted connection. Any other value sends Data(2) and Data(3)
-            ' with -U and -P.
-            If Data(9) = "TRUSTED" Then
+            myProcess.StartInfo.Arguments = Data(5) + " in " + Data(7) + " -S " + Data(1)
+            ' "1" adds -T for a trusted connection. Any other value sends Data(2) and Data(3) with
+            ' -U and -P.
+            If Data(9) = "1" Then
                 LogMessage("Using trusted connection for bcp.", LogMessageEnum.eNormal, gAutoLog, False)
                 myProcess.StartInfo.Arguments += " -T "
             Else
                 myProcess.StartInfo.Arguments += " -U " + Data(2) + " -P " + Data(3)
             End If
-            If Data(8) = "CHARACTER" Then
+            If Data(8) <> "1" Then
                 LogMessage("Using character file for bcp.", LogMessageEnum.eNormal, gAutoLog, False)
                 myProcess.StartInfo.Arguments += " -c "
             Else
-                ' A non-character file is loaded as Unicode (-w), starting at the row given by
-                ' Data(6) (-F).
-                myProcess.StartInfo.Arguments += " -w -F" + Data(6) + " "
+                ' A native file (-n) holds the database's own data types.
+                myProcess.StartInfo.Arguments += " -n "
             End If
-            If Data(11) <> "" Then
-                LogMessage("Using delimiter: " + Data(11), LogMessageEnum.eNormal, gAutoLog, False)
-                myProcess.StartInfo.Arguments += " -d" + Data(11)
+            If Data(6) <> "" Then
+                LogMessage("Using delimiter: " + Data(6), LogMessageEnum.eNormal, gAutoLog, False)
+                myProcess.StartInfo.Arguments += " -t" + Data(6)
             End If
+            ' The code page of the file's character data.
+            If Data(11) <> "" Then myProcess.StartInfo.Arguments += " -C " + Data(11)
             myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             myProcess.StartInfo.UseShellExecute = False
-            ' Output is only redirected when the run is not PAUSE, so bcp messages reach the data
-            ' events and the log.
-            If Data(10) <> "PAUSE" Then
+            ' Output is only redirected while logging is not disabled ("1"), so bcp messages reach
+            ' the data events and the log.
+            If Data(10) <> "1" Then
                 myProcess.StartInfo.RedirectStandardError = True
                 myProcess.StartInfo.RedirectStandardOutput = True
                 myProcess.EnableRaisingEvents = True
@@ -82,22 +84,22 @@ Module modBulkImport
 
             myProcess.Start() 'run the bcp.exe process
 
-            If Data(10) <> "PAUSE" Then
+            If Data(10) <> "1" Then
                 ' Async reading needs redirected streams and a started process, so it comes after
-                ' Start and is skipped for PAUSE.
+                ' Start and is skipped when logging is disabled.
                 myProcess.BeginOutputReadLine()
                 myProcess.BeginErrorReadLine()
             End If
             LogMessage("Started " + myProcess.Id.ToString + " - bcp.exe", LogMessageEnum.eNormal, gAutoLog, False)
             Dim strLogArguments As String = myProcess.StartInfo.Arguments
-            If Data(9) <> "TRUSTED" AndAlso Data(3) <> "" Then
+            If Data(9) <> "1" AndAlso Data(3) <> "" Then
                 ' The password is masked before the arguments are logged. An empty password is
                 ' skipped so the text is left as it is.
                 strLogArguments = strLogArguments.Replace(" -P " + Data(3), " -P ****")
             End If
             LogMessage("Arguments: " + strLogArguments, LogMessageEnum.eNormal, gAutoLog, False)
-            If Data(10) <> "PAUSE" Then
-                ' This wait has no timeout, so a non-PAUSE run blocks until bcp exits.
+            If Data(10) <> "1" Then
+                ' This wait has no timeout, so a run that logs blocks until bcp exits.
                 myProcess.WaitForExit()
                 myProcess.CancelOutputRead()
                 myProcess.CancelErrorRead()

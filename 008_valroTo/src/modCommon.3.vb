@@ -1,5 +1,5 @@
 ''' <summary>
-''' What this part's code uses and no file of it holds: the host's delimiters, the words the table
+''' What this part's code uses and no file of it holds: the host's delimiters, the values the table
 ''' export compares its settings with, the XML export's numbered texts and query placeholders, and
 ''' two small helpers of the setup forms.
 ''' </summary>
@@ -10,21 +10,19 @@ Partial Module modCommon
     Friend Const ListSep As String = "]|["
     Friend Const StrFld As String = "]~["
 
-    ' Object kinds, modes and options of the table export.
-    Friend Const langTable As String = "TABLE"
-    Friend Const langView As String = "VIEW"
-    Friend Const langMaterializedView As String = "MATERIALIZED VIEW"
-    Friend Const langSQLserver As String = "SQL SERVER"
-    Friend Const langReview As String = "REVIEW"
-    Friend Const langIndexRename As String = "RENAME"
-    Friend Const langCluster As String = "CLUSTER"
-    Friend Const langClusterAlways As String = "CLUSTER ALWAYS"
-    Friend Const langClusterAndIndex As String = "CLUSTER AND INDEX"
-    Friend Const langClustered As String = "CLUSTERED"
-    Friend Const langAppend As String = "APPEND"
+    ' Options of the table export: a box of its dialog saved as "1" (append, native mode, disable
+    ' logging, the table script, its table drop, the index script, its index drop); modes the dialog
+    ' has no box for; the index kind the server reports.
+    Friend Const langAppend As String = "1"
+    Friend Const langNative As String = "1"
+    Friend Const langBCPhalt As String = "1"
+    Friend Const langIndexRename As String = "1"
+    Friend Const langCluster As String = "1"
+    Friend Const langClusterAndIndex As String = "1"
     Friend Const langOptimized As String = "OPTIMIZED"
-    Friend Const langNative As String = "NATIVE"
-    Friend Const langBCPhalt As String = "HALT"
+    Friend Const langReview As String = "REVIEW"
+    Friend Const langClusterAlways As String = "CLUSTER ALWAYS"
+    Friend Const langClustered As String = "CLUSTERED"
 
     ' The XML export's numbered texts (hidden text, see stubs/StringTable).
     Friend gLangRes As New LanguageStrings
@@ -41,7 +39,7 @@ Partial Module modCommon
             Dim posEnd As Integer = QueryString.IndexOf(strEnd, posStart + strStart.Length)
             If posEnd < 0 Then Exit Do
             Dim IDinf() As String = QueryString.Substring(posStart + strStart.Length, posEnd - posStart - strStart.Length).Split(CChar("!"))
-            Dim strValue As String = xmlExternal.Reader(CInt(IDinf(0))).Item(IDinf(1)).ToString().Trim()
+            Dim strValue As String = xmlExternal.ReadIndex(CInt(IDinf(0))).Item(IDinf(1)).ToString().Trim()
             QueryString = QueryString.Substring(0, posStart) & strValue & QueryString.Substring(posEnd + strEnd.Length)
             posStart = QueryString.IndexOf(strStart, posStart + strValue.Length)
         Loop

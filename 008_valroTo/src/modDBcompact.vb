@@ -13,8 +13,9 @@ Module modDBcompact
         Dim DT As DataTable
 
         Try
-            ' Old tables are dropped only when Data(2) is "file". Compacting runs either way.
-            If Data(2) = "file" Then
+            ' Old tables are dropped only when Data(2) is "1", as the dialog saves the box. Compacting
+            ' runs either way.
+            If Data(2) = "1" Then
                 LogMessage("Interrogating DB schema: " + Data(3) + " days.", LogMessageEnum.eNormal, gAutoLog, False)
 
                 Dim MyOleDbConnection As New OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; Data Source=" & Data(1))

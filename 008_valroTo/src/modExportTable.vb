@@ -55,22 +55,16 @@ Module modExportTable
     Friend Sub RunExportTable(ByVal Data() As String, ByVal DataOrg() As String)
         Try
 
-            Dim TargetServer As String = ""
             Dim oCurIndex As New clsIndex
             cIndexes = New Collection
 
-            ' Any target type other than table, view or materialized view is handled as a table.
-            If (Data(16) <> langTable) And (Data(16) <> langView) And (Data(16) <> langMaterializedView) Then
-                TargetServer = langTable
-            Else
-                TargetServer = Data(16)
-            End If
-
             ' Export 
 
-            If TargetServer = langTable Or TargetServer = langMaterializedView Then
+            ' Data(16) holds what the dialog exports: T the rows to the file, S the SQL scripts, B
+            ' both. Any other value exports the rows, as the dialog reads it.
+            If Data(16) <> "S" Then
 
-                If Data(10) = "On" Then
+                If Data(10) = "1" Then
 
                     LogMessage("Export database " & Data(6) & " from " & Data(8) & " started", LogMessageEnum.eNormal, gAutoLog, False)
                     LogMessage("Starting", LogMessageEnum.eNormal, gAutoLog, False)
@@ -89,41 +83,42 @@ Module modExportTable
                     LogMessage("Anonymize data", LogMessageEnum.eNormal, gAutoLog, False)
                     LogMessage("Source table is " & Data(6), LogMessageEnum.eNormal, gAutoLog, False)
 
-                    ' An empty backend type is treated the same as SQL Server, using the ODBC
-                    ' export class.
-                    If (Data(28) = langSQLserver) Or (Data(28) = "") Then
+                    ' The source page of the dialog: ODBC (or none) uses the ODBC export class,
+                    ' Microsoft SQL Server the SQL Server one.
+                    If (Data(28) = "ODBC") Or (Data(28) = "") Then
                         lDatabase = New DatabaseODBCexport
-                        lDatabase.ConnectionTimeOUt = Data(1)
-                        lDatabase.ConnectionSetODBC = Data(2)
-                        lDatabase.ConnectionSetLogin = Data(3)
-                        lDatabase.ConnectionSetPassword = Data(4)
-                        lDatabase.ConnectionSetPort = CType(Data(5), Integer)
-                        lDatabase.ConnectionSetDatabase = CType(Data(5), Integer)
+                        lDatabase.DataSource = Data(1)
+                        lDatabase.Username = Data(2)
+                        lDatabase.Password = Data(3)
+                        lDatabase.Database = Data(4)
+                        lDatabase.ConnectionTimeout = Data(5)
                         LogMessage("Load " & Data(1) & " database", LogMessageEnum.eNormal, gAutoLog, False)
                     Else
                         lDatabase = New DatabaseSQLSERVERexport
-                        lDatabase.ConnectionTimeOUt = Data(1)
-                        lDatabase.ConnectionSetODBC = Data(2)
-                        lDatabase.ConnectionSetLogin = Data(3)
-                        lDatabase.ConnectionSetPassword = Data(4)
+                        lDatabase.Server = Data(1)
+                        lDatabase.Database = Data(2)
+                        lDatabase.Username = Data(3)
+                        lDatabase.Password = Data(4)
                         ' Data(5) holds two flag characters, each converted with CBool. A string
                         ' shorter than 2 characters makes Substring throw, which ends the step
                         ' through the outer catch.
-                        lDatabase.ConnectionSetTruestedConnection = CBool(Data(5).Substring(0, 1))
-                        lDatabase.ConnectionSetOptimizeConcurencyaLocks = CBool(Data(5).Substring(1, 1))
+                        lDatabase.UseLogonIdentity = CBool(Data(5).Substring(0, 1))
+                        lDatabase.PersisSecurityInfo = CBool(Data(5).Substring(1, 1))
                         LogMessage("Load " & Data(1) & " database", LogMessageEnum.eNormal, gAutoLog, False)
                     End If
 
-                    If lDatabase.ConnectionOpen Then
+                    If lDatabase.Open Then
 
-                        If Data(14) = langView Then
+                        ' Data(14) is "1" when the dialog's query (Data(15)) is exported instead
+                        ' of the table.
+                        If Data(14) = "1" Then
                             LogMessage("Open view " & Data(15).Replace("]", "].["), LogMessageEnum.eNormal, gAutoLog, False)
-                            If Not lDatabase.FreeSQLexecute(Data(15).Replace("]", "].[")) Then
-                                LogMessage("Open error " & lDatabase.LastSQLError, LogMessageEnum.eError, True, False)
+                            If Not lDatabase.Query(Data(15)) Then
+                                LogMessage("Open error " & lDatabase.ErrorMessage, LogMessageEnum.eError, True, False)
                             End If
                         Else
-                            If Not lDatabase.FreeSQLexecute("select * From " & Data(6)) Then
-                                LogMessage("Open error " & lDatabase.LastSQLError, LogMessageEnum.eError, True, False)
+                            If Not lDatabase.Query("select * From " & Data(6)) Then
+                                LogMessage("Open error " & lDatabase.ErrorMessage, LogMessageEnum.eError, True, False)
                             End If
                         End If
 
@@ -135,12 +130,12 @@ Module modExportTable
 
                     Else
 
-                        LogMessage("Data access error. " & lDatabase.LastSQLError, LogMessageEnum.eError, True, False)
+                        LogMessage("Data access error. " & lDatabase.ErrorMessage, LogMessageEnum.eError, True, False)
 
                     End If
 
                     ' Close is called whether or not the connection opened.
-                    lDatabase.ConnectionClose()
+                    lDatabase.Connection.Close()
                     lDatabase = Nothing
 
                     LogMessage("End", LogMessageEnum.eNormal, gAutoLog, False)
@@ -149,7 +144,8 @@ Module modExportTable
 
             End If
 
-            If (TargetServer = langTable) Or (TargetServer = langMaterializedView) Then
+            ' The SQL scripts of the target table, for S or B.
+            If (Data(16) = "S") Or (Data(16) = "B") Then
 
                 '  Save Indix
 
@@ -171,15 +167,15 @@ Module modExportTable
 
                 Dim lDatabase
 
-                If (Data(27) = langTable) Or (Data(27) = "") Then
+                ' The target page of the dialog, ODBC or SQL Server.
+                If (Data(27) = "ODBC") Or (Data(27) = "") Then
 
                     lDatabase = New DatabaseODBCexport
 
-                    lDatabase.ConnectionTimeOUt = Data(17)
-
-                    lDatabase.ConnectionSetODBC = Data(19)
-                    lDatabase.ConnectionSetLogin = Data(20)
-                    lDatabase.ConnectionSetPassword = Data(21)
+                    lDatabase.DataSource = Data(17)
+                    lDatabase.Username = Data(19)
+                    lDatabase.Password = Data(20)
+                    lDatabase.Database = Data(21)
 
                     LogMessage("Load " & Data(17) & " database", LogMessageEnum.eNormal, gAutoLog, False)
 
@@ -187,19 +183,18 @@ Module modExportTable
 
                     lDatabase = New DatabaseSQLSERVERexport
 
-                    lDatabase.ConnectionTimeOUt = Data(17)
-
-                    lDatabase.ConnectionSetODBC = Data(18)
-                    lDatabase.ConnectionSetLogin = Data(19)
-                    lDatabase.ConnectionSetPassword = Data(20)
-                    lDatabase.ConnectionSetTruestedConnection = CBool(Data(21).Substring(0, 1))
-                    lDatabase.ConnectionSetOptimizeConcurencyaLocks = CBool(Data(21).Substring(1, 1))
+                    lDatabase.Server = Data(17)
+                    lDatabase.Database = Data(18)
+                    lDatabase.Username = Data(19)
+                    lDatabase.Password = Data(20)
+                    lDatabase.UseLogonIdentity = CBool(Data(21).Substring(0, 1))
+                    lDatabase.PersisSecurityInfo = CBool(Data(21).Substring(1, 1))
 
                     LogMessage("Load " & Data(17) & " database", LogMessageEnum.eNormal, gAutoLog, False)
 
                 End If
 
-                If lDatabase.ConnectionOpen Then
+                If lDatabase.Open Then
 
                     If Data(22) = langIndexRename Then
 
@@ -221,11 +216,11 @@ Module modExportTable
 
                         ' Single quotes in the name are doubled so it stays inside the SQL
                         ' literal. The filter is by TABLE_NAME only.
-                        If lDatabase.FreeSQLexecute("SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, NUMERIC_PRECISION, NUMERIC_SCALE, DATETIME_PRECISION, IS_NULLABLE FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '" & Replace(mTable, "'", "''") & "' ORDER BY ORDINAL_POSITION") Then
-                            While lDatabase.rExecut.Read
-                                mJoinIndexes = mJoinIndexes & "    [" & lDatabase.rExecut()("COLUMN_NAME") & "] [" & lDatabase.rExecut()("DATA_TYPE") & "]"
+                        If lDatabase.Query("SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, NUMERIC_PRECISION, NUMERIC_SCALE, DATETIME_PRECISION, IS_NULLABLE FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '" & Replace(mTable, "'", "''") & "' ORDER BY ORDINAL_POSITION") Then
+                            While lDatabase.Read.Read
+                                mJoinIndexes = mJoinIndexes & "    [" & lDatabase.Read()("COLUMN_NAME") & "] [" & lDatabase.Read()("DATA_TYPE") & "]"
 
-                                Dim mLength As String = lDatabase.rExecut()("CHARACTER_MAXIMUM_LENGTH") & ""
+                                Dim mLength As String = lDatabase.Read()("CHARACTER_MAXIMUM_LENGTH") & ""
                                 ' INFORMATION_SCHEMA reports -1 for (max) types. Appending ""
                                 ' turns a DBNull length into an empty string.
                                 If mLength = "-1" Then
@@ -234,23 +229,23 @@ Module modExportTable
 
                                 ' Types not listed here (int, datetime and so on) are written
                                 ' without a length or precision suffix.
-                                Select Case lDatabase.rExecut()("DATA_TYPE")
+                                Select Case lDatabase.Read()("DATA_TYPE")
                                     Case "varchar"
                                         mJoinIndexes = mJoinIndexes & "(" & mLength & ")"
                                     Case "datetime2"
-                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.rExecut()("DATETIME_PRECISION") & ")"
+                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.Read()("DATETIME_PRECISION") & ")"
                                     Case "time"
-                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.rExecut()("DATETIME_PRECISION") & ")"
+                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.Read()("DATETIME_PRECISION") & ")"
                                     Case "decimal"
-                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.rExecut()("NUMERIC_PRECISION") & ", " & lDatabase.rExecut()("NUMERIC_SCALE") & ")"
+                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.Read()("NUMERIC_PRECISION") & ", " & lDatabase.Read()("NUMERIC_SCALE") & ")"
                                     Case "nvarchar"
                                         mJoinIndexes = mJoinIndexes & "(" & mLength & ")"
                                     Case "numeric"
-                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.rExecut()("NUMERIC_PRECISION") & ", " & lDatabase.rExecut()("NUMERIC_SCALE") & ")"
+                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.Read()("NUMERIC_PRECISION") & ", " & lDatabase.Read()("NUMERIC_SCALE") & ")"
                                     Case "char"
                                         mJoinIndexes = mJoinIndexes & "(" & mLength & ")"
                                     Case "datetimeoffset"
-                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.rExecut()("DATETIME_PRECISION") & ")"
+                                        mJoinIndexes = mJoinIndexes & "(" & lDatabase.Read()("DATETIME_PRECISION") & ")"
                                     Case "nchar"
                                         mJoinIndexes = mJoinIndexes & "(" & mLength & ")"
                                     Case "varbinary"
@@ -258,7 +253,7 @@ Module modExportTable
                                 End Select
 
                                 Dim mNull As String = " NULL"
-                                If lDatabase.rExecut()("IS_NULLABLE") = "NO" Then
+                                If lDatabase.Read()("IS_NULLABLE") = "NO" Then
                                     mNull = " NOT NULL"
                                 End If
                                 mJoinIndexes = mJoinIndexes & mNull & "," & vbNewLine
@@ -282,14 +277,13 @@ Module modExportTable
                         mJoinIndexes = ""  ' must reset on save pk
 
                         Dim SQLColumsUsed() As String = {Nothing, Nothing, Nothing, Nothing, mTable}
-                        If (Data(27) = langTable) Or (Data(27) = "") Then
+                        If (Data(27) = "ODBC") Or (Data(27) = "") Then
                             SQLColumsUsed = {Nothing, Nothing, mTable}
                         End If
 
-                        ' lDatabase is late-bound, so the overload is chosen at run time. The
-                        ' array's length and the slot holding the table name differ between the
-                        ' two backends.
-                        Dim rDataBaseData As DataTable = lDatabase.FreeSQLexecute(SQLColumsUsed)
+                        ' The restrictions' length and the slot holding the table name differ
+                        ' between the two backends.
+                        Dim rDataBaseData As DataTable = lDatabase.SchemaIndexes(SQLColumsUsed)
 
                         For Each rIndex As DataRow In rDataBaseData.Rows
 
@@ -298,7 +292,7 @@ Module modExportTable
                             ' append their column.
                             If indexExists(rIndex("index_name")) Then
 
-                                If (Data(27) = langTable) Or (Data(27) = "") Then
+                                If (Data(27) = "ODBC") Or (Data(27) = "") Then
 
                                     If rIndex("column_order") = "ASC" Then
                                         ' Columns is a ":"-separated list with a trailing ":",
@@ -324,26 +318,26 @@ Module modExportTable
                                 oCurIndex = New clsIndex
                                 oCurIndex.Name = rIndex("index_name")
 
-                                If lDatabase.FreeSQLexecute("select * from sys.indexes where name = '" & Replace(CStr(rIndex("index_name")), "'", "''") & "'") Then
+                                If lDatabase.Query("select * from sys.indexes where name = '" & Replace(CStr(rIndex("index_name")), "'", "''") & "'") Then
 
-                                    If lDatabase.rExecut.Read Then
+                                    If lDatabase.Read.Read Then
 
                                         With oCurIndex
-                                            .PrimaryKey = lDatabase.rExecut()("is_primary_key")
-                                            .Unique = lDatabase.rExecut()("is_unique")
-                                            .PrimaryKey = lDatabase.rExecut()("is_primary_key")
-                                            .IgnoreDupKey = lDatabase.rExecut()("ignore_dup_key")
+                                            .PrimaryKey = lDatabase.Read()("is_primary_key")
+                                            .Unique = lDatabase.Read()("is_unique")
+                                            .PrimaryKey = lDatabase.Read()("is_primary_key")
+                                            .IgnoreDupKey = lDatabase.Read()("ignore_dup_key")
                                             ' SQL Server accepts IGNORE_DUP_KEY = ON only for
                                             ' unique indexes, so the flag is cleared for
                                             ' non-unique ones to keep the generated CREATE valid.
                                             If Not .Unique Then
                                                 .IgnoreDupKey = False
                                             End If
-                                            .isPadded = lDatabase.rExecut()("is_padded")
-                                            .AllowRowLocks = lDatabase.rExecut()("allow_row_locks")
-                                            .AllowPageLocks = lDatabase.rExecut()("allow_page_locks")
-                                            .FillFactor = lDatabase.rExecut()("fill_factor").ToString.Trim
-                                            Dim mTipo As String = lDatabase.rExecut()("type_desc").ToString.Trim.ToUpper
+                                            .isPadded = lDatabase.Read()("is_padded")
+                                            .AllowRowLocks = lDatabase.Read()("allow_row_locks")
+                                            .AllowPageLocks = lDatabase.Read()("allow_page_locks")
+                                            .FillFactor = lDatabase.Read()("fill_factor").ToString.Trim
+                                            Dim mTipo As String = lDatabase.Read()("type_desc").ToString.Trim.ToUpper
                                             If mTipo <> langClustered Then
                                                 .isClustered = True
                                             Else
@@ -356,10 +350,10 @@ Module modExportTable
                                     End If
 
                                 Else
-                                    LogMessage("Index properties error " & lDatabase.LastSQLError, LogMessageEnum.eError, True, False)
+                                    LogMessage("Index properties error " & lDatabase.ErrorMessage, LogMessageEnum.eError, True, False)
                                 End If
 
-                                If (Data(27) = langTable) Or (Data(27) = "") Then
+                                If (Data(27) = "ODBC") Or (Data(27) = "") Then
                                     If rIndex("column_order") = "ASC" Then
                                         oCurIndex.Columns = rIndex("column_name") & ":"
                                     Else
@@ -553,11 +547,11 @@ Module modExportTable
                         LogMessage("End indexes collected into " & DataOrg(25), LogMessageEnum.eNormal, gAutoLog, False)
                     End If
 
-                    lDatabase.ConnectionClose()
+                    lDatabase.Connection.Close()
                     lDatabase = Nothing
 
                 Else
-                    LogMessage("Data access error. " & lDatabase.LastSQLError, LogMessageEnum.eError, True, False)
+                    LogMessage("Data access error. " & lDatabase.ErrorMessage, LogMessageEnum.eError, True, False)
                 End If
 
             End If
@@ -605,13 +599,13 @@ Module modExportTable
                 End If
             End If
 
-            While lDatabase.rExecut.Read
+            While lDatabase.Read.Read
 
                 tString = ""
 
-                For intFor As Integer = 0 To lDatabase.rExecut.FieldCount - 1
+                For intFor As Integer = 0 To lDatabase.Read.FieldCount - 1
                     ' DBNull.ToString returns "", so null values become empty fields.
-                    tString = tString & lDatabase.rExecut.Item(intFor).ToString & Data(7)
+                    tString = tString & lDatabase.Read.Item(intFor).ToString & Data(7)
                 Next
 
                 ' Removes the delimiter added after the last field. With ";" the fields 1 and a
@@ -675,7 +669,7 @@ Module modExportTable
 
             myProcess.StartInfo.FileName = "bcp"
 
-            If Data(14) = langView Then
+            If Data(14) = "1" Then
                 LogMessage("Exporting form view " & Replace(Data(15), "]", "].["), LogMessageEnum.eNormal, gAutoLog, False)
                 ' -T requests a trusted connection and -S names the server.
                 myProcess.StartInfo.Arguments = " " & Data(15).Replace("]", "].[") & " out " & Data(8) & " -T -S" & Data(1)

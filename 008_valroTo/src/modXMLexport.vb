@@ -10,7 +10,7 @@ Partial Module modXMLexport
     ''' Access, ODBC and SQL Server classes.
     ''' </summary>
     Friend xmlInternal As Object = New Object
-    Friend xmlExternal As Object = New Object
+    Friend xmlExternal As Object = New DatabaseODBCxml
     ''' <summary>
     ''' 1-based Collection of clsTagTree entries, each holding Offset and Tag, in the order the
     ''' template is read.
@@ -36,11 +36,11 @@ Partial Module modXMLexport
 
             LogMessage(gLangRes.Strings(604), LogMessageEnum.eNormal, gAutoLog, False)
             If Not OpenInternal() Then
-                LogMessage(gLangRes.Strings(658) & xmlInternal.LastErrorMessage, LogMessageEnum.eError, True, False)
+                LogMessage(gLangRes.Strings(658) & xmlInternal.ErrorMessage, LogMessageEnum.eError, True, False)
                 Exit Sub
             End If
             If Not OpenExternal(Data) Then
-                LogMessage(gLangRes.Strings(764) & xmlExternal.LastErrorMessage, LogMessageEnum.eError, True, False)
+                LogMessage(gLangRes.Strings(764) & xmlExternal.ErrorMessage, LogMessageEnum.eError, True, False)
                 Exit Sub
             End If
             LogMessage(gLangRes.Strings(870), LogMessageEnum.eNormal, gAutoLog, False)
@@ -50,9 +50,9 @@ Partial Module modXMLexport
             LoadInternal()
             LogMessage(gLangRes.Strings(916) & Data(5) & gLangRes.Strings(968), LogMessageEnum.eNormal, gAutoLog, False)
             GenerateXML(Data(5))
-            xmlInternal.Close()
+            xmlInternal.Connection.Close()
             xmlInternal = Nothing
-            xmlExternal.Close()
+            xmlExternal.Connection.Close()
             xmlExternal = Nothing
 
         Catch ex As Exception
@@ -87,7 +87,7 @@ Partial Module modXMLexport
                 End If
             Next
             LogMessage(gLangRes.Strings(1086) & count.ToString() & gLangRes.Strings(1116), LogMessageEnum.eNormal, gAutoLog, False)
-            xmlExternal.SetCounter(count)
+            xmlExternal.RedimQuery(count)
             ' Opened in append mode, so an existing file is extended, not replaced. The system
             ' ANSI code page is used.
             xmlml = New IO.StreamWriter(XMLfile, True, System.Text.Encoding.Default)
@@ -112,21 +112,21 @@ Partial Module modXMLexport
                     ' Split cuts at every colon, so only the text between the second and third
                     ' colon is taken as the query.
                     recQuery = RecInf(2)
-                    xmlExternal.ExecuteQuery(QueryInterpreter(recQuery), recID)
-                    If Not xmlExternal.Reader(recID).HasRows Then
+                    xmlExternal.QueryIndex(QueryInterpreter(recQuery), recID)
+                    If Not xmlExternal.ReadIndex(recID).HasRows Then
                         TeststepDefined = True
                         skipID = recID
                         LogMessage(gLangRes.Strings(1386) & recID.ToString() & gLangRes.Strings(1428), LogMessageEnum.eWarning, gAutoLog, False)
                     Else
                         ' Moves to the first row so that placeholders read from it.
-                        xmlExternal.Reader(recID).Read()
+                        xmlExternal.ReadIndex(recID).Read()
                     End If
                 ElseIf Left(xmlTagTree(idx).Tag, 8).ToUpper = gLangRes.Strings(1534) Then      'Record end
                     RecInf = xmlTagTree(idx).Tag.Split(":")
                     ' Read moves to the next row. If there is one, the loop jumps back to this
                     ' record's start tag. Next then adds one, so output resumes on the line after
                     ' that tag and the query is not run again.
-                    If xmlExternal.Reader(CInt(RecInf(1))).Read Then
+                    If xmlExternal.ReadIndex(CInt(RecInf(1))).Read Then
                         'Go back to the start tag of this record
                         For idx2 = 1 To xmlTagTree.Count
                             If Left(xmlTagTree(idx2).Tag, 6).ToUpper = gLangRes.Strings(1628) Then
@@ -182,8 +182,8 @@ Partial Module modXMLexport
                 Dim TextID As Integer = CInt(IDinf(0))
                 Dim TextField As String = IDinf(1)
                 Dim Blanks As Boolean = False
-                If IsDBNull(xmlExternal.Reader(TextID).Item(TextField)) Then Blanks = True
-                If xmlExternal.Reader(TextID).Item(TextField).ToString() = "" Then Blanks = True
+                If IsDBNull(xmlExternal.ReadIndex(TextID).Item(TextField)) Then Blanks = True
+                If xmlExternal.ReadIndex(TextID).Item(TextField).ToString() = "" Then Blanks = True
                 ' A DBNull or empty field stops the line here. The result is the text before the
                 ' first marker character plus the fixed suffix, and any later placeholders on the
                 ' line are dropped.
@@ -199,7 +199,7 @@ Partial Module modXMLexport
                     ' reading.
                     Dim tmpFile As String = Path.GetTempFileName()              'Get tmp filename
                     Using xout As New XmlTextWriter(tmpFile, System.Text.Encoding.Default)
-                        xout.WriteString(xmlExternal.Reader(TextID).Item(TextField).ToString().Trim())
+                        xout.WriteString(xmlExternal.ReadIndex(TextID).Item(TextField).ToString().Trim())
                         xout.Flush()
                         xout.Close()
                     End Using
@@ -223,14 +223,14 @@ Partial Module modXMLexport
         Try
             xmlInternal = New DatabaseACCESS
             ' The Access template file sits in the application's startup folder.
-            xmlInternal.DatabaseFile = Application.StartupPath & gLangRes.Strings(2066)
+            xmlInternal.Database = Application.StartupPath & gLangRes.Strings(2066)
             If xmlInternal.Open Then
                 Return True
             End If
             If bInteractive Then
-                MessageBox.Show(CStr(xmlInternal.LastErrorMessage), gLangRes.Strings(2138), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(CStr(xmlInternal.ErrorMessage), gLangRes.Strings(2138), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
-                LogMessage(gLangRes.Strings(2166) & xmlInternal.LastErrorMessage, LogMessageEnum.eError, True, False)
+                LogMessage(gLangRes.Strings(2166) & xmlInternal.ErrorMessage, LogMessageEnum.eError, True, False)
             End If
             Return False
 
@@ -250,27 +250,27 @@ Partial Module modXMLexport
             Select Case DBtype
                 Case gLangRes.Strings(2310)
                     xmlExternal = New DatabaseODBCxml()
-                    xmlExternal.ODBCDatasource = Data(1)
-                    xmlExternal.ODBCDBuser = Data(2)
-                    xmlExternal.ODBCDBpassword = Data(3)
-                    xmlExternal.ODBCDBname = Data(4)
+                    xmlExternal.DataSource = Data(1)
+                    xmlExternal.Username = Data(2)
+                    xmlExternal.Password = Data(3)
+                    xmlExternal.Database = Data(4)
                 Case gLangRes.Strings(2406)
+                    ' The SQL Server fields as the dialog saves them: server, catalog, user,
+                    ' password, logon and persist flags.
                     xmlExternal = New DatabaseSQLSERVERxml()
-                    xmlExternal.username = Data(8)
-                    xmlExternal.dbLinkname = Data(9)
-                    xmlExternal.password = Data(10)
-                    xmlExternal.dbName = Data(11)
-                    xmlExternal.TrustXP = CBool(Data(12))
-                    xmlExternal.UseQP = CBool(Data(13))
+                    xmlExternal.Server = Data(8)
+                    xmlExternal.Database = Data(9)
+                    xmlExternal.Username = Data(10)
+                    xmlExternal.Password = Data(11)
+                    xmlExternal.UseLogonIdentity = CBool(Data(12))
+                    xmlExternal.PersisSecurityInfo = CBool(Data(13))
                 Case Else
                     xmlExternal = New DatabaseODBCxml()
-                    xmlExternal.ODBCDatasource = Data(1)
-                    xmlExternal.ODBCDBuser = Data(2)
-                    xmlExternal.ODBCDBpassword = Data(3)
-                    xmlExternal.ODBCDBname = Data(4)
+                    xmlExternal.DataSource = Data(1)
+                    xmlExternal.Username = Data(2)
+                    xmlExternal.Password = Data(3)
+                    xmlExternal.Database = Data(4)
             End Select
-            xmlExternal.xmlMaxLineLength = 30
-            xmlExternal.xmlMaxCommentLength = 30
 
             Return xmlExternal.Open()
 
@@ -287,9 +287,9 @@ Partial Module modXMLexport
     Friend Function CheckDatabaseID(ByVal TestID As Integer) As Boolean
         Try
             If xmlInternal.IsOpen Then
-                If xmlInternal.Read(gLangRes.Strings(2830) & TestID.ToString()) Then
+                If xmlInternal.Query(gLangRes.Strings(2830) & TestID.ToString()) Then
                     'Returns true if database ID exists
-                    Return xmlInternal.Reader.HasRows
+                    Return xmlInternal.Read.HasRows
                 End If
             End If
         Catch ex As Exception
@@ -302,19 +302,19 @@ Partial Module modXMLexport
         Try
             ' Replaces the tree, so entries from a previous load are never mixed in.
             xmlTagTree = New Collection
-            If xmlInternal.Read(gLangRes.Strings(2956) & xmlDatabaseID.ToString() & gLangRes.Strings(3038)) Then
-                Do While xmlInternal.Reader.Read              'Connect the tags and the pointers
+            If xmlInternal.Query(gLangRes.Strings(2956) & xmlDatabaseID.ToString() & gLangRes.Strings(3038)) Then
+                Do While xmlInternal.Read.Read              'Connect the tags and the pointers
                     Dim newClass As New clsTagTree
-                    newClass.Offset = xmlInternal.Reader()(gLangRes.Strings(3086))
+                    newClass.Offset = xmlInternal.Read()(gLangRes.Strings(3086))
                     ' QuoteConvertOUT reverses QuoteConvertIN, which is applied when tags are
                     ' saved.
-                    newClass.Tag = QuoteConvertOUT(xmlInternal.Reader()(gLangRes.Strings(3114)))
+                    newClass.Tag = QuoteConvertOUT(xmlInternal.Read()(gLangRes.Strings(3114)))
                     xmlTagTree.Add(newClass)
                 Loop
             End If
             If xmlDatabaseID = 0 Then
-                If xmlInternal.Read(gLangRes.Strings(3162)) AndAlso xmlInternal.Reader.Read Then
-                    xmlDatabaseID = xmlInternal.Reader()(gLangRes.Strings(3322))
+                If xmlInternal.Query(gLangRes.Strings(3162)) AndAlso xmlInternal.Read.Read Then
+                    xmlDatabaseID = xmlInternal.Read()(gLangRes.Strings(3322))
                 End If
                 xmlDatabaseDESC = gLangRes.Strings(3346) & xmlDatabaseID.ToString()
             End If
@@ -329,26 +329,26 @@ Partial Module modXMLexport
 
     Friend Sub SaveInternal()
         Try
-            xmlInternal.Write(gLangRes.Strings(3498) & xmlDatabaseID.ToString())
+            xmlInternal.Query(gLangRes.Strings(3498) & xmlDatabaseID.ToString())
             For idx As Integer = 1 To xmlTagTree.Count
                 ' The collection position idx is stored with each tag, together with its offset.
-                xmlInternal.Write(gLangRes.Strings(3590) & xmlDatabaseID.ToString() & gLangRes.Strings(3712) & idx.ToString() & gLangRes.Strings(3718) & xmlTagTree(idx).Offset.ToString() & gLangRes.Strings(3742) & QuoteConvertIN(xmlTagTree(idx).Tag) & gLangRes.Strings(3762))
+                xmlInternal.Query(gLangRes.Strings(3590) & xmlDatabaseID.ToString() & gLangRes.Strings(3712) & idx.ToString() & gLangRes.Strings(3718) & xmlTagTree(idx).Offset.ToString() & gLangRes.Strings(3742) & QuoteConvertIN(xmlTagTree(idx).Tag) & gLangRes.Strings(3762))
             Next
             If xmlTagTree.Count > 0 Then
-                xmlInternal.Read(gLangRes.Strings(3784) & xmlDatabaseID.ToString())
+                xmlInternal.Query(gLangRes.Strings(3784) & xmlDatabaseID.ToString())
                 ' A description row is written only when none exists yet for this ID.
-                If Not xmlInternal.Reader.HasRows Then
+                If Not xmlInternal.Read.HasRows Then
                     'Save the description
                     If xmlDatabaseDESC = "" Then
                         xmlDatabaseDESC = gLangRes.Strings(3894)
                     End If
-                    xmlInternal.Write(gLangRes.Strings(3946) & xmlDatabaseID.ToString() & gLangRes.Strings(4054) & xmlDatabaseDESC & gLangRes.Strings(4062))
+                    xmlInternal.Query(gLangRes.Strings(3946) & xmlDatabaseID.ToString() & gLangRes.Strings(4054) & xmlDatabaseDESC & gLangRes.Strings(4062))
                 End If
             Else
                 ' With an empty tree nothing is kept. The ID and description are reset to 0 and an
                 ' empty string.
                 MessageBox.Show(gLangRes.Strings(4070), gLangRes.Strings(4178), MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                xmlInternal.Write(gLangRes.Strings(4242) & xmlDatabaseID.ToString())
+                xmlInternal.Query(gLangRes.Strings(4242) & xmlDatabaseID.ToString())
                 xmlDatabaseID = 0
                 xmlDatabaseDESC = ""
             End If
@@ -403,8 +403,8 @@ Partial Module modXMLexport
     Friend Sub DeleteDatabaseID()
         Try
             ' Errors from either write are ignored.
-            xmlInternal.Write(gLangRes.Strings(4628) & xmlDatabaseID.ToString())
-            xmlInternal.Write(gLangRes.Strings(4720) & xmlDatabaseID.ToString())
+            xmlInternal.Query(gLangRes.Strings(4628) & xmlDatabaseID.ToString())
+            xmlInternal.Query(gLangRes.Strings(4720) & xmlDatabaseID.ToString())
         Catch ex As Exception
         End Try
     End Sub

@@ -24,9 +24,9 @@ Public Module Host
         Return p
     End Function
 
-    ' ExecuteTrial with the data a workflow stores: split after a leading "]|[", padded to MAXDATA.
+    ' ExecuteTrial with the data a workflow stores: PWIDENT dropped, split after a leading "]|[", padded to MAXDATA.
     Public Sub Run(ByVal p As Object, ByVal cmd As String, ByVal data As String)
-        Dim d() As String = Split("]|[" & data, "]|[")
+        Dim d() As String = Split("]|[" & Replace(data, "_$PW$_", ""), "]|[")
         ReDim Preserve d(50)
         p.ExecuteTrial(cmd, d, d)
     End Sub
@@ -37,8 +37,10 @@ Public Module Host
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                If Application.OpenForms.Count = 0 Then Return
-                               t.Stop()
                                Dim f As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                               ' A message box the dialog shows while it opens is answered with its first button.
+                               If f.GetType().Name.Contains("MessageBox") Then f.Controls.OfType(Of Button)().First().PerformClick() : Return
+                               t.Stop()
                                Try
                                    edit(f)
                                Catch ex As Exception
