@@ -111,7 +111,7 @@ Partial Public Class frmCommandPDFCompress
         If chkEnableTextAccess.Checked = True Then
             gData(18) = "True"
         Else
-            gData(18) = "Fales"
+            gData(18) = "False"
         End If
         gData(19) = txtTitle.Text
         gData(20) = txtAuthor.Text
@@ -160,7 +160,7 @@ Partial Public Class frmCommandPDFCompress
         panelOutput.Enabled = If(chkSource.Checked = True, False, True)
     End Sub
 
-    Private Sub cmdBrowseSource1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseSource1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseSource1.Click
         With OpenFileDialog1
             .Filter = "PDF files|*.pdf|All files|*.*"
             ' Text holding "*" is treated as a pattern and not as a path, so the dialog starts

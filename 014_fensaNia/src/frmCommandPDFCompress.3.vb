@@ -5,7 +5,7 @@ Partial Public Class frmCommandPDFCompress
     ''' Both lists are cleared and refilled before Text is set, so the assignment is matched against
     ''' the new entries and not those of an earlier choice.
     ''' </summary>
-    Private Sub cmbPDFcompression_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbPDFcompression_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPDFcompression.SelectedIndexChanged
         Dim _selection As String
         _selection = cmbPDFcompression.Text
         Select Case _selection
@@ -73,7 +73,7 @@ Partial Public Class frmCommandPDFCompress
         End Select
     End Sub
 
-    Private Sub cmbMonochromeCompression_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbMonochromeCompression_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMonochromeCompression.SelectedIndexChanged
         Dim _PDFvalue As String
         _PDFvalue = cmbMonochromeCompression.Text
         Select Case _PDFvalue
@@ -87,7 +87,7 @@ Partial Public Class frmCommandPDFCompress
     ''' <summary>
     ''' A new registration form is made on each double-click and disposed once showForm returns.
     ''' </summary>
-    Private Sub picIcon_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picIcon_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picIcon.DoubleClick
         Dim _register As New frmPDFCompressRegistration
         _register.showForm()
         _register.Dispose()
@@ -100,7 +100,7 @@ Partial Public Class frmCommandPDFCompress
         lblValue1.Refresh()
     End Sub
 
-    Private Sub tbMonochrome_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbMonochrome_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbMonochrome.ValueChanged
         lblValue2.Text = tbMonochrome.Value
         lblValue2.Refresh()
     End Sub
@@ -110,7 +110,7 @@ Partial Public Class frmCommandPDFCompress
         panelEncrypt.Enabled = chkEncrypt.Checked
     End Sub
 
-    Private Sub chkPassword_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkPassword_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPassword.CheckedChanged
         panelPassword.Enabled = chkPassword.Checked
     End Sub
 
@@ -221,7 +221,7 @@ Partial Public Class frmCommandPDFCompress
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picKeywords_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picKeywords_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picKeywords.MouseDown
         txtKeywords.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
@@ -231,7 +231,7 @@ Partial Public Class frmCommandPDFCompress
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picTitle_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picTitle_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picTitle.MouseDown
         txtTitle.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub

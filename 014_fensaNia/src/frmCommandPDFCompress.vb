@@ -8,7 +8,7 @@ Partial Public Class frmCommandPDFCompress
     ''' Fills every control from the saved slots in gData. Most slots are applied only when they are
     ''' non-empty, so an empty slot leaves the control at whatever value it already has.
     ''' </summary>
-    Private Sub frmCommandPDFCompress_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCommandPDFCompress_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With Me
             ' These combos are cleared first because their slots below are applied only when
             ' non-empty. Without this, an empty slot would leave the combo showing its designer

@@ -11,7 +11,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
     ''' 16, and a shorter array throws. Any exception stops loading at that field, and the message
     ''' box at the catch reports it.
     ''' </summary>
-    Private Sub frmCommandPDFDraw1Dbarcode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmCommandPDFDraw1Dbarcode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             Dim intCount As Integer
@@ -79,7 +79,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
 
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
@@ -179,7 +179,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picBearerWidth_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBearerWidth_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBearerWidth.MouseDown
         txtBearerWidth.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -189,12 +189,12 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picPage_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picPage_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPage.MouseDown
         txtPage.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picSource_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSource_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSource.MouseDown
         txtSourcefile.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -205,7 +205,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picX.MouseDown
         txtLocationX.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -215,7 +215,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub cmdBrowseSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseSource.Click
 
         Dim F As OpenFileDialog
         F = OpenFileDialog1
@@ -235,7 +235,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
 
     End Sub
 
-    Private Sub cmdBrowseOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseOutput.Click
 
         Dim F As SaveFileDialog
         F = SaveFileDialog1

@@ -73,11 +73,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
 
-    ''' <summary>
-    ''' This handler has no Handles clause, so clicking picMode runs it only if it has been attached
-    ''' with AddHandler.
-    ''' </summary>
-    Private Sub picMode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picMode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picMode.MouseDown
         Me.cmbMode.Focus()
         Me.cmbMode.SelectionLength = 0
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
@@ -98,10 +94,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
 
-    ''' <summary>
-    ''' No Handles clause here either; it runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub picRatioMicroPdf417_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picRatioMicroPdf417_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRatioMicroPdf417.MouseDown
         Me.txtRatioMicroPdf417.Focus()
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
@@ -111,19 +104,13 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
 
-    ''' <summary>
-    ''' Runs only when attached with AddHandler, since there is no Handles clause.
-    ''' </summary>
-    Private Sub picEncodingSemacode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picEncodingSemacode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picEncodingSemacode.MouseDown
         Me.cmbEncodingSemacode.Focus()
         Me.cmbEncodingSemacode.SelectionLength = 0
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
 
-    ''' <summary>
-    ''' Runs only when attached with AddHandler, since there is no Handles clause.
-    ''' </summary>
-    Private Sub picEncodingQRCode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picEncodingQRCode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picEncodingQRCode.MouseDown
         Me.cmbEncodingQRCode.Focus()
         Me.cmbEncodingQRCode.SelectionLength = 0
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
@@ -139,10 +126,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
 
-    ''' <summary>
-    ''' Runs only when attached with AddHandler, since there is no Handles clause.
-    ''' </summary>
-    Private Sub picModuleSizeDataMatrix_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picModuleSizeDataMatrix_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picModuleSizeDataMatrix.MouseDown
         Me.txtModuleSizeDataMatrix.Focus()
         gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class frmCommandPDFDraw2Dbarcode
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Sub frmCommandPDFDraw2Dbarcode_Load(sender As Object, e As EventArgs)
+    Private Sub frmCommandPDFDraw2Dbarcode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim lPdfPageSizes As Array
         'populate the cmbpage size & set default to A4
         lPdfPageSizes = System.Enum.GetValues(GetType(PDFTech.PDFPageSize))
@@ -59,7 +59,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
             Case "2DbarcodePDF417"
                 navBarcode.SelectedPage = navBarcode.Pages(0)
                 txtModuleSize.Text = gData(12)
-            Case "2DbarcodeDatamatrix"
+            Case "2DbarcodeDatamatrix", "Data Matrix"
                 navBarcode.SelectedPage = navBarcode.Pages(3)
                 txtModuleSizeDataMatrix.Text = gData(12)
                 If gData(13) <> "" Then
@@ -106,12 +106,12 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
                 navBarcode.SelectedPage = navBarcode.Pages(7)
         End Select
     End Sub
-    Private Sub cmdCancel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         ' gData is left unchanged when the dialog is cancelled.
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
-    Private Sub cmdOk_Click(sender As Object, e As EventArgs)
+    Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
         Dim selected As String
 
         ' The checks stop at the first empty required field, so only that field shows an error
@@ -171,7 +171,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
             Case "2DbarcodePDF417"
                 'save to gData()
                 gData(12) = txtModuleSize.Text
-            Case "2DbarcodeDatamatrix"
+            Case "2DbarcodeDatamatrix", "Data Matrix"
                 gData(12) = txtModuleSizeDataMatrix.Text
                 gData(13) = cmbEncoding.Text
 
@@ -207,7 +207,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         End Select
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
-    Private Sub cmdBrowseSource_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBrowseSource_Click(sender As Object, e As EventArgs) Handles cmdBrowseSource.Click
         Dim dlgSearch As OpenFileDialog
         dlgSearch = New OpenFileDialog
         dlgSearch.Filter = "PDF (*.pdf)|*.pdf"
@@ -223,7 +223,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         End If
         dlgSearch = Nothing
     End Sub
-    Private Sub cmdBrowseOutput_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBrowseOutput_Click(sender As Object, e As EventArgs) Handles cmdBrowseOutput.Click
         With SaveFileDialog1
             .Filter = "PDF (*.pdf)|*.pdf"
             If txtOutput.Text <> "" And txtOutput.Text.Contains("\") Then
@@ -240,11 +240,11 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         End If
     End Sub
 
-    Private Sub picBarcodeText_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBarcodeText_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles picBarcodeText.MouseDown
         Me.txtBarcodeText.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
-    Private Sub picOutput_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picOutput_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles picOutput.MouseDown
         Me.txtOutput.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -256,11 +256,11 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         Me.txtSourcefile.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
-    Private Sub picX_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picX_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles picX.MouseDown
         Me.txtLocationX.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
-    Private Sub picY_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picY_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles picY.MouseDown
         txtLocationY.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub

@@ -156,14 +156,14 @@ Module modPDFDraw1Dbarcode
                 ' throws InvalidCastException.
                 .showtext = CType(Data(17), Boolean)
                 ' An empty value leaves the library's default bar height.
-                If Data(7) <> "" Then
-                    .Barheight = Double.Parse(Data(7))
-                    Call LogMessage("BARCODE HEIGHT: " & Data(7), LogMessageEnum.eNormal, gAutoLog, False)
+                If Data(6) <> "" Then
+                    .Barheight = Double.Parse(Data(6))
+                    Call LogMessage("BARCODE HEIGHT: " & Data(6), LogMessageEnum.eNormal, gAutoLog, False)
                 End If
                 ' An empty value leaves the library's default scale.
-                If Data(6) <> "" Then
-                    .Scale = Double.Parse(Data(6))
-                    Call LogMessage("BARCODE WIDTH (scaling): " & Data(6), LogMessageEnum.eNormal, gAutoLog, False)
+                If Data(7) <> "" Then
+                    .Scale = Double.Parse(Data(7))
+                    Call LogMessage("BARCODE WIDTH (scaling): " & Data(7), LogMessageEnum.eNormal, gAutoLog, False)
                 End If
                 ' Bearer bars apply only when Data(5) equals one of these strings exactly. For all
                 ' other types, Data(10) and Data(11) are ignored.

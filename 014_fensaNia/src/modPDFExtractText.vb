@@ -83,14 +83,14 @@ Module modPDFExtractText
                 LogMessage("modPDFExtractText:RunPDFExtractText - Error - Page(s) not processed", LogMessageEnum.eWarning, gAutoLog, False)
             End If
 
-            ' The flags must match these full strings exactly, module prefix included. Both saves
-            ' can run for one extraction.
-            If Data(4) = "modPDFExtractText:RunPDFExtractText - Save to Variable" Then
+            ' The flags are the "true"/"false" the setup dialog writes. Both saves can run for one
+            ' extraction.
+            If Data(4) = "true" Then
                 Save2Variable(orgData(5), AllText)
                 LogMessage("modPDFExtractText:RunPDFExtractText(""" & orgData(5) & """)", LogMessageEnum.eNormal, gAutoLog, False)
             End If
 
-            If Data(6) = "modPDFExtractText:RunPDFExtractText - Save to File" Then
+            If Data(6) = "true" Then
                 ' WriteAllText overwrites any existing file.
                 File.WriteAllText(Data(7), AllText)
                 LogMessage("modPDFExtractText:RunPDFExtractText(""" & Data(7) & """)", LogMessageEnum.eNormal, gAutoLog, False)

@@ -6,8 +6,8 @@ Imports Microsoft.VisualBasic.FileIO
 Module modPDFFillAcroForm
 
     ''' <summary>
-    ''' Data(1) is the PDF that gets loaded and Data(2) goes to the constructor. Data(3) holds one
-    ''' field per line as name, separator, value.
+    ''' Data(1) is the PDF that gets loaded and Data(2) goes to the constructor. Data(3) holds the
+    ''' fields as the setup dialog writes them: name, tab (the separator) and value, then ";".
     ''' </summary>
     Friend Sub RunPDFFillAcroForm(ByVal Data() As String, ByVal orgData() As String)
 
@@ -23,17 +23,15 @@ Module modPDFFillAcroForm
             _PDFDocument.Pages.Delete(GetCurrentPage(_PDFDocument))
             _PDFDocument.LoadPdf(Data(1), "")
             Dim line As String
-            ' Lines are split on CRLF. The separator matches case-insensitively because Split uses
-            ' text compare.
-            For Each line In Split(Data(3), vbNewLine, -1, CompareMethod.Text)
+            For Each line In Split(Data(3), ";", -1, CompareMethod.Text)
                 If Not line = "" Then
                     ' Lines with an empty name are skipped. A line without the separator throws on
                     ' index 1 and abandons the whole fill.
-                    If CompareFieldName(Split(line, "_@ilform_dez_tom@_", -1, CompareMethod.Text)(0), "", False) <> 0 Then
-                        LogMessage(Split(line, "_@ilform_dez_tom@_", -1, CompareMethod.Text)(0) & " to " & Split(line, "_@ilform_dez_tom@_", -1, CompareMethod.Text)(1), LogMessageEnum.eNormal, gAutoLog, False)
+                    If CompareFieldName(Split(line, vbTab, -1, CompareMethod.Text)(0), "", False) <> 0 Then
+                        LogMessage(Split(line, vbTab, -1, CompareMethod.Text)(0) & " to " & Split(line, vbTab, -1, CompareMethod.Text)(1), LogMessageEnum.eNormal, gAutoLog, False)
                         ' A field that is not an edit box gives Nothing from TryCast, so setting
                         ' Text throws. Text after a second separator is dropped.
-                        TryCast(GetFormField(_PDFDocument.AcroForm.Fields, Split(line, "_@ilform_dez_tom@_", -1, CompareMethod.Text)(0)), PDFTech.PDFEdit).Text = Split(line, "_@ilform_dez_tom@_", -1, CompareMethod.Text)(1)
+                        TryCast(GetFormField(_PDFDocument.AcroForm.Fields, Split(line, vbTab, -1, CompareMethod.Text)(0)), PDFTech.PDFEdit).Text = Split(line, vbTab, -1, CompareMethod.Text)(1)
                     End If
                 End If
             Next

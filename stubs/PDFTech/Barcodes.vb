@@ -1,5 +1,8 @@
 ' Stand-in for the barcode classes of the PDFTech PDF library (namespace PDFTech.Barcodes): the types and
-' members 014 names. They hold their settings; drawing them needs the PDF engine, which is not here.
+' members 014 names. ZXing.Net encodes the symbologies it has a writer for, and the modules are drawn on
+' the PDF page as filled rectangles; a symbology it lacks is not valid here.
+Imports XDraw = PdfSharp.Drawing
+
 Namespace PDFTech.Barcodes
 
     Public Enum BearerBarStyle
@@ -37,6 +40,36 @@ Namespace PDFTech.Barcodes
         Byte8Bit = 3
     End Enum
 
+    Friend Module Symbols
+
+        Friend Function Encode(ByVal text As String, ByVal format As ZXing.BarcodeFormat?, Optional ByVal hints As Dictionary(Of ZXing.EncodeHintType, Object) = Nothing) As ZXing.Common.BitMatrix
+            If text = "" OrElse Not format.HasValue Then Return Nothing
+            If hints Is Nothing Then hints = New Dictionary(Of ZXing.EncodeHintType, Object)
+            hints(ZXing.EncodeHintType.MARGIN) = 0
+            Try
+                Return New ZXing.MultiFormatWriter().encode(text, format.Value, 0, 0, hints)
+            Catch ex As Exception
+                Return Nothing
+            End Try
+        End Function
+
+        ' Each dark run of a matrix row as one rectangle of moduleWidth x moduleHeight points per module.
+        Friend Sub DrawModules(ByVal g As XDraw.XGraphics, ByVal m As ZXing.Common.BitMatrix, ByVal x As Double, ByVal y As Double, ByVal moduleWidth As Double, ByVal moduleHeight As Double)
+            For row As Integer = 0 To m.Height - 1
+                Dim col As Integer = 0
+                Do While col < m.Width
+                    Dim first As Integer = col
+                    Do While col < m.Width AndAlso m(col, row)
+                        col += 1
+                    Loop
+                    If col > first Then g.DrawRectangle(XDraw.XBrushes.Black, x + first * moduleWidth, y + row * moduleHeight, (col - first) * moduleWidth, moduleHeight)
+                    col += 1
+                Loop
+            Next
+        End Sub
+
+    End Module
+
 End Namespace
 
 Namespace PDFTech.Barcodes.Barcode1D
@@ -61,9 +94,46 @@ Namespace PDFTech.Barcodes.Barcode1D
         End Property
         Public ReadOnly Property IsValid As Boolean
             Get
-                Return Text <> ""
+                Return Encode(Text, Format) IsNot Nothing
             End Get
         End Property
+
+        ' The ZXing writer of each class; the other symbologies have none.
+        Private ReadOnly Property Format As ZXing.BarcodeFormat?
+            Get
+                Select Case Name
+                    Case "Codabar" : Return ZXing.BarcodeFormat.CODABAR
+                    Case "Code39" : Return ZXing.BarcodeFormat.CODE_39
+                    Case "Code93" : Return ZXing.BarcodeFormat.CODE_93
+                    Case "Code_128", "UccEan128" : Return ZXing.BarcodeFormat.CODE_128
+                    Case "Ean13", "Jan13", "Isbn" : Return ZXing.BarcodeFormat.EAN_13
+                    Case "Ean8", "Jan8" : Return ZXing.BarcodeFormat.EAN_8
+                    Case "Interleaved2of5", "Itf14" : Return ZXing.BarcodeFormat.ITF
+                    Case "Msi" : Return ZXing.BarcodeFormat.MSI
+                    Case "UpcA" : Return ZXing.BarcodeFormat.UPC_A
+                    Case "Upc_E" : Return ZXing.BarcodeFormat.UPC_E
+                End Select
+                Return Nothing
+            End Get
+        End Property
+
+        ' The bars at (x, y) in points, one point per module times Scale, Barheight high (15 mm when not
+        ' set), the bearer bars around them and the text below when showtext.
+        Friend Sub Draw(ByVal g As XDraw.XGraphics, ByVal x As Double, ByVal y As Double)
+            Dim bars As ZXing.Common.BitMatrix = Encode(Text, Format)
+            Dim u As Double = Points(unitofmeasure)
+            Dim height As Double = If(Barheight > 0, Barheight * u, 15 * Points(UnitOfMeasure.Millimeter))
+            Dim width As Double = bars.Width * Scale
+            DrawModules(g, bars, x, y, Scale, height)
+            Dim bearer As Double = If(Bearerbarwidth > 0, Bearerbarwidth * u, 2)
+            If BearerBarStyle = BearerBarStyle.TopAndBottom Then
+                g.DrawRectangle(XDraw.XBrushes.Black, x, y - bearer, width, bearer)
+                g.DrawRectangle(XDraw.XBrushes.Black, x, y + height, width, bearer)
+            ElseIf BearerBarStyle = BearerBarStyle.Frame Then
+                g.DrawRectangle(New XDraw.XPen(XDraw.XColors.Black, bearer), x - bearer / 2, y - bearer / 2, width + bearer, height + bearer)
+            End If
+            If showtext Then g.DrawString(Text, Font("", 8), XDraw.XBrushes.Black, x + width / 2, y + height + bearer + 1, XDraw.XStringFormats.TopCenter)
+        End Sub
     End Class
 
         Public Class AustraliaPost
@@ -379,6 +449,37 @@ Namespace PDFTech.Barcodes.Barcode2D
         Public Property UnitOfMeasure As UnitOfMeasure
         Public Property Mode As Code16kMode
         Public Property Encoding As Object
+        Public Property Height As Double
+        Public Property LayerCount As Double
+        Public Property Columns As Double
+        Public Property ErrorCorrectionLevel As Object
+
+        Public Function Validate() As Boolean
+            Return Symbol() IsNot Nothing
+        End Function
+
+        ' The modules from ZXing's writer for the class; Code 16k and Micro PDF417 have none.
+        Private Function Symbol() As ZXing.Common.BitMatrix
+            Dim hints As New Dictionary(Of ZXing.EncodeHintType, Object)
+            Select Case [GetType]().Name
+                Case "AztecCode"
+                    If LayerCount <> 0 Then hints(ZXing.EncodeHintType.AZTEC_LAYERS) = CInt(LayerCount)
+                    Return Encode(Text, ZXing.BarcodeFormat.AZTEC, hints)
+                Case "DataMatrix", "Semacode" : Return Encode(Text, ZXing.BarcodeFormat.DATA_MATRIX)
+                Case "QRCode" : Return Encode(Text, ZXing.BarcodeFormat.QR_CODE)
+                Case "PDF417", "MacroPdf417", "CompactPdf417"
+                    hints(ZXing.EncodeHintType.PDF417_COMPACT) = TypeOf Me Is CompactPdf417
+                    Return Encode(Text, ZXing.BarcodeFormat.PDF_417, hints)
+            End Select
+            Return Nothing
+        End Function
+
+        ' The symbol at (x, y) in points with square modules, Height high (20 mm when not set).
+        Friend Sub Draw(ByVal g As XDraw.XGraphics, ByVal x As Double, ByVal y As Double)
+            Dim m As ZXing.Common.BitMatrix = Symbol()
+            Dim size As Double = If(Height > 0, Height * Points(UnitOfMeasure), 20 * Points(UnitOfMeasure.Millimeter)) / m.Height
+            DrawModules(g, m, x, y, size, size)
+        End Sub
     End Class
 
         Public Class AztecCode

@@ -31,8 +31,9 @@ Public Module Host
         p.ExecuteTrial(cmd, d, d)
     End Sub
 
-    ' SetupPlugin's order; edit runs on the open dialog, then Ok is clicked. Returns SetupData.
-    Public Function Setup(ByVal p As Object, ByVal cmd As String, ByVal data As String, ByVal edit As Action(Of Form)) As String
+    ' SetupPlugin's order, with the workflow's variables (name]~[group]|[...); edit runs on the open
+    ' dialog, then Ok is clicked. Returns SetupData.
+    Public Function Setup(ByVal p As Object, ByVal cmd As String, ByVal data As String, ByVal edit As Action(Of Form), Optional ByVal vars As String = "") As String
         Dim err As Exception = Nothing
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -48,7 +49,7 @@ Public Module Host
                                If f.Visible Then f.Close()
                            End Sub
         p.SetupInit()
-        p.SetVariables("")
+        p.SetVariables(vars)
         p.SetVariablesShared("")
         p.Popup = New ContextMenuStrip
         t.Start()
