@@ -27,7 +27,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
             ' These defaults are set before the stored values are read, so a stored value replaces
             ' them only when it is not empty.
             cmbPageSize.Text = "A4"
-            cmbType.Text = "128"
+            cmbType.Text = "Code-128"
 
             Dim barStyles As Array = [Enum].GetValues(GetType(BearerBarStyle))
 

@@ -616,7 +616,7 @@ Partial Class frmCommandPDFDraw2Dbarcode
         Me.KryptonPage9.MinimumSize = New System.Drawing.Size(50, 50)
         Me.KryptonPage9.Name = "KryptonPage9"
         Me.KryptonPage9.Size = New System.Drawing.Size(381, 169)
-        Me.KryptonPage9.Text = "QR-code"
+        Me.KryptonPage9.Text = "QR Code"
         Me.KryptonPage9.ToolTipTitle = "QR-code"
         Me.KryptonPage9.UniqueName = "4550d1eef0ab4ff5a24d7a16db48bd4e"
         '

@@ -89,7 +89,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
                 Else
                     chkTruncated.Checked = CBool(gData(13))
                 End If
-            Case "2DbarcodeCompactQRCode"
+            Case "2DbarcodeCompactQRCode", "QR Code"
                 navBarcode.SelectedPage = navBarcode.Pages(7)
                 txtModuleSizeQRCode.Text = gData(12)
                 If gData(13) <> "" Then
@@ -157,7 +157,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
         If optPortrait.Checked = True Then
             gData(7) = "portrait"
         Else
-            gData(7) = "landscape"
+            gData(7) = "Landscape"
         End If
         gData(8) = txtMargin.Text
         gData(9) = txtLocationX.Text
@@ -192,7 +192,7 @@ Partial Public Class frmCommandPDFDraw2Dbarcode
                     gData(13) = "False"
                 End If
 
-            Case "2DbarcodeCompactQRCode"
+            Case "2DbarcodeCompactQRCode", "QR Code"
                 gData(12) = txtModuleSizeQRCode.Text
                 gData(13) = cmbEncodingQRCode.Text
 

@@ -7,7 +7,7 @@ Module modPDFDraw1Dbarcode
         Try
             'Anzeige<command>PDFDraw1Dbarcode|PDFTemplName|PDFOutFile|barcodetype|barcode|txtFont|bold|vpos|hpos|showText|PageDefinition|PageWidthMM|PageHeightMM|PageOrientation|Margin|xTiff</command>
             Call LogMessage("CALLED 1D-BARCODE DRAWING [" & Data(2) & "]", LogMessageEnum.eNormal, gAutoLog, False)
-            If Data(4) <> "Arial" Then Data(4) = """" & Data(4) & """"
+            If Data(4) <> "all" Then Data(4) = ";" & Data(4) & ";"
             Call LogMessage("USING FONT: " & Data(5), LogMessageEnum.eNormal, gAutoLog, False)
             ' The literal may hold a character that does not display. Every occurrence of it is
             ' removed from the barcode text before the text is logged and encoded.
@@ -193,9 +193,8 @@ Module modPDFDraw1Dbarcode
                 ' Pages are selected with 1-based numbers.
                 For j As Integer = 0 To aPDF.Pages.Count - 1
                     ' And binds tighter than Or, so this reads as "all" Or (not "last" And
-                    ' contains ";n;"). Each number needs a semicolon on both sides. For example,
-                    ' ";1;3;" stamps pages 1 and 3, while "1;3" stamps none. "last" stamps no page
-                    ' in this loop.
+                    ' contains ";n;"). The list was wrapped in semicolons above, so "1", "1;3" and
+                    ' ";1;3;" all match their pages. "last" stamps no page in this loop.
                     If Data(4) = "all" Or Data(4) <> "last" And Data(4).Contains(";" & (j + 1).ToString & ";") Then
                     ' Data(8) is passed first and Data(9) second, in millimetres. The position log
                     ' above prints them in the opposite order.

@@ -11,8 +11,8 @@ Module modPDFDraw2Dbarcode
             ' Informative
             LogMessage("RunPDFDraw2Dbarcode:Start Data=" & Data(2) & " - Template=", LogMessageEnum.eNormal, gAutoLog, False)
 
-            ' Remove "/" in window Titles (can be skipped if not using "/" SkipWindow logic)
-            If Data(4) <> ("SkipWindow") Then Data(4) = """" & Data(4) & """"
+            ' A page number is quoted so that it matches as a whole below; First and Last stay as they are
+            If Data(4) <> "First" And Data(4) <> "Last" Then Data(4) = """" & Data(4) & """"
 
             ' Informative
             LogMessage("barcodeType: " & Data(12), LogMessageEnum.eNormal, gAutoLog, False)

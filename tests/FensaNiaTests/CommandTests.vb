@@ -93,25 +93,36 @@ Public Class CommandTests
         Assert.Equal({"Hello PDF world"}, Pages(dir & "/new.pdf"))
     End Sub
 
-    <Fact>
-    Public Sub Draw1Dbarcode_DrawsBarsAndTextOnTheListedPage()
-        SetupAndRun("PDFDraw1Dbarcode", Fill("txtSourcefile", Pdf("in.pdf", "one", "two"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO", "txtPage", ";2;", "cmbType", "Code 39", "txtLocationX", "20", "txtLocationY", "30"))
+    ' The dialog's default type (Code-128) and page (1) stamp the first page; "all" stamps every page.
+    <Theory>
+    <InlineData("", "1")>
+    <InlineData("all", "1,2")>
+    Public Sub Draw1Dbarcode_DrawsBarsOnTheListedPages(ByVal page As String, ByVal stamped As String)
+        SetupAndRun("PDFDraw1Dbarcode", Sub(f)
+                                            Fill("txtSourcefile", Pdf("in.pdf", "one", "two"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO", "txtLocationX", "20", "txtLocationY", "30")(f)
+                                            If page <> "" Then Ctl(f, "txtPage").Text = page
+                                        End Sub)
         Using d As PdfDocument = PdfDocument.Open(dir & "/out.pdf")
-            Assert.Empty(d.GetPage(1).Paths)
-            Assert.True(d.GetPage(2).Paths.Count > 20)
+            Assert.Equal(stamped, String.Join(",", d.GetPages().Where(Function(pg) pg.Paths.Count > 20).Select(Function(pg) pg.Number)))
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Draw2Dbarcode_DrawsADataMatrix()
+    ' The type is the caption of the dialog's page; on a new page (no source) landscape comes from the dialog.
+    <Theory>
+    <InlineData(3, "txtModuleSizeDataMatrix", "cmbEncoding", "Ascii", False)>
+    <InlineData(7, "txtModuleSizeQRCode", "cmbEncodingQRCode", "Auto", True)>
+    Public Sub Draw2Dbarcode_DrawsTheTypeOfTheSelectedPage(ByVal page As Integer, ByVal size As String, ByVal encoding As String, ByVal value As String, ByVal landscape As Boolean)
         SetupAndRun("PDFDraw2Dbarcode", Sub(f)
-                                            Fill("txtSourcefile", Pdf("in.pdf", "one"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO 2D", "txtPage", "1", "txtLocationX", "20")(f)
+                                            Fill("txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO 2D", "txtPage", "1", "txtLocationX", "20")(f)
+                                            If Not landscape Then Ctl(f, "txtSourcefile").Text = Pdf("in.pdf", "one")
+                                            CType(Ctl(f, "optLandscape"), RadioButton).Checked = landscape
                                             Dim nav As Object = Ctl(f, "navBarcode")
-                                            nav.SelectedPage = nav.Pages(3)
-                                            Fill("txtModuleSizeDataMatrix", "20", "cmbEncoding", "Ascii")(f)
+                                            nav.SelectedPage = nav.Pages(page)
+                                            Fill(size, "20", encoding, value)(f)
                                         End Sub)
         Using d As PdfDocument = PdfDocument.Open(dir & "/out.pdf")
             Assert.True(d.GetPage(1).Paths.Count > 10)
+            Assert.Equal(landscape, d.GetPage(1).Width > d.GetPage(1).Height)
         End Using
     End Sub
 
