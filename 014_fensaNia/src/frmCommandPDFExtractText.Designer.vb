@@ -125,7 +125,7 @@ Partial Class frmCommandPDFExtractText
         '
         Me.cmbStrategy.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStrategy.DropDownWidth = 171
-        Me.cmbStrategy.Items.AddRange(New Object() {"Simple", "LocationExtraction", "iText"})
+        Me.cmbStrategy.Items.AddRange(New Object() {"Only Original", "Don't Change Position", "Top to bottom"})
         Me.cmbStrategy.Location = New System.Drawing.Point(197, 57)
         Me.cmbStrategy.Name = "cmbStrategy"
         Me.cmbStrategy.Size = New System.Drawing.Size(171, 21)

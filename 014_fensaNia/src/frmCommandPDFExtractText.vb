@@ -3,7 +3,7 @@ Public Class frmCommandPDFExtractText
     Private Sub frmCommandPDFExtractText_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         With Me
-            .cmbStrategy.Text = "iText"
+            .cmbStrategy.Text = "Top to bottom"
             .cmbVarName.Items.Clear()
 
 
