@@ -156,10 +156,9 @@ Public Class comClass
         Get
             Dim results As String = ""
             For Each abc As clsErrorList In gErrorList
-                ' Each entry ends in "##" and its fields are joined with "||"; with no errors the
-                ' result is an empty string. Example: "RCP||ErrorID: 5||ErrorMessage:
-                ' ...||Logfile: ...||TimeStamp:...||WorkflowName:...##".
-                results = results & abc.Command & "||ErrorID: " & abc.ErrorID & "||ErrorMessage: " & abc.ErrorMessage & "||Logfile: " & abc.Logfile & "||TimeStamp:" & abc.Timestamp & "||WorkflowName:" & abc.WorkflowName & "##"
+                ' Each entry ends in "}|{" and its six fields are joined with "]|[", as the daemon
+                ' splits them; with no errors the result is an empty string.
+                results = results & abc.Command & "]|[" & abc.ErrorID & "]|[" & abc.ErrorMessage & "]|[" & abc.Logfile & "]|[" & abc.Timestamp & "]|[" & abc.WorkflowName & "}|{"
             Next
             Return results
         End Get
@@ -254,11 +253,11 @@ Public Class comClass
             ' that many fields, with Nothing entries becoming empty text.
             For i = 0 To gData.Length - 1
                 tmpData = gData(i)
-                SetupString = SetupString & tmpData & "||"
+                SetupString = SetupString & tmpData & "]|["
             Next
 
             If SetupString <> "" Then SetupString = SetupString.Substring(0, SetupString.Length - 3)
-            'SetupData has now all data in gData in a string with "||" as parameter sepereators
+            'SetupData has now all data in gData in a string with "]|[" as parameter sepereators
 
             Return SetupString
         End Get
@@ -384,14 +383,13 @@ Public Class comClass
 
         gVariables = New Collection
         If strVarList = "" Then Exit Sub
-        varArray = Split(strVarList, "##", , CompareMethod.Text)
+        varArray = Split(strVarList, "]|[", , CompareMethod.Text)
         For i = 0 To varArray.Length - 1
             Dim q = varArray(i)
             If q = "" Then Continue For
-            ' Format is "name#:#group##name#:#group". Each non-empty entry must contain "#:#" or
-            ' varData(1) throws. The separators are the reverse of SetACRlist, where "##" splits
-            ' name from description.
-            varData = Split(q, "#:#", , CompareMethod.Text)
+            ' Format is "name]~[group]|[name]~[group", as the manager sends it. Each non-empty
+            ' entry must contain "]~[" or varData(1) throws.
+            varData = Split(q, "]~[", , CompareMethod.Text)
             varACR = New clsVariable
             varACR.varName = varData(0)
             varACR.varGroup = varData(1)
@@ -410,13 +408,13 @@ Public Class comClass
 
         gVariablesShared = New Collection
         If strVarList = "" Then Exit Sub
-        varArray = Split(strVarList, "##", , CompareMethod.Text)
+        varArray = Split(strVarList, "]|[", , CompareMethod.Text)
         For i = 0 To varArray.Length - 1
             Dim q = varArray(i)
             If q = "" Then Continue For
-            ' As in SetVariables, each entry still needs a "#:#" part followed by a group, not a
+            ' As in SetVariables, each entry still needs a "]~[" part followed by a group, not a
             ' bare variable name.
-            varData = Split(q, "#:#", , CompareMethod.Text)
+            varData = Split(q, "]~[", , CompareMethod.Text)
             varshared = New clsVariable
             varshared.varName = varData(0)
             varshared.varGroup = varData(1)
@@ -534,9 +532,9 @@ Public Class comClass
             Dim dummy As New KryptonForm
 
             If CommandData <> "" Then
-                gData = Split(CommandData, "||", , CompareMethod.Binary)
+                gData = Split(CommandData, "]|[", , CompareMethod.Binary)
                 ' Pads gData with Nothing up to MAXDATA+1 entries, or drops any fields past that
-                ' count. For example "a||b" gives "a", "b" and then Nothing entries.
+                ' count. For example "a]|[b" gives "a", "b" and then Nothing entries.
                 ReDim Preserve gData(MAXDATA)
             Else
                 ReDim gData(MAXDATA)

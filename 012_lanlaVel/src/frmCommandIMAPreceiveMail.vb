@@ -12,7 +12,7 @@ Public Class frmCommandIMAPreceiveMail
         With Me
             .txtIMAPserver.Text = gData(0)
             .txtUsername.Text = gData(1)
-            .txtPassword.Text = gData(2)
+            .txtPassword.Text = Replace(gData(2), PWIDENT, "")
             .txtMailbox.Text = gData(3)
             If (gData(4) <> "") Then
                 .txtMessageBodyFilename.Text = gData(4)

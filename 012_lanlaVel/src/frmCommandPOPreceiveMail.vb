@@ -10,17 +10,18 @@ Public Class frmCommandPOPreceiveMail
             .txtPOPserver.Text = gData(0)
             If gData(1) <> "" Then .txtTimeout.Text = gData(1)
             .txtUsername.Text = gData(2)
-            .txtPassword.Text = gData(3)
+            .txtPassword.Text = Replace(gData(3), PWIDENT, "")
             If gData(4) <> "" Then .txtMessageFilename.Text = gData(4)
             .txtDirectory.Text = gData(5)
 
-            If gData(6) <> "" Then .chkSave2File.Checked = gData(6)
-            If gData(7) <> "" Then .chkCreateSubdir.Checked = gData(7)
+            ' Check boxes come back from "¶" (checked) and "§" (cleared), as cmdOk_Click stores them.
+            If gData(6) <> "" Then .chkSave2File.Checked = (gData(6) = "¶")
+            If gData(7) <> "" Then .chkCreateSubdir.Checked = (gData(7) = "¶")
             If gData(8) <> "" Then
-                .chkSaveAttachments.Checked = gData(8)
+                .chkSaveAttachments.Checked = (gData(8) = "¶")
             End If
-            If gData(9) <> "" Then .chkAutoDelete.Checked = gData(9)
-            If gData(10) <> "" Then .chkIncludeHeader.Checked = gData(10)
+            If gData(9) <> "" Then .chkAutoDelete.Checked = (gData(9) = "¶")
+            If gData(10) <> "" Then .chkIncludeHeader.Checked = (gData(10) = "¶")
             If gData(11) <> "" Then .txtFilterFrom.Text = gData(11)
             If gData(12) <> "" Then .txtFilterSubject.Text = gData(12)
 
@@ -69,7 +70,8 @@ Public Class frmCommandPOPreceiveMail
             gData(0) = txtPOPserver.Text
             gData(1) = txtTimeout.Text
             gData(2) = txtUsername.Text
-            gData(3) = txtPassword.Text & "¶"
+            ' PWIDENT, which the daemon strips, ends the stored password.
+            gData(3) = txtPassword.Text & PWIDENT
             gData(4) = txtMessageFilename.Text
             gData(5) = txtDirectory.Text
             ' Check boxes are stored as "¶" when checked and "§" when cleared.

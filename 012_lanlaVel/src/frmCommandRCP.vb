@@ -25,7 +25,7 @@ Public Class frmCommandRCP
             ' An empty timeout keeps the designer default of "0".
             If gData(1) <> "" Then .txtTimeout.Text = gData(1)
             .txtUsername.Text = gData(2)
-            .txtPassword.Text = gData(3)
+            .txtPassword.Text = Replace(gData(3), PWIDENT, "")
             .txtLocalFile.Text = gData(4)
             .txtRemoteFile.Text = gData(5)
             ' Any non-empty value other than "GET" selects PUT. An empty value keeps GET checked.
@@ -46,7 +46,7 @@ Public Class frmCommandRCP
             .txtFWhostname.Text = gData(10)
             If gData(11) <> "" Then .txtFWport.Text = gData(11)
             .txtFWusername.Text = gData(12)
-            .txtFWpassword.Text = gData(13)
+            .txtFWpassword.Text = Replace(gData(13), PWIDENT, "")
 
         End With
 

@@ -10,19 +10,19 @@ Public Class frmCommandREXEC
             .cmbStdOut.Items.Clear()
             .cmbStdErr.Items.Clear()
 
-            ' Both lists get the same entries, private variables first and then shared ones; the
-            ' text must stay exactly as built here, trailing space included, because gData(5) and
-            ' gData(6) are matched against it on reopening.
+            ' Both lists get the same entries, private variables first and then shared ones, as
+            ' "%name%": the daemon drops the first and last character of the name it is handed.
+            ' gData(5) and gData(6) are matched against this text on reopening.
             If Not gVariables Is Nothing Then
                 For Each kvar As clsVariable In gVariables
-                    .cmbStdOut.Items.Add("STORE " & kvar.varName & " AS RESULT ")
-                    .cmbStdErr.Items.Add("STORE " & kvar.varName & " AS RESULT ")
+                    .cmbStdOut.Items.Add("%" & kvar.varName & "%")
+                    .cmbStdErr.Items.Add("%" & kvar.varName & "%")
                 Next
             End If
             If Not gVariablesShared Is Nothing Then
                 For Each kvar As clsVariable In gVariablesShared
-                    .cmbStdOut.Items.Add("STORE SHARED " & kvar.varName & " AS RESULT ")
-                    .cmbStdErr.Items.Add("STORE SHARED " & kvar.varName & " AS RESULT ")
+                    .cmbStdOut.Items.Add("%" & kvar.varName & "%")
+                    .cmbStdErr.Items.Add("%" & kvar.varName & "%")
                 Next
             End If
             ' Expects gData to hold at least 15 entries in the order written by cmdOk_Click.
@@ -30,7 +30,7 @@ Public Class frmCommandREXEC
             If gData(1) <> "" Then .txtTimeout.Text = gData(1)
 
             .txtUsername.Text = gData(2)
-            .txtPassword.Text = gData(3)
+            .txtPassword.Text = Replace(gData(3), PWIDENT, "")
             .txtCommand.Text = gData(4)
             If gData(5) <> "" Then
                 ' A saved target whose variable no longer exists is dropped without notice and the
@@ -49,7 +49,7 @@ Public Class frmCommandREXEC
             .txtFWhostname.Text = gData(9)
             If gData(10) <> "" Then .txtFWport.Text = gData(10)
             .txtFWusername.Text = gData(11)
-            .txtFWpassword.Text = gData(12)
+            .txtFWpassword.Text = Replace(gData(12), PWIDENT, "")
             ' Setting these raises CheckedChanged, which enables the matching target list.
             If gData(13) <> "" Then .chkSaveStdOut.Checked = gData(13)
             If gData(14) <> "" Then .chkSaveStdErr.Checked = gData(14)
@@ -73,8 +73,8 @@ Public Class frmCommandREXEC
         gData(0) = txtHostname.Text
         gData(1) = txtTimeout.Text
         gData(2) = txtUsername.Text
-        ' Both stored passwords end with vbCrLf.
-        gData(3) = txtPassword.Text & vbCrLf
+        ' Both stored passwords end with PWIDENT, which the daemon strips.
+        gData(3) = txtPassword.Text & PWIDENT
         gData(4) = txtCommand.Text
         ' The target is kept even when saving is off; gData(13) and gData(14) decide whether it is
         ' used.
@@ -85,7 +85,7 @@ Public Class frmCommandREXEC
         gData(9) = txtFWhostname.Text
         gData(10) = txtFWport.Text
         gData(11) = txtFWusername.Text
-        gData(12) = txtFWpassword.Text & vbCrLf
+        gData(12) = txtFWpassword.Text & PWIDENT
         If chkSaveStdOut.Checked Then gData(13) = "1" Else gData(13) = "0"
         If chkSaveStdErr.Checked Then gData(14) = "1" Else gData(14) = "0"
         Me.DialogResult = DialogResult.OK

@@ -16,18 +16,18 @@ Public Class frmCommandRSH
 
             .cmbStdOut.Items.Clear()
             .cmbStdErr.Items.Clear()
-            ' Each entry's text is also the value saved in gData(5) or gData(6), so the
-            ' "%$Localvar[...]" and "%$Globalvar[...]" formats must match what Load looks up.
+            ' Each entry's text is also the value saved in gData(5) or gData(6), so the "%name%"
+            ' format must match what Load looks up; the daemon drops its first and last character.
             If Not gVariables Is Nothing Then
                 For Each VarTmp As clsVariable In gVariables
-                    .cmbStdOut.Items.Add("%$Localvar[" & VarTmp.varName & "]")
-                    .cmbStdErr.Items.Add("%$Localvar[" & VarTmp.varName & "]")
+                    .cmbStdOut.Items.Add("%" & VarTmp.varName & "%")
+                    .cmbStdErr.Items.Add("%" & VarTmp.varName & "%")
                 Next
             End If
             If Not gVariablesShared Is Nothing Then
                 For Each VarTmp As clsVariable In gVariablesShared
-                    .cmbStdOut.Items.Add("%$Globalvar[" & VarTmp.varName & "]")
-                    .cmbStdErr.Items.Add("%$Globalvar[" & VarTmp.varName & "]")
+                    .cmbStdOut.Items.Add("%" & VarTmp.varName & "%")
+                    .cmbStdErr.Items.Add("%" & VarTmp.varName & "%")
                 Next
             End If
 

@@ -40,7 +40,7 @@ Module modGetURL
                     File.WriteAllText(Data(3), strData)
                     LogMessage("   Output file written to:" & Data(3), LogMessageEnum.eNormal, gAutoLog, False)
                 End If
-                If Data(4) = "Variable" Then 'save to variable
+                If Data(4) = "True" Then 'save to variable
                     ' The variable name comes from orgData, not Data.
                     Save2Variable(orgData(5), strData)
                     LogMessage("   Response string saved to custom variable:" & orgData(5), LogMessageEnum.eNormal, gAutoLog, False)

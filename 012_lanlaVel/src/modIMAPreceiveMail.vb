@@ -20,7 +20,7 @@ Module modIMAPreceiveMail
         Public strDate As String
         Public intSize As Integer
         Public strText As String
-        Public colAttachments As Collection
+        Public colAttachments As New Collection
     End Class
     Private Class clsAttachment
         Public strPartID As String
@@ -45,6 +45,8 @@ Module modIMAPreceiveMail
             strFileFolder = ""
             intFileFolderCounter = 1
             intMailCount = 0
+            ' The list is module-wide, so each run starts it empty.
+            gMessages = New Collection
 
             LogMessage("Connect to imap server '" & Data(1) & "'", LogMessageEnum.eNormal, gAutoLog, False)
             LogMessage("      with user '" & Data(2) & "'", LogMessageEnum.eNormal, gAutoLog, False)
@@ -80,8 +82,9 @@ Module modIMAPreceiveMail
                         .FetchMessageText()
                         .FetchMessageHeaders()
 
-                        ' Any value other than "UNSEEN" or "ALL" selects no message.
-                        If (Data(8) = "UNSEEN" And Not .MessageFlags.Contains("\Seen")) Or Data(8) = "ALL" Then
+                        ' The dialog stores its check boxes as "True"/"False": "True" here takes
+                        ' unread messages only, "False" all of them.
+                        If (Data(8) = "True" And Not .MessageFlags.Contains("\Seen")) Or Data(8) = "False" Then
 
                             ' Check condition
                             If Data(13) <> "" Then
@@ -133,7 +136,7 @@ Module modIMAPreceiveMail
                                 End If
 
                                 ' Use folder for saving attachments and content?
-                                If Data(9) = "INCREMENT" Then
+                                If Data(9) = "True" Then
                                     ' Picks the first numbered folder that does not exist yet.
                                     ' Example: with folders 1 and 2 present, folder 3 is used.
                                     strFileFolder = Data(6) & "\" & intFileFolderCounter.ToString
@@ -151,7 +154,7 @@ Module modIMAPreceiveMail
                                 End If
 
                                 ' Save message content
-                                If Data(7) = "SAVE" Then
+                                If Data(7) = "True" Then
 
                                     ' Get a unique file name
                                     strFileName = Data(5) & intFileFolderCounter.ToString & ".txt"
@@ -169,7 +172,7 @@ Module modIMAPreceiveMail
                                 End If
 
                                 ' Get attachments
-                                If Data(10) = "SAVE" Then
+                                If Data(10) = "True" Then
                                     For Each lAttachment In lMessage.colAttachments
                                         ' LocalFile must be set before the fetch so the part is
                                         ' written to this file. AutoDecodeParts stores it decoded
@@ -181,12 +184,15 @@ Module modIMAPreceiveMail
                                     Next
                                 End If
 
-                                ' Set message flag?
-                                If Data(11) = "SEEN" Then
+                                ' Set message flag? Without auto-delete ("False") it is marked seen;
+                                ' with it ("True") marked deleted, and expunged below.
+                                If Data(11) = "False" Then
                                     ' Acts on the current MessageSet, which holds only this
                                     ' message's number.
                                     .AddMessageFlags("\Seen")
                                     LogMessage("Message flag set to 'seen'", LogMessageEnum.eNormal, gAutoLog, False)
+                                ElseIf Data(11) = "True" Then
+                                    .AddMessageFlags("\Deleted")
                                 End If
 
                                 ' Counts only messages that passed the read-state and pattern
@@ -198,7 +204,7 @@ Module modIMAPreceiveMail
                     Next
 
                     ' Delete E-mail
-                    If Data(11) = "DELETE" Or Data(12) = "TRUE" Then
+                    If Data(11) = "True" Then
                         .ExpungeMailbox()
                         LogMessage("Messages deleted.", LogMessageEnum.eNormal, gAutoLog, False)
                     End If
@@ -214,7 +220,6 @@ Module modIMAPreceiveMail
 
                 .Disconnect()
             End With
-            gMessages = Nothing
 
             Exit Sub
         Catch ex As Exception

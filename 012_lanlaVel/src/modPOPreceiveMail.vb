@@ -32,8 +32,9 @@ Module modPOPreceiveMail
                LogMessage(POP10 & Data(3) & POP11, LogMessageEnum.eNormal, gAutoLog, False)
 
                'POP Parameters
-               bIncludeHeader = CBool(Data(11))
-               bSaveAttachments = CBool(Data(9))
+               ' The dialog stores a checked box as "¶".
+               bIncludeHeader = (Data(11) = "¶")
+               bSaveAttachments = (Data(9) = "¶")
 
                'Main Instructions
                With (lPOP)
@@ -133,7 +134,7 @@ Module modPOPreceiveMail
                            End If
 
                            'Save to file
-                           If Data(7) = "1000" Then
+                           If Data(7) = "¶" Then
                                'Check if file already exists; 
                                Dim name As String = Data(5) & ict.ToString() & BRANONIX0
                                ' Numbering continues from the folder number, so the first free

@@ -13,7 +13,7 @@ Module modREXEC
 
     ''' <summary>
     ''' Data fields: 1 host, 2 timeout, 3 and 4 login, 5 command, 8 to 13 firewall settings, 14 and
-    ''' 15 "yes" flags. orgData(6) and orgData(7) name the target variables.
+    ''' 15 "1" flags. orgData(6) and orgData(7) name the target variables.
     ''' </summary>
     Friend Sub RunREXEC(ByVal Data() As String, ByVal orgData() As String)
         Try
@@ -23,10 +23,12 @@ Module modREXEC
             ' The flag must be cleared before Execute, because the wait loop below ends only once
             ' OnDisconnected sets it again.
             bDisconnected = False
+            ' The buffers are module-wide, so each run starts them empty.
+            lStdOut = "" : lStdErr = "" : lineStdOut = "" : lineStdErr = ""
             With lREXEC
                 .Config("CodePage=65001")
                 Select Case Data(15)
-                    Case "yes"
+                    Case "1"
                         ' The same Data(15) flag that asks for the error output to be saved also
                         ' turns on this setting.
                         .Config("UsePty=3")
@@ -90,16 +92,16 @@ Module modREXEC
                     Application.DoEvents()
                 End While
 
-                ' Only the exact lowercase "yes" saves the output.
+                ' Only "1", as the dialog stores a checked box, saves the output.
                 Select Case Data(14)
-                    Case "yes"
+                    Case "1"
                         Save2Variable(orgData(6), lStdOut)
                         LogMessage(MsgStart & "Command output saved on variable: " & orgData(6), LogMessageEnum.eNormal, gAutoLog)
                     Case Else
                 End Select
                 Select Case Data(15)
-                    Case "yes"
-                        Save2Variable(orgData(7), lStdOut)
+                    Case "1"
+                        Save2Variable(orgData(7), lStdErr)
                         LogMessage(MsgStart & "Command error output saved on variable: " & orgData(7), LogMessageEnum.eNormal, gAutoLog)
                     Case Else
                 End Select

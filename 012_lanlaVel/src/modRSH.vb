@@ -18,8 +18,8 @@ Module modRSH
 
     ''' <summary>
     ''' Data(1) is the host, Data(2) the timeout, Data(3) the user and Data(5) the command. Data(8)
-    ''' to Data(13) hold firewall settings. Data(14) and Data(15) choose which variable, named in
-    ''' orgData(6) or orgData(7), receives stdout.
+    ''' to Data(13) hold firewall settings. Data(14) and Data(15) ("True" as the dialog stores a
+    ''' checked box) choose which variable, named in orgData(6) or orgData(7), receives stdout.
     ''' </summary>
     Friend Sub RunRSH(Data() As String, orgData() As String)
         Try
@@ -39,11 +39,13 @@ Module modRSH
             ' Must be reset before Execute, because the wait loop below ends only when
             ' OnDisconnected sets it.
             bDisconnected = False
+            ' The buffers are module-wide, so each run starts them empty.
+            lStdOut = "" : lStdErr = "" : lineStdOut = "" : lineStdErr = ""
 
             With lRSH
                 .Config("HTTPProxyAutoDetect=false")
 
-                If Data(15) = "CLI" Then
+                If Data(15) = "True" Then
                     .Config("StdInMode=1")
                 End If
 
@@ -96,13 +98,13 @@ Module modRSH
                     Application.DoEvents()
                 Loop
 
-                If Data(14) = "FuncReturn" Then
+                If Data(14) = "True" Then
                     Save2Variable(orgData(6), lStdOut)
 
                     LogMessage("FuncReturn to variable: " & orgData(6), LogMessageEnum.eNormal, gAutoLog, False)
                 End If
 
-                If Data(15) = "CLI" Then
+                If Data(15) = "True" Then
                     Save2Variable(orgData(7), lStdOut)
                     LogMessage("Set CLI data to " & orgData(7), LogMessageEnum.eNormal, gAutoLog, False)
                 End If

@@ -132,7 +132,7 @@ Namespace nsoftware.IPWorks
             Disconnect()
             lClient = New ImapClient
             If Timeout > 0 Then lClient.Timeout = Timeout * 1000
-            lClient.Connect(MailServer, MailPort, SecureSocketOptions.None)
+            lClient.Connect(HostOf(MailServer), PortOf(MailServer, MailPort), SecureSocketOptions.None)
             RaiseEvent OnConnectionStatus(Me, New ImapConnectionStatusEventArgs("Connected", 0, "Connected to " & MailServer))
             lClient.Authenticate(User, Password)
         End Sub
@@ -334,7 +334,7 @@ Namespace nsoftware.IPWorks
             Disconnect()
             lClient = New Pop3Client
             If Timeout > 0 Then lClient.Timeout = Timeout * 1000
-            lClient.Connect(MailServer, MailPort, SecureSocketOptions.None)
+            lClient.Connect(HostOf(MailServer), PortOf(MailServer, MailPort), SecureSocketOptions.None)
             RaiseEvent OnConnectionStatus(Me, New PopConnectionStatusEventArgs("Connected", 0, "Connected to " & MailServer))
             lClient.Authenticate(User, Password)
         End Sub

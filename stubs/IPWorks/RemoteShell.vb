@@ -1,11 +1,13 @@
 ' Stand-in for the remote-shell components of nsoftware IPWorks (nsoftware.IPWorks.Rexec, Rshell and Rcp),
 ' with only the members the parts call. Each speaks its BSD protocol over a direct TCP connection: rexec
-' (port 512), rsh (port 514, from a reserved local port) and rcp (its copy protocol over rsh). Connections
-' through a firewall or proxy are not made: a FirewallType other than fwNone is refused.
+' (port 512), rsh (port 514, from a reserved local port) and rcp (its copy protocol over rsh), or the port that
+' RemoteHost names ("host:port"). Standard error comes back on a second connection that the server opens.
+' Connections through a firewall or proxy are not made: a FirewallType other than fwNone is refused.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
+Imports System.Threading.Tasks
 
 Namespace nsoftware.IPWorks
 
@@ -43,20 +45,21 @@ Namespace nsoftware.IPWorks
             If fw IsNot Nothing AndAlso fw.FirewallType <> FirewallTypes.fwNone Then
                 Throw New NotSupportedException("Connections through a firewall (" & fw.FirewallType.ToString & ") are not made here.")
             End If
-            Dim address As IPAddress = Dns.GetHostAddresses(host).First(Function(a) a.AddressFamily = AddressFamily.InterNetwork)
+            Dim address As IPAddress = Dns.GetHostAddresses(HostOf(host)).First(Function(a) a.AddressFamily = AddressFamily.InterNetwork)
             Dim ports As IEnumerable(Of Integer) = If(reserved AndAlso localPort = 0, Enumerable.Range(512, 512).Reverse, {localPort})
             Dim lastError As Exception = Nothing
             For Each p As Integer In ports
-                Dim client As New TcpClient(New IPEndPoint(IPAddress.Any, p))
+                Dim client As TcpClient = Nothing
                 Try
+                    client = New TcpClient(New IPEndPoint(IPAddress.Any, p))
                     If timeout > 0 Then
                         client.ReceiveTimeout = timeout * 1000
                         client.SendTimeout = timeout * 1000
                     End If
-                    client.Connect(address, port)
+                    client.Connect(address, PortOf(host, port))
                     Return client
                 Catch ex As SocketException
-                    client.Close()
+                    If client IsNot Nothing Then client.Close()
                     lastError = ex
                 End Try
             Next
@@ -106,12 +109,49 @@ Namespace nsoftware.IPWorks
             If line.Count > 0 Then output(Encoding.UTF8.GetString(line.ToArray), False)
         End Sub
 
-        ''' <summary>Starts command over rsh as remoteUser and returns the open connection.</summary>
+        ''' <summary>Listens for the connection on which the server sends standard error; its port goes first.
+        ''' With reserved set (rsh) the port is one of 512-1023, as rshd requires.</summary>
+        Friend Function ErrorChannel(ByVal reserved As Boolean) As TcpListener
+            Dim lastError As Exception = Nothing
+            For Each p As Integer In If(reserved, Enumerable.Range(512, 512).Reverse, {0})
+                Dim listener As New TcpListener(IPAddress.Any, p)
+                Try
+                    listener.Start()
+                    Return listener
+                Catch ex As SocketException
+                    lastError = ex
+                End Try
+            Next
+            Throw lastError
+        End Function
+
+        ''' <summary>Hands on the output of a started command (as ReadOutput), then its standard error, read
+        ''' meanwhile from the connection the server opened to errors (waiting at most timeout seconds).</summary>
+        Friend Sub ReadOutputAndErrors(ByVal stream As Stream, ByVal errors As TcpListener, ByVal timeout As Integer,
+                                       ByVal output As Action(Of String, Boolean), ByVal errorOutput As Action(Of String, Boolean))
+            Dim lines As Task(Of List(Of Tuple(Of String, Boolean))) =
+                Task.Run(Function()
+                             Dim read As New List(Of Tuple(Of String, Boolean))
+                             Using c As TcpClient = errors.AcceptTcpClient
+                                 ReadOutput(c.GetStream, Sub(t, eol) read.Add(Tuple.Create(t, eol)))
+                             End Using
+                             Return read
+                         End Function)
+            ReadOutput(stream, output)
+            If lines.Wait(If(timeout > 0, timeout * 1000, -1)) Then
+                For Each line As Tuple(Of String, Boolean) In lines.Result
+                    errorOutput(line.Item1, line.Item2)
+                Next
+            End If
+        End Sub
+
+        ''' <summary>Starts command over rsh as remoteUser and returns the open connection; with errors set,
+        ''' standard error goes to that listener's port.</summary>
         Friend Function StartRsh(ByVal host As String, ByVal localPort As Integer, ByVal timeout As Integer, ByVal fw As Firewall,
-                                 ByVal remoteUser As String, ByVal command As String) As TcpClient
+                                 ByVal remoteUser As String, ByVal command As String, Optional ByVal errors As TcpListener = Nothing) As TcpClient
             Dim client As TcpClient = Open(host, RshPort, localPort, True, timeout, fw)
             Dim stream As NetworkStream = client.GetStream
-            SendZ(stream, "")
+            SendZ(stream, If(errors Is Nothing, "", CType(errors.LocalEndpoint, IPEndPoint).Port.ToString))
             SendZ(stream, Environment.UserName)
             SendZ(stream, If(remoteUser = "", Environment.UserName, remoteUser))
             SendZ(stream, command)
@@ -162,18 +202,25 @@ Namespace nsoftware.IPWorks
             Return lSettings.Config(configurationString)
         End Function
 
-        ''' <summary>Runs command; its output (standard error joined to it) comes through OnStdout, and
-        ''' OnDisconnected follows when the server closes.</summary>
+        ''' <summary>Runs command; its output comes through OnStdout, then its standard error through
+        ''' OnStderr, and OnDisconnected follows when the server closes.</summary>
         Public Sub Execute(ByVal command As String)
-            Using client As TcpClient = RemoteShellProtocol.Open(RemoteHost, RemoteShellProtocol.RexecPort, LocalPort, False, Timeout, Firewall)
-                Dim stream As NetworkStream = client.GetStream
-                RemoteShellProtocol.SendZ(stream, "")
-                RemoteShellProtocol.SendZ(stream, RemoteUser)
-                RemoteShellProtocol.SendZ(stream, RemotePassword)
-                RemoteShellProtocol.SendZ(stream, command)
-                RemoteShellProtocol.ReadStatus(stream)
-                RemoteShellProtocol.ReadOutput(stream, Sub(t, eol) RaiseEvent OnStdout(Me, New RexecStdoutEventArgs(t, eol)))
-            End Using
+            Dim errors As TcpListener = RemoteShellProtocol.ErrorChannel(False)
+            Try
+                Using client As TcpClient = RemoteShellProtocol.Open(RemoteHost, RemoteShellProtocol.RexecPort, LocalPort, False, Timeout, Firewall)
+                    Dim stream As NetworkStream = client.GetStream
+                    RemoteShellProtocol.SendZ(stream, CType(errors.LocalEndpoint, IPEndPoint).Port.ToString)
+                    RemoteShellProtocol.SendZ(stream, RemoteUser)
+                    RemoteShellProtocol.SendZ(stream, RemotePassword)
+                    RemoteShellProtocol.SendZ(stream, command)
+                    RemoteShellProtocol.ReadStatus(stream)
+                    RemoteShellProtocol.ReadOutputAndErrors(stream, errors, Timeout,
+                        Sub(t, eol) RaiseEvent OnStdout(Me, New RexecStdoutEventArgs(t, eol)),
+                        Sub(t, eol) RaiseEvent OnStderr(Me, New RexecStderrEventArgs(t, eol)))
+                End Using
+            Finally
+                errors.Stop()
+            End Try
             RaiseEvent OnDisconnected(Me, New RexecDisconnectedEventArgs)
         End Sub
 
@@ -220,12 +267,19 @@ Namespace nsoftware.IPWorks
             Return lSettings.Config(configurationString)
         End Function
 
-        ''' <summary>Runs command; its output (standard error joined to it) comes through OnStdout, and
-        ''' OnDisconnected follows when the server closes.</summary>
+        ''' <summary>Runs command; its output comes through OnStdout, then its standard error through
+        ''' OnStderr, and OnDisconnected follows when the server closes.</summary>
         Public Sub Execute(ByVal command As String)
-            Using client As TcpClient = RemoteShellProtocol.StartRsh(RemoteHost, LocalPort, Timeout, Firewall, RemoteUser, command)
-                RemoteShellProtocol.ReadOutput(client.GetStream, Sub(t, eol) RaiseEvent OnStdout(Me, New RshellStdoutEventArgs(t, eol)))
-            End Using
+            Dim errors As TcpListener = RemoteShellProtocol.ErrorChannel(True)
+            Try
+                Using client As TcpClient = RemoteShellProtocol.StartRsh(RemoteHost, LocalPort, Timeout, Firewall, RemoteUser, command, errors)
+                    RemoteShellProtocol.ReadOutputAndErrors(client.GetStream, errors, Timeout,
+                        Sub(t, eol) RaiseEvent OnStdout(Me, New RshellStdoutEventArgs(t, eol)),
+                        Sub(t, eol) RaiseEvent OnStderr(Me, New RshellStderrEventArgs(t, eol)))
+                End Using
+            Finally
+                errors.Stop()
+            End Try
             RaiseEvent OnDisconnected(Me, New RshellDisconnectedEventArgs)
         End Sub
 

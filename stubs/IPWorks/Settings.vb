@@ -1,5 +1,19 @@
-' Part of the stand-in for nsoftware IPWorks: the Config("name=value") store that every component has.
+' Part of the stand-in for nsoftware IPWorks: the Config("name=value") store that every component has, and
+' the server names the components take.
 Namespace nsoftware.IPWorks
+
+    ''' <summary>A server name as "host" or "host:port"; the port reaches a server that is not on its protocol's own.</summary>
+    Friend Module ServerName
+
+        Friend Function HostOf(ByVal server As String) As String
+            Return If(server.Count(Function(c) c = ":"c) = 1, server.Split(":"c)(0), server)
+        End Function
+
+        Friend Function PortOf(ByVal server As String, ByVal defaultPort As Integer) As Integer
+            Return If(server.Count(Function(c) c = ":"c) = 1, CInt(server.Split(":"c)(1)), defaultPort)
+        End Function
+
+    End Module
 
     Friend Class Settings
 

@@ -1,5 +1,5 @@
 ' Stand-in for the Tftp component of nsoftware IPWorks (nsoftware.IPWorks.Tftp), with only the members the
-' parts call: octet-mode read and write requests (RFC 1350) to port 69 of TFTPServer.
+' parts call: octet-mode read and write requests (RFC 1350) to port 69 of TFTPServer, or the port it names.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -69,8 +69,8 @@ Namespace nsoftware.IPWorks
         End Function
 
         Private Function Server() As IPEndPoint
-            Dim address As IPAddress = Dns.GetHostAddresses(TFTPServer).First(Function(a) a.AddressFamily = AddressFamily.InterNetwork)
-            Return New IPEndPoint(address, ServerPort)
+            Dim address As IPAddress = Dns.GetHostAddresses(HostOf(TFTPServer)).First(Function(a) a.AddressFamily = AddressFamily.InterNetwork)
+            Return New IPEndPoint(address, PortOf(TFTPServer, ServerPort))
         End Function
 
         ''' <summary>Copies RemoteFile from the server to LocalFile.</summary>

@@ -24,15 +24,16 @@ Public Module Host
         Return p
     End Function
 
-    ' ExecuteTrial with the data a workflow stores: split after a leading "]|[", padded to MAXDATA.
+    ' ExecuteTrial with the data a workflow stores: PWIDENT dropped, split after a leading "]|[", padded to MAXDATA.
     Public Sub Run(ByVal p As Object, ByVal cmd As String, ByVal data As String)
-        Dim d() As String = Split("]|[" & data, "]|[")
+        Dim d() As String = Split("]|[" & Replace(data, "_$PW$_", ""), "]|[")
         ReDim Preserve d(50)
         p.ExecuteTrial(cmd, d, d)
     End Sub
 
-    ' SetupPlugin's order; edit runs on the open dialog, then Ok is clicked. Returns SetupData.
-    Public Function Setup(ByVal p As Object, ByVal cmd As String, ByVal data As String, ByVal edit As Action(Of Form)) As String
+    ' SetupPlugin's order, with the workflow's variables ("name]~[group]|[..."); edit runs on the open dialog,
+    ' then Ok is clicked. Returns SetupData.
+    Public Function Setup(ByVal p As Object, ByVal cmd As String, ByVal data As String, ByVal edit As Action(Of Form), Optional ByVal vars As String = "") As String
         Dim err As Exception = Nothing
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -48,7 +49,7 @@ Public Module Host
                                If f.Visible Then f.Close()
                            End Sub
         p.SetupInit()
-        p.SetVariables("")
+        p.SetVariables(vars)
         p.SetVariablesShared("")
         p.Popup = New ContextMenuStrip
         t.Start()
@@ -73,8 +74,11 @@ Public Module Host
         Return String.Join(",", names)
     End Function
 
+    ' A control by its name, or by the form's member of that name where the designer left the name empty.
     Public Function Ctl(ByVal f As Form, ByVal name As String) As Control
-        Return f.Controls.Find(name, True)(0)
+        Dim found() As Control = f.Controls.Find(name, True)
+        If found.Length > 0 Then Return found(0)
+        Return CType(f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Control)
     End Function
 
     ' A stand-in for an outside program, put first on the PATH: it appends its arguments to calls.txt.
