@@ -9,8 +9,10 @@ Public Class DialogTests
         Dim err As Exception = Nothing
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
-                               t.Stop()
+                               If Application.OpenForms.Count = 0 Then Return
                                Dim d As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                               If Not d.Visible Then Return ' still loading
+                               t.Stop()
                                Try
                                    answer(d)
                                Catch ex As Exception

@@ -53,8 +53,9 @@ Public Module Host
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                If Application.OpenForms.Count = 0 Then Return
-                               t.Stop()
                                Dim f As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                               If Not f.Visible Then Return ' still loading
+                               t.Stop()
                                Try
                                    edit(f)
                                Catch ex As Exception

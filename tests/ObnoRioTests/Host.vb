@@ -39,6 +39,7 @@ Public Module Host
         AddHandler t.Tick, Sub()
                                If Application.OpenForms.Count = 0 Then Return
                                Dim f As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                               If Not f.Visible Then Return ' still loading
                                ' A message box the dialog shows while it opens is answered with its first button.
                                If f.GetType().Name.Contains("MessageBox") Then f.Controls.OfType(Of Button)().First().PerformClick() : Return
                                t.Stop()
@@ -76,8 +77,11 @@ Public Module Host
         Return String.Join(",", names)
     End Function
 
+    ' A control by its name, or by the form's member of that name where the designer left the name empty.
     Public Function Ctl(ByVal f As Form, ByVal name As String) As Control
-        Return f.Controls.Find(name, True)(0)
+        Dim found() As Control = f.Controls.Find(name, True)
+        If found.Length > 0 Then Return found(0)
+        Return CType(f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Control)
     End Function
 
     ' A stand-in for an outside program, put first on the PATH: it appends its arguments to calls.txt.
