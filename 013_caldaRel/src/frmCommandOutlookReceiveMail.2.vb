@@ -143,11 +143,11 @@ Partial Public Class frmCommandOutlookReceiveMail
 
     End Function
 
-    Private Sub chkEnableForward_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkEnableForward_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkEnableForward.CheckedChanged
         navForward.Enabled = chkEnableForward.Checked
     End Sub
 
-    Private Sub optFolder_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub optFolder_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optFolder.CheckedChanged
         txtInboxFolder.Enabled = True
         cmdBrowseFolder.Enabled = True
     End Sub
@@ -158,18 +158,18 @@ Partial Public Class frmCommandOutlookReceiveMail
     End Sub
 
 
-    Private Sub picAddress_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picAddress_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picAddress.MouseDown
         txtFilterSenderAddress.Focus()
         ' Focus moves to the box beside the icon before the shared menu opens at the click point.
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picDirectory_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picDirectory_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDirectory.MouseDown
         txtDirectory.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picMessageFilename_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picMessageFilename_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picMessageFilename.MouseDown
         txtMessageBodyFilename.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -179,17 +179,17 @@ Partial Public Class frmCommandOutlookReceiveMail
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picSenderName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSenderName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSenderName.MouseDown
         txtFilterSenderName.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picSubject_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSubject_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSubject.MouseDown
         txtFilterSubject.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picTimeout_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picTimeout_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picTimeout.MouseDown
         txtTimeout.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -202,7 +202,7 @@ Partial Public Class frmCommandOutlookReceiveMail
 #End Region
 
     
-    Private Sub cmdBrowseDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseDir.Click
         With FolderBrowserDialog1
             ' Text containing ",," is never passed to GetDirectoryName, so the browser then starts
             ' with no selection. Otherwise it opens at the parent of the typed path.
@@ -217,7 +217,7 @@ Partial Public Class frmCommandOutlookReceiveMail
         End With
     End Sub
 
-    Private Sub cmdBrowseFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBrowseFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseFolder.Click
         ' The user confirms first, because browsing starts the mail client and logs on.
         If MessageBox.Show(gFoldersListBox, gOutlookFolder, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             SelectOutlookFolders()

@@ -5,7 +5,7 @@ Partial Public Class frmCommandOutlookReceiveMail
     ''' Fills the form from gData, where each flag is stored as "0" or "1". An empty entry leaves
     ''' the control at its designer default, so a new command opens with those defaults.
     ''' </summary>
-    Private Sub frmCommandOutlookReceiveMail_Load(sender As Object, e As EventArgs)
+    Private Sub frmCommandOutlookReceiveMail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The profile list is filled before the combo text is set, so a stored profile that
         ' matches an entry shows as that entry. One that is not listed still appears as typed
         ' text.
@@ -57,7 +57,7 @@ Partial Public Class frmCommandOutlookReceiveMail
     ''' gData is touched and without setting DialogResult, so the dialog stays open and the earlier
     ''' settings stay intact.
     ''' </summary>
-    Private Sub cmdOk_Click(sender As Object, e As EventArgs)
+    Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
         If Me.txtDirectory.Text = String.Empty Then
             ErrorProvider1.SetError(txtDirectory, strInvalidDirectory)
             Return
@@ -152,7 +152,7 @@ Partial Public Class frmCommandOutlookReceiveMail
     ''' <summary>
     ''' Closes the dialog without writing to gData, so the previous settings remain.
     ''' </summary>
-    Private Sub cmdCancel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 

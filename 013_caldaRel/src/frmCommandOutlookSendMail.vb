@@ -58,7 +58,7 @@ Public Class frmCommandOutlookSendMail
         For Each pair As KeyValuePair(Of Integer, TextBox) In lText
             pair.Value.Text = Replace(gData(pair.Key), SR.GetString(BodyLineBreakSearch), vbCrLf)
         Next
-        cmbPriority.SelectedItem = If(cmbPriority.Items.Contains(gData(7)), gData(7), SR.GetString(PriorityNormal))
+        cmbPriority.SelectedItem = If(gData(7) IsNot Nothing AndAlso cmbPriority.Items.Contains(gData(7)), gData(7), SR.GetString(PriorityNormal))
         chkReadReceipt.Checked = (gData(8) = "True")
     End Sub
 

@@ -3,6 +3,35 @@ Imports System.IO
 Partial Public Class frmCommandSMTPmail
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
+    ''' <summary>
+    ''' Fills the form from gData, in the order cmdOk_Click writes it. An empty port or timeout keeps
+    ''' the designer default; each check box is on when its slot holds the token Ok writes for on.
+    ''' </summary>
+    Private Sub frmCommandSMTPmail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        With Me
+            .txtSMTPserver.Text = gData(0)
+            .txtSenderName.Text = gData(1)
+            .txtSenderAddress.Text = gData(2)
+            .txtRecipientName.Text = gData(3)
+            .txtRecipientAddress.Text = gData(4)
+            .txtCCname.Text = gData(5)
+            .txtCCaddress.Text = gData(6)
+            .txtBCCaddress.Text = gData(7)
+            .txtSubject.Text = gData(8)
+            .txtMessage.Text = Replace(gData(9), "chr13chr10", vbNewLine)
+            .txtAttachments.Text = gData(10)
+            If gData(11) <> "" Then .txtPort.Text = gData(11)
+            If gData(12) <> "" Then .txtTimeout.Text = gData(12)
+            .txtUsername.Text = gData(13)
+            .txtPassword.Text = gData(14)
+            .chkEnableSSL.Checked = (gData(15) = "cXTrmYbnkfJbzEyR2eB6vA21")
+            .chkHTML.Checked = (gData(16) = "x351ev4RVRpcQcOMxX3lc9954")
+            .cmbPriority.Text = gData(17)
+            .cmbNotification.Text = gData(18)
+            .chkAddressValidation.Checked = (gData(19) = "KS0EqPOMJOH6K8svz39ur6")
+        End With
+    End Sub
+
 #Region "BUTTONS"
     ''' <summary>
     ''' Checks stop at the first blank required field, so only that field is flagged. DialogResult
@@ -85,11 +114,11 @@ Partial Public Class frmCommandSMTPmail
         Me.DialogResult = DialogResult.OK
     End Sub
 
-    Private Sub cmdCancel_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.DialogResult = DialogResult.Cancel
     End Sub
 
-    Private Sub cmdBrowseAttachments_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBrowseAttachments_Click(sender As Object, e As EventArgs) Handles cmdBrowseAttachments.Click
         With OpenFileDialog
             ' Only a single path (no ";") seeds the dialog. A list or empty text starts with no
             ' file name. Picking a file replaces the whole text, including any list.
@@ -118,12 +147,12 @@ Partial Public Class frmCommandSMTPmail
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picRecipientName_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picRecipientName_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picRecipientName.MouseDown
         txtRecipientName.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picSenderAddress_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSenderAddress_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picSenderAddress.MouseDown
         txtSenderAddress.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
@@ -133,7 +162,7 @@ Partial Public Class frmCommandSMTPmail
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picCCname_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picCCname_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picCCname.MouseDown
         txtCCname.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
@@ -143,12 +172,12 @@ Partial Public Class frmCommandSMTPmail
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picBCCaddress_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picBCCaddress_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picBCCaddress.MouseDown
         txtBCCaddress.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picSubject_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSubject_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picSubject.MouseDown
         txtSubject.Focus()
         ' New Point(e.X, e.Y) equals e.Location. The menu opens at the click point relative to the
         ' icon.
@@ -160,27 +189,27 @@ Partial Public Class frmCommandSMTPmail
         gCMmain.Show(CType(sender, Control), New Point(e.X, e.Y))
     End Sub
 
-    Private Sub picAttachments_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picAttachments_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picAttachments.MouseDown
         txtAttachments.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picPort_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picPort_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picPort.MouseDown
         txtPort.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picTimeout_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picTimeout_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picTimeout.MouseDown
         txtTimeout.Focus()
         gCMmain.Show(CType(sender, Control), New Point(e.X, e.Y))
     End Sub
 
-    Private Sub picUsername_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picUsername_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picUsername.MouseDown
         txtUsername.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picPassword_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picPassword_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picPassword.MouseDown
         txtPassword.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub

@@ -64,4 +64,11 @@ Module modOutlook
         End If
     End Sub
 
+    ''' <summary>Releases a COM object entirely; Outlook's stand-in (stubs/OfficeInterop) is no COM object.</summary>
+    Friend Sub FinalReleaseComObject(ByVal o As Object)
+        If System.Runtime.InteropServices.Marshal.IsComObject(o) Then
+            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(o)
+        End If
+    End Sub
+
 End Module

@@ -58,7 +58,7 @@ Module modOutlookReceiveMail
                 Utils.CleanupLocalObjects()
                 oSyncing = Nothing
                 oFldr = Nothing
-                If Data(12) = "Inbox" Then
+                If Data(12) <> ASSESSING_FOLDER Then
 
                     '-------------------------------------------------------------------------------------
                     oFldr = oNs.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderInbox)
@@ -79,7 +79,7 @@ Module modOutlookReceiveMail
 
                         bTest = False
                         With oMessage
-                            If (Data(2) = "Any" And .Unread) Or Not (Data(2) = "Ignore") Then
+                            If (Data(2) = "1" And .Unread) Or Not (Data(2) = "1") Then
                                 safeMail = RedemptionLoader.new_SafeMailItem
                                 safeMail.Item = oMessage
                                 bTest = True
@@ -122,8 +122,8 @@ Module modOutlookReceiveMail
                                 If TypeOf oMessage Is Outlook.MailItem Then LogMessage("Recived time=" + oMessage.ReceivedTime.ToString, LogMessageEnum.eNormal, gAutoLog, False)
                                 LogMessage("Attachments=" + safeMail.Attachments.Count.ToString, LogMessageEnum.eNormal, gAutoLog, False)
 
-                                If Data(7) = "Yes" Then
-                                    If Data(3) = "Sender e-mail address+Day+month+year" Then
+                                If Data(7) = "1" Then
+                                    If Data(3) = "1" Then
                                         ' Data(1) is joined without a separator, so it must end in
                                         ' "\" for "Message<n>" to be a subfolder. lFileCount
                                         ' carries over between messages, so each message gets the
@@ -142,7 +142,7 @@ Module modOutlookReceiveMail
                                         LogMessage("Create directory: " + strOutputDir + ".", LogMessageEnum.eNormal, gAutoLog, False)
                                     End If
 
-                                    If Data(4) = "Yes" Then
+                                    If Data(4) = "1" Then
                                         ExportAttachments(strOutputDir)
                                     End If
 
@@ -187,7 +187,7 @@ Module modOutlookReceiveMail
                                     ' When the text is not saved, only attachments are written. In
                                     ' that case per-message folders are chosen by this option
                                     ' value instead.
-                                    If Data(3) = "Sender e-mail address" Then
+                                    If Data(3) = "1" Then
                                         strOutputDir = Data(1) + "Message" + lFileCount.ToString
                                         Do While System.IO.Directory.Exists(strOutputDir)
                                             lFileCount += 1
@@ -201,13 +201,13 @@ Module modOutlookReceiveMail
                                         System.IO.Directory.CreateDirectory(strOutputDir)
                                         LogMessage("Create directory: " + strOutputDir + ".", LogMessageEnum.eNormal, gAutoLog, False)
                                     End If
-                                    If Data(4) = "Yes" Then
+                                    If Data(4) = "1" Then
                                         ExportAttachments(strOutputDir)
                                     End If
                                 End If
 
 
-                                If Data(18) = "Yes" Then
+                                If Data(18) = "1" Then
                                     LogMessage("Forward email to: " + Data(19) + ".", LogMessageEnum.eNormal, gAutoLog, False)
                                     Dim blSFound As Boolean
                                     Dim lstrl() As String
@@ -250,12 +250,12 @@ Module modOutlookReceiveMail
 
                                 End If
 
-                                If (Data(11) = "Yes") Then
-                                    .Move = False
-                                    LogMessage("Moved.", LogMessageEnum.eNormal, gAutoLog, False)
+                                If (Data(11) = "1") Then
+                                    .UnRead = False
+                                    LogMessage("Marked as read.", LogMessageEnum.eNormal, gAutoLog, False)
                                 End If
 
-                                If (Data(6) = "Yes") Then
+                                If (Data(6) = "1") Then
                                     oMessage.Delete()
                                     LogMessage("Deleted.", LogMessageEnum.eNormal, gAutoLog, False)
                                 End If
@@ -276,7 +276,7 @@ Module modOutlookReceiveMail
                     LogMessage("Finded " + lCnt.ToString + " messages.", LogMessageEnum.eNormal, gAutoLog, False)
                 End If
 
-                If Data(14) = "Yes" Then
+                If Data(14) = "1" Then
                     Dim llFileCount As Long = 0
                     ' ---------------------------------------------------------------------
                     'Empty the Deleted Items folder
@@ -458,43 +458,43 @@ _lab_err:
         Finally
 
             If Not (Utils Is Nothing) Then
-                Marshal.FinalReleaseComObject(Utils)
+                FinalReleaseComObject(Utils)
                 Utils = Nothing
             End If
 
             ' The per-message references from the last pass are released here, after the scan.
             If Not (oMessage Is Nothing) Then
-                Marshal.FinalReleaseComObject(oMessage)
+                FinalReleaseComObject(oMessage)
                 oMessage = Nothing
             End If
 
             If Not (safeMail Is Nothing) Then
-                Marshal.FinalReleaseComObject(safeMail)
+                FinalReleaseComObject(safeMail)
                 safeMail = Nothing
             End If
 
             If Not (oAttachment Is Nothing) Then
-                Marshal.FinalReleaseComObject(oAttachment)
+                FinalReleaseComObject(oAttachment)
                 oAttachment = Nothing
             End If
 
             If Not (oAttachments Is Nothing) Then
-                Marshal.FinalReleaseComObject(oAttachments)
+                FinalReleaseComObject(oAttachments)
                 oAttachments = Nothing
             End If
 
             If Not (oFldr Is Nothing) Then
-                Marshal.FinalReleaseComObject(oFldr)
+                FinalReleaseComObject(oFldr)
                 oFldr = Nothing
             End If
 
             If Not (OutputFldr Is Nothing) Then
-                Marshal.FinalReleaseComObject(OutputFldr)
+                FinalReleaseComObject(OutputFldr)
                 OutputFldr = Nothing
             End If
 
             If Not (oNs Is Nothing) Then
-                Marshal.FinalReleaseComObject(oNs)
+                FinalReleaseComObject(oNs)
                 oNs = Nothing
             End If
 
@@ -502,7 +502,7 @@ _lab_err:
                 ' Outlook is quit before the final release. The forced collection then finalizes
                 ' any wrappers still held.
                 oOutlook.Quit()
-                Marshal.FinalReleaseComObject(oOutlook)
+                FinalReleaseComObject(oOutlook)
                 oOutlook = Nothing
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
@@ -519,7 +519,7 @@ _lab_err:
         Private WithEvents oSync As Outlook.SyncObject
         Private oSyncReady As Boolean
         Private SyncTimeout As Integer
-        Private lTimer As System.Timers.Timer
+        Private lTimer As New System.Timers.Timer(1000)
 
         Private Sub TimerElapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
             ' This counter is raised on timer events and read by the DoSync wait loop.

@@ -211,31 +211,26 @@ cpcSend:
             'the Outlook.Application process running.
 
             If Not (oAttachment Is Nothing) Then _
-                     System.Runtime.InteropServices.Marshal. _
-                        FinalReleaseComObject(oAttachment)
+                     FinalReleaseComObject(oAttachment)
             oAttachment = Nothing
 
             If Not (oAttachments Is Nothing) Then _
-                     System.Runtime.InteropServices.Marshal. _
-                        FinalReleaseComObject(oAttachments)
+                     FinalReleaseComObject(oAttachments)
             oAttachments = Nothing
 
             If Not (oFldr Is Nothing) Then _
-                     System.Runtime.InteropServices.Marshal. _
-                        FinalReleaseComObject(oFldr)
+                     FinalReleaseComObject(oFldr)
             oFldr = Nothing
 
             If Not (oNs Is Nothing) Then _
-                     System.Runtime.InteropServices.Marshal. _
-                        FinalReleaseComObject(oNs)
+                     FinalReleaseComObject(oNs)
             oNs = Nothing
 
             ' The Application is quit and released last, after its child objects and the
             ' namespace. The forced collection then frees any remaining runtime wrappers.
             If Not (oOutlook Is Nothing) Then
                 oOutlook.Quit()
-                System.Runtime.InteropServices.Marshal.
-                    FinalReleaseComObject(oOutlook)
+                FinalReleaseComObject(oOutlook)
                 oOutlook = Nothing
                 System.GC.Collect()
                 System.GC.WaitForPendingFinalizers()

@@ -1,7 +1,8 @@
 ' Stand-in for the Redemption library (namespace Redemption), which reaches Outlook's mail store through
-' MAPI: only the members the parts call. There is no MAPI and no Outlook here, so a SafeMailItem reads
-' and writes the Outlook item it wraps (Item) by name, Send hands on to that item's Send, SaveAs writes
-' the item as text, and MAPIUtils has no queues to flush.
+' MAPI: only the members the parts call. There is no MAPI here, so a SafeMailItem reads and writes the
+' Outlook item it wraps (Item, from the Outlook stand-in in stubs/OfficeInterop) by name: its recipients and
+' attachments are the item's, Send hands on to the item's Send, SaveAs writes the item as text; MAPIUtils
+' has no queues to flush.
 Imports System.IO
 Imports System.Text
 
@@ -34,65 +35,100 @@ Namespace Redemption
         End Sub
     End Class
 
+    ''' <summary>A recipient of the wrapped item.</summary>
     Public Class SafeRecipient
-        Public Property Name As String = ""
-        Public Property Type As Integer = 1
-        Public Property Resolved As Boolean
-    End Class
+        Private ReadOnly lInner As Object
 
-    Public Class SafeRecipients
-        Inherits List(Of SafeRecipient)
+        Friend Sub New(ByVal inner As Object)
+            lInner = inner
+        End Sub
 
-        Public Overloads Function Add(ByVal name As String) As SafeRecipient
-            Dim r As New SafeRecipient With {.Name = name}
-            MyBase.Add(r)
-            Return r
-        End Function
-
-        ''' <summary>Every recipient with an address counts as resolved.</summary>
-        Public Function ResolveAll() As Boolean
-            For Each r As SafeRecipient In Me
-                r.Resolved = r.Name.Contains("@")
-            Next
-            Return TrueForAll(Function(r) r.Resolved)
-        End Function
-    End Class
-
-    Public Class SafeAttachment
-        Public Property FileName As String = ""
-        Public Property Source As String = ""
-
-        Public ReadOnly Property FileSize As Long
+        Public ReadOnly Property Name As String
             Get
-                Return If(File.Exists(Source), New FileInfo(Source).Length, 0)
+                Return CStr(lInner.Name)
+            End Get
+        End Property
+
+        Public Property Type As Integer
+            Get
+                Return CInt(lInner.Type)
+            End Get
+            Set(ByVal value As Integer)
+                lInner.Type = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>The recipients of the wrapped item.</summary>
+    Public Class SafeRecipients
+        Private ReadOnly lInner As Object
+
+        Friend Sub New(ByVal inner As Object)
+            lInner = inner
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return CInt(lInner.Count)
+            End Get
+        End Property
+
+        Public Function Add(ByVal name As String) As SafeRecipient
+            Return New SafeRecipient(lInner.Add(name))
+        End Function
+
+        Public Function ResolveAll() As Boolean
+            Return CBool(lInner.ResolveAll())
+        End Function
+    End Class
+
+    ''' <summary>An attachment of the wrapped item.</summary>
+    Public Class SafeAttachment
+        Private ReadOnly lInner As Object
+
+        Friend Sub New(ByVal inner As Object)
+            lInner = inner
+        End Sub
+
+        Public ReadOnly Property FileName As String
+            Get
+                Return CStr(lInner.FileName)
+            End Get
+        End Property
+
+        Public ReadOnly Property FileSize As Integer
+            Get
+                Return CInt(lInner.Size)
             End Get
         End Property
 
         Public Sub SaveAsFile(ByVal path As String)
-            File.Copy(Source, path, True)
+            lInner.SaveAsFile(path)
         End Sub
     End Class
 
-    ''' <summary>1-based, as Redemption's collections are.</summary>
+    ''' <summary>The attachments of the wrapped item; 1-based, as Redemption's collections are.</summary>
     Public Class SafeAttachments
-        Private ReadOnly lItems As New List(Of SafeAttachment)
+        Private ReadOnly lInner As Object
+
+        Friend Sub New(ByVal inner As Object)
+            lInner = inner
+        End Sub
 
         Public ReadOnly Property Count As Integer
             Get
-                Return lItems.Count
+                Return CInt(lInner.Count)
             End Get
         End Property
 
         Default Public ReadOnly Property Item(ByVal index As Integer) As SafeAttachment
             Get
-                Return lItems(index - 1)
+                Return New SafeAttachment(lInner(index))
             End Get
         End Property
 
         Public Function Add(ByVal source As String, Optional ByVal type As Object = Nothing, Optional ByVal position As Object = Nothing, Optional ByVal displayName As Object = Nothing) As SafeAttachment
-            Dim a As New SafeAttachment With {.Source = source, .FileName = If(displayName Is Nothing, Path.GetFileName(source), CStr(displayName))}
-            lItems.Add(a)
-            Return a
+            Return New SafeAttachment(lInner.Add(source, type, position, displayName))
         End Function
     End Class
 
@@ -100,9 +136,19 @@ Namespace Redemption
 
         ''' <summary>The Outlook item this object reads and sends.</summary>
         Public Property Item As Object
-        Public ReadOnly Property Recipients As New SafeRecipients
-        Public ReadOnly Property Attachments As New SafeAttachments
         Public Property ReadReceiptRequested As Boolean
+
+        Public ReadOnly Property Recipients As SafeRecipients
+            Get
+                Return New SafeRecipients(CallByName(Item, "Recipients", CallType.Get))
+            End Get
+        End Property
+
+        Public ReadOnly Property Attachments As SafeAttachments
+            Get
+                Return New SafeAttachments(CallByName(Item, "Attachments", CallType.Get))
+            End Get
+        End Property
 
         Private Function Read(ByVal name As String) As Object
             If Item Is Nothing Then Return ""
