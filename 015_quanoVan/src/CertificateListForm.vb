@@ -16,6 +16,18 @@ Partial Public Class CertificateListForm : Inherits Form
     Private startName As String
 	Public SelectedCertificate As Certificate
 
+    ''' <summary>
+    ''' allLocations and allNames decide whether the extra menu options start checked; location and
+    ''' name give the store selected on load.
+    ''' </summary>
+    Public Sub New(ByVal allLocations As Boolean, ByVal allNames As Boolean, ByVal location As CertificateStoreLocation, ByVal name As CertificateStoreName)
+        InitializeComponent()
+        Me.allLocations = allLocations
+        Me.allNames = allNames
+        startLocation = location.ToString()
+        startName = name.ToString()
+    End Sub
+
     Private Sub CertificateListForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' This one-column list acts as a header over the tree, which starts at y 24.

@@ -292,8 +292,8 @@ Public Class comClass
     End Property
 
     ''' <summary>
-    ''' Entries are joined with CrLf, the separator PropertiesTrial splits saved command data on.
-    ''' gData holds MAXDATA + 1 entries, so unused ones add empty lines.
+    ''' Entries are joined with "]|[", the separator PropertiesTrial splits saved command data on.
+    ''' gData holds MAXDATA + 1 entries, so unused ones add empty entries.
     ''' </summary>
     Public ReadOnly Property SetupData As String
         Get
@@ -302,7 +302,7 @@ Public Class comClass
             ' Add command data from setup process to string
             For Each strData As String In gData
 
-                strSetupData &= strData & ControlChars.CrLf
+                strSetupData &= strData & "]|["
 
             Next
 
@@ -436,8 +436,8 @@ Public Class comClass
 
         If strVarList <> "" Then
 
-            ' Split variables at row seperator
-            arrVariables = Split(strVarList, ControlChars.Cr, -1, CompareMethod.Text)
+            ' Split variables at the hosts' entry separator
+            arrVariables = Split(strVarList, "]|[", -1, CompareMethod.Text)
 
             ' Process all sent variables
             For ix = 0 To arrVariables.Length - 1
@@ -450,7 +450,7 @@ Public Class comClass
                     Case Else
                         ' Add variable to list
                         Dim arrVarDef() As String
-                        arrVarDef = Split(arrVariables(ix), ControlChars.Lf, -1, CompareMethod.Text)
+                        arrVarDef = Split(arrVariables(ix), "]~[", -1, CompareMethod.Text)
 
                         'Add new variable definition to collection
                         objVariableNew = New clsVariable
@@ -483,8 +483,8 @@ Public Class comClass
 
         If strVarList <> "" Then
 
-            ' Split variables at row seperator
-            arrVariables = Split(strVarList, ControlChars.Cr, -1, CompareMethod.Text)
+            ' Split variables at the hosts' entry separator
+            arrVariables = Split(strVarList, "]|[", -1, CompareMethod.Text)
 
             For ix = 0 To arrVariables.Length - 1
 
@@ -496,7 +496,7 @@ Public Class comClass
                     Case Else
                         ' Add variable to list
                         Dim arrVarDef() As String
-                        arrVarDef = Split(arrVariables(ix), ControlChars.Lf, -1, CompareMethod.Text)
+                        arrVarDef = Split(arrVariables(ix), "]~[", -1, CompareMethod.Text)
 
                         ' Add new variable definition to collection
                         objVariableShared = New clsVariable
@@ -547,52 +547,52 @@ Public Class comClass
         lCatIconsLarge.ColorDepth = ColorDepth.Depth32Bit
 
         ' Add images to Classes icon
-        lIconsSmall.Images.Add("is_SecureFTPdownload", My.Resources.is_SecureFTPdownload)
-        lIconsLarge.Images.Add("il_SecureFTPdownload", My.Resources.il_SecureFTPdownload)
+        lIconsSmall.Images.Add("SecureFTPdownload", My.Resources.is_SecureFTPdownload)
+        lIconsLarge.Images.Add("SecureFTPdownload", My.Resources.il_SecureFTPdownload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("is_FTP", iL)
-        lCatIconsLarge.Images.Add("il_FTP", iL)
+        lCatIconsSmall.Images.Add("SecureFTPdownload", iL)
+        lCatIconsLarge.Images.Add("SecureFTPdownload", iL)
 
         ' Add images to Classes icon
-        lIconsSmall.Images.Add("is_SecureFTPupload", My.Resources.is_SecureFTPupload)
-        lIconsLarge.Images.Add("il_SecureFTPupload", My.Resources.il_SecureFTPupload)
+        lIconsSmall.Images.Add("SecureFTPupload", My.Resources.is_SecureFTPupload)
+        lIconsLarge.Images.Add("SecureFTPupload", My.Resources.il_SecureFTPupload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("is_SFTP", iL)
-        lCatIconsLarge.Images.Add("il_SFTP", iL)
+        lCatIconsSmall.Images.Add("SecureFTPupload", iL)
+        lCatIconsLarge.Images.Add("SecureFTPupload", iL)
 
         ' Add images to Classes icon
-        lIconsSmall.Images.Add("is_FTPSrename", My.Resources.is_FTPSrename)
-        lIconsLarge.Images.Add("il_FTPSrename", My.Resources.il_FTPSrename)
+        lIconsSmall.Images.Add("FTPSrename", My.Resources.is_FTPSrename)
+        lIconsLarge.Images.Add("FTPSrename", My.Resources.il_FTPSrename)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("is_FTP", iL)
-        lCatIconsLarge.Images.Add("il_FTP", iL)
+        lCatIconsSmall.Images.Add("FTPSrename", iL)
+        lCatIconsLarge.Images.Add("FTPSrename", iL)
 
         ' Add images to Classes icon
-        lIconsSmall.Images.Add("is_SecureFTPdownload", My.Resources.is_SecureFTPdownload)
-        lIconsLarge.Images.Add("il_SecureFTPdownload", My.Resources.il_SecureFTPdownload)
+        lIconsSmall.Images.Add("FTPSupload", My.Resources.is_SecureFTPdownload)
+        lIconsLarge.Images.Add("FTPSupload", My.Resources.il_SecureFTPdownload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("is_FTP", iL)
-        lCatIconsLarge.Images.Add("il_FTP", iL)
+        lCatIconsSmall.Images.Add("FTPSupload", iL)
+        lCatIconsLarge.Images.Add("FTPSupload", iL)
 
         ' Add images to Classes icon
-        lIconsSmall.Images.Add("is_SecureFTPupload", My.Resources.is_SecureFTPupload)
-        lIconsLarge.Images.Add("il_SecureFTPupload", My.Resources.il_SecureFTPupload)
+        lIconsSmall.Images.Add("FTPSdownload", My.Resources.is_SecureFTPupload)
+        lIconsLarge.Images.Add("FTPSdownload", My.Resources.il_SecureFTPupload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("is_FTP", iL)
-        lCatIconsLarge.Images.Add("il_FTP", iL)
+        lCatIconsSmall.Images.Add("FTPSdownload", iL)
+        lCatIconsLarge.Images.Add("FTPSdownload", iL)
 
         ' Add images to Classes icon
-        lIconsSmall.Images.Add("is_FTPSrename", My.Resources.is_FTPSrename)
-        lIconsLarge.Images.Add("il_FTPSrename", My.Resources.il_FTPSrename)
+        lIconsSmall.Images.Add("FTPSSdownload", My.Resources.is_FTPSrename)
+        lIconsLarge.Images.Add("FTPSSdownload", My.Resources.il_FTPSrename)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("is_FTP", iL)
-        lCatIconsLarge.Images.Add("il_FTP", iL)
+        lCatIconsSmall.Images.Add("FTPSSdownload", iL)
+        lCatIconsLarge.Images.Add("FTPSSdownload", iL)
 
     End Sub
 
@@ -641,7 +641,7 @@ Public Class comClass
             If CommandData <> "" Then
 
                 ' Insert command data into Command setup parameters
-                gData = Split(CommandData, ControlChars.CrLf)
+                gData = Split(CommandData, "]|[")
 
                 ' Re-dimension data arrays with MAXdata Elements
                 ReDim Preserve gData(MAXDATA)
@@ -810,12 +810,12 @@ Public Class comClass
 
                 Case "FTPSUPLOAD"
 
-                    RetrySFTPdownload(Data, DataOrg)
+                    RetrySFTPupload(Data, DataOrg)
                     Exit Sub
 
                 Case "FTPSDOWNLOAD"
 
-                    RetrySFTPupload(Data, DataOrg)
+                    RetrySFTPdownload(Data, DataOrg)
                     Exit Sub
 
                 Case "FTPSSDOWNLOAD"

@@ -15,7 +15,7 @@ Partial Public Class frmCommandFTP
     ''' then copies the stored settings in gData into the controls. gData is read at indexes 0 to
     ''' 37.
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The entries are the enum names of the Ftp.Security values, added in the order 0, 5, 6,
         ' 2, 3, 4, 1, 7. The list is in display order, not numeric order, so an entry's position
         ' in the list is not its enum value.
@@ -159,15 +159,14 @@ Partial Public Class frmCommandFTP
         If (gData(20) <> "") Then chkIgnoreCA.Checked = CBool(gData(20))
         If (gData(21) <> "") Then chkIgnoreName.Checked = CBool(gData(21))
 
-        If (gData(22) <> "") Then chkCreateDirUpload.Checked = CBool(gData(22))
+        If (gData(22) <> "") Then chkIgnoreDate.Checked = CBool(gData(22))
 
         If (gData(10) <> "") Then txtBlocksize.Text = gData(10)
-        If (gData(11) <> "") Then txtThrottle.Text = gData(11)
+        If (gData(11) <> "") Then txtTimeout.Text = gData(11)
         If (gData(12) <> "") Then txtRetries.Text = gData(12)
         If (gData(13) <> "") Then cmbTransferMode.Text = gData(13)
 
-        ' A non-empty gData(17) below sets this same check box again, and the later value wins.
-        If (gData(14) <> "") Then chkKeepDirs.Checked = CBool(gData(14))
+        If (gData(14) <> "") Then chkPassive.Checked = CBool(gData(14))
 
         If (gData(15) <> "") Then chkRemoveDir.Checked = CBool(gData(15))
         If (gData(16) <> "") Then chkAutoDelete.Checked = CBool(gData(16))
@@ -175,7 +174,6 @@ Partial Public Class frmCommandFTP
         If (gData(17) <> "") Then chkKeepDirs.Checked = CBool(gData(17))
         If (gData(18) <> "") Then chkCreateLogfile.Checked = CBool(gData(18))
 
-        ' This overwrites the throttle value taken from gData(11) when gData(28) is not empty.
         If (gData(28) <> "") Then txtThrottle.Text = gData(28)
 
         If (gData(23) <> "") Then cmbProxyType.Text = gData(23)
@@ -216,8 +214,6 @@ Partial Public Class frmCommandFTP
                     optOverwriteSkip.Checked = True
                 End If
 
-            ' A non-empty gData(6) here replaces the create-directory flag already set from
-            ' gData(22).
             Case esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(19784)
                 txtSourceUpload.Text = gData(4)
                 txtDestinationUpload.Text = gData(5)
@@ -240,6 +236,151 @@ Partial Public Class frmCommandFTP
         If (gData(35) <> "") Then chkRename.Checked = CBool(gData(35))
         txtTempfile.Text = gData(36)
         If (gData(37) <> "") Then chkGenerateFilename.Checked = CBool(gData(37))
+    End Sub
+
+#End Region
+
+#Region "Buttons and fields"
+
+    ''' <summary>
+    ''' Saves the dialog into gData, each setting in the slot the run reads it from (run index = slot
+    ''' + 1) and in the form the Load reads back. Slots 4 to 9 depend on the command, as in the Load.
+    ''' </summary>
+    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+        ReDim gData(MAXDATA)
+
+        gData(0) = txtHostname.Text
+        gData(1) = txtUsername.Text
+        gData(2) = txtPassword.Text
+        gData(3) = txtPort.Text
+
+        Select Case gCommandName.ToUpper
+            Case "FTPSRENAME"
+                gData(4) = txtRenameSource.Text
+                gData(5) = txtRenameDestination.Text
+
+            Case "SECUREFTPDOWNLOAD"
+                gData(4) = txtRootPath.Text
+                gData(5) = txtSearchPattern.Text
+                gData(6) = CStr(chkIncludeSubdir.Checked)
+                gData(7) = CStr(chkProcesAllFiles.Checked)
+                gData(8) = txtDestinationFolder.Text
+                If optOverwriteOverwrite.Checked Then gData(9) = OVERWRITE_RECREATE
+
+            Case "SECUREFTPUPLOAD"
+                gData(4) = txtSourceUpload.Text
+                gData(5) = txtDestinationUpload.Text
+                gData(6) = CStr(chkCreateDirUpload.Checked)
+                gData(7) = txtDestinationFilename.Text
+        End Select
+
+        gData(10) = txtBlocksize.Text
+        gData(11) = txtTimeout.Text
+        gData(12) = txtRetries.Text
+        gData(13) = cmbTransferMode.Text
+        gData(14) = CStr(chkPassive.Checked)
+        gData(15) = CStr(chkRemoveDir.Checked)
+        gData(16) = CStr(chkAutoDelete.Checked)
+        gData(17) = CStr(chkKeepDirs.Checked)
+        gData(18) = CStr(chkCreateLogfile.Checked)
+        gData(19) = cmbSecurity.Text
+        gData(20) = CStr(chkIgnoreCA.Checked)
+        gData(21) = CStr(chkIgnoreName.Checked)
+        gData(22) = CStr(chkIgnoreDate.Checked)
+        gData(23) = cmbProxyType.Text
+        gData(24) = txtProxyHost.Text
+        gData(25) = txtProxyPort.Text
+        gData(26) = txtProxyUsername.Text
+        gData(27) = txtProxyPassword.Text
+        gData(28) = txtThrottle.Text
+        gData(29) = txtLogfile.Text
+        gData(30) = CStr(chkCheckStableTime.Checked)
+        gData(31) = txtStableTime.Text
+        gData(32) = lCertificateInfo
+        gData(33) = txtCertificate.Text
+        gData(34) = CStr(chkUseControlAddress.Checked)
+        gData(35) = CStr(chkRename.Checked)
+        gData(36) = txtTempfile.Text
+        gData(37) = CStr(chkGenerateFilename.Checked)
+
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    ''' <summary>
+    ''' Each pin sits beside the text box of the same name (picRetries beside txtRetries): that box
+    ''' takes the focus, so the shared variable menu acts on it, and the menu opens at the click.
+    ''' </summary>
+    Private Sub picPin_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picBlocksize.MouseDown, picDestinationFolder.MouseDown, picDestinationUpload.MouseDown, picLogfile.MouseDown, picPassword.MouseDown, picProxyHost.MouseDown, picProxyPassword.MouseDown, picProxyPort.MouseDown, picRenameDestination.MouseDown, picRenameSource.MouseDown, picRetries.MouseDown, picRootPath.MouseDown, picSearchPattern.MouseDown, picSourceUpload.MouseDown, picStableTime.MouseDown, picTempfile.MouseDown, picTimeout.MouseDown, picUsername.MouseDown
+        Me.Controls.Find("txt" & CType(sender, Control).Name.Substring(3), True)(0).Focus()
+        gCMmain.Show(sender, e.Location)
+    End Sub
+
+    ' Removing directories applies only to the remote files that are deleted after the download.
+    Private Sub chkAutoDelete_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAutoDelete.CheckedChanged
+        chkRemoveDir.Enabled = chkAutoDelete.Checked
+    End Sub
+
+    ' Keeping the directory structure applies only when subdirectories are included.
+    Private Sub chkIncludeSubdir_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIncludeSubdir.CheckedChanged
+        chkKeepDirs.Enabled = chkIncludeSubdir.Checked
+    End Sub
+
+    Private Sub chkCreateLogfile_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkCreateLogfile.CheckedChanged
+        picLogfile.Enabled = chkCreateLogfile.Checked
+        txtLogfile.Enabled = chkCreateLogfile.Checked
+        cmdBrowseLogfile.Enabled = chkCreateLogfile.Checked
+    End Sub
+
+    ' A generated temporary name replaces the typed one: the upload reads slot 36 only without it.
+    Private Sub chkGenerateFilename_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkGenerateFilename.CheckedChanged
+        picTempfile.Enabled = Not chkGenerateFilename.Checked
+        txtTempfile.Enabled = Not chkGenerateFilename.Checked
+    End Sub
+
+    ' The certificate settings apply to every mode but the one without security.
+    Private Sub cmbSecurity_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSecurity.SelectedIndexChanged
+        panelSecurity.Enabled = (cmbSecurity.Text <> Briderix.PowerTCP.Ftp.Security.None.ToString)
+    End Sub
+
+    ' A proxy needs a host and a port; SOCKS 4 and 4a take neither a user name nor a password.
+    Private Sub cmbProxyType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbProxyType.SelectedIndexChanged
+        Dim bProxy As Boolean = (cmbProxyType.Text <> "None")
+        Dim bLogin As Boolean = bProxy And Not cmbProxyType.Text.StartsWith("Socks 4")
+
+        For Each ctl As Control In New Control() {lblProxyHost, txtProxyHost, picProxyHost, lblProxyPort, txtProxyPort, picProxyPort}
+            ctl.Visible = bProxy
+        Next
+        For Each ctl As Control In New Control() {lblProxyUsername, txtProxyUsername, picProxyUsername, lblProxyPassword, txtProxyPassword, picProxyPassword}
+            ctl.Visible = bLogin
+        Next
+    End Sub
+
+    Private Sub cmdBrowseLogfile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseLogfile.Click
+        SaveFileDialog1.FileName = txtLogfile.Text
+        SaveFileDialog1.Filter = "Log Files (*.log)|*.log|All Files (*.*)|*.*"
+        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then txtLogfile.Text = SaveFileDialog1.FileName
+    End Sub
+
+    Private Sub cmdBrowseSourceUpload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseSourceUpload.Click
+        OpenFileDialog.FileName = txtSourceUpload.Text
+        If OpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then txtSourceUpload.Text = OpenFileDialog.FileName
+    End Sub
+
+    ''' <summary>
+    ''' The list opens on the user's personal store (its stores are listed only with all names). The
+    ''' run looks the certificate up by its name (slot 33) in the store slot 32 names "location:store".
+    ''' </summary>
+    Private Sub cmdSelectCertificate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSelectCertificate.Click
+        With New CertificateListForm(False, True, Briderix.PowerTCP.Ftp.CertificateStoreLocation.CurrentUser, Briderix.PowerTCP.Ftp.CertificateStoreName.My)
+            If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                lCertificateInfo = .storeLocation & ":" & .storeName
+                txtCertificate.Text = .SelectedCertificate.Name
+            End If
+        End With
     End Sub
 
 #End Region

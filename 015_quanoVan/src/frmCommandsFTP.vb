@@ -11,7 +11,7 @@ Partial Public Class frmCommandsFTP
     ''' depend on the command, and 16-24 are shared options. Slots up to 24 are read whatever the
     ''' command, so gData needs at least 25 entries.
     ''' </summary>
-    Private Sub frmCommandsFTP_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmCommandsFTP_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim overwriteOption As String = ""
 
@@ -99,14 +99,13 @@ Partial Public Class frmCommandsFTP
                 txtRenameDestination.Text = gData(7)
 
             Case esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(28422)
-                txtSourceUpload.Text = gData(6)
+                txtRootPath.Text = gData(6)
                 If gData(7) <> "" Then txtSearchPattern.Text = gData(7)
                 txtDestinationFolder.Text = gData(8)
 
-                ' CBool accepts "True"/"False" or numeric text. Empty keeps the designer state.
-                ' Any other text throws InvalidCastException.
-                If gData(9) <> "" Then chkIncludeSubdir.Checked = CBool(gData(9))
-                If gData(10) <> "" Then chkProcesAllFiles.Checked = CBool(gData(10))
+                ' The run reads "Y" as yes; an empty slot 10 processes all files, any text only the first.
+                If gData(9) <> "" Then chkIncludeSubdir.Checked = (gData(9) = "Y")
+                chkProcesAllFiles.Checked = (gData(10) = "")
                 overwriteOption = gData(11)
 
                 ' Anything other than the matched value, including an empty slot, selects replace.
@@ -117,18 +116,16 @@ Partial Public Class frmCommandsFTP
                     optOverwriteOverwrite.Checked = True
                 End If
 
-                If gData(12) <> "" Then chkAutoDelete.Checked = CBool(gData(12))
-                If gData(13) <> "" Then chkKeepDirs.Checked = CBool(gData(13))
+                If gData(12) <> "" Then chkAutoDelete.Checked = (gData(12) = "Y")
+                If gData(13) <> "" Then chkKeepDirs.Checked = (gData(13) = "Y")
                 If gData(14) <> "" Then txtThrottle.Text = gData(14)
 
             Case esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(28462)
                 txtSourceUpload.Text = gData(6)
                 txtDestinationUpload.Text = gData(7)
 
-                If gData(8) <> "" Then chkCreateDirUpload.Checked = CBool(gData(8))
+                If gData(8) <> "" Then chkCreateDirUpload.Checked = (gData(8) = "Y")
                 txtDestinationFilename.Text = gData(9)
-                ' The throttle is read from gData(10) and again from gData(14). A non-empty
-                ' gData(14) wins.
                 If gData(10) <> "" Then txtThrottle.Text = gData(10)
 
                 ' Unlike the download overwrite rule, an empty slot here leaves both radios in
@@ -145,8 +142,8 @@ Partial Public Class frmCommandsFTP
                 End If
 
                 If gData(12) <> "" Then chkUploadIncludeSubdir.Checked = CBool(gData(12))
-                If gData(13) <> "" Then chkUploadMulti.Checked = CBool(gData(13))
-                If gData(14) <> "" Then txtThrottle.Text = gData(14)
+                If gData(13) <> "" Then chkUploadMulti.Checked = (gData(13) = "X")
+                If gData(14) <> "" Then txtUploadMask.Text = gData(14)
 
         End Select
 
@@ -164,14 +161,111 @@ Partial Public Class frmCommandsFTP
             chkV5.Checked = CInt(gData(19).Substring(2, 1))
             chkV6.Checked = CInt(gData(19).Substring(3, 1))
         End If
-        If gData(20) <> "" Then chkRename.Checked = CBool(gData(20))
+        If gData(20) <> "" Then chkRename.Checked = (gData(20) = "Y")
         ' Assigned even when empty, so a blank slot clears any temp file name.
         txtTempfile.Text = gData(21)
-        If gData(22) <> "" Then chkGenerateFilename.Checked = CBool(gData(22))
+        If gData(22) <> "" Then chkGenerateFilename.Checked = (gData(22) = "SN")
 
         If gData(23) <> "" Then txtPort.Text = gData(23)
-        If gData(24) <> "" Then chkRemoveDir.Checked = CBool(gData(24))
+        If gData(24) <> "" Then chkRemoveDir.Checked = (gData(24) = "Y")
 
+    End Sub
+
+    ''' <summary>
+    ''' Saves the dialog into gData, each setting in the slot the run reads it from (run index = slot
+    ''' + 1): check boxes as the run's "Y"/"N" (and "X", "SN" where it tests those), the protocol
+    ''' versions as the Load's four digits. Slots 6 to 14 depend on the command, as in the Load.
+    ''' </summary>
+    Private Sub cmdOk_Click(sender As System.Object, e As System.EventArgs) Handles cmdOk.Click
+
+        ReDim gData(MAXDATA)
+
+        gData(0) = txtHostname.Text
+        gData(1) = txtUsername.Text
+        gData(2) = txtPassword.Text
+        gData(3) = cmbAuthenticationType.Text
+        gData(4) = txtPrivateKeyFile.Text
+        gData(5) = txtPassphrase.Text
+
+        Select Case gCommandName.ToUpper
+
+            Case "FTPSSDOWNLOAD"
+                gData(6) = txtRenameSource.Text
+                gData(7) = txtRenameDestination.Text
+
+            Case "FTPSDOWNLOAD"
+                gData(6) = txtRootPath.Text
+                gData(7) = txtSearchPattern.Text
+                gData(8) = txtDestinationFolder.Text
+                gData(9) = If(chkIncludeSubdir.Checked, "Y", "N")
+                gData(10) = If(chkProcesAllFiles.Checked, "", "N")
+                gData(11) = If(optOverwriteOverwrite.Checked, "Y", "N")
+                gData(12) = If(chkAutoDelete.Checked, "Y", "N")
+                gData(13) = If(chkKeepDirs.Checked, "Y", "N")
+                gData(14) = txtThrottle.Text
+
+            Case "FTPSUPLOAD"
+                gData(6) = txtSourceUpload.Text
+                gData(7) = txtDestinationUpload.Text
+                gData(8) = If(chkCreateDirUpload.Checked, "Y", "N")
+                gData(9) = txtDestinationFilename.Text
+                gData(10) = txtThrottle.Text
+                gData(11) = If(optRemoteExistsOverwrite.Checked, "Y", "N")
+                gData(12) = If(chkUploadIncludeSubdir.Checked, "1", "0")
+                gData(13) = If(chkUploadMulti.Checked, "X", "N")
+                gData(14) = txtUploadMask.Text
+
+        End Select
+
+        gData(16) = txtRetries.Text
+        gData(17) = If(chkVerboseLogging.Checked, "1", "0")
+        gData(18) = cmbTransferMode.Text
+        gData(19) = String.Concat(If(chkV3.Checked, "1", "0"), If(chkV4.Checked, "1", "0"), If(chkV5.Checked, "1", "0"), If(chkV6.Checked, "1", "0"))
+        gData(20) = If(chkRename.Checked, "Y", "N")
+        gData(21) = txtTempfile.Text
+        gData(22) = If(chkGenerateFilename.Checked, "SN", "N")
+        gData(23) = txtPort.Text
+        gData(24) = If(chkRemoveDir.Checked, "Y", "N")
+
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+
+    End Sub
+
+    Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    ''' <summary>
+    ''' Each pin sits beside the text box of the same name (picPort beside txtPort): that box takes
+    ''' the focus, so the shared variable menu acts on it, and the menu opens at the click.
+    ''' </summary>
+    Private Sub picPin_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picDestinationFilename.MouseDown, picDestinationFolder.MouseDown, picDestinationUpload.MouseDown, picPort.MouseDown, picSourceUpload.MouseDown
+        Me.Controls.Find("txt" & CType(sender, Control).Name.Substring(3), True)(0).Focus()
+        gCMmain.Show(sender, e.Location)
+    End Sub
+
+    ' Removing directories applies only to the remote files that are deleted after the download.
+    Private Sub chkAutoDelete_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkAutoDelete.CheckedChanged
+        chkRemoveDir.Enabled = chkAutoDelete.Checked
+    End Sub
+
+    ' The key file fields are shown only for the second way, the SSH key.
+    Private Sub cmbAuthenticationType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbAuthenticationType.SelectedIndexChanged
+        Dim bKey As Boolean = (cmbAuthenticationType.SelectedIndex = 1)
+
+        For Each ctl As Control In New Control() {lblP1, picPrivateKeyFile, txtPrivateKeyFile, cmdBrowsePrivateKeyFile, lblP2, picPassphrase, txtPassphrase}
+            ctl.Visible = bKey
+        Next
+    End Sub
+
+    Private Sub cmdBrowseDestination_Click(sender As System.Object, e As System.EventArgs) Handles cmdBrowseDestination.Click
+        FolderBrowserDialog1.SelectedPath = txtDestinationFolder.Text
+        If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then txtDestinationFolder.Text = FolderBrowserDialog1.SelectedPath
+    End Sub
+
+    Private Sub cmdBrowsePrivateKeyFile_Click(sender As System.Object, e As System.EventArgs) Handles cmdBrowsePrivateKeyFile.Click
+        OpenFileDialog1.FileName = txtPrivateKeyFile.Text
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then txtPrivateKeyFile.Text = OpenFileDialog1.FileName
     End Sub
 
 End Class

@@ -32,7 +32,7 @@ Module modFTPcommon
     Private lUsername As String = ""
     Private bDisconnected As Boolean
     Friend bFTPtimeout As Boolean
-    Private TimeoutTimer As New System.Timers.Timer(30000)
+    Private WithEvents TimeoutTimer As New System.Timers.Timer(30000)
 
     Private WithEvents briderixFTP As Ftp
 
@@ -147,6 +147,11 @@ Module modFTPcommon
             LogMessage(WARNING_2013, LogMessageEnum.eWarning, True, False)
             lTrace = False
         End Try
+    End Sub
+
+    ' Ends the disconnect wait after upload and rename when no ConnectedChanged comes.
+    Private Sub TimeoutTimer_Elapsed(ByVal sender As Object, ByVal e As ElapsedEventArgs) Handles TimeoutTimer.Elapsed
+        bFTPtimeout = True
     End Sub
 
 #End Region
@@ -579,8 +584,7 @@ Module modFTPcommon
             End If
 
 ' Closes the connection and polls every 100 ms, pumping messages with DoEvents, until
-' ConnectedChanged sets bDisconnected or bFTPtimeout becomes True. This module only ever resets
-' bFTPtimeout to False.
+' ConnectedChanged sets bDisconnected or, after 30 s, TimeoutTimer sets bFTPtimeout.
 Done:
             LogMessage(INFO_5021, LogMessageEnum.eNormal, gAutoLog, False)
             bDisconnected = False
@@ -957,7 +961,7 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
                 LocalDir = Replace(localDirectory & "/" & GetSubdir(lFile.Directory), "//", "/")
             End If
 
-            localFilename = LocalDir & "\" & lFile.FileName
+            localFilename = Path.Combine(LocalDir, lFile.FileName)
             ' Checked against the configured LocalDir, not the extended one, so a remote name or
             ' subpath containing ".." cannot place the file outside it.
             If Not IsInsideFolder(localDirectory, localFilename) Then
@@ -1058,13 +1062,13 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
     End Function
 
     ''' <summary>
-    ''' Both paths are normalized. The base gets exactly one trailing backslash, so "C:\out" does
+    ''' Both paths are normalized. The base gets exactly one trailing separator, so "C:\out" does
     ''' not match "C:\outside\x". The length test rejects the folder itself, and case is ignored as
     ''' on Windows. An empty base becomes the root of the current drive; relative paths resolve
     ''' against the process directory.
     ''' </summary>
     Private Function IsInsideFolder(ByVal basePath As String, ByVal filePath As String) As Boolean
-        Dim fullBase As String = Path.GetFullPath(If(basePath = "", "\", basePath)).TrimEnd("\"c, "/"c) & "\"
+        Dim fullBase As String = Path.GetFullPath(If(basePath = "", "\", basePath)).TrimEnd("\"c, "/"c) & Path.DirectorySeparatorChar
         Dim fullPath As String = Path.GetFullPath(filePath)
         Return fullPath.Length > fullBase.Length AndAlso fullPath.StartsWith(fullBase, StringComparison.OrdinalIgnoreCase)
     End Function
@@ -1404,6 +1408,9 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
             If Data(19) = MODE_DEBUG Then
                 lTrace = True
             End If
+            lIgnoreCA = CType(Data(21), Boolean)
+            lIgnoreName = CType(Data(22), Boolean)
+            lIgnoreDate = CType(Data(23), Boolean)
             lTraceLogfile = Data(30)
             'Establish connection with remote server
             If Not FTPconnect(Data, DataOrg) Then

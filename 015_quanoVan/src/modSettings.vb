@@ -3,7 +3,9 @@ Option Explicit On
 ''' <summary>
 ''' The settings module the FTP code imports and no file held: its named texts (messages, setup values,
 ''' path parts) and the numbered language table. These are hidden texts, so each named constant stands
-''' for its own name and gLanguage.GetString(n) for its number.
+''' for its own name and gLanguage.GetString(n) for its number. The setup values that frmCommandFTP's
+''' check boxes and security list store are what those controls give: a check box's "True", the name
+''' of the Ftp.Security value that the run selects with it.
 ''' </summary>
 Module modSettings
 
@@ -16,12 +18,12 @@ Module modSettings
     End Class
 
     Friend Const ASCII_DESC As String = "ASCII_DESC"
-    Friend Const CREATEDIR_CREATE As String = "CREATEDIR_CREATE"
-    Friend Const DELETEDIR_DELETE As String = "DELETEDIR_DELETE"
-    Friend Const DELETEDIR_ONLY_FIRST_LEVEL As String = "DELETEDIR_ONLY_FIRST_LEVEL"
-    Friend Const DELETE_REMOTE_FILE As String = "DELETE_REMOTE_FILE"
+    Friend Const CREATEDIR_CREATE As String = "True"
+    Friend Const DELETEDIR_DELETE As String = "True"
+    Friend Const DELETEDIR_ONLY_FIRST_LEVEL As String = "True"
+    Friend Const DELETE_REMOTE_FILE As String = "True"
     Friend Const DIRECTORY_DELIMITER As String = "DIRECTORY_DELIMITER"
-    Friend Const DONOT_KEEP_DIR As String = "DONOT_KEEP_DIR"
+    Friend Const DONOT_KEEP_DIR As String = "True"
     Friend Const ERROR_2034 As String = "ERROR_2034"
     Friend Const ERROR_3007 As String = "ERROR_3007"
     Friend Const ERROR_3010 As String = "ERROR_3010"
@@ -100,7 +102,7 @@ Module modSettings
     Friend Const INFO_5067 As String = "INFO_5067"
     Friend Const INFO_5070 As String = "INFO_5070"
     Friend Const INFO_5071 As String = "INFO_5071"
-    Friend Const MODE_DEBUG As String = "MODE_DEBUG"
+    Friend Const MODE_DEBUG As String = "True"
     Friend Const OVERWRITE_RECREATE As String = "OVERWRITE_RECREATE"
     Friend Const PROXY_ANTICIPATE As String = "PROXY_ANTICIPATE"
     Friend Const PROXY_FIREWALL As String = "PROXY_FIREWALL"
@@ -110,19 +112,19 @@ Module modSettings
     Friend Const PROXY_STANDARD As String = "PROXY_STANDARD"
     Friend Const PROXY_USERATFTPPROXY As String = "PROXY_USERATFTPPROXY"
     Friend Const PROXY_WEBPROXY As String = "PROXY_WEBPROXY"
-    Friend Const RENAME_ID As String = "RENAME_ID"
+    Friend Const RENAME_ID As String = "True"
     Friend Const ROOTPATHESCAPED As String = "ROOTPATHESCAPED"
     Friend Const RegEx_Info_2030 As String = "RegEx_Info_2030"
     Friend Const RegularExpression_2030 As String = "RegularExpression_2030"
-    Friend Const SECURITY_EXPLICIT_SSL As String = "SECURITY_EXPLICIT_SSL"
-    Friend Const SECURITY_HTTP_CONNECT As String = "SECURITY_HTTP_CONNECT"
-    Friend Const SECURITY_NONE As String = "SECURITY_NONE"
-    Friend Const SECURITY_SOCKS5_TUNNEL As String = "SECURITY_SOCKS5_TUNNEL"
-    Friend Const SECURITY_SSH_TUNNEL As String = "SECURITY_SSH_TUNNEL"
-    Friend Const SECURITY_SSH_TUNNEL1 As String = "SECURITY_SSH_TUNNEL1"
-    Friend Const SECURITY_SSL As String = "SECURITY_SSL"
-    Friend Const SECURITY_TELNET_AUTH_SSL As String = "SECURITY_TELNET_AUTH_SSL"
-    Friend Const TEMP_FILENAME_ID As String = "TEMP_FILENAME_ID"
+    Friend Const SECURITY_EXPLICIT_SSL As String = "Explicit"
+    Friend Const SECURITY_HTTP_CONNECT As String = "Tunnel"
+    Friend Const SECURITY_NONE As String = "None"
+    Friend Const SECURITY_SOCKS5_TUNNEL As String = "Socks5"
+    Friend Const SECURITY_SSH_TUNNEL As String = "Ssh"
+    Friend Const SECURITY_SSH_TUNNEL1 As String = "Ssh1"
+    Friend Const SECURITY_SSL As String = "Implicit"
+    Friend Const SECURITY_TELNET_AUTH_SSL As String = "Telnet"
+    Friend Const TEMP_FILENAME_ID As String = "True"
     Friend Const TEMP_FILE_EXTENSION As String = "TEMP_FILE_EXTENSION"
     Friend Const WARNING_2008 As String = "WARNING_2008"
     Friend Const WARNING_2010 As String = "WARNING_2010"

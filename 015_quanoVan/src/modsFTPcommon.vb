@@ -73,16 +73,16 @@ Module modsFTPcommon
       'now set versions
       If Data(20) <> "" Then
         sFTPclient.Versions = 0
-        If DirectCast(Data(20).Substring(0, 1), String) = "x" Then
+        If DirectCast(Data(20).Substring(0, 1), String) = "1" Then
           sFTPclient.Versions += 8
         End If
-        If DirectCast(Data(20).Substring(1, 1), String) = "x" Then
+        If DirectCast(Data(20).Substring(1, 1), String) = "1" Then
           sFTPclient.Versions += 16
         End If
-        If DirectCast(Data(20).Substring(2, 1), String) = "x" Then
+        If DirectCast(Data(20).Substring(2, 1), String) = "1" Then
           sFTPclient.Versions += 32
         End If
-        If DirectCast(Data(20).Substring(3, 1), String) = "x" Then
+        If DirectCast(Data(20).Substring(3, 1), String) = "1" Then
           sFTPclient.Versions += 64
         End If
       Else
@@ -117,16 +117,16 @@ Module modsFTPcommon
 
       LogMessage("Connecting to " & Data(1) & ":", LogMessageEnum.eNormal, gAutoLog, False)
 
-      Select Case gCommandName
+      Select Case gCommandName.ToUpper
 
-        Case "download"
+        Case "FTPSDOWNLOAD"
           If Data(15) <> "" Then
             sFTPclient.IncomingSpeedLimit = CInt(Data(15)) * 1024
           End If
 
 
-        Case "upload"
-          If Data(15) <> "" Then
+        Case "FTPSUPLOAD"
+          If Data(11) <> "" Then
             sFTPclient.OutgoingSpeedLimit = CInt(Data(11)) * 1024
           End If
 
@@ -140,7 +140,7 @@ Module modsFTPcommon
 
       Dim bKey As Boolean = False
       ' loading PuTTY-style private key
-      If Data(4) = "key" Then
+      If Data(4) = "SSH Key" Then
         If System.IO.File.Exists(Data(5)) Then
           Dim lResult As Integer = key.LoadPrivateKey(
                         Data(5),
@@ -177,14 +177,14 @@ Module modsFTPcommon
       LogMessage("Logged in", LogMessageEnum.eNormal, gAutoLog, False)
       If sFTPclient.SoftwareName <> "" Then LogMessage("Connected to: " & sFTPclient.ServerSoftwareName, LogMessageEnum.eNormal, gAutoLog, False)
 
-      Select Case gCommandName
+      Select Case gCommandName.ToUpper
 
-        Case "rename"
+        Case "FTPSSDOWNLOAD"
           LogMessage("Renaming: " & Data(7) & " => " & Data(8), LogMessageEnum.eNormal, gAutoLog, False)
           sFTPclient.RenameFile(Data(7), Data(8))
           LogMessage("Renamed : " & Data(7) & " => " & Data(8), LogMessageEnum.eNormal, gAutoLog, False)
 
-        Case "download"
+        Case "FTPSDOWNLOAD"
 
           currentDir = Data(7)
           RetrieveFilelist(Data(10))
@@ -264,7 +264,7 @@ Module modsFTPcommon
             LogMessage("Download complete: " & lFilecounter.ToString & " files", LogMessageEnum.eNormal, gAutoLog, False)
           End If
 
-        Case "upload"
+        Case "FTPSUPLOAD"
 
           Dim lBackupFile As String = ""
           Dim lBackupTempFile As String = ""
@@ -519,7 +519,7 @@ Module modsFTPcommon
           LogMessage("SFTP rename retry " & ((x - 1).ToString) & " of " & Data(17), LogMessageEnum.eNormal, gAutoLog, False)
           gError = False
         End If
-        If RunsFTPupload(Data, DataOrg) Then
+        If RunsFTPrename(Data, DataOrg) Then
           Exit For
         End If
       Next

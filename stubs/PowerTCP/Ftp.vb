@@ -299,6 +299,13 @@ Namespace Briderix.PowerTCP.Ftp
             lConnection = New FtpConnection(Me)
         End Sub
 
+        ' Mono's TLS leaves out close_notify when a secure stream shuts down unless its default settings
+        ' ask for it; vsftpd then takes each FTPS upload for a cut one and refuses it.
+        Shared Sub New()
+            Dim lSettings As Type = Type.GetType("Mono.Security.Interface.MonoTlsSettings, Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
+            If lSettings IsNot Nothing Then lSettings.GetProperty("SendCloseNotify", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(lSettings.GetProperty("DefaultSettings").GetValue(Nothing), True)
+        End Sub
+
         Public Property Server As String = ""
         Public Property ServerPort As Integer = 21
         Public Property Username As String = ""
@@ -399,6 +406,18 @@ Namespace Briderix.PowerTCP.Ftp
 
         ''' <summary>Uploads a local file to a remote file.</summary>
         Public Sub Put(ByVal localFile As String, ByVal remoteFile As String)
+            If Client.EncryptionMode <> FtpEncryptionMode.None Then
+                ' FluentFTP closes an encrypted data channel without shutting TLS down: the file is sent
+                ' here, and TLS shut down (see Shared Sub New) before the server's reply is read.
+                Dim lData As FtpDataStream = CType(If(StoreType = StoreType.Append, Client.OpenAppend(remoteFile, Client.UploadDataType), Client.OpenWrite(remoteFile, Client.UploadDataType)), FtpDataStream)
+                Using input As IO.FileStream = IO.File.OpenRead(localFile)
+                    input.CopyTo(lData)
+                End Using
+                Dim lTls As Net.Security.SslStream = CType(GetType(FtpSocketStream).GetProperty("SslStream", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(lData), Net.Security.SslStream)
+                lTls.ShutdownAsync().Wait()
+                lData.Close()
+                Return
+            End If
             Dim lStatus As FtpStatus = Client.UploadFile(localFile, remoteFile, If(StoreType = StoreType.Append, FtpRemoteExists.Append, FtpRemoteExists.Overwrite), False, FtpVerify.None, Nothing)
             If lStatus = FtpStatus.Failed Then Throw New FtpException("Upload of " & localFile & " failed.")
         End Sub

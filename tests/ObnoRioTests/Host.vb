@@ -1,4 +1,4 @@
-' Shared by ObnoRioTests and DalneRenTests. Calls a plug-in the way the manager (SetupPlugin) and the daemon (ExecuteTrial) do.
+' Shared by ObnoRioTests, DalneRenTests and QuanoVanTests. Calls a plug-in the way the manager (SetupPlugin) and the daemon (ExecuteTrial) do.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module Host
@@ -76,6 +76,16 @@ Public Module Host
     Public Function Ctl(ByVal f As Form, ByVal name As String) As Control
         Return f.Controls.Find(name, True)(0)
     End Function
+
+    ' A click on a button that the page it is on may hide.
+    Public Sub Press(ByVal button As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+    End Sub
+
+    ' The user's mouse button on a pin.
+    Public Sub PressPin(ByVal pic As Control)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pic, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+    End Sub
 
     ' A stand-in for an outside program, put first on the PATH: it appends its arguments to calls.txt.
     Public Function StandIn(ByVal dir As String, ByVal program As String) As String
