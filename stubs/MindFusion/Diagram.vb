@@ -465,7 +465,28 @@ Namespace MindFusion.Diagramming
         Friend Sub RemoveItem(item As DiagramItem)
             If Not mItems.Remove(item) Then Exit Sub
             mDiagram.Invalidate()
-            If TypeOf item Is DiagramNode Then mDiagram.RaiseNodeDeselected(DirectCast(item, DiagramNode))
+            If TypeOf item IsNot DiagramNode Then Exit Sub
+            If mHeld IsNot Nothing Then
+                mHeld.Add(DirectCast(item, DiagramNode))
+            Else
+                mDiagram.RaiseNodeDeselected(DirectCast(item, DiagramNode))
+            End If
+        End Sub
+
+        ' While the view records a step, NodeDeselected for the nodes it takes away waits until the step
+        ' is in the undo history, where the handlers look.
+        Private mHeld As List(Of DiagramNode)
+
+        Friend Sub HoldDeselected()
+            mHeld = New List(Of DiagramNode)
+        End Sub
+
+        Friend Sub RaiseHeldDeselected()
+            Dim held As List(Of DiagramNode) = mHeld
+            mHeld = Nothing
+            For Each node As DiagramNode In held
+                mDiagram.RaiseNodeDeselected(node)
+            Next
         End Sub
 
     End Class

@@ -647,9 +647,11 @@ Namespace MindFusion.Diagramming.WinForms
             MyBase.OnKeyDown(e)
             If e.Handled OrElse mDiagram Is Nothing Then Exit Sub
             If e.KeyCode = Keys.Delete AndAlso e.Modifiers = Keys.None AndAlso DelKeyAction <> DelKeyAction.None Then
+                mDiagram.Selection.HoldDeselected()
                 mDiagram.UndoManager.BeginAction()
                 mDiagram.DeleteSelectionByUser()
                 mDiagram.UndoManager.EndAction("Delete")
+                mDiagram.Selection.RaiseHeldDeselected()
                 e.Handled = True
             ElseIf e.KeyCode = Keys.A AndAlso e.Modifiers = Keys.Control Then
                 For Each n As DiagramNode In mDiagram.Nodes

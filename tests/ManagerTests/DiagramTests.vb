@@ -3,6 +3,7 @@
 ' view's own entry points for drawing and linking, the menu items, and dialogs answered by a timer.
 ' Needs a display (xvfb-run) and MONO_IOMAP=all.
 Imports System.Drawing
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports JalraTec
 Imports MindFusion.Diagramming
@@ -38,7 +39,12 @@ Public Class DiagramTests
             "COMMENTCONNECTIONS=4#1:",
             "COMMENT=90]~[20]~[40]~[20]~[checks a}|{first]~[2]~[0]~[0]~[4",
             "ENABLED=1"})
+        LoadWorkflow()
+    End Sub
+
+    Private Sub LoadWorkflow()
         gInfo = New ProductInfo With {.StartupDir = lFolder}
+        gInifile = Path.Combine(lFolder, "Config", "fstp7d1.ini")
         If gDocument.isChanged Then gDocument.Reset()
         WithDialogs(Sub()
                         Reload()
@@ -174,6 +180,42 @@ Public Class DiagramTests
             Assert.DoesNotContain(gone, .Nodes)
             Assert.Empty(note.OutgoingLinks)
             Assert.Equal(1, Node(3).IncomingLinks.Count)
+        End With
+    End Sub
+
+    ''' <summary>A key pressed in the focused control as the window system hands it on: the menu shortcuts
+    ''' first (ProcessCmdKey), then the control's own key-down message.</summary>
+    Private Shared Sub PressKey(ByVal control As Control, ByVal key As Keys)
+        Dim msg As Message = Message.Create(control.Handle, &H100, New IntPtr(key And Keys.KeyCode), IntPtr.Zero)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        If Not CBool(GetType(Control).GetMethod("ProcessCmdKey", flags).Invoke(control, {msg, key})) Then GetType(Control).GetMethod("WndProc", flags).Invoke(control, {msg})
+    End Sub
+
+    <Fact>
+    Public Sub DeleteKey_ThenCtrlZ_BringsTheNodeBack()
+        With Program.Forms.frmMain
+            ' The program's window, as it starts (undo on; the Edit menu follows the diagram view while it
+            ' has the focus). Its Load reads the program's own folder, so the workflow is loaded again.
+            WithDialogs(AddressOf .Show)
+            Try
+                LoadWorkflow()
+                .navMain.SelectedPage = .navWorkflowScript
+                WorkflowTests.TakeFocus(.dvWorkflow)
+                .diaWorkflow.Selection.Clear()
+                Node(5).Selected = True
+
+                PressKey(.dvWorkflow, Keys.Delete)
+                Assert.DoesNotContain(.diaWorkflow.Nodes.OfType(Of IconNode)(), Function(n) n.CommandIndex = 5)
+                Assert.True(.mnuEditUndo.Enabled)
+
+                PressKey(.dvWorkflow, Keys.Control Or Keys.Z)
+                Assert.Equal("Sleep", Node(5).Command)
+                Assert.Empty(lMessages)
+            Finally
+                .Hide()
+                ' as before the window was shown: Reload leaves the workflow list unselected
+                gBootup = True
+            End Try
         End With
     End Sub
 

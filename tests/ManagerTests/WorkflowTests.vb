@@ -147,6 +147,73 @@ Public Class WorkflowTests
         End With
     End Sub
 
+    ''' <summary>Gives the control the focus, as the user's click does, once the window system has
+    ''' activated the shown window (which moves the focus to the window's own first control).</summary>
+    Friend Shared Sub TakeFocus(ByVal control As Control)
+        Dim until As Date = Now.AddSeconds(10)
+        Do
+            control.Focus()
+            Application.DoEvents()
+        Loop Until control.Focused OrElse Now > until
+    End Sub
+
+    ''' <summary>Types a row into the grid's new row as the user does, cell by cell; in a combo box cell the
+    ''' item of that text is picked from the drop-down. The last cell is left in edit unless ended.</summary>
+    Private Shared Sub TypeRow(ByVal grid As DataGridView, ByVal ended As Boolean, ParamArray ByVal values As String())
+        TakeFocus(grid)
+        Dim row As Integer = grid.NewRowIndex
+        For i As Integer = 0 To values.Length - 1
+            grid.CurrentCell = grid.Rows(row).Cells(i)
+            grid.BeginEdit(True)
+            Dim combo As ComboBox = TryCast(grid.EditingControl, ComboBox)
+            If combo IsNot Nothing Then combo.SelectedIndex = combo.FindStringExact(values(i)) Else grid.EditingControl.Text = values(i)
+            If ended Then grid.EndEdit()
+        Next
+    End Sub
+
+    Private Shared Function Rows(ByVal grid As DataGridView, ByVal columns As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", Enumerable.Range(0, columns).Select(Function(c) r.Cells(c).Value))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub VariablesTypedIntoTheGrids_AreSaved_AndReloadShowsWhatWasSaved()
+        ' The program's window, as it starts, so the grids take the focus as the user works in them. Its
+        ' Load reads the program's own folder, so the test's files are loaded again.
+        WithDialogs(AddressOf Program.Forms.frmMain.Show)
+        Try
+            gInfo.StartupDir = lFolder
+            gInifile = lIni
+            LoadConfig({"[CONFIGURATION]", "VARIABLEGROUP=Fax]~[faxes"}, {"[CONFIGURATION]"})
+            With Program.Forms.frmMain
+                .navMain.SelectedPage = .navPrefs
+                .navPrefsMain.SelectedPage = .navPrefsLists
+                .navPrefsListsSub.SelectedPage = .navListGroups
+                TypeRow(.gridVariableGroups, True, "Mail", "mail settings")
+                TypeRow(.gridVariableGroups, True, "Print", "printers")
+                .navMain.SelectedPage = .navDaemonVariables
+                TypeRow(.gridVariables, True, "Customer", "ACME", "Mail")
+                TypeRow(.gridVariables, True, "Printer", "lp0", "Print")
+
+                WithDialogs(AddressOf .mnuFileSave.PerformClick)
+                Assert.Empty(lMessages)
+                Assert.Equal({"VariableGroup=Fax]~[faxes", "VariableGroup=Mail]~[mail settings", "VariableGroup=Print]~[printers"}, File.ReadAllLines(lShared).Where(Function(l) l.StartsWith("VariableGroup=")))
+                Assert.Equal({"UserDefinedVariable=Customer]~[ACME]~[Mail]~[0]~[", "UserDefinedVariable=Printer]~[lp0]~[Print]~[0]~["}, File.ReadAllLines(lIni).Where(Function(l) l.StartsWith("UserDefinedVariable=")))
+
+                ' A variable typed after the save, its cell still in edit, is gone after File > Reload.
+                TypeRow(.gridVariables, False, "Unsaved")
+                WithDialogs(AddressOf .mnuFileReload.PerformClick)
+                Application.DoEvents()
+                Assert.Empty(lMessages)
+                Assert.Equal({"Default", "Fax", "Mail", "Print"}, Rows(.gridVariableGroups, 1))
+                Assert.Equal({"Customer|ACME|Mail", "Printer|lp0|Print"}, Rows(.gridVariables, 3))
+            End With
+        Finally
+            Program.Forms.frmMain.Hide()
+            ' as before the window was shown: Reload leaves the workflow list unselected
+            gBootup = True
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CopyAndAssignToAnotherInstance_WriteItsIniAndKeepTheOriginalsName()
         ' A browsed ini (instance "0"); instance 1's file already holds an "Orders".
