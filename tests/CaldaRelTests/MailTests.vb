@@ -32,10 +32,7 @@ Public Class MailTests
     <Fact>
     Public Sub SmtpMailSendsToRecipientsCcAndBccWithTwoAttachments()
         Dim dir As String = NewDir()
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
+        Dim port As Integer = FreePort()
         Dim sink As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & port & " -c aiosmtpd.handlers.Mailbox " & Path.Combine(dir, "box")) With {.UseShellExecute = False})
         Try
             Dim files As String() = {Path.Combine(dir, "a.txt"), Path.Combine(dir, "b.csv")}
@@ -45,15 +42,7 @@ Public Class MailTests
                 "txtUsername", "me", "txtPassword", "secret", "txtSenderName", "Me", "txtSenderAddress", "me@example.org", "txtRecipientAddress", "ann@example.org;bob@example.org",
                 "txtCCaddress", "cc@example.org", "txtBCCaddress", "bcc@example.org", "txtSubject", "Report", "txtMessage", "Hello",
                 "txtAttachments", String.Join(";", files)))
-            For i As Integer = 1 To 50
-                Try
-                    Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
-                        Exit For
-                    End Using
-                Catch ex As Net.Sockets.SocketException
-                    Threading.Thread.Sleep(100)
-                End Try
-            Next
+            WaitForPort(port)
             ' The step runs twice (two mails); Bcc is only in the envelope, which the sink writes as X-RcptTo.
             Dim p As Object = NewPlugin(ProgId, dir)
             For i As Integer = 1 To 2

@@ -13,10 +13,7 @@ Public Class FtpServer
         ' vsftpd refuses an anonymous root that it may write to: only the folders in it are writable.
         Directory.CreateDirectory(Path.Combine(Folder, "root"))
         File.WriteAllText(Path.Combine(Folder, "passwords"), "secret" & vbLf)
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
+        Port = FreePort()
         Dim conf As String = Path.Combine(Folder, "vsftpd.conf")
         File.WriteAllText(conf, String.Join(vbLf, "listen=YES", "listen_ipv6=NO", "listen_address=127.0.0.1", "listen_port=" & Port,
             "background=NO", "anonymous_enable=YES", "anon_root=" & Path.Combine(Folder, "root"), "local_enable=NO", "seccomp_sandbox=NO",
@@ -24,15 +21,7 @@ Public Class FtpServer
             "secure_email_list_enable=YES", "email_password_file=" & Path.Combine(Folder, "passwords"),
             "xferlog_enable=YES", "log_ftp_protocol=YES", "vsftpd_log_file=" & Path.Combine(Folder, "vsftpd.log")) & vbLf)
         lServer = Process.Start(New ProcessStartInfo("/usr/sbin/vsftpd", conf) With {.UseShellExecute = False})
-        For i As Integer = 1 To 50
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
-                    Exit For
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
+        WaitForPort(Port)
     End Sub
 
     ''' <summary>A folder of the served root that the anonymous user may write to; returns its local path.</summary>

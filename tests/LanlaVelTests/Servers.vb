@@ -3,9 +3,6 @@
 ' password "secret", a maildir each), and in.rexecd/in.rshd (rsh-server) behind socat, which hands each
 ' connection on as inetd does. Those two log in the account "lanlavel" (password "secret", trusting root
 ' from this machine in .rhosts), which is made here when it is missing.
-Imports System.Net
-Imports System.Net.Sockets
-
 Public Class Servers
     Implements IDisposable
 
@@ -36,28 +33,13 @@ Public Class Servers
             "service pop3-login {", "inet_listener pop3 {", "port = " & Pop.Split(":"c)(1), "}", "inet_listener pop3s {", "port = 0", "}", "}") & vbLf)
         Start("/usr/sbin/dovecot", "-F -c " & conf)
         For Each server As String In {Http, Rexec, Rsh, Imap, Pop}
-            For i As Integer = 1 To 50
-                Try
-                    Using c As New TcpClient("127.0.0.1", CInt(server.Split(":"c)(1)))
-                        Exit For
-                    End Using
-                Catch ex As SocketException
-                    Threading.Thread.Sleep(100)
-                End Try
-            Next
+            WaitForPort(CInt(server.Split(":"c)(1)))
         Next
     End Sub
 
     Private Shared Sub ShellCommand(ByVal command As String)
         Process.Start(New ProcessStartInfo("sh", "-c """ & command & """") With {.UseShellExecute = False}).WaitForExit()
     End Sub
-
-    Private Shared Function FreePort(ByVal udp As Boolean) As Integer
-        Using s As New Socket(AddressFamily.InterNetwork, If(udp, SocketType.Dgram, SocketType.Stream), If(udp, ProtocolType.Udp, ProtocolType.Tcp))
-            s.Bind(New IPEndPoint(IPAddress.Loopback, 0))
-            Return CType(s.LocalEndPoint, IPEndPoint).Port
-        End Using
-    End Function
 
     ' Starts program with {0} in its arguments set to a free port; returns "127.0.0.1:port".
     Private Function Start(ByVal program As String, ByVal args As String, Optional ByVal udp As Boolean = False) As String

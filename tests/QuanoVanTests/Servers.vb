@@ -48,13 +48,6 @@ Public Class Servers
         Return Path.Combine(Folder, name)
     End Function
 
-    Private Shared Function FreePort() As Integer
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        FreePort = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-    End Function
-
     Private Shared Sub Exec(ByVal program As String, ByVal arguments As String)
         Using p As Process = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False})
             p.WaitForExit()
@@ -64,15 +57,7 @@ Public Class Servers
 
     Private Sub Start(ByVal program As String, ByVal arguments As String, ByVal port As Integer)
         lServers.Add(Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False}))
-        For i As Integer = 1 To 50
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
-                    Return
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
+        WaitForPort(port)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

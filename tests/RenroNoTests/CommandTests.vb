@@ -19,15 +19,7 @@ Public Class Slapd
         Tool("/usr/sbin/slapadd", "-f " & conf, "dn: dc=corp,dc=local" & vbLf & "objectClass: dcObject" & vbLf & "objectClass: organization" & vbLf & "dc: corp" & vbLf & "o: corp" & vbLf & vbLf &
              Entry("ou=Staff,dc=corp,dc=local", "organizationalUnit", "ou: Staff") & vbLf & Entry("ou=Groups,dc=corp,dc=local", "organizationalUnit", "ou: Groups"))
         lServer = Process.Start(New ProcessStartInfo("/usr/sbin/slapd", "-d 0 -f " & conf & " -h ldap://127.0.0.1:389/") With {.UseShellExecute = False, .RedirectStandardError = True})
-        For i As Integer = 1 To 50
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", 389)
-                    Exit For
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
+        WaitForPort(389)
     End Sub
 
     Public Shared Function Entry(ByVal dn As String, ByVal objectClass As String, ByVal ParamArray values() As String) As String

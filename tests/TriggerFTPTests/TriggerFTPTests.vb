@@ -12,24 +12,13 @@ Public Class FtpServer
     Public Sub New()
         Dim root As String = Path.Combine(Folder, "root")
         Directory.CreateDirectory(Path.Combine(root, "sub"))
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
+        Port = FreePort()
         Dim conf As String = Path.Combine(Folder, "vsftpd.conf")
         File.WriteAllText(conf, String.Join(vbLf, "listen=YES", "listen_ipv6=NO", "listen_address=127.0.0.1", "listen_port=" & Port,
             "background=NO", "anonymous_enable=YES", "no_anon_password=YES", "anon_root=" & root, "local_enable=NO",
             "write_enable=NO", "seccomp_sandbox=NO") & vbLf)
         lServer = Process.Start(New ProcessStartInfo("/usr/sbin/vsftpd", conf) With {.UseShellExecute = False})
-        For i As Integer = 1 To 50
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
-                    Exit For
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
+        WaitForPort(Port)
     End Sub
 
     ''' <summary>Puts an empty file at path (relative to the served root).</summary>
@@ -89,11 +78,7 @@ Public Class TriggerFTPTests
     <Fact>
     Public Sub Unreachable_server_gives_False_and_an_error_record_the_daemon_can_split()
         Dim trigger As Object = NewTrigger()
-        Dim closed As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        closed.Start()
-        Dim port As Integer = CType(closed.LocalEndpoint, Net.IPEndPoint).Port
-        closed.Stop()
-        Assert.False(trigger.Execute(Properties(port, ".*", "NO")))
+        Assert.False(trigger.Execute(Properties(FreePort(), ".*", "NO")))
         Dim records() As String = Split(CStr(trigger.ErrorList), "}|{").Where(Function(r) r <> "").ToArray()
         Assert.NotEmpty(records)
         Dim fields() As String = Split(records(0), "]|[")

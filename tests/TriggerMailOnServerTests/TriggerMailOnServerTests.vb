@@ -27,15 +27,7 @@ Public Class MailServer
             "passdb {", "driver = passwd-file", "args = scheme=PLAIN " & Folder & "/users", "}",
             "userdb {", "driver = static", "args = uid=nobody gid=nogroup home=" & Folder & "/mail/%u", "}") & vbLf)
         lServer = Process.Start(New ProcessStartInfo("/usr/sbin/dovecot", "-F -c " & conf) With {.UseShellExecute = False})
-        For i As Integer = 1 To 50
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", 110)
-                    Exit For
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
+        WaitForPort(110)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
