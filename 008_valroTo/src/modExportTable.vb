@@ -113,7 +113,7 @@ Module modExportTable
                         ' of the table.
                         If Data(14) = "1" Then
                             LogMessage("Open view " & Data(15).Replace("]", "].["), LogMessageEnum.eNormal, gAutoLog, False)
-                            If Not lDatabase.Query(Data(15)) Then
+                            If Not lDatabase.Query(Data(15).Replace("]", "].[")) Then
                                 LogMessage("Open error " & lDatabase.ErrorMessage, LogMessageEnum.eError, True, False)
                             End If
                         Else
