@@ -243,7 +243,7 @@ Public Class CommandTests
                                        Dim d As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) TypeOf x Is quanoVan.CertificateListForm)
                                        If d Is Nothing Then Return
                                        t.Stop()
-                                       Inside(d).OfType(Of ListView).First(Function(l) TypeOf l.Parent Is Panel).Items(0).Selected = True
+                                       Inside(d).OfType(Of ListView).First(Function(l) TypeOf l.Parent Is Panel).Items.Cast(Of ListViewItem).First(Function(i) i.Text = "CN=localhost").Selected = True
                                        Inside(d).OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
                                    End Sub
                 t.Start()
