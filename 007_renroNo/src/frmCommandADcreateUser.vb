@@ -8,7 +8,7 @@ Partial Public Class frmCommandADcreateUser
 	''' Fills the controls from gData, which must hold at least 18 entries (indexes 0 to 17). An
 	''' empty flag entry leaves that checkbox at its designer default.
 	''' </summary>
-	Private Sub frmCommandADModifyUser_Load(sender As Object, e As EventArgs)
+	Private Sub frmCommandADModifyUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 		Dim oDataRow As DataRow
 		Dim oNewRow As DataRow
@@ -19,7 +19,7 @@ Partial Public Class frmCommandADcreateUser
 
 		With Me
 			Select Case gCommandName
-				Case "AD_USER_CREATE"
+				Case "ADcreateUser"
 
 					TopLabelUserAdd(Me, "Create new User")
 					Me.picIcon.Visible = True
@@ -34,7 +34,7 @@ Partial Public Class frmCommandADcreateUser
 					Me.chkEnable3.Visible = False
 					Me.navADproperties.Enabled = True
 
-				Case "AD_USER_MODIFY"
+				Case "ADmodifyUser"
 					Me.Text = "Modify User"
 					Me.picIcon.Visible = False
 					Me.ilModifyUser.Visible = True
@@ -49,7 +49,7 @@ Partial Public Class frmCommandADcreateUser
 
 			.txtDomain.Text = gData(0)
 			If gData(1) <> "" Then
-				.chkLocalMachine.Checked = CInt(gData(1))
+				.chkLocalMachine.Checked = (gData(1) = "LOCAL_MACHINE")
 			End If
 			.txtLogonName.Text = gData(2)
 			.txtOU.Text = gData(3)
@@ -61,7 +61,7 @@ Partial Public Class frmCommandADcreateUser
 			End If
 
 			If gData(5) <> "" Then
-				.chkChangePassword.Checked = CInt(gData(5))
+				.chkChangePassword.Checked = (gData(5) = "TRUE")
 			End If
 			.txtPassword.Text = gData(6)
 			.txtVerifyPassword.Text = gData(6)
@@ -116,13 +116,13 @@ Partial Public Class frmCommandADcreateUser
 			End If
 
 			Select Case gCommandName
-				Case "AD_USER_GROUP_ADD"
+				Case "ADcreateUser"
 					If gData(13) <> "" Then
 						' Group lists are stored with bare LF separators and turned back into CRLF
 						' for the text box.
 						.txtGroups.Text = gData(13).Replace(Chr(10), vbNewLine)
 					End If
-				Case "AD_USER_GROUP_REMOVE"
+				Case "ADmodifyUser"
 					If gData(13) <> "" Then
 						.txtGroupsAdd.Text = gData(13).Replace(Chr(10), vbNewLine)
 					End If
@@ -232,11 +232,11 @@ Partial Public Class frmCommandADcreateUser
 		Next row
 
 		Select Case gCommandName
-			Case "AD_USER_GROUP_ADD"
+			Case "ADcreateUser"
 				' CRLF is collapsed to LF so the stored list matches what the loader expects.
 				gData(13) = txtGroups.Text.Replace(vbNewLine, Chr(10))
 
-			Case "AD_USER_GROUP_REMOVE"
+			Case "ADmodifyUser"
 				gData(13) = txtGroupsAdd.Text.Replace(vbNewLine, Chr(10))
 				gData(14) = txtGroupRemove.Text.Replace(vbNewLine, Chr(10))
 

@@ -8,9 +8,8 @@ Friend Class frmCommandADdeleteUser
         With Me
             .txtDomain.Text = gData(0)
             ' Setting Checked here raises CheckedChanged, which overwrites the domain just loaded
-            ' with gMachineName. gData(1) must be a numeric string; any nonzero number checks the
-            ' box.
-            If gData(1) <> vbNullString Then .chkLocalMachine.Checked = CBool(CInt(gData(1)))
+            ' with gMachineName. gData(1) holds "True" or "False", as Ok writes it.
+            If gData(1) <> vbNullString Then .chkLocalMachine.Checked = CBool(gData(1))
             .txtLogonName.Text = gData(3)
         End With
     End Sub

@@ -325,6 +325,12 @@ Module modActiveDirectory
                 Call lLogMessage("Deleting group: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
 
                 Call RemoveGroupMembers(Data, dePrincipal)
+
+                domainGroup = New DirectoryEntry(lDomainLDAP2)
+                domainGroup.Children.Remove(domainGroup.Children.Find("CN=" & Data(4)))
+                domainGroup = Nothing
+
+                Call lLogMessage("Group deleted.", LogMessageEnum.eNormal, gAutoLog)
             Else
                 Call lLogMessage("Unsupported Group delete type: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
 
@@ -487,8 +493,8 @@ Module modActiveDirectory
                         Call lLogMessage("", LogMessageEnum.eNormal, gAutoLog)
                     Case ""
                         deUser.PasswordNeverExpires = False
-                        deUser.AccountExpirationDate = CDate(DateAdd("d", CDbl(Data(9)), Now).ToString)
-                        Call LogMessage("" & DateAdd("d", CDbl(Data(9)), Now).ToString, LogMessageEnum.eNormal, gAutoLog)
+                        deUser.AccountExpirationDate = CDate(DateAdd("", CDbl(Data(9)), Now).ToString)
+                        Call LogMessage("" & DateAdd("", CDbl(Data(9)), Now).ToString, LogMessageEnum.eNormal, gAutoLog)
                 End Select
 
                 If Data(10) = "" Then

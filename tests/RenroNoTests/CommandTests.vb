@@ -123,11 +123,11 @@ Public Class CommandTests
         Assert.Contains("WARNING - 001: User doesn't exists.", Logged())
     End Sub
 
-    ' Remove users: the members leave the group, which stays; otherwise the group is deleted.
+    ' Remove users: the members leave the group before it is deleted; otherwise the group is deleted at once.
     <Theory>
-    <InlineData(False, "")>
-    <InlineData(True, "dn: cn=TeamTrue,ou=Groups,dc=corp,dc=local  ")>
-    Public Sub DeleteGroup_DialogThenRun(ByVal removeUsers As Boolean, ByVal left As String)
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub DeleteGroup_DialogThenRun(ByVal removeUsers As Boolean)
         Dim name As String = "Team" & removeUsers
         Add(Slapd.Entry("cn=" & name & ",ou=Groups,dc=corp,dc=local", "group", "cn: " & name, "sAMAccountName: " & name, "groupType: 2", "member: cn=jdoe,ou=Staff,dc=corp,dc=local"))
         Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
@@ -137,7 +137,33 @@ Public Class CommandTests
                                                            End Sub)
         Run(p, "ADdeleteGroup", data)
         Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
-        Assert.Equal(left, Search("(sAMAccountName=" & name & ")", "member"))
+        Assert.Equal("", Search("(sAMAccountName=" & name & ")", "member"))
+        Assert.Equal(removeUsers, Logged().Contains("Removed User cn=jdoe,ou=Staff,dc=corp,dc=local."))
+    End Sub
+
+    ' A stored step reopens in its dialog with the fields as Ok saved them, and Ok gives back the same data.
+    <Fact>
+    Public Sub DeleteUserAndModifyUser_StoredStepsReopenAsSaved()
+        Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
+        Dim shown As String = ""
+        Dim saved As String = Setup(p, "ADdeleteUser", "", Sub(f)
+                                                               Fill(f, "txtLogonName", "jdoe")
+                                                               CType(Ctl(f, "chkLocalMachine"), CheckBox).Checked = True
+                                                           End Sub)
+        Assert.Equal(saved, Setup(p, "ADdeleteUser", saved, Sub(f) shown = Ctl(f, "txtDomain").Text & "/" & Ctl(f, "txtLogonName").Text & "/" & CType(Ctl(f, "chkLocalMachine"), CheckBox).Checked))
+        Assert.Equal(Environment.MachineName & "/jdoe/True", shown)
+
+        saved = Setup(p, "ADmodifyUser", "", Sub(f)
+                                                 Assert.Equal("Modify User", f.Text)
+                                                 Assert.True(Ctl(f, "ilModifyUser").Visible)
+                                                 Assert.False(Ctl(f, "picIcon").Visible)
+                                                 Fill(f, "txtLogonName", "jdoe", "txtOU", "OU=Staff", "txtGroupsAdd", "Sales", "txtGroupRemove", "Printers")
+                                                 CType(Ctl(f, "chkLocalMachine"), CheckBox).Checked = True
+                                                 CType(Ctl(f, "chkChangePassword"), CheckBox).Checked = True
+                                             End Sub)
+        Assert.Equal(saved, Setup(p, "ADmodifyUser", saved, Sub(f) shown = String.Join("/", {"txtDomain", "txtLogonName", "txtOU", "txtGroupsAdd", "txtGroupRemove"}.Select(Function(n) Ctl(f, n).Text)) & "/" &
+                                                                CType(Ctl(f, "chkLocalMachine"), CheckBox).Checked & "/" & CType(Ctl(f, "chkChangePassword"), CheckBox).Checked))
+        Assert.Equal("./jdoe/OU=Staff/Sales/Printers/True/True", shown)
     End Sub
 
     <Fact>
