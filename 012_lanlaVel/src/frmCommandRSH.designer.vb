@@ -244,7 +244,7 @@ Partial Class frmCommandRSH
         '
         'KryptonLabel2
         '
-        Me.KryptonLabel2.Location = New System.Drawing.Point(28, 11)
+        Me.KryptonLabel2.Location = New System.Drawing.Point(28, 59)
         Me.KryptonLabel2.Name = "KryptonLabel2"
         Me.KryptonLabel2.Size = New System.Drawing.Size(72, 20)
         Me.KryptonLabel2.TabIndex = 175
@@ -300,7 +300,7 @@ Partial Class frmCommandRSH
         '
         'KryptonLabel1
         '
-        Me.KryptonLabel1.Location = New System.Drawing.Point(28, 59)
+        Me.KryptonLabel1.Location = New System.Drawing.Point(28, 11)
         Me.KryptonLabel1.Name = "KryptonLabel1"
         Me.KryptonLabel1.Size = New System.Drawing.Size(71, 20)
         Me.KryptonLabel1.TabIndex = 172

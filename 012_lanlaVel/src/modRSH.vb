@@ -105,7 +105,7 @@ Module modRSH
                 End If
 
                 If Data(15) = "True" Then
-                    Save2Variable(orgData(7), lStdOut)
+                    Save2Variable(orgData(7), lStdErr)
                     LogMessage("Set CLI data to " & orgData(7), LogMessageEnum.eNormal, gAutoLog, False)
                 End If
             End With

@@ -174,9 +174,9 @@ Imports ComponentFactory.Krypton.Toolkit
 			Dim files As String = ""
 			
 			For Each strerrtmp In gErrorList
-				' Each ERROR fragment is prefixed by the command text. There is no enclosing root
-				' element.
-				files = files & strerrtmp.Command & "<ERROR ID=""" & strerrtmp.ErrorID & """><ERRORMESSAGE>" & strerrtmp.ErrorMessage & "</ERRORMESSAGE>" & "<LOGFILE>" & strerrtmp.Logfile & "</LOGFILE>" & "<TIMESTAMP>" & strerrtmp.Timestamp & "</TIMESTAMP>" & "<WORKFLOWNAME>" & strerrtmp.WorkflowName & "</WORKFLOWNAME>" & "</ERROR>"
+				' Each entry ends in "}|{" and its six fields are joined with "]|[", as the daemon
+				' splits them.
+				files = files & strerrtmp.Command & "]|[" & strerrtmp.ErrorID & "]|[" & strerrtmp.ErrorMessage & "]|[" & strerrtmp.Logfile & "]|[" & strerrtmp.Timestamp & "]|[" & strerrtmp.WorkflowName & "}|{"
 			Next
 			
 			ErrorList = files

@@ -95,10 +95,8 @@ Module modOutlookReceiveMail
                                 End If
 
                                 If (Not Data(9) = "") Then
-                                    ' This filter reads the address through the Outlook object,
-                                    ' while the filter above reads it through the Redemption
-                                    ' wrapper.
-                                    If Regex.Matches(CType(oMessage.SenderEmailAddress, String), Data(9)).Count = 0 Then
+                                    ' The subject filter reads the subject through the Outlook object.
+                                    If Regex.Matches(CType(oMessage.Subject, String), Data(9)).Count = 0 Then
                                         bTest = False
                                     End If
                                 End If

@@ -62,11 +62,19 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub SmtpMailWithAMissingAttachmentIsARunError()
+    Public Sub SmtpMailWithAMissingAttachmentIsARunErrorWithErrorRecordsTheDaemonCanSplit()
         Dim p As Object = NewPlugin(ProgId, NewDir())
         Run(p, "SMTPmail", "127.0.0.1]|[Me]|[me@example.org]|[]|[ann@example.org]|[]|[]|[]|[Report]|[Hello]|[/nonexistent/report.pdf]|[25]|[10")
         Assert.True(CBool(p.RunError))
         Assert.Contains("report.pdf", CStr(p.ErrorMessage))
+        Dim rows As String() = Split(CStr(p.ErrorList), "}|{", -1, CompareMethod.Text).Where(Function(r) r <> "").ToArray
+        Assert.NotEmpty(rows)
+        ' Six fields each, as the daemon reads them: Command, ErrorID, ErrorMessage, Logfile, Timestamp, WorkflowName.
+        For Each r As String In rows
+            Dim fields As String() = Split(r, "]|[", -1, CompareMethod.Text)
+            Assert.Equal(6, fields.Length)
+            Assert.Equal("SMTPmail|wf", fields(0) & "|" & fields(5))
+        Next
     End Sub
 
     <Fact>
@@ -107,6 +115,27 @@ Public Class MailTests
         Assert.Contains("Mail 2", File.ReadAllText(Path.Combine(target, "Mail2.txt")))
         Assert.Equal("1;2", File.ReadAllText(Path.Combine(target, "data.csv")))
         Assert.Empty(Directory.GetFiles(Path.Combine(store, "Inbox")))
+    End Sub
+
+    <Fact>
+    Public Sub OutlookReceiveMailSavesOnlyTheMailsWhoseSubjectMatches()
+        Dim dir As String = NewDir()
+        Dim store As String = NewStore(dir)
+        Directory.CreateDirectory(Path.Combine(store, "Inbox"))
+        For Each subject As String In {"Report 1", "Memo", "Report 2"}
+            Dim m As New MimeMessage With {.Subject = subject, .Body = New TextPart("plain") With {.Text = "Body"}}
+            m.From.Add(New MailboxAddress("Ann", "ann@example.org"))
+            m.WriteTo(Path.Combine(store, "Inbox", subject & ".eml"))
+        Next
+        Dim target As String = Path.Combine(dir, "out")
+        Dim data As String = SetupAndReopen("Outlook Receive Mail", Sub(f) Fill(f, "txtDirectory", target, "chkSave2File", "check",
+            "txtMessageBodyFilename", "Mail", "txtFilterSubject", "^Report"))
+        Dim p As Object = NewPlugin(ProgId, dir)
+        Run(p, "Outlook Receive Mail", data)
+        Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
+        Dim saved As String() = Directory.GetFiles(target).Select(Function(x) File.ReadAllText(x)).ToArray
+        Assert.Equal(2, saved.Length)
+        Assert.All(saved, Sub(t) Assert.Contains("Report", t))
     End Sub
 
 End Class

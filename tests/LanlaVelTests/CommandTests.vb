@@ -68,15 +68,26 @@ Public Class CommandTests
         Dim p As Object = NewPlugin(Id, NewDir())
         Dim data As String = Setup(p, cmd, "", Sub(f)
                                                    Fill(f, "txtHostname", If(cmd = "RSH", S.Rsh, S.Rexec), "txtTimeout", "10", "txtUsername", "lanlavel",
-                                                        "txtCommand", "echo one; echo two >&2", "chkSaveStdOut", "True", "cmbStdOut", "%out%")
-                                                   If cmd = "REXEC" Then Fill(f, "txtPassword", "secret", "chkSaveStdErr", "True", "cmbStdErr", "%err%")
+                                                        "txtCommand", "echo one; echo two >&2", "chkSaveStdOut", "True", "cmbStdOut", "%out%", "chkSaveStdErr", "True", "cmbStdErr", "%err%")
+                                                   If cmd = "REXEC" Then Fill(f, "txtPassword", "secret")
                                                End Sub, Vars)
         Assert.Equal(data, Setup(p, cmd, data, Sub(f) Exit Sub, Vars))
         For i As Integer = 1 To 2
             Run(p, cmd, data)
             Assert.Equal("one" & vbCrLf, Variables(p)("%out%"))
-            If cmd = "REXEC" Then Assert.Equal("two" & vbCrLf, Variables(p)("%err%"))
+            Assert.Equal("two" & vbCrLf, Variables(p)("%err%"))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub RSH_dialog_shows_each_label_over_its_own_box()
+        Setup(NewPlugin(Id, NewDir()), "RSH", "", Sub(f)
+                                                      For Each name As String In {"Hostname", "Username"}
+                                                          Dim box As Control = Ctl(f, "txt" & name)
+                                                          Assert.Equal(name, box.Parent.Controls.OfType(Of Label).Where(Function(l) l.Bottom <= box.Top AndAlso l.Left < box.Right AndAlso l.Right > box.Left).OrderBy(Function(l) box.Top - l.Bottom).First.Text)
+                                                      Next
+                                                      Fill(f, "txtHostname", S.Rsh, "txtTimeout", "10")
+                                                  End Sub, Vars)
     End Sub
 
     <Fact>
