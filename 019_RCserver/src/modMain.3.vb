@@ -56,6 +56,8 @@ Partial Module modMain
 
             ' move every generation one step up
             For intGeneration = iGenerations - 1 To 1 Step -1
+                ' only for an unprotected backup: a protected one goes to its own "#NN" and leaves the generations as they are
+                If bProtect Then Exit For
 
                 If intGeneration < 10 Then
                     strSourceDir = "0" & intGeneration.ToString

@@ -625,17 +625,17 @@ Module modMain
                     ' count as a step.
                     fMessage.pbProgress.Value += 1
                     fMessage.pbProgress.Refresh()
-                    If IO.File.Exists(Application.StartupPath & "\bin\" & gInfo.ConfigIni & i.ToString & ".ini") Then
-                        If isEncrypted(Application.StartupPath & "\bin\" & gInfo.ConfigIni & i.ToString & ".ini") Then
-                            DecryptFile(Application.StartupPath & "\bin\" & gInfo.ConfigIni & i.ToString & ".ini")
+                    If IO.File.Exists(Application.StartupPath & "\Config\" & gInfo.ConfigIni & i.ToString & ".ini") Then
+                        If isEncrypted(Application.StartupPath & "\Config\" & gInfo.ConfigIni & i.ToString & ".ini") Then
+                            DecryptFile(Application.StartupPath & "\Config\" & gInfo.ConfigIni & i.ToString & ".ini")
                         End If
                     End If
                 Next
-                If IO.File.Exists(Application.StartupPath & "\bin\" & gInfo.SharedIni) Then
+                If IO.File.Exists(Application.StartupPath & "\Config\" & gInfo.SharedIni) Then
                     fMessage.pbProgress.Value += 1
                     fMessage.pbProgress.Refresh()
-                    If isEncrypted(Application.StartupPath & "\bin\" & gInfo.SharedIni) Then
-                        DecryptFile(Application.StartupPath & "\bin\" & gInfo.SharedIni)
+                    If isEncrypted(Application.StartupPath & "\Config\" & gInfo.SharedIni) Then
+                        DecryptFile(Application.StartupPath & "\Config\" & gInfo.SharedIni)
                     End If
                 End If
 

@@ -114,15 +114,16 @@ Public Class RCserverTests
     Public Sub Backups_roll_the_managers_ini_files_over_three_generations_and_one_is_restored_into_Config()
         Dim backups As String = Path.Combine(f.Work, "backups")
         Dim ini As String = Path.Combine(f.Config, "fstp7d1.ini")
-        Assert.True(server.AutoBackup(ServerFixture.Session, backups, 3, True, "keep"))
         For Each revision As String In {"2", "3", "4", "5"}
             File.WriteAllText(ini, "[CONFIGURATION]" & vbLf & "Revision=" & revision & vbLf)
             Assert.True(server.AutoBackup(ServerFixture.Session, backups, 3, False, "revision " & revision))
         Next
-        ' the newest three generations in 01 to 03 (revision 2 rolled out), the protected one in #01
+        File.WriteAllText(ini, "[CONFIGURATION]" & vbLf & "Revision=6" & vbLf)
+        Assert.True(server.AutoBackup(ServerFixture.Session, backups, 3, True, "keep"))
+        ' the newest three regular generations in 01 to 03 (revision 2 rolled out), the protected one, made last, in #01
         Dim lines() As String = server.GetBackupInfo(ServerFixture.Session, backups).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal({"DATAkeep", "#01", "00revision 5", "01", "00revision 4", "02", "00revision 3", "03"}, lines.SelectMany(Function(l) {l.Split(vbTab)(0), l.Split(vbTab)(2)}).ToArray())
-        Assert.Contains("Revision=1", File.ReadAllText(Path.Combine(backups, "#01", "fstp7d1.ini")))
+        Assert.Contains("Revision=6", File.ReadAllText(Path.Combine(backups, "#01", "fstp7d1.ini")))
         Assert.Equal(File.ReadAllText(Path.Combine(f.Config, "fstp7shared.ini")), File.ReadAllText(Path.Combine(backups, "03", "fstp7shared.ini")))
 
         Assert.True(server.BackupRestore(ServerFixture.Session, Path.Combine(backups, "03")))

@@ -147,15 +147,18 @@ Public Class UtilitiesTests
 
     <Fact>
     Public Sub Uninstall_DecryptsTheDaemonConfigurationWithTheMachineKey()
-        Dim ini As String = Path.Combine(exeDir, "bin", "fstp7d1.ini")
+        ' the ini files in Config\, where the manager writes them and the daemon reads them
+        Dim inis() As String = {Path.Combine(exeDir, "Config", "fstp7d1.ini"), Path.Combine(exeDir, "Config", "fstp7shared.ini")}
         Dim plain As String = "[SECTION]" & vbCrLf & "Description=Main" & vbCrLf
-        Directory.CreateDirectory(Path.GetDirectoryName(ini))
-        File.WriteAllText(ini, Utilities.modEncryption.EncryptString128Bit(plain, MachineID()))
+        Directory.CreateDirectory(Path.Combine(exeDir, "Config"))
+        For Each ini As String In inis
+            File.WriteAllText(ini, Utilities.modEncryption.EncryptString128Bit(plain, MachineID()))
+        Next
 
         ' the trial edition removes no service that is not installed (fstp7dTRIAL)
         Assert.Equal(0, RunUtilities("UNINSTALL"))
 
-        Assert.Equal(plain, File.ReadAllText(ini))
+        Assert.All(inis, Sub(ini) Assert.Equal(plain, File.ReadAllText(ini)))
     End Sub
 
     <Fact>
