@@ -427,9 +427,10 @@ ForceExit:
 
                 InitializeEventTimers()
 
-                ' gRunning is set again because it may have been cleared by a stop request, and
-                ' the While condition needs it to run the shutdown pass.
+                ' gRunning is set again and gAbort cleared because a stop request may have set them,
+                ' and the While condition and each step's abort check need them to run the shutdown pass.
                 gRunning = True
+                gAbort = False
                 bShutdownPass = True
 
                 GoTo MainLoop

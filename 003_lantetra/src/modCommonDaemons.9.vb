@@ -123,10 +123,12 @@ ErrHandler:
             LogMessage("Stopping daemon#" & DaemonIndex & ".....", LogMessageEnum.eNormal, gAutoLog)
         End If
 
-        ' The flags are set before the service is asked to stop, so a daemon that runs as no
-        ' service (in the foreground, where the service controller raises) stops too.
-        gAbort = True
-        gRunning = False
+        ' Stopping this daemon sets the flags before the service is asked to stop, so a daemon that
+        ' runs as no service (in the foreground) stops too; another daemon's stop leaves this one running.
+        If DaemonIndex = dInstance Then
+            gAbort = True
+            gRunning = False
+        End If
 
         objService = New ServiceProcess.ServiceController
 

@@ -3,9 +3,10 @@
 ' NotImplementedException here). A service "<name>" is the program <name>.exe in the folder of this assembly
 ' (the program folder): Start runs it with mono in the background and keeps its process id in <name>.pid there,
 ' Stop ends that process, Status is Running while the process lives and Stopped otherwise. A program started in
-' the foreground (no pid file) is its service's process while it runs: Stop from that very process asks it to end
-' its own run (as the control manager hands a service its stop request) and kills nothing. A service whose
-' program is missing is not installed: Status throws, as the real controller does for an unknown service.
+' the foreground (mono <name>.exe, no pid file) is its service's process too while it runs, seen from any process:
+' Stop from another process ends it, Stop from that very process asks it to end its own run (as the control manager
+' hands a service its stop request) and kills nothing. A service whose program is missing is not installed: Status
+' throws, as the real controller does for an unknown service.
 Imports System.Diagnostics
 Imports System.IO
 
@@ -56,17 +57,18 @@ Namespace System.ServiceProcess
         End Property
 
         ''' <summary>
-        ''' The process whose id the pid file holds, while it lives and still runs this service's program; else this
-        ''' process, where it runs that program itself (started in the foreground).
+        ''' The process that runs this service's program: mono with <name>.exe among its arguments and the program
+        ''' folder's <name>.exe among its mapped files (a process that only loads that assembly names it nowhere in its
+        ''' arguments), whether started by Start or in the foreground, this process included.
         ''' </summary>
         Private Function RunningProcess() As Process
-            Try
-                Dim p As Process = Process.GetProcessById(CInt(File.ReadAllText(PidFile).Trim()))
-                If Not p.HasExited AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(ServiceName & ".exe") Then Return p
-            Catch ex As Exception
-            End Try
-            Dim program As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
-            If program IsNot Nothing AndAlso program.Location = Path.Combine(Folder, ServiceName & ".exe") Then Return Process.GetCurrentProcess()
+            For Each p As Process In Process.GetProcesses()
+                Try
+                    If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(ServiceName & ".exe") AndAlso
+                       File.ReadAllText("/proc/" & p.Id & "/maps").Contains(Path.Combine(Folder, ServiceName & ".exe")) Then Return p
+                Catch ex As Exception
+                End Try
+            Next
             Return Nothing
         End Function
 

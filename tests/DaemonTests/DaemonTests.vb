@@ -222,9 +222,9 @@ Public Class DaemonTests
     End Sub
 
     <Theory>
-    <InlineData("this", "Stopping daemon.....")>
-    <InlineData("other]~[2", "Stopping daemon#2.....")>
-    Public Sub StopDaemonEndsThroughTheShutdownWorkflows(target As String, stopping As String)
+    <InlineData("this", "Stopping daemon.....", ">>> Daemon stopped")>
+    <InlineData("other]~[2", "Stopping daemon#2.....", "[End.Workflow.Main]")>
+    Public Sub StopDaemonEndsThroughTheShutdownWorkflows(target As String, stopping As String, doneText As String)
         Dim other As New ServiceProcess.ServiceController With {.ServiceName = "fstp7d2"}
         If target <> "this" Then
             WriteRunningProgram(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fstp7d2.exe"))
@@ -235,15 +235,25 @@ Public Class DaemonTests
                 Block("Main", "TIME", "", "0#1:1#2", 1,
                       "IfThenElse]~[1]~[]~[fstp7d2]~[ServiceRunning]~[]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1",
                       "StopDaemon]~[2]~[]~[" & target) &
-                Block("Bye", "TIME", "Interval=*ON-SHUTDOWN*", "0#1", 1, "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Bye]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
-                ">>> Daemon stopped")
+                Block("Bye", "TIME", "Interval=*ON-SHUTDOWN*", "0#1:1#2", 1,
+                      "IfThenElse]~[1]~[]~[<WORKFLOWNAME>]~[EqualsString]~[Bye]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1",
+                      "IfThenElse]~[2]~[]~[<WORKFLOWNAME>2]~[EqualsString]~[Bye2]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
+                doneText)
 
             Assert.Contains("IfThenElse result is " & (target <> "this").ToString & " (fstp7d2 {ServiceRunning} )", log)
             Assert.Contains(stopping, log)
-            Assert.Contains("IfThenElse result is True (Bye {EqualsString} Bye)", log)
-            Assert.Contains(">>> Daemon stopped", log)
             Assert.DoesNotContain("ERROR", log)
-            If target <> "this" Then Assert.Equal(ServiceProcess.ServiceControllerStatus.Stopped, other.Status)
+            If target = "this" Then
+                ' each shutdown workflow runs in full
+                Assert.Contains("IfThenElse result is True (Bye {EqualsString} Bye)", log)
+                Assert.Contains("IfThenElse result is True (Bye2 {EqualsString} Bye2)", log)
+                Assert.Contains(">>> Daemon stopped", log)
+            Else
+                ' only daemon 2 stops; this one ends its workflow and runs on
+                Assert.Equal(ServiceProcess.ServiceControllerStatus.Stopped, other.Status)
+                Assert.DoesNotContain("ABORT", log)
+                Assert.DoesNotContain(">>> Daemon stopped", log)
+            End If
         Finally
             If target <> "this" AndAlso other.Status = ServiceProcess.ServiceControllerStatus.Running Then other.Stop()
         End Try

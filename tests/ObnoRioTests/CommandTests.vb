@@ -136,9 +136,11 @@ Public Class CommandTests
                                                               Ctl(f, "cmbAction").Text = "Forced Reboot"
                                                           End Sub)
         Assert.Equal("Forced Reboot", data)
+        ' shutdown.exe starts without a wait, so each call is awaited before the next run
         Run(p, "Reboot", data)
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(calls) AndAlso File.ReadAllLines(calls).Length = 1, 10000))
         Run(p, "Reboot", "Logoff")
-        Threading.Thread.Sleep(500)
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.ReadAllLines(calls).Length = 2, 10000))
         Assert.Equal({"/r /t 0 /f", "/l"}, File.ReadAllLines(calls))
     End Sub
 

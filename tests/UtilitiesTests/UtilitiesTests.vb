@@ -100,22 +100,24 @@ Public Class UtilitiesTests
             "[Copy]" & vbCrLf & "Description=Copy" & vbCrLf & "Trigger=TIME" & vbCrLf & "Interval=600" & vbCrLf & "RunDays=1111111" & vbCrLf &
             "RunTime=" & New String("1"c, 24) & vbCrLf & "AutoLog=1" & vbCrLf & "Command=CopyFile]~[1]~[]~[" & dir & "/acrsource.txt]~[" & dir & "/out/]~[1]~[1" & vbCrLf &
             "Connections=0#1" & vbCrLf & "Enabled=1" & vbCrLf)
-        Using sc As New ServiceController With {.ServiceName = "fstp7d1"}
+        File.Delete(Path.Combine(exeDir, "fstp7d1.pid"))
+        ' the daemon in the foreground, as the README starts it
+        Using sc As New ServiceController With {.ServiceName = "fstp7d1"}, daemon As Process = Process.Start(New ProcessStartInfo("mono", "fstp7d1.exe") With {.WorkingDirectory = exeDir, .UseShellExecute = False})
             Try
-                sc.Start()
-                Dim first As String = DaemonPid()
-
-                Dim second As String = NewDaemonPid(first)
+                Dim second As String = NewDaemonPid("")
                 ' the restarted daemon's copy succeeds, so it recovers no further
                 File.WriteAllText(Path.Combine(dir, "acrsource.txt"), "x")
 
-                Assert.NotEqual(first, second)
+                ' the restart stopped the foreground daemon: one instance runs, the restarted one
+                Assert.True(daemon.WaitForExit(10000), "the foreground daemon still runs")
+                Assert.NotEqual("", second)
                 Assert.Equal(ServiceControllerStatus.Running, sc.Status)
                 Dim log As String = File.ReadAllText(Path.Combine(dir, "Daemon01", "All.log"))
                 Assert.Contains("Automatic Crash Recovery triggered by : acrsource [no input]", log)
                 ' the plug-in's recovery, not the daemon's own
                 Assert.DoesNotContain("Restarting daemon", log)
             Finally
+                If Not daemon.HasExited Then daemon.Kill()
                 If sc.Status = ServiceControllerStatus.Running Then sc.Stop()
                 Directory.Delete(dir, True)
             End Try
