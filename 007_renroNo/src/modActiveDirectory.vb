@@ -321,18 +321,14 @@ Module modActiveDirectory
 
             If dePrincipal Is Nothing Then
                 Call lLogMessage("specified OU not found.", LogMessageEnum.eWarning, True)
-            ElseIf Data(5) = "1" Then
-                Call lLogMessage("Deleting group: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
-
-                Call RemoveGroupMembers(Data, dePrincipal)
-
-                domainGroup = New DirectoryEntry(lDomainLDAP2)
-                domainGroup.Children.Remove(domainGroup.Children.Find("CN=" & Data(4)))
-                domainGroup = Nothing
-
-                Call lLogMessage("Group deleted.", LogMessageEnum.eNormal, gAutoLog)
             Else
-                Call lLogMessage("Unsupported Group delete type: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
+                If Data(5) = "1" Then
+                    Call lLogMessage("Deleting group: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
+
+                    Call RemoveGroupMembers(Data, dePrincipal)
+                Else
+                    Call lLogMessage("Unsupported Group delete type: " & Data(4) & " on domain: " & lDomain & ";", LogMessageEnum.eNormal, gAutoLog)
+                End If
 
                 domainGroup = New DirectoryEntry(lDomainLDAP2)
                 domainGroup.Children.Remove(domainGroup.Children.Find("CN=" & Data(4)))
