@@ -2,7 +2,7 @@
 ' The FTP work is handed on to FluentFTP: Ftp connects on its first command (as the callers expect, they
 ' never call a Connect), lists, changes directory, gets, puts, deletes, renames and sends raw commands.
 ' Plain FTP and FTPS (explicit/implicit) work; HTTP-CONNECT and USER@host proxies go through FluentFTP's
-' proxy clients; the SSH, Telnet and SOCKS modes and the other proxy kinds are refused with a clear error.
+' proxy clients; the Tunnel, Telnet, SSH and SOCKS modes and the other proxy kinds are refused with a clear error.
 Imports FluentFTP
 
 Namespace Briderix.PowerTCP.Ftp
@@ -63,11 +63,17 @@ Namespace Briderix.PowerTCP.Ftp
         Unique
     End Enum
 
-    ''' <summary>Security of the control and data connections.</summary>
+    ''' <summary>Security of the control and data connections. Values 0-7 are the modes the FTP steps select
+    ''' by name (their dialogs list these values); the others are names that the dialogs of 010 and 020 list.</summary>
     Public Enum Security
         None
         Explicit
         Implicit
+        Tunnel
+        Telnet
+        Ssh
+        Ssh1
+        Socks5
         SSL
         TLS
         Ssl2Explicit
@@ -79,17 +85,11 @@ Namespace Briderix.PowerTCP.Ftp
         TlsImplicit
         FTPSControlAndData
         FTPSData
-        Tunnel
-        Telnet
-        Ssh
-        Ssh1
         Sftp
         SSHCommand
         SSHSubsystem
         SSHWithSFTP
         SecureFTPClient
-        Socks
-        Socks5
     End Enum
 
     ''' <summary>The secure protocol of a connection.</summary>

@@ -62,10 +62,16 @@ Public Class CommandTests
             File.WriteAllText(Path.Combine(remote, n), n)
         Next
         Dim local As String = Path.Combine(NewDir(), "in")
+        Dim trace As String = Path.Combine(NewDir(), "trace.log")
         Execute("SecureFTPdownload", FtpSetup("SecureFTPdownload", security, Servers.Password,
-            Sub(f) Fill(f, "txtRootPath", remote, "txtSearchPattern", "^a.*\.txt$", "txtDestinationFolder", local)))
+            Sub(f)
+                Fill(f, "txtRootPath", remote, "txtSearchPattern", "^a.*\.txt$", "txtDestinationFolder", local, "txtLogfile", trace)
+                Tick(f, "chkCreateLogfile")
+            End Sub))
         Assert.Equal({"a1.txt", "a2.txt"}, Names(local))
         Assert.Equal("a2.txt", File.ReadAllText(Path.Combine(local, "a2.txt")))
+        ' Explicit, the dialog's explicit-TLS entry, goes through TLS; None does not.
+        Assert.Equal(security = "Explicit", File.ReadAllText(trace).Contains("> AUTH TLS"))
     End Sub
 
     <Theory>
@@ -133,6 +139,13 @@ Public Class CommandTests
         Execute("FTPSSdownload", SftpSetup("FTPSSdownload", Servers.Password,
             Sub(f) Fill(f, "txtRenameSource", remote & "/old.dat", "txtRenameDestination", remote & "/new.dat")))
         Assert.Equal({"new.dat"}, Names(remote))
+    End Sub
+
+    <Fact>
+    Public Sub SecureFTPdownload_ThroughATunnelEndsInARunErrorThatNamesIt()
+        Run(lPlugin, "SecureFTPdownload", FtpSetup("SecureFTPdownload", "Tunnel", Servers.Password, Sub(f) Fill(f, "txtDestinationFolder", NewDir())))
+        Assert.True(CBool(lPlugin.RunError))
+        Assert.Contains("Tunnel is not supported", CStr(lPlugin.ErrorMessage))
     End Sub
 
     <Theory>
@@ -220,6 +233,8 @@ Public Class CommandTests
                 Follows(f, "chkCreateLogfile", True, "picLogfile", "txtLogfile", "cmdBrowseLogfile")
                 Follows(f, "chkGenerateFilename", False, "picTempfile", "txtTempfile")
                 Dim security As ComboBox = CType(Ctl(f, "cmbSecurity"), ComboBox)
+                ' Only the modes the run's Select (modFTPcommon) sets.
+                Assert.Equal({"None", "Ssh", "Ssh1", "Implicit", "Tunnel", "Telnet", "Explicit", "Socks5"}, security.Items.Cast(Of String)())
                 security.SelectedIndex = security.Items.IndexOf("Explicit")
                 Assert.True(Ctl(f, "panelSecurity").Enabled)
                 security.SelectedIndex = security.Items.IndexOf("None")
