@@ -7,6 +7,7 @@ Module modPDFDraw1Dbarcode
         Try
             'Anzeige<command>PDFDraw1Dbarcode|PDFTemplName|PDFOutFile|barcodetype|barcode|txtFont|bold|vpos|hpos|showText|PageDefinition|PageWidthMM|PageHeightMM|PageOrientation|Margin|xTiff</command>
             Call LogMessage("CALLED 1D-BARCODE DRAWING [" & Data(2) & "]", LogMessageEnum.eNormal, gAutoLog, False)
+            If Data(4) = "0" Then Data(4) = "all" ' the dialog's "0 = all pages"
             If Data(4) <> "all" Then Data(4) = ";" & Data(4) & ";"
             Call LogMessage("USING FONT: " & Data(5), LogMessageEnum.eNormal, gAutoLog, False)
             ' The literal may hold a character that does not display. Every occurrence of it is

@@ -152,10 +152,10 @@ Module modPDFDraw2Dbarcode
                 LogMessage("PageList=" & Data(11) + " BarcodeLeftMargin=" & Data(10), LogMessageEnum.eNormal, gAutoLog, False)
 
                 For n As Int32 = 0 To PDF.Pages.Count - 1
-                    ' And binds tighter than Or, so this reads First Or (not Last And contains). A
-                    ' page matches when its number appears wrapped in quotes. For example, "2" was
-                    ' quoted above to become "\"2\"", which matches only the second page (n = 1).
-                    If (Data(4) = "First") Or (Data(4) <> "Last") And Data(4).Contains("""" & (n + 1).ToString & """") Then
+                    ' First is the first page, Last the last; else a page matches when its number
+                    ' appears wrapped in quotes. For example, "2" was quoted above to become "\"2\"",
+                    ' which matches only the second page (n = 1).
+                    If (Data(4) = "First" And n = 0) Or (Data(4) = "Last" And n = PDF.Pages.Count - 1) Or Data(4).Contains("""" & (n + 1).ToString & """") Then
                         ' The same barcode object is placed on every matching page at the position
                         ' given by Data(10) and Data(11).
                         PDF.Pages(n).Body.Add2DBarcode(CType(innerBarcode, PDFTech.Barcodes.Barcode2D.PDFBarcode2D), Double.Parse(Data(10)), Double.Parse(Data(11)))

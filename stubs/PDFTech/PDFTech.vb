@@ -87,8 +87,12 @@ Namespace PDFTech
             End Function
         End Class
 
-        Friend Function Font(ByVal name As String, ByVal size As Double, Optional ByVal style As PDFFontStyles = PDFFontStyles.NormalStyle) As XDraw.XFont
+        ' Set before any document is opened or made (PDFDocument): filling a form field draws its value at once.
+        Friend Sub UseFonts()
             If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PackageFonts
+        End Sub
+
+        Friend Function Font(ByVal name As String, ByVal size As Double, Optional ByVal style As PDFFontStyles = PDFFontStyles.NormalStyle) As XDraw.XFont
             Return New XDraw.XFont(If(name = "", "Arial", name), size, CType(style, XDraw.XFontStyleEx))
         End Function
 
@@ -356,6 +360,10 @@ Namespace PDFTech
         Private lCurrentPage As PDFPage
         Friend Document As New SharpPdf.PdfDocument
         Friend ReadOnly Options As PDFCreationOptions
+
+        Shared Sub New()
+            UseFonts()
+        End Sub
 
         Public Sub New(ByVal fileName As String)
             Me.New(fileName, New PDFCreationOptions)

@@ -1,10 +1,10 @@
 ' One test per PDF command through the comClass as the hosts call it (dialog, Ok, run on its SetupData),
-' each output read back with PdfPig; then the error paths the commands share.
+' each output read back with PdfPig (barcodes: pages drawn by ghostscript, read by zbarimg); then the error paths the commands share.
 Imports UglyToad.PdfPig
 
 Public Class CommandTests
 
-    Private Const Plugin As String = "ixvolorfensaNia.comClass"
+    Friend Const Plugin As String = "ixvolorfensaNia.comClass"
     Private ReadOnly dir As String = NewDir()
     Private ReadOnly p As Object = NewPlugin(Plugin, dir)
 
@@ -24,6 +24,18 @@ Public Class CommandTests
         Using d As PdfDocument = PdfDocument.Open(file)
             Return d.GetPages().Select(Function(pg) pg.Text).ToArray()
         End Using
+    End Function
+
+    ' The pages (1,2,...) on which zbarimg reads the text, each page drawn by ghostscript.
+    Private Function Stamped(ByVal file As String, ByVal text As String) As String
+        Process.Start("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=pnggray -r150 -o " & dir & "/page%d.png " & file).WaitForExit()
+        Dim found As New List(Of Integer)
+        For n As Integer = 1 To Directory.GetFiles(dir, "page*.png").Length
+            Using zbar As Process = Process.Start(New ProcessStartInfo("zbarimg", "-q --raw " & dir & "/page" & n & ".png") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                If zbar.StandardOutput.ReadToEnd().Trim() = text Then found.Add(n)
+            End Using
+        Next
+        Return String.Join(",", found)
     End Function
 
     ' The dialog filled control by control (name, text, name, text ...).
@@ -93,18 +105,16 @@ Public Class CommandTests
         Assert.Equal({"Hello PDF world"}, Pages(dir & "/new.pdf"))
     End Sub
 
-    ' The dialog's default type (Code-128) and page (1) stamp the first page; "all" stamps every page.
+    ' The dialog's default type (Code-128) and page (1) stamp the first page; "0" stamps every page.
     <Theory>
     <InlineData("", "1")>
-    <InlineData("all", "1,2")>
-    Public Sub Draw1Dbarcode_DrawsBarsOnTheListedPages(ByVal page As String, ByVal stamped As String)
+    <InlineData("0", "1,2,3")>
+    Public Sub Draw1Dbarcode_DrawsBarsOnTheListedPages(ByVal page As String, ByVal pages As String)
         SetupAndRun("PDFDraw1Dbarcode", Sub(f)
-                                            Fill("txtSourcefile", Pdf("in.pdf", "one", "two"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO", "txtLocationX", "20", "txtLocationY", "30")(f)
+                                            Fill("txtSourcefile", Pdf("in.pdf", "one", "two", "three"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO", "txtLocationX", "20", "txtLocationY", "30")(f)
                                             If page <> "" Then Ctl(f, "txtPage").Text = page
                                         End Sub)
-        Using d As PdfDocument = PdfDocument.Open(dir & "/out.pdf")
-            Assert.Equal(stamped, String.Join(",", d.GetPages().Where(Function(pg) pg.Paths.Count > 20).Select(Function(pg) pg.Number)))
-        End Using
+        Assert.Equal(pages, Stamped(dir & "/out.pdf", "HELLO"))
     End Sub
 
     ' The type is the caption of the dialog's page; on a new page (no source) landscape comes from the dialog.
@@ -126,6 +136,20 @@ Public Class CommandTests
         End Using
     End Sub
 
+    ' The dialog's page box takes First and Last.
+    <Theory>
+    <InlineData("First", "1")>
+    <InlineData("Last", "3")>
+    Public Sub Draw2Dbarcode_FirstOrLastPage(ByVal page As String, ByVal pages As String)
+        SetupAndRun("PDFDraw2Dbarcode", Sub(f)
+                                            Fill("txtSourcefile", Pdf("in.pdf", "one", "two", "three"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO 2D", "txtPage", page, "txtLocationX", "20")(f)
+                                            Dim nav As Object = Ctl(f, "navBarcode")
+                                            nav.SelectedPage = nav.Pages(7)
+                                            Fill("txtModuleSizeQRCode", "20", "cmbEncodingQRCode", "Auto")(f)
+                                        End Sub)
+        Assert.Equal(pages, Stamped(dir & "/out.pdf", "HELLO 2D"))
+    End Sub
+
     <Fact>
     Public Sub ExtractPages_OneFilePerListedPage()
         SetupAndRun("PDFExtractPages", Fill("txtSourcefile", Pdf("in.pdf", "one", "two", "three"), "txtOutput", dir & "/page.pdf", "txtPageNumber", "1,3"))
@@ -143,9 +167,14 @@ Public Class CommandTests
         Assert.Equal({"one", "two"}, Variable("<text>").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries))
     End Sub
 
+    ' The run is the first PDF step of a process of its own (Runner), as in a daemon just started.
     <Fact>
     Public Sub FillAcroForm_FillsAndFlattensTheFields()
-        SetupAndRun("PDFFillAcroForm", Fill("txtSourcefile", FormPdf(), "txtOutput", dir & "/filled.pdf"), "]|[]|[City" & vbTab & "Paris;")
+        Dim data As String = Setup(p, "PDFFillAcroForm", "]|[]|[City" & vbTab & "Paris;", Fill("txtSourcefile", FormPdf(), "txtOutput", dir & "/filled.pdf"))
+        Using runner As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FensaNiaTests.exe") & """ PDFFillAcroForm """ & data & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim errorMessage As String = runner.StandardOutput.ReadToEnd()
+            Assert.True(File.Exists(dir & "/filled.pdf"), errorMessage)
+        End Using
         Assert.Contains("Paris", Pages(dir & "/filled.pdf")(0))
     End Sub
 
@@ -204,3 +233,12 @@ Public Class CommandTests
     End Function
 
 End Class
+
+' One command run as the daemon runs it, in a process of its own: FensaNiaTests.exe command data; prints the run's error.
+Module Runner
+    Sub Main(ByVal args() As String)
+        Dim p As Object = NewPlugin(CommandTests.Plugin, NewDir())
+        Run(p, args(0), args(1))
+        Console.Write(p.ErrorMessage)
+    End Sub
+End Module
