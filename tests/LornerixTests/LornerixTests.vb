@@ -20,9 +20,11 @@ Public Class LornerixTests
         Using receiver As Process = Process.Start(New ProcessStartInfo("mono", "lornerix.exe") With {.WorkingDirectory = exeDir, .UseShellExecute = False})
             Try
                 Dim started As Date = Now
-                Do Until (File.Exists(log) AndAlso File.ReadAllText(log).Contains("Listening on port: 514")) OrElse (Now - started).TotalSeconds > 30
+                Do Until (File.Exists(log) AndAlso File.ReadAllText(log).Contains("Listening on port: 514")) OrElse receiver.HasExited OrElse (Now - started).TotalSeconds > 30
                     Thread.Sleep(200)
                 Loop
+                ' a receiver that ended before listening tells why in its log
+                Assert.False(receiver.HasExited, "lornerix.exe ended: " & If(File.Exists(log), File.ReadAllText(log), "(no log)"))
 
                 ' Mono's queues do not report that they exist, so the program cannot drop one left from an
                 ' earlier run (OpenMessageQueue): empty it here (the broker makes it on the first message)
@@ -45,7 +47,7 @@ Public Class LornerixTests
                                  {entry.source, entry.hostname, entry.message, entry.facilitycode, entry.severitycode, entry.timestamp})
                 End Using
             Finally
-                receiver.Kill()
+                If Not receiver.HasExited Then receiver.Kill()
             End Try
         End Using
     End Sub
