@@ -33,6 +33,8 @@ Partial Class frmCommandADcreateUser
         Me.lblP1 = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.txtVerifyPassword = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.chkChangePassword = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+        Me.pnlChangePassword = New ComponentFactory.Krypton.Toolkit.KryptonPanel
+        Me.pbxP1 = New System.Windows.Forms.PictureBox
         Me.picVerifyPassword = New System.Windows.Forms.PictureBox
         Me.pageGroupMembershipCreate = New ComponentFactory.Krypton.Navigator.KryptonPage
         Me.KryptonNavigator2 = New ComponentFactory.Krypton.Navigator.KryptonNavigator

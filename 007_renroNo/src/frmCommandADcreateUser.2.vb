@@ -43,7 +43,7 @@ Partial Public Class frmCommandADcreateUser
 
     End Sub
 
-    Private Sub optPasswordNeverExpires_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optPasswordNeverExpires_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPasswordNeverExpires.CheckedChanged
 
         picExpiration.Enabled = False
         txtPasswordExpiration.Enabled = False
@@ -160,7 +160,7 @@ Again:
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picGroupRemove_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picGroupRemove_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picGroupRemove.MouseDown
 
         txtGroupRemove.Focus()
         gCMmain.Show(sender, e.Location)
@@ -182,17 +182,17 @@ Again:
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picOU_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picOU_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picOU.MouseDown
         txtOU.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picPassword_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picPassword_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picPassword.MouseDown
         txtPassword.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picVerifyPassword_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picVerifyPassword_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picVerifyPassword.MouseDown
         txtVerifyPassword.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub

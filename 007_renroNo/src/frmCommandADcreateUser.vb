@@ -85,8 +85,8 @@ Partial Public Class frmCommandADcreateUser
 
 			'Load properties table.
 			If gData(12) <> "" Then
-				' Properties are stored as Name!!Delimiter!!Value!!Extended records, each followed
-				' by "^^". For example, "a!!,!!b!!c^^" splits into {"a!!,!!b!!c", ""}, so the
+				' Properties are stored as Group!!Description!!Property!!Value records, each followed
+				' by "^^". For example, "a!!b!!c!!d^^" splits into {"a!!b!!c!!d", ""}, so the
 				' trailing empty piece is skipped below.
 				sProperties = Split(gData(12), "^^", -1, CompareMethod.Text)
 				For Each sProperty In sProperties
@@ -95,20 +95,20 @@ Partial Public Class frmCommandADcreateUser
 						' without checking.
 						sValues = Split(sProperty, "!!", -1, CompareMethod.Text)
 						bFound = False
-						' A record whose Value is already in tableProperties is not added again,
+						' A record whose Property is already in tableProperties is not added again,
 						' so loading twice adds no duplicate rows.
 						For Each oDataRow In tableProperties.Rows
-							If oDataRow.Item("Value") = sValues(2) Then
+							If oDataRow.Item("Property") = sValues(2) Then
 								bFound = True
 								Exit For
 							End If
 						Next
 						If Not bFound Then
 							oNewRow = tableProperties.NewRow()
-							oNewRow.Item("Name") = sValues(0)
-							oNewRow.Item("Delimiter") = sValues(1)
-							oNewRow.Item("Value") = sValues(2)
-							oNewRow.Item("Extended") = sValues(3)
+							oNewRow.Item("Group") = sValues(0)
+							oNewRow.Item("Description") = sValues(1)
+							oNewRow.Item("Property") = sValues(2)
+							oNewRow.Item("Value") = sValues(3)
 							tableProperties.Rows.Add(oNewRow)
 						End If
 					End If
@@ -287,7 +287,7 @@ Partial Public Class frmCommandADcreateUser
 		End Select
 
 	End Sub
-	Private Sub chkChangePassword_CheckedChanged(sender As Object, e As EventArgs)
+	Private Sub chkChangePassword_CheckedChanged(sender As Object, e As EventArgs) Handles chkChangePassword.CheckedChanged
 
 		Me.lblP1.Enabled = chkChangePassword.Checked
 		Me.pnlChangePassword.Enabled = chkChangePassword.Checked

@@ -166,6 +166,28 @@ Public Class CommandTests
         Assert.Equal("./jdoe/OU=Staff/Sales/Printers/True/True", shown)
     End Sub
 
+    ' Ticking "Change password" opens the password boxes, and the password typed there is saved with the step.
+    <Fact>
+    Public Sub CreateUser_ChangePasswordTicked_SavesThePasswordTyped()
+        Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
+        Dim data As String = Setup(p, "ADcreateUser", "", Sub(f)
+                                                              CType(Ctl(f, "chkChangePassword"), CheckBox).Checked = True
+                                                              Assert.True(Ctl(f, "txtPassword").Enabled And Ctl(f, "txtVerifyPassword").Enabled)
+                                                              Fill(f, "txtDomain", "corp.local", "txtLogonName", "jdoe", "txtPassword", "Secret1", "txtVerifyPassword", "Secret1")
+                                                          End Sub)
+        Assert.Equal({"TRUE", "Secret1"}, Split(data, "]|[").Skip(5).Take(2))
+    End Sub
+
+    ' A stored step's "AD properties" row reopens in the grid as Ok wrote it (Group, Description, Property, Value).
+    <Fact>
+    Public Sub CreateUser_StoredPropertyRowReopensInTheGrid()
+        Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
+        Dim saved As String = "corp.local]|[LOCAL_DOMAIN]|[jdoe]|[OU=Staff]|[ENABLE_ACCOUNT]|[FALSE]|[]|[PASSWORD_NEVER_EXPIRES]|[]|[0]|[0]|[0]|[General!!Phone!!telephoneNumber!!555-1234^^]|[]|[]|[0]|[0]|[0"
+        Dim shown As String = ""
+        Assert.Equal(saved, Setup(p, "ADcreateUser", saved, Sub(f) shown = String.Join("/", CType(Ctl(f, "gridProperties"), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value))))))
+        Assert.Equal("General,Phone,telephoneNumber,555-1234", shown)
+    End Sub
+
     <Fact>
     Public Sub ServerOutOfReach_ErrorsReachTheDaemonsErrorList()
         Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
