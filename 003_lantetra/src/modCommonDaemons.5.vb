@@ -111,10 +111,13 @@ Err_Renamed:
         ' Service name and index are joined with no space, e.g. service "Svc" with index "2" gives
         ' "-restart Svc2".
         System.Diagnostics.Process.Start(IO.Path.Combine(gInfo.StartupDir, "Utilities.exe"), "-restart " & gInfo.ServiceName & DaemonIndex)
-        ' Set only after the helper process started; both flags make the loops in this module
-        ' stop. If Process.Start raises, the handler runs and the flags stay unchanged.
-        gAbort = True
-        gRunning = False
+        ' Set only after the helper process started and only when it restarts this daemon; both flags
+        ' make the loops in this module stop. Another daemon's restart leaves this one running. If
+        ' Process.Start raises, the handler runs and the flags stay unchanged.
+        If DaemonIndex = dInstance Then
+            gAbort = True
+            gRunning = False
+        End If
         Exit Sub
 Err_Renamed:
         LogMessage(">>> ERROR in RestartDaemon: " & Err.Description, LogMessageEnum.eError, True)

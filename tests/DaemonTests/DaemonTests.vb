@@ -206,14 +206,15 @@ Public Class DaemonTests
 
     ''' <summary>
     ''' The service fstp7d2 as the service stand-in runs it (the program fstp7d2.exe beside the daemon's): this
-    ''' edition builds one daemon, so the second instance is a program that runs until it is stopped.
+    ''' edition builds one daemon, so the second instance is a program that runs until it is stopped (or for
+    ''' the given milliseconds).
     ''' </summary>
-    Private Shared Sub WriteRunningProgram(file As String)
+    Private Shared Sub WriteRunningProgram(file As String, Optional milliseconds As Integer = -1)
         Dim name As New AssemblyName(Path.GetFileNameWithoutExtension(file))
         Dim asm As Emit.AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(name, Emit.AssemblyBuilderAccess.Save, Path.GetDirectoryName(file))
         Dim main As Emit.MethodBuilder = asm.DefineDynamicModule(name.Name, Path.GetFileName(file)).DefineType("Program").DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
         Dim il As Emit.ILGenerator = main.GetILGenerator()
-        il.Emit(Emit.OpCodes.Ldc_I4_M1)
+        il.Emit(Emit.OpCodes.Ldc_I4, milliseconds)
         il.Emit(Emit.OpCodes.Call, GetType(Thread).GetMethod("Sleep", {GetType(Integer)}))
         il.Emit(Emit.OpCodes.Ret)
         CType(main.DeclaringType, Emit.TypeBuilder).CreateType()
@@ -256,6 +257,26 @@ Public Class DaemonTests
             End If
         Finally
             If target <> "this" AndAlso other.Status = ServiceProcess.ServiceControllerStatus.Running Then other.Stop()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("this", "Restarting daemon.....", ">>> Daemon stopped")>
+    <InlineData("other]~[2", "Restarting daemon#2.....", "[End.Workflow.Main]")>
+    Public Sub RestartDaemonStopsOnlyThisDaemon(target As String, restarting As String, doneText As String)
+        ' Utilities.exe as a program that ends at once (its restart: tests/UtilitiesTests)
+        Dim utilities As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Utilities.exe")
+        WriteRunningProgram(utilities, 0)
+        Try
+            Dim log As String = RunDaemon(Block("Main", "TIME", "", "0#1", 1, "RestartDaemon]~[1]~[]~[" & target), doneText)
+
+            Assert.Contains(restarting, log)
+            Assert.DoesNotContain("ERROR", log)
+            ' another daemon's restart leaves this one running
+            Assert.Equal(target = "this", log.Contains("ABORT"))
+            Assert.Equal(target = "this", log.Contains(">>> Daemon stopped"))
+        Finally
+            File.Delete(utilities)
         End Try
     End Sub
 
