@@ -106,8 +106,8 @@ Partial Public Class frmCommandExportTable
         txtDelimiter.Visible = Not chkNativeMode.Checked
     End Sub
 
-    Private Sub cmdBrowseOutputFile_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        With SaveFileDialog1
+    Private Sub cmdBrowseOutputFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseOutputFile.Click
+        With Me.SaveFileDialog
             .Filter = "File|*.txt|All|*.*"
             'Set path and default name
             If txtOutputFile.Text <> "" And Not txtOutputFile.Text.Contains("|") Then
@@ -146,7 +146,7 @@ Partial Public Class frmCommandExportTable
         cmbDSN.SelectionLength = 0
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
-    Private Sub picODBCpassword_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picODBCpassword_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picODBCpassword.MouseDown
         txtODBCpassword.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
@@ -154,7 +154,7 @@ Partial Public Class frmCommandExportTable
         txtODBCusername.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
-    Private Sub picOutputFile_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picOutputFile_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picOutputFile.MouseDown
         txtOutputFile.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
@@ -179,7 +179,7 @@ Partial Public Class frmCommandExportTable
         txtTimeoutBCP.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
-    Private Sub picUsernameBCP_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picUsernameBCP_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picUsernameBCP.MouseDown
         txtUsernameBCP.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
@@ -196,11 +196,11 @@ Partial Public Class frmCommandExportTable
     Private Sub chkEnableTable_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkEnableTable.CheckedChanged
         navTable.Enabled = chkEnableTable.Checked
     End Sub
-    Private Sub picDatabase2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picDatabase2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDatabase2.MouseDown
         txtDatabase2.Focus()
         modCommon.gCMmain.Show(CType(sender, System.Windows.Forms.Control), e.Location)
     End Sub
-    Private Sub picDSN2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picDSN2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDSN2.MouseDown
         'Show list
         cmbDSN2.Focus()
         cmbDSN2.SelectionLength = 0
@@ -222,12 +222,12 @@ Partial Public Class frmCommandExportTable
     End Sub
 #End Region
 
-    Private Sub optExportTable_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub optExportTable_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optExportTable.CheckedChanged
         ' CheckedChanged also fires when the option is cleared. The page is switched either way,
         ' and the option that becomes checked sets the final page.
         navMain.SelectedPage = pageTable
     End Sub
-    Private Sub optExportSQL_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub optExportSQL_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optExportSQL.CheckedChanged
         navMain.SelectedPage = pageSQL
     End Sub
 End Class

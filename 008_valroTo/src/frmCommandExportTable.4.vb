@@ -113,7 +113,7 @@ Partial Public Class frmCommandExportTable
         End Try
     End Sub
 
-    Private Sub picSQLserver_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSQLserver_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSQLserver.MouseDown
         Me.txtSQLserver.Focus()
         ' e.Location is relative to the clicked picture, so the menu opens at the pointer. The
         ' text box gets focus before the menu opens.
@@ -124,7 +124,7 @@ Partial Public Class frmCommandExportTable
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
 
-    Private Sub picSQLpassword_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSQLpassword_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSQLpassword.MouseDown
         txtSQLpassword.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
@@ -164,7 +164,7 @@ Partial Public Class frmCommandExportTable
     End Sub
 
 
-    Private Sub chkSQLexportTrusted_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkSQLexportTrusted_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkSQLexportTrusted.CheckedChanged
         ' Mirrors chkSQLserverUseLogon_CheckedChanged for the target connection's fields.
         lblSQLexportUsername.Enabled = Not chkSQLexportTrusted.Checked
         Me.picSQLexportUsername.Enabled = Not chkSQLexportTrusted.Checked

@@ -114,7 +114,7 @@ Partial Public Class frmCommandScriptObject
         navSPlist.Enabled = chkEnableStoredProcedure.Checked
     End Sub
 
-    Private Sub chkEnableView_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkEnableView_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEnableView.CheckedChanged
         navView.Enabled = chkEnableView.Checked
     End Sub
 
@@ -126,7 +126,7 @@ Partial Public Class frmCommandScriptObject
     ''' <summary>
     ''' Focus goes to the matching text box before the shared context menu opens at the click point.
     ''' </summary>
-    Private Sub picSQLexportDatabase_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSQLexportDatabase_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSQLexportDatabase.MouseDown
         txtSQLexportDatabase.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub
@@ -141,7 +141,7 @@ Partial Public Class frmCommandScriptObject
         gCMmain.Show(sender, e.Location)
     End Sub
 
-    Private Sub picSQLexportUsername_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSQLexportUsername_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSQLexportUsername.MouseDown
         txtSQLexportUsername.Focus()
         gCMmain.Show(sender, e.Location)
     End Sub

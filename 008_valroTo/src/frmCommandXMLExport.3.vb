@@ -125,7 +125,7 @@ Partial Public Class frmCommandXMLexport
 
     End Sub
 
-    Private Sub picODBCdsn_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub picODBCdsn_MouseDown(sender As Object, e As MouseEventArgs) Handles picODBCdsn.MouseDown
 
         cmbDSN.Focus()
         ' This clears any highlighted text left by the focus change.
@@ -141,7 +141,7 @@ Partial Public Class frmCommandXMLexport
 
     End Sub
 
-    Private Sub picODBCusername_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub picODBCusername_MouseDown(sender As Object, e As MouseEventArgs) Handles picODBCusername.MouseDown
 
         txtODBCusername.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
@@ -155,7 +155,7 @@ Partial Public Class frmCommandXMLexport
 
     End Sub
 
-    Private Sub cmdConfigSwitch_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdConfigSwitch_Click(sender As System.Object, e As System.EventArgs) Handles cmdConfigSwitch.Click
 
         If MessageBox.Show(eNQ3Jf6G6vENo1KFlF.eacsfnmlb(31878), eNQ3Jf6G6vENo1KFlF.eacsfnmlb(31996), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then
             Exit Sub
@@ -244,7 +244,7 @@ EnterDescription:
 
     End Sub
 
-    Private Sub cmdConfigDelete_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdConfigDelete_Click(sender As System.Object, e As System.EventArgs) Handles cmdConfigDelete.Click
 
         If cmbOutputConfiguration.SelectedItem Is Nothing Then Exit Sub
         If xmlDatabaseID <= 0 Then Exit Sub

@@ -90,7 +90,7 @@ Partial Public Class frmCommandXMLexport
 
     End Sub
 
-    Private Sub picSQLserver_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picSQLserver_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSQLserver.MouseDown
         txtSQLserver.Focus()
         gCMmain.Show(sender, e.Location)
 

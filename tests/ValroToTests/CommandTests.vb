@@ -42,6 +42,17 @@ Public Class CommandTests
     End Sub
 
     <Fact>
+    Public Sub ExportTable_ChoosingSqlOrTableExportShowsItsPage()
+        Setup(p, "ExportTable", "", Sub(f)
+                                        Dim nav As Object = Ctl(f, "navMain")
+                                        CType(Ctl(f, "optExportSQL"), RadioButton).Checked = True
+                                        Assert.Same(Ctl(f, "pageSQL"), nav.SelectedPage)
+                                        CType(Ctl(f, "optExportTable"), RadioButton).Checked = True
+                                        Assert.Same(Ctl(f, "pageTable"), nav.SelectedPage)
+                                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BulkImport_RefusesAnEmptyTableThenCallsBcpWithTheServerAndTheChosenOptions()
         Dim calls As String = StandIn(dir, "bcp.exe")
         Dim data As String = Setup(p, "BulkImport", "", Sub(f)
@@ -111,6 +122,21 @@ Public Class CommandTests
         Run(p, "ScriptObject", data)
         Assert.True(CBool(p.RunError))
         Assert.Equal("SID2190OleDb is not implemented.", CStr(p.ErrorMessage))
+    End Sub
+
+    ' The view's variable list sits in navView, which the designer disables until the box is ticked.
+    <Fact>
+    Public Sub ScriptObject_TickingTheViewBoxEnablesTheViewListAndTheChosenViewIsSaved()
+        Dim data As String = Setup(p, "ScriptObject", "", Sub(f)
+                                                               Dim list As ComboBox = CType(Ctl(f, "cmbVarView"), ComboBox)
+                                                               Assert.False(list.Enabled)
+                                                               CType(Ctl(f, "chkEnableView"), CheckBox).Checked = True
+                                                               Assert.True(list.Enabled)
+                                                               Ctl(f, "cmbView").Text = "v_orders"
+                                                               list.SelectedIndex = 0
+                                                           End Sub, "script]~[g")
+        Dim d() As String = Split(data, "]|[")
+        Assert.Equal({"True", "v_orders", "[script]"}, {d(11), d(12), d(13)})
     End Sub
 
 End Class
