@@ -150,7 +150,7 @@ Partial Public Class frmCommandExportTable
         txtSQLexportUsername.Focus()
         gCMmain.Show(CType(sender, Control), e.Location)
     End Sub
-    Private Sub chkSQLserverUseLogon_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSQLserverUseLogon_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSQLserverUseLogon.CheckedChanged
 
         ' Each field is enabled exactly when the box is unchecked, so the username and password
         ' fields are off while the trusted Windows login is chosen.

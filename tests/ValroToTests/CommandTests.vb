@@ -52,6 +52,23 @@ Public Class CommandTests
                                     End Sub)
     End Sub
 
+    ' A Microsoft SQL Server step stored with "Use SQL Server Logon" ticked (slot 4 "11"); the designer disables
+    ' the user name and password.
+    <Fact>
+    Public Sub ExportTable_ClearingUseSqlServerLogonEnablesUserNameAndPassword()
+        Dim d(27) As String
+        d(4) = "11"
+        d(27) = "MICROSOFT SQL SERVER"
+        Dim data As String = Setup(p, "ExportTable", Join(d, "]|["), Sub(f)
+                                                                          CType(Ctl(f, "chkSQLserverUseLogon"), CheckBox).Checked = False
+                                                                          Assert.True(Ctl(f, "txtSQLusername").Enabled)
+                                                                          Assert.True(Ctl(f, "txtSQLpassword").Enabled)
+                                                                          Ctl(f, "txtSQLusername").Text = "sa"
+                                                                      End Sub)
+        Dim s() As String = Split(data, "]|[")
+        Assert.Equal({"sa", "0"}, {s(2), Left(s(4), 1)})
+    End Sub
+
     <Fact>
     Public Sub BulkImport_RefusesAnEmptyTableThenCallsBcpWithTheServerAndTheChosenOptions()
         Dim calls As String = StandIn(dir, "bcp.exe")
