@@ -76,9 +76,9 @@ Partial Public Class frmCommandADcreateUser
                         Dim delimiter As Char() = delimStr.ToCharArray()
                         Dim strline As String = objReader.ReadLine()
                         Dim arr As String() = strline.Split(delimiter)
-                        ' Each line must split into exactly three fields:
-                        ' propertyName:propertyXML:propertyFriendlyName. Lines with fewer or more
-                        ' colons are skipped.
+                        ' Each line must split into exactly three fields, name:group:friendly name,
+                        ' into Property, Group and Description. Lines with fewer or more colons are
+                        ' skipped.
                         If arr.Length = 3 Then
                             ' A first field starting with ";" marks a comment line.
                             If arr(0).Substring(0, 1) <> ";" Then
@@ -88,7 +88,7 @@ Partial Public Class frmCommandADcreateUser
                                 ' reloading adds only new names.
                                 Dim bIsUnique As Boolean = False
                                 For Each row In tableProperties.Rows
-                                    If row("propertyFriendlyName") = arr(2) Then
+                                    If row("Description") = arr(2) Then
                                         bIsUnique = True
                                         Exit For
                                     End If
@@ -96,9 +96,9 @@ Partial Public Class frmCommandADcreateUser
 
                                 If Not bIsUnique Then
                                     rowNew = tableProperties.NewRow
-                                    rowNew("propertyName") = arr(0)
-                                    rowNew("propertyXML") = arr(1)
-                                    rowNew("propertyFriendlyName") = arr(2)
+                                    rowNew("Property") = arr(0)
+                                    rowNew("Group") = arr(1)
+                                    rowNew("Description") = arr(2)
                                     tableProperties.Rows.Add(rowNew)
                                 End If
                             End If

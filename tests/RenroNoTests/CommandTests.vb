@@ -188,6 +188,39 @@ Public Class CommandTests
         Assert.Equal("General,Phone,telephoneNumber,555-1234", shown)
     End Sub
 
+    ' "Load property list" fills the grid from the list shipped beside the program (name:group:friendly name),
+    ' one row a line; a second click adds none, and a value typed in a row is saved with the step.
+    ' The test host's program folder is the SDK's, so the list's path leads from there to the tests' folder.
+    <Fact>
+    Public Sub CreateUser_LoadPropertyList_FillsTheGridFromTheShippedList()
+        Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
+        Dim list As String = Path.Combine(AppContext.BaseDirectory, "ADproperties List.xml")
+        p.GetType().Assembly.GetType("renroNo.modCommon").GetField("gCmdUsersPathName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, String.Concat(Enumerable.Repeat("/..", 30)) & list)
+        Dim lines() As String = File.ReadAllLines(list)
+        Dim messages As New List(Of String)
+        Dim data As String = Setup(p, "ADcreateUser", "", Sub(f)
+                                                              Dim grid As DataGridView = CType(Ctl(f, "gridProperties"), DataGridView)
+                                                              ' a message box the click shows is noted and closed
+                                                              Using t As New Timer With {.Interval = 100}
+                                                                  AddHandler t.Tick, Sub()
+                                                                                         For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible And x.GetType().Name.Contains("MessageBox")).ToList()
+                                                                                             messages.Add(m.Text)
+                                                                                             m.Close()
+                                                                                         Next
+                                                                                     End Sub
+                                                                  t.Start()
+                                                                  Press(Ctl(f, "cmdLoadPropertyList"))
+                                                                  Dim n As Integer = grid.Rows.Count
+                                                                  Press(Ctl(f, "cmdLoadPropertyList"))
+                                                                  Assert.Equal(n, grid.Rows.Count)
+                                                              End Using
+                                                              grid.Rows(0).Cells(3).Value = "555-1234"
+                                                              Fill(f, "txtDomain", "corp.local", "txtLogonName", "jdoe")
+                                                          End Sub)
+        Assert.Empty(messages)
+        Assert.Equal(String.Concat(lines.Select(Function(l, i) Split(l, ":")(1) & "!!" & Split(l, ":")(2) & "!!" & Split(l, ":")(0) & "!!" & If(i = 0, "555-1234", "") & "^^")), Split(data, "]|[")(12))
+    End Sub
+
     <Fact>
     Public Sub ServerOutOfReach_ErrorsReachTheDaemonsErrorList()
         Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
