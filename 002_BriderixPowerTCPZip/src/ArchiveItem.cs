@@ -46,6 +46,9 @@ namespace Briderix.PowerTCP.Zip
 		// When this object is removed from archive, cancelZip will be set to true
 		private bool canceledZip;
 
+		// The preservePath value passed to the current unzipItem call
+		private bool itemPreservePath;
+
 		internal String m_password = string.Empty;
 
 		#endregion
@@ -734,7 +737,7 @@ namespace Briderix.PowerTCP.Zip
 							srcItemCompMethod = CompressionMethod.Store;
 							break;
 						case 99:
-							srcItemCompMethod = m_documentArchive.DefaultCompressionMethod;
+							srcItemCompMethod = (CompressionMethod)tmpInfo.AESInfo.AESMethod;
 							break;
 						default:
 							checkError(ErrorCode.CompressionMethodNotSupported);
@@ -929,7 +932,7 @@ namespace Briderix.PowerTCP.Zip
 			unzippingItem = true;
 			ParentArchive.DestinationDirectory = destination;
 			return this.m_documentArchive.ThreadSafe.beginInvoke( new UnzipItemDelegate( this.unzipItem), 
-				new UnzipItemCompletedDelegate( this.unzipItemCompleted ), preservePath, overwrite, state );
+				new UnzipItemCompletedDelegate( this.unzipItemCompleted ), preservePath, overwrite, (System.IO.Stream)null, state );
 		}
 
 		/// <summary>
@@ -1031,19 +1034,32 @@ namespace Briderix.PowerTCP.Zip
 					case Format.Zip:
 						if(!(this.srcItemInfoBlock is ZipItem))
 						{
-							srcItemInfoBlock = (ZipItem)(object)this.srcItemInfoBlock;
+							convertInfoBlock();
 						}
 						break;
 					case Format.Gzip:
 						if(!(srcItemInfoBlock is GzipItem))
 						{
-							srcItemInfoBlock = (GzipItem)(object)this.srcItemInfoBlock;
+							convertInfoBlock();
 						}
 						break;
 					default:
 						break;
 				}
 			} 
+		}
+
+		private void convertInfoBlock()
+		{
+			InformationBlock old = srcItemInfoBlock;
+			srcItemInfoBlock = newItemObject( m_documentArchive );
+			if(old != null)
+			{
+				srcItemInfoBlock.Path = old.Path;
+				srcItemInfoBlock.Size = old.Size;
+				srcItemInfoBlock.FileAttribute = old.FileAttribute;
+				lastModified = old.LastModified;
+			}
 		}
 
 		internal CompressedDataStream SrcCompressedDataStream
@@ -1504,6 +1520,7 @@ namespace Briderix.PowerTCP.Zip
 			try
 			{
 				canceledZip = false;
+				itemPreservePath = preservePath;
 				if(destStream != null && !destStream.CanWrite)
 				{
 					throw new ZipException( ErrorCode.DestinationNotWritable );
@@ -1585,7 +1602,7 @@ namespace Briderix.PowerTCP.Zip
 			filePath = System.IO.Path.GetFullPath(filePath);
 			string baseDirectory = filePath;
 			
-			if(ParentArchive.PreservePath)
+			if(unzippingItem ? itemPreservePath : ParentArchive.PreservePath)
 			{
 				filePath =  System.IO.Path.Combine(filePath, Path) ;
 			}
