@@ -1140,7 +1140,7 @@ namespace Briderix.PowerTCP.Zip
 				long srcItemSrcLength = 0;
 
 				bool noNeedToRecompress = false;
-				bool miscellaneousNeedToDoueForSpanning = false;
+				bool copyCompressedData = false;
 
 				if( srcCompressedDataStream != null )
 				{					
@@ -1150,7 +1150,7 @@ namespace Briderix.PowerTCP.Zip
 					// removed and reapplied.
 					if (this.CompressionMethod == srcItemCompMethod && !ParentArchive.OverwriteSerial)
 					{
-						miscellaneousNeedToDoueForSpanning = true;
+						copyCompressedData = true;
 						
 						if(this.Encryption == srcItemEncryption)
 						{
@@ -1169,7 +1169,7 @@ namespace Briderix.PowerTCP.Zip
 					{
 						srcItemSrcLength = srcItemInfoBlock.CompressedSize;
 					}
-					else if(miscellaneousNeedToDoueForSpanning)
+					else if(copyCompressedData)
 					{
 						// When only the encryption changes, the encryption header and trailer are
 						// subtracted from the byte count because the decrypting stream consumes
@@ -1299,7 +1299,7 @@ namespace Briderix.PowerTCP.Zip
 
 						// Deflate is skipped for empty items, and also for the spanning copy path,
 						// where the data is still compressed.
-						if(!miscellaneousNeedToDoueForSpanning && this.CompressionMethod == CompressionMethod.Deflate && this.Size > 0)
+						if(!copyCompressedData && this.CompressionMethod == CompressionMethod.Deflate && this.Size > 0)
 						{
 							destinationDataStream = new CompressingStream( destinationDataStream, ParentArchive.CompressionLevel, false );
 						}
