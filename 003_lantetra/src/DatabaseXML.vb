@@ -196,7 +196,7 @@ Imports System.Text.RegularExpressions
     Public Function Query(ByVal sqlQuery As String) As Boolean
         Dim xNow As Date
         Dim xCounter As Integer
-        Dim xSpab As String
+        Dim strOutputOption As String
         Dim lDataTable As DataTable
         Dim lRow As DataRow
         Dim lTimeInterval As TimeSpan
@@ -204,10 +204,10 @@ Imports System.Text.RegularExpressions
         Try
             'Non-query
             If Regex.IsMatch(sqlQuery, "^[ \t]*openxml") Then
-                xSpab = Regex.Replace(sqlQuery, "^[ \t]*<SET[ \t]+OUTPUT=(HORIZONTAL|VERTICAL)", "$1").ToLower
-                If xSpab = "horizontal" OrElse xSpab = "h" Then
+                strOutputOption = Regex.Replace(sqlQuery, "^[ \t]*<SET[ \t]+OUTPUT=(HORIZONTAL|VERTICAL)", "$1").ToLower
+                If strOutputOption = "horizontal" OrElse strOutputOption = "h" Then
                     lHorizontal = True
-                ElseIf xSpab = "vertical" OrElse xSpab = "v" Then
+                ElseIf strOutputOption = "vertical" OrElse strOutputOption = "v" Then
                     lHorizontal = False
                 Else
                     ' Any value other than horizontal or h falls back to one row per item.
@@ -399,7 +399,7 @@ Exit_getChildren:
 
     Private Function getAttributes(ByRef myItt As XPath.XPathNodeIterator, ByRef lDataTable As DataTable, ByRef lRow As DataRow) As Boolean
         Dim tmpItt As XPath.XPathNodeIterator
-        Dim xEseg As Boolean
+        Dim bOnAttribute As Boolean
         Dim lNewRow As DataRow
 
         Try
@@ -407,9 +407,9 @@ Exit_getChildren:
             ' the element and its HasChildren check afterwards still refers to that element.
             tmpItt = myItt.Clone
 
-            xEseg = tmpItt.Current.MoveToFirstAttribute
+            bOnAttribute = tmpItt.Current.MoveToFirstAttribute
 
-            While xEseg
+            While bOnAttribute
                 If lHorizontal Then
                     If lDataTable.Columns.IndexOf("Attr." & tmpItt.Current.Name) < 0 Then
                         lDataTable.Columns.Add(New DataColumn("Attr." & tmpItt.Current.Name))
@@ -433,7 +433,7 @@ Exit_getChildren:
                     lDataTable.Rows.Add(lNewRow)
                 End If
 
-                xEseg = tmpItt.Current.MoveToNextAttribute
+                bOnAttribute = tmpItt.Current.MoveToNextAttribute
             End While
 
 

@@ -5,7 +5,7 @@ Partial Module modCommonDaemons
 
     'Logcontrol-Command
     Private Sub DoLogControl(ByVal Data() As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         ' Data(1) to Data(3) are checked independently; a value matching no case leaves that
         ' setting unchanged.
@@ -40,13 +40,13 @@ Partial Module modCommonDaemons
                 End If
         End Select
         Exit Sub
-Err_Renamed:
+ErrHandler:
         LogMessage(">>> ERROR in LogControl: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
     'CollectErrors-command
     Private Sub DoCollectErrors(ByVal Data() As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Dim File As StreamWriter
         Dim i As Integer
@@ -95,13 +95,13 @@ Err_Renamed:
                 End If
         End Select
         Exit Sub
-Err_Renamed:
+ErrHandler:
         LogMessage(">>> ERROR in CollectErrors: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
     'Restart daemon
     Friend Sub DoRestartDaemon(ByVal DaemonIndex As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         If DaemonIndex = dInstance Then
             LogMessage("Restarting daemon.....", LogMessageEnum.eNormal, gAutoLog)
@@ -119,7 +119,7 @@ Err_Renamed:
             gRunning = False
         End If
         Exit Sub
-Err_Renamed:
+ErrHandler:
         LogMessage(">>> ERROR in RestartDaemon: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
@@ -127,7 +127,7 @@ Err_Renamed:
 
     'Load another daemon-configuration
     Private Sub DoLoadConfig(ByVal ConfigFile As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         If File.Exists(ConfigFile) = False Then
             LogMessage(">>> WARNING in LoadConfig: Configuration-file [" & ConfigFile & "] not found!", LogMessageEnum.eWarning, gAutoLog)
@@ -144,13 +144,13 @@ Err_Renamed:
         ' loop loads the new configuration itself when it has stopped (RunMainEventLoop).
         gLoadConfig = True
         Exit Sub
-Err_Renamed:
+ErrHandler:
         LogMessage(">>> ERROR in LoadConfig: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
     'dowhile-command
     Private Sub DoDoWhile(ByVal Data() As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Dim blnResult As Boolean = False
         ' Captured at entry so the abort check below uses the workflow that started this loop,
@@ -236,13 +236,13 @@ Err_Renamed:
         End If
 
         Exit Sub
-Err_Renamed:
+ErrHandler:
         LogMessage(">>> ERROR in DoWhile: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
     'oncondition-command
     Private Function DoOnCondition(ByVal Data() As String) As Boolean
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Dim Result As Boolean = False
         Dim Value As String
@@ -262,14 +262,14 @@ Err_Renamed:
         LogMessage("OnCondition result is " & Result.ToString & " (" & Value & " {" & Data(2) & "} " & Value2 & ")", LogMessageEnum.eNormal, gAutoLog)
 
         Return Result
-Err_Renamed:
+ErrHandler:
         ' After an error the function returns False, so the condition counts as not met.
         LogMessage(">>> ERROR in OnCondition: " & Err.Description, LogMessageEnum.eError, True)
     End Function
 
     'execute If-Then-Else-Operator
     Private Function ExecuteOperator(ByVal strOperator As String, ByVal strValue1 As String, ByVal strValue2 As String, ByVal strCS As String, ByVal strMoveNext As String) As Boolean
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Dim arrValues() As String
         Dim RegExpOptions As System.Text.RegularExpressions.RegexOptions
@@ -381,14 +381,14 @@ Err_Renamed:
 
         ' Reached when no case returned True, including an unknown operator name.
         Return False
-Err_Renamed:
+ErrHandler:
         ' The function then returns False, the default Boolean value.
         LogMessage(">>> ERROR in ExecuteOperator: " & Err.Description, LogMessageEnum.eError, True)
     End Function
 
     'foreach-Command
     Private Sub DoForEach(ByVal Data() As String, ByVal orgData() As String)
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         Dim Value As String = ""
         Dim File As StreamReader
@@ -452,7 +452,7 @@ Err_Renamed:
                 Next i
         End Select
         Exit Sub
-Err_Renamed:
+ErrHandler:
         LogMessage(">>> ERROR in ForEach: " & Err.Description, LogMessageEnum.eError, True)
         ' An error raised here, inside the handler, would end the caller's run: a reader that was
         ' never opened is not closed.

@@ -28,7 +28,7 @@ Partial Module modCommonDaemons
         Dim lngFile As Long
         Dim objInputFileQueue As clsFileQueue
         Dim strSubDirList() As String
-        Dim SolveMe As Boolean
+        Dim bMultiFolder As Boolean
         Dim lngLPC As Integer
 
         ' The first workflow whose Name matches wins. After Exit For, lngWF keeps that index, so
@@ -69,9 +69,9 @@ Partial Module modCommonDaemons
 
         If CommandsOnly = "0" Then
             blnValidTrigger = False
-            SolveMe = False
+            bMultiFolder = False
             ' Two slots, so the pass loop has an upper bound even without a directory list. Exit
-            ' For at the end of the first pass stops it unless SolveMe is set.
+            ' For at the end of the first pass stops it unless bMultiFolder is set.
             ReDim strSubDirList(1)
 
             If gActiveWorkflow.Trigger = enumTrigger.eScheduled Then
@@ -87,7 +87,7 @@ Partial Module modCommonDaemons
                 If InStr(1, gActiveWorkflow.ScanDirectoryOrg, ";", CompareMethod.Text) > 0 Then
                     strSubDirList = gActiveWorkflow.ScanDirectoryOrg.ToString.Split(CChar(";"))
                     gActiveWorkflow.ScanDirectory = strSubDirList(0)
-                    SolveMe = True
+                    bMultiFolder = True
                 Else
                     gActiveWorkflow.ScanDirectory = gActiveWorkflow.ScanDirectoryOrg
                 End If
@@ -231,7 +231,7 @@ Partial Module modCommonDaemons
                 End If
 
                 ' Only a multi-folder hot folder continues past the first pass.
-                If SolveMe Then
+                If bMultiFolder Then
                     If lngLPC + 1 <= UBound(strSubDirList) Then
                         If strSubDirList(lngLPC + 1).Length > 0 Then
                             gActiveWorkflow.ScanDirectory = strSubDirList(lngLPC + 1)

@@ -42,8 +42,8 @@ Partial Module modDatabase
         Dim deUser As SearchResult
         Dim isMoreMember As Boolean
         Dim isEnough As Boolean
-        Dim b1 As Integer
-        Dim b2 As Integer
+        Dim rangeLow As Integer
+        Dim rangeHigh As Integer
         Dim strProp As String
         Dim deResult As SearchResult
         Dim objMember As Object
@@ -137,10 +137,10 @@ Partial Module modDatabase
                 Dim Range As Integer = 1000
 
                 'Set initial limit of group members to retrieve.
-                b1 = 0
+                rangeLow = 0
 
                 'Upper limit of group members to retrieve.
-                b2 = b1 + (Range - 1)
+                rangeHigh = rangeLow + (Range - 1)
 
                 ' Detect when we reach the end of the list.
                 isMoreMember = False
@@ -154,11 +154,11 @@ Partial Module modDatabase
                     ' Set field name to "member;range=X-Y" if not yet at end of list. The LDAP
                     ' syntax is "X" is the lower limit and "Y" is the upper limit.
                     If isMoreMember = False Then
-                        strProp = String.Format("member;range={0}-{1}", b1, b2)
+                        strProp = String.Format("member;range={0}-{1}", rangeLow, rangeHigh)
                     Else
                         ' Set field name to "member;range=X-*" if not yet at end of list. The LDAP
                         ' syntax is "X" is the lower limit and "*" means no upper limit.
-                        strProp = String.Format("member;range={0}-*", b1)
+                        strProp = String.Format("member;range={0}-*", rangeLow)
                     End If
 
                     ' Add property to be retrieved to filter. The filter determines what
@@ -222,8 +222,8 @@ Partial Module modDatabase
 
                     ' Increment values to get next segment of list if not at end.
                     If isMoreMember = False Then
-                        b1 = b2 + 1
-                        b2 = b1 + (Range - 1)
+                        rangeLow = rangeHigh + 1
+                        rangeHigh = rangeLow + (Range - 1)
                     End If
                 Loop
         End Select

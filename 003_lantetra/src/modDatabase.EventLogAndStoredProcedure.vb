@@ -294,11 +294,11 @@ ErrHandler:
 		j = Split(Data(3), "}|{", -1, CompareMethod.Text).Length - 2
 		
 		Dim Parameter(j) As String
-		Dim Value(j) As String
-		Dim Iterator1(j) As String
-		Dim Iterator2(j) As String
-		Dim OutParameter(j) As String
-		Dim OValue(j) As String
+		Dim ParameterType(j) As String
+		Dim ParameterSize(j) As String
+		Dim ParameterValue(j) As String
+		Dim ParameterDirection(j) As String
+		Dim ParameterVariable(j) As String
 		
 		If Data(3) <> "" Then
 			
@@ -315,16 +315,16 @@ ErrHandler:
 					' Each piece needs at least five "]:[" fields in Data and six in orgData, or
 					' the index error ends the run through ErrHandler.
 					Parameter(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(0)
-					Value(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(1)
-					Iterator1(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(2)
-					Iterator2(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(3)
-					OutParameter(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(4)
-					OValue(i) = Split(strOrgParm, "]:[", -1, CompareMethod.Text)(5)
+					ParameterType(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(1)
+					ParameterSize(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(2)
+					ParameterValue(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(3)
+					ParameterDirection(i) = Split(strParm, "]:[", -1, CompareMethod.Text)(4)
+					ParameterVariable(i) = Split(strOrgParm, "]:[", -1, CompareMethod.Text)(5)
 				End If
 			Next i
 			
 			'WITH DATABASES
-			If Not gDatabase(Data(1)).dbCON.RunStoredProcedure(Data(2), Parameter, Value, Iterator1, Iterator2, OutParameter, OValue) Then LogMessage(">>> ERROR in RunStoredProcedure: " & gDatabase(Data(1)).dbCON.ErrorMessage, LogMessageEnum.eError, True)
+			If Not gDatabase(Data(1)).dbCON.RunStoredProcedure(Data(2), Parameter, ParameterType, ParameterSize, ParameterValue, ParameterDirection, ParameterVariable) Then LogMessage(">>> ERROR in RunStoredProcedure: " & gDatabase(Data(1)).dbCON.ErrorMessage, LogMessageEnum.eError, True)
 			
 		End If
 		Exit Sub
