@@ -92,27 +92,27 @@ Partial Module modCommonDaemons
                     Case "DD-MMM-YYYY"
                         ' Each date or time placeholder reads the clock on its own.
                         ' <YYYY><DATE_MM><DD> can mix two days if it is expanded across midnight.
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "dd-MMM-yyyy")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "dd-MMM-yyyy"))
                     Case "YYYY-MM-DD"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "yyyy-MM-dd")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "yyyy-MM-dd"))
                     Case "DD-MM-YYYY"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "dd-MM-yyyy")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "dd-MM-yyyy"))
                     Case "DDMMYYYY"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "ddMMyyyy")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "ddMMyyyy"))
                     Case "YYYYMMDD"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "yyyyMMdd")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "yyyyMMdd"))
                     Case "DD"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "dd")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "dd"))
                     Case "MMM"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "MMM")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "MMM"))
                     Case "DATE_MM"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "MM")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "MM"))
                     Case "DATE_M"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "M")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "M"))
                     Case "YYYY"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "yyyy")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "yyyy"))
                     Case "YY"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "yy")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "yy"))
                     Case "WEEKNUM"
                         ' FirstDay puts January 1 in week 1 whatever its weekday, so this is not
                         ' ISO week numbering. If January 1 is a Sunday, January 2 is already in
@@ -121,18 +121,18 @@ Partial Module modCommonDaemons
                     Case "DAYOFWEEK"
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, GetWeekday(Date.Now))
                     Case "HH:MM:SS"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "HH:mm:ss")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "HH:mm:ss"))
                     Case "HHMMSS"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "HHmmss")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "HHmmss"))
                     Case "HH:MM"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "HH:mm")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "HH:mm"))
                     Case "HH"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "HH")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "HH"))
                     ' MM here means minutes; the month number is DATE_MM or DATE_M.
                     Case "MM"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "mm")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "mm"))
                     Case "SS"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(Format(Date.Now, "ss")))
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(Date.Now, "ss"))
                     Case "MS"
                         ' Milliseconds are padded to three digits, so 7 becomes "007".
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Date.Now.Millisecond.ToString.PadLeft(3, "0"))

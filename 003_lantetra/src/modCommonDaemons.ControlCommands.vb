@@ -427,13 +427,11 @@ ErrHandler:
                 File.Close()
             Case "string" 'iterate through all parts of the string (separated by Data(12))
                 LogMessage("Executing For Each Part In [" & Data(11) & "] Separator:" & Data(12), LogMessageEnum.eNormal, gAutoLog)
-                Dim Entry As String
                 ' CompareMethod.Text matches the separator regardless of case: "aXbxc" with
                 ' separator "x" gives "a", "b", "c". Empty parts are not skipped in this mode.
                 Dim Parts() As String = Split(Data(11), Data(12), , CompareMethod.Text)
                 For i = 0 To Parts.Length - 1
-                    Entry = Parts(i)
-                    Value = Entry
+                    Value = Parts(i)
                     If orgData(13) = "<ForEachValue>" Then
                         gForEachValue = Value
                     Else

@@ -85,7 +85,7 @@ Partial Module modCommonDaemons
                 ' scans C:\In1 now and C:\In2 at the end of the first pass. A trailing ";" leaves
                 ' an empty last entry, which ends the loop.
                 If InStr(1, gActiveWorkflow.ScanDirectoryOrg, ";", CompareMethod.Text) > 0 Then
-                    strSubDirList = gActiveWorkflow.ScanDirectoryOrg.ToString.Split(CChar(";"))
+                    strSubDirList = gActiveWorkflow.ScanDirectoryOrg.Split(";"c)
                     gActiveWorkflow.ScanDirectory = strSubDirList(0)
                     bMultiFolder = True
                 Else

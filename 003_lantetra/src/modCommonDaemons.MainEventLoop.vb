@@ -142,7 +142,7 @@ MainLoop:
                                         ' semicolons. The first is scanned here and the rest at
                                         ' the end of each j pass. For "A;B;" the split gives "A",
                                         ' "B", "" and the empty entry stops the scan.
-                                        ScanDirectoryCache = gActiveWorkflow.ScanDirectoryOrg.ToString.Split(";")
+                                        ScanDirectoryCache = gActiveWorkflow.ScanDirectoryOrg.Split(";")
                                         gActiveWorkflow.ScanDirectory = ScanDirectoryCache(0)
                                         bCache = True
                                     Else

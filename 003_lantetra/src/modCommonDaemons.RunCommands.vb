@@ -16,7 +16,6 @@ Partial Module modCommonDaemons
     ''' there are no connections, no match, or any runtime error.
     ''' </summary>
     Private Function GetNextCommand([iCommand] As Integer, bLastCondition As Boolean) As Short
-        Dim l As Boolean = True
 
         On Error GoTo ErrorHandler
 
@@ -31,7 +30,7 @@ Partial Module modCommonDaemons
             Dim [sConnection]() As String
             Dim i As Int16
 
-            [sConnections] = gActiveWorkflow.WorkflowConnections.ToString.Split(":"c)
+            [sConnections] = gActiveWorkflow.WorkflowConnections.Split(":"c)
 
             For i = 0 To [sConnections].Length
                 [sConnection] = [sConnections](i).Split("#"c)
@@ -49,7 +48,7 @@ Partial Module modCommonDaemons
                                 '   next connection
                                 GoTo NextConnection
                             End If
-                        ElseIf bLastCondition = l Then
+                        ElseIf bLastCondition = True Then
                             If InStr(1, [sConnection](1), "T", CompareMethod.Text) > 0 Then
                                 GetNextCommand = CShort(Left([sConnection](1), [sConnection](1).Length - 1))
                                 Exit Function

@@ -20,7 +20,7 @@ Partial Module modCommonDaemons
         Dim arrSubString As String
 
         strSplit(0) = ","c
-        strArray = gActiveWorkflow.Reschedule.ToString().Split(strSplit)
+        strArray = gActiveWorkflow.Reschedule.Split(strSplit)
 
         arrSubString = strArray(0)
         Select Case arrSubString
