@@ -28,7 +28,7 @@ Partial Module modCommonDaemons
                 ' as key "I" & id (id 3 is "I3"), and the chain must end at -2 or the loop never
                 ' finishes.
                 scID = gActiveWorkflow.ParentScanner
-                Do While scID <> -2
+                Do While scID <> eParentScanner.eNone
                     gWorkflows("I" & scID.ToString).AbortCommands = True
                     LogMessage("  -> Aborting workflow (" & gWorkflows("I" & scID.ToString).Name & ")", LogMessageEnum.eNormal, gAutoLog)
                     scID = gWorkflows("I" & scID.ToString).ParentScanner
@@ -51,7 +51,7 @@ Partial Module modCommonDaemons
                 LogMessage("  -> Disabled workflow (" & gActiveWorkflow.Name & ")", LogMessageEnum.eNormal, gAutoLog)
                 ' Every workflow up the parent chain is aborted as well as disabled.
                 scID = gActiveWorkflow.ParentScanner
-                Do While scID <> -2
+                Do While scID <> eParentScanner.eNone
                     gWorkflows("I" & scID.ToString).AbortCommands = True
                     gWorkflows("I" & scID.ToString).Enabled = enumEnabled.eDisabled
                     LogMessage("  -> Disabled workflow (" & gWorkflows("I" & scID.ToString).Name & ")", LogMessageEnum.eNormal, gAutoLog)
@@ -75,7 +75,7 @@ Partial Module modCommonDaemons
             Case "ABORTALL"
                 LogMessage("Post-ErrorAction: Abort Workflow-Tree", LogMessageEnum.eNormal, gAutoLog)
                 scID = gActiveWorkflow.ParentScanner
-                Do While scID <> -2
+                Do While scID <> eParentScanner.eNone
                     gWorkflows("I" & scID.ToString).AbortCommands = True
                     LogMessage("  -> Aborting workflow (" & gWorkflows("I" & scID.ToString).Name & ")", LogMessageEnum.eNormal, gAutoLog)
                     scID = gWorkflows("I" & scID.ToString).ParentScanner
@@ -91,7 +91,7 @@ Partial Module modCommonDaemons
                 LogMessage("  -> Disabled workflow (" & gActiveWorkflow.Name & ")", LogMessageEnum.eNormal, gAutoLog)
                 gActiveWorkflow.AbortCommands = True
                 scID = gActiveWorkflow.ParentScanner
-                Do While scID <> -2
+                Do While scID <> eParentScanner.eNone
                     gWorkflows("I" & scID.ToString).AbortCommands = True
                     gWorkflows("I" & scID.ToString).Enabled = enumEnabled.eDisabled
                     LogMessage("  -> Disabled workflow (" & gWorkflows("I" & scID.ToString).Name & ")", LogMessageEnum.eNormal, gAutoLog)

@@ -157,7 +157,7 @@ errHandler:
         lParentID = gActiveWorkflow.ParentScanner
         strRootWorkflow = gWorkflows.Item("I" & lParentID.ToString).Name
 
-        While lParentID <> -2
+        While lParentID <> eParentScanner.eNone
             strRootWorkflow = gWorkflows.Item("I" & lParentID.ToString).Name
             lParentID = gWorkflows.Item("I" & lParentID.ToString).ParentScanner
         End While

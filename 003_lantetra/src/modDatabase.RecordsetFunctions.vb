@@ -143,7 +143,7 @@ Partial Module modDatabase
                             ' Information class 0 returns basic information, and a status of 0
                             ' means success. If the parent has already exited, GetProcessById
                             ' throws.
-                            If NtQueryInformationProcess(IProc.Handle, 0, Pbi, Marshal.SizeOf(Pbi), pbsize) = 0 Then
+                            If NtQueryInformationProcess(IProc.Handle, PROCESSBASICINFORMATION, Pbi, Marshal.SizeOf(Pbi), pbsize) = 0 Then
                                 ' Alors pbi est renseigné
                                 Dim OParent = Process.GetProcessById(CInt(Pbi.InheritedFromUniqueProcessId.ToString))
                                 myRow("ParentProcessID") = OParent.Id
@@ -162,7 +162,7 @@ Partial Module modDatabase
                             ' Data(4) is listed a second time as a top-level row.
                             For Each IChild As Process In Process.GetProcesses()
                                 Pbi = Nothing
-                                If NtQueryInformationProcess(IChild.Handle, 0, Pbi, Marshal.SizeOf(Pbi), pbsize) = 0 Then
+                                If NtQueryInformationProcess(IChild.Handle, PROCESSBASICINFORMATION, Pbi, Marshal.SizeOf(Pbi), pbsize) = 0 Then
                                     ' Alors pbi est renseigné
                                     Dim OParent = Process.GetProcessById(CInt(Pbi.InheritedFromUniqueProcessId.ToString))
                                     If OParent.Id = IProc.Id Then
