@@ -75,14 +75,14 @@ Module modMain
 
             ' OpenSubKey returns Nothing when the key is missing, so GetValue then throws; the
             ' Catch below logs it and ends the process.
-            Dim pvoid As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "", False).GetValue("Port")
+            Dim portValue As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "", False).GetValue("Port")
 
-            If pvoid Is Nothing Then
+            If portValue Is Nothing Then
                 Log("")
                 End
             End If
 
-            listenPort = pvoid.ToString()
+            listenPort = portValue.ToString()
 
             If listenPort = "" Then
                 Log("")
@@ -230,51 +230,51 @@ Module modMain
     Private Sub UpdateFlowStatus()
 
         Try
-            Dim oWMI As Object = New Object
+            Dim oDatabase As Object = New Object
 
-            ' For any other driver oWMI stays a plain Object, so the late-bound Connect call
+            ' For any other driver oDatabase stays a plain Object, so the late-bound Connect call
             ' throws and the pass is logged as a process error.
             Select Case presetTRACKING.dbDriver
                 Case DatabaseDriver.dbOdbc
-                    oWMI = New DatabaseODBC
-                    oWMI.dbDSN = presetTRACKING.dbDSN
-                    oWMI.dbUID = presetTRACKING.dbUID
-                    oWMI.dbPWD = presetTRACKING.dbPWD
-                    oWMI.dbDB = presetTRACKING.dbDB
+                    oDatabase = New DatabaseODBC
+                    oDatabase.dbDSN = presetTRACKING.dbDSN
+                    oDatabase.dbUID = presetTRACKING.dbUID
+                    oDatabase.dbPWD = presetTRACKING.dbPWD
+                    oDatabase.dbDB = presetTRACKING.dbDB
 
                 Case DatabaseDriver.dbSQLserver
-                    oWMI = New DatabaseSQLSERVER
-                    oWMI.dbServer = presetTRACKING.dbServer
-                    oWMI.dbUID = presetTRACKING.dbUID
-                    oWMI.dbPWD = presetTRACKING.dbPWD
-                    oWMI.dbDB = presetTRACKING.dbDB
-                    oWMI.dbUseLogonIdentity = presetTRACKING.dbUseLogonIdentity
-                    oWMI.dbPersistSecurityInfo = presetTRACKING.dbPersistSecurityInfo
+                    oDatabase = New DatabaseSQLSERVER
+                    oDatabase.dbServer = presetTRACKING.dbServer
+                    oDatabase.dbUID = presetTRACKING.dbUID
+                    oDatabase.dbPWD = presetTRACKING.dbPWD
+                    oDatabase.dbDB = presetTRACKING.dbDB
+                    oDatabase.dbUseLogonIdentity = presetTRACKING.dbUseLogonIdentity
+                    oDatabase.dbPersistSecurityInfo = presetTRACKING.dbPersistSecurityInfo
 
             End Select
 
-            If oWMI.Connect Then
-                If oWMI.Execute("" & System.Environment.MachineName & "") Then
-                    Do While oWMI.Recordset.Read
+            If oDatabase.Connect Then
+                If oDatabase.Execute("" & System.Environment.MachineName & "") Then
+                    Do While oDatabase.Recordset.Read
                         ' The service name is gInfo.ServiceName followed by the value read from
                         ' the database row.
-                        Select Case ServiceStatus(gInfo.ServiceName & oWMI.Fields()("").ToString())
+                        Select Case ServiceStatus(gInfo.ServiceName & oDatabase.Fields()("").ToString())
                             Case ServiceControllerStatus.Running
-                                If Not oWMI.Execute("" & System.Environment.MachineName & "" & oWMI.Fields()("") & "") Then
-                                    Log("" & oWMI.LastError)
+                                If Not oDatabase.Execute("" & System.Environment.MachineName & "" & oDatabase.Fields()("") & "") Then
+                                    Log("" & oDatabase.LastError)
                                 End If
 
                             Case ServiceControllerStatus.Stopped
-                                If Not oWMI.Execute("" & System.Environment.MachineName & "" & oWMI.Fields()("") & "") Then
-                                    Log("" & oWMI.LastError)
+                                If Not oDatabase.Execute("" & System.Environment.MachineName & "" & oDatabase.Fields()("") & "") Then
+                                    Log("" & oDatabase.LastError)
                                 End If
-                                If Not oWMI.Execute("" & oWMI.Fields()("") & "" & oWMI.Fields()("") & "") Then
-                                    Log("" & oWMI.LastError)
+                                If Not oDatabase.Execute("" & oDatabase.Fields()("") & "" & oDatabase.Fields()("") & "") Then
+                                    Log("" & oDatabase.LastError)
                                 End If
 
                             Case Else
-                                If Not oWMI.Execute("" & System.Environment.MachineName & "" & oWMI.Fields()("") & "") Then
-                                    Log("" & oWMI.LastError)
+                                If Not oDatabase.Execute("" & System.Environment.MachineName & "" & oDatabase.Fields()("") & "") Then
+                                    Log("" & oDatabase.LastError)
                                 End If
 
                         End Select
@@ -282,7 +282,7 @@ Module modMain
                 End If
             End If
 
-            oWMI.Disconnect()
+            oDatabase.Disconnect()
 
         Catch ex As Exception
             Log("PROCESS ERROR: " & ex.Message)
