@@ -1,6 +1,6 @@
 ''' <summary>
-''' The other half of clsDBpreset (missing from the first commit): InitializePreset, which its
-''' constructor calls, starts every text field of the preset empty.
+''' The other half of clsDBpreset: InitializePreset, which its constructor calls, starts every
+''' text field of the preset empty.
 ''' </summary>
 Partial Class clsDBpreset
 

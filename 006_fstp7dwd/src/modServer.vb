@@ -3,11 +3,10 @@ Imports System.Net.Sockets
 Imports System.Threading
 
 ''' <summary>
-''' Serves one client of the SOCKS proxy (missing from the first commit; written from StartServer,
-''' which makes one per accepted socket, runs HandleConnection on its own thread and accepts the
-''' next client once Status is False). SOCKS version 5 (RFC 1928) without authentication, CONNECT
-''' to an IPv4 or IPv6 address or a host name; the data is then relayed both ways until either
-''' side closes.
+''' Serves one client of the SOCKS proxy (StartServer makes one per accepted socket, runs
+''' HandleConnection on its own thread and accepts the next client once Status is False). SOCKS
+''' version 5 (RFC 1928) without authentication, CONNECT to an IPv4 or IPv6 address or a host
+''' name; the data is then relayed both ways until either side closes.
 ''' </summary>
 Friend Class modServer
 
