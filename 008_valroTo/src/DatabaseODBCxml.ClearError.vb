@@ -1,7 +1,7 @@
 Partial Friend Class DatabaseODBCxml
 
     ' Called first by the constructor: the class starts with no error text.
-    Private Sub appendErrore()
+    Private Sub ClearErrorMessage()
         lErrorMessage = ""
     End Sub
 

@@ -47,7 +47,7 @@ Partial Friend Class DatabaseODBCxml
 
     Public Sub New()
         ' This runs before the fields below are set, so it sees them at their default values.
-        Call appendErrore()
+        Call ClearErrorMessage()
 
         dbConnectTimeout = 30
         dbQueryTimeout = 300

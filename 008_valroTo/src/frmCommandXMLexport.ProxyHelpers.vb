@@ -9,81 +9,81 @@ Partial Class frmCommandXMLexport
     ''' each helper as its own call frame in stack traces.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicSQLusername(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).picSQLusername
+    Friend Shared Function GetPicSQLusername(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).picSQLusername
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureBoxImage(ByVal e As Object, ByVal o As Object)
-        DirectCast(e, PictureBox).Image = DirectCast(o, Image)
+    Friend Shared Sub SetPictureBoxImage(ByVal pic As Object, ByVal img As Object)
+        DirectCast(pic, PictureBox).Image = DirectCast(img, Image)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtSQLcatalog(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).txtSQLcatalog
+    Friend Shared Function GetTxtSQLcatalog(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).txtSQLcatalog
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureBoxTabStop(ByVal e As Object, ByVal o As Boolean)
-        DirectCast(e, PictureBox).TabStop = o
+    Friend Shared Sub SetPictureBoxTabStop(ByVal pic As Object, ByVal tabStop As Boolean)
+        DirectCast(pic, PictureBox).TabStop = tabStop
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel21(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).KryptonLabel21
+    Friend Shared Function GetKryptonLabel21(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).KryptonLabel21
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLabelValues(ByVal e As Object) As Object
-        Return DirectCast(e, ComponentFactory.Krypton.Toolkit.KryptonLabel).Values
+    Friend Shared Function GetLabelValues(ByVal lbl As Object) As Object
+        Return DirectCast(lbl, ComponentFactory.Krypton.Toolkit.KryptonLabel).Values
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlMargin(ByVal e As Object, ByVal o As Padding)
-        DirectCast(e, Control).Margin = o
+    Friend Shared Sub SetControlMargin(ByVal ctl As Object, ByVal margin As Padding)
+        DirectCast(ctl, Control).Margin = margin
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPictureBox1(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).PictureBox1
+    Friend Shared Function GetPictureBox1(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).PictureBox1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureBoxTabIndex(ByVal e As Object, ByVal o As Integer)
-        DirectCast(e, PictureBox).TabIndex = o
+    Friend Shared Sub SetPictureBoxTabIndex(ByVal pic As Object, ByVal tabIndex As Integer)
+        DirectCast(pic, PictureBox).TabIndex = tabIndex
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmdCancel(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).cmdCancel
+    Friend Shared Function GetCmdCancel(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).cmdCancel
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicIcon(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).picIcon
+    Friend Shared Function GetPicIcon(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).picIcon
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonPanel(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).KryptonPanel
+    Friend Shared Function GetKryptonPanel(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).KryptonPanel
     End Function
 
     ''' <summary>
     ''' Must follow a BeginInit on the same object, or the control may never finish its setup.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub EndInitComponent(ByVal e As Object)
-        DirectCast(e, System.ComponentModel.ISupportInitialize).EndInit()
+    Friend Shared Sub EndInitComponent(ByVal component As Object)
+        DirectCast(component, System.ComponentModel.ISupportInitialize).EndInit()
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub PerformControlLayout(ByVal e As Object)
-        DirectCast(e, Control).PerformLayout()
+    Friend Shared Sub PerformControlLayout(ByVal ctl As Object)
+        DirectCast(ctl, Control).PerformLayout()
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddFormLoadHandler(ByVal e As Object, ByVal o As Object)
-        AddHandler DirectCast(e, Form).Load, DirectCast(o, EventHandler)
+    Friend Shared Sub AddFormLoadHandler(ByVal frm As Object, ByVal handler As Object)
+        AddHandler DirectCast(frm, Form).Load, DirectCast(handler, EventHandler)
     End Sub
 
     ''' <summary>
@@ -91,149 +91,149 @@ Partial Class frmCommandXMLexport
     ''' detaches the original one.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub RemoveMouseDownHandler(ByVal e As Object, ByVal o As Object)
-        RemoveHandler DirectCast(e, Control).MouseDown, DirectCast(o, MouseEventHandler)
+    Friend Shared Sub RemoveMouseDownHandler(ByVal ctl As Object, ByVal handler As Object)
+        RemoveHandler DirectCast(ctl, Control).MouseDown, DirectCast(handler, MouseEventHandler)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddMouseDownHandler(ByVal e As Object, ByVal o As Object)
-        AddHandler DirectCast(e, Control).MouseDown, DirectCast(o, MouseEventHandler)
+    Friend Shared Sub AddMouseDownHandler(ByVal ctl As Object, ByVal handler As Object)
+        AddHandler DirectCast(ctl, Control).MouseDown, DirectCast(handler, MouseEventHandler)
     End Sub
 
     ''' <summary>
     ''' Removing a handler that was never attached does nothing and raises no error.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub RemoveClickHandler(ByVal e As Object, ByVal o As Object)
-        RemoveHandler DirectCast(e, Control).Click, DirectCast(o, EventHandler)
+    Friend Shared Sub RemoveClickHandler(ByVal ctl As Object, ByVal handler As Object)
+        RemoveHandler DirectCast(ctl, Control).Click, DirectCast(handler, EventHandler)
     End Sub
 
     ''' <summary>
-    ''' Resolves the member named by p at run time, so a misspelled or renamed member fails only
-    ''' when the call runs (a MissingMemberException), never at build time. q holds the arguments, r
-    ''' their names, s the type arguments, and t the by-reference copy-back flags, in the order the
-    ''' late binder expects.
+    ''' Resolves the member named by memberName at run time, so a misspelled or renamed member fails
+    ''' only when the call runs (a MissingMemberException), never at build time. arguments holds the
+    ''' arguments, argumentNames their names, typeArguments the type arguments, and copyBack the
+    ''' by-reference copy-back flags, in the order the late binder expects.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function LateGetMember(ByVal e As Object, ByVal o As Type, ByVal p As Object, ByVal q As Object, ByVal r As Object, ByVal s As Object, ByVal t As Object) As Object
-        Return Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(e, o, CStr(p), DirectCast(q, Object()), DirectCast(r, String()), DirectCast(s, Type()), DirectCast(t, Boolean()))
+    Friend Shared Function LateGetMember(ByVal instance As Object, ByVal targetType As Type, ByVal memberName As Object, ByVal arguments As Object, ByVal argumentNames As Object, ByVal typeArguments As Object, ByVal copyBack As Object) As Object
+        Return Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(instance, targetType, CStr(memberName), DirectCast(arguments, Object()), DirectCast(argumentNames, String()), DirectCast(typeArguments, Type()), DirectCast(copyBack, Boolean()))
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub DisposeObject(ByVal e As Object)
-        DirectCast(e, IDisposable).Dispose()
+    Friend Shared Sub DisposeObject(ByVal target As Object)
+        DirectCast(target, IDisposable).Dispose()
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetTextBoxText(ByVal e As Object, ByVal o As Object)
-        DirectCast(e, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text = CStr(o)
+    Friend Shared Sub SetTextBoxText(ByVal txt As Object, ByVal value As Object)
+        DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text = CStr(value)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTextBoxText(ByVal e As Object) As Object
-        Return DirectCast(e, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text
+    Friend Shared Function GetTextBoxText(ByVal txt As Object) As Object
+        Return DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtXMLOutputFile(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).txtXMLOutputFile
+    Friend Shared Function GetTxtXMLOutputFile(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).txtXMLOutputFile
     End Function
 
     ''' <summary>
     ''' Passing an empty message clears the error icon shown beside the control.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetProviderError(ByVal e As Object, ByVal o As Object, ByVal p As Object)
-        DirectCast(e, ErrorProvider).SetError(DirectCast(o, Control), CStr(p))
+    Friend Shared Sub SetProviderError(ByVal provider As Object, ByVal ctl As Object, ByVal message As Object)
+        DirectCast(provider, ErrorProvider).SetError(DirectCast(ctl, Control), CStr(message))
     End Sub
 
     ''' <summary>
-    ''' StrComp returns -1, 0 or 1. With p True the case is ignored (so "abc" against "ABC" gives
-    ''' 0), and with p False the compare is by character code. A Nothing on either side counts as an
-    ''' empty string.
+    ''' StrComp returns -1, 0 or 1. With ignoreCase True the case is ignored (so "abc" against "ABC"
+    ''' gives 0), and with ignoreCase False the compare is by character code. A Nothing on either
+    ''' side counts as an empty string.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function CompareText(ByVal e As Object, ByVal o As Object, ByVal p As Boolean) As Integer
-        Return StrComp(CStr(e), CStr(o), If(p, CompareMethod.Text, CompareMethod.Binary))
+    Friend Shared Function CompareText(ByVal text1 As Object, ByVal text2 As Object, ByVal ignoreCase As Boolean) As Integer
+        Return StrComp(CStr(text1), CStr(text2), If(ignoreCase, CompareMethod.Text, CompareMethod.Binary))
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageText(ByVal e As Object) As Object
-        Return DirectCast(e, ComponentFactory.Krypton.Navigator.KryptonPage).Text
+    Friend Shared Function GetPageText(ByVal page As Object) As Object
+        Return DirectCast(page, ComponentFactory.Krypton.Navigator.KryptonPage).Text
     End Function
 
     ''' <summary>
-    ''' Splits on any single character in o, and each run of adjacent separators yields empty
-    ''' entries. For example "a,,b" split on "," gives three parts.
+    ''' Splits on any single character in separators, and each run of adjacent separators yields
+    ''' empty entries. For example "a,,b" split on "," gives three parts.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function SplitString(ByVal e As Object, ByVal o As Object) As Object
-        Return CStr(e).Split(DirectCast(o, Char()))
+    Friend Shared Function SplitString(ByVal text As Object, ByVal separators As Object) As Object
+        Return CStr(text).Split(DirectCast(separators, Char()))
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkSQLserverUseLogon(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).chkSQLserverUseLogon
+    Friend Shared Function GetChkSQLserverUseLogon(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).chkSQLserverUseLogon
     End Function
 
     ''' <summary>
     ''' A negative count throws, and zero gives an empty string.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function MakeSpaces(ByVal e As Integer) As Object
-        Return Space(e)
+    Friend Shared Function MakeSpaces(ByVal count As Integer) As Object
+        Return Space(count)
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbDSN(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).cmbDSN
+    Friend Shared Function GetCmbDSN(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).cmbDSN
     End Function
 
     ''' <summary>
     ''' Returns the index of the new item, which is counted from zero.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function AddComboItem(ByVal e As Object, ByVal o As Object) As Integer
-        Return DirectCast(e, ComboBox.ObjectCollection).Add(o)
+    Friend Shared Function AddComboItem(ByVal items As Object, ByVal item As Object) As Integer
+        Return DirectCast(items, ComboBox.ObjectCollection).Add(item)
     End Function
 
     ''' <summary>
     ''' True only for DBNull.Value. A Nothing from a reader returns False here.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function IsNullValue(ByVal e As Object) As Boolean
-        Return IsDBNull(e)
+    Friend Shared Function IsNullValue(ByVal value As Object) As Boolean
+        Return IsDBNull(value)
     End Function
 
     ''' <summary>
     ''' Throws on Nothing, because CStr(Nothing) stays Nothing before Length is read.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetStringLength(ByVal e As Object) As Integer
-        Return CStr(e).Length
+    Friend Shared Function GetStringLength(ByVal value As Object) As Integer
+        Return CStr(value).Length
     End Function
 
     ''' <summary>
     ''' Both here and below, a Nothing joins as an empty string rather than throwing.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function ConcatTwo(ByVal e As Object, ByVal o As Object) As Object
-        Return CStr(e) & CStr(o)
+    Friend Shared Function ConcatTwo(ByVal first As Object, ByVal second As Object) As Object
+        Return CStr(first) & CStr(second)
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function ConcatFour(ByVal e As Object, ByVal o As Object, ByVal p As Object, ByVal q As Object) As Object
-        Return CStr(e) & CStr(o) & CStr(p) & CStr(q)
+    Friend Shared Function ConcatFour(ByVal first As Object, ByVal second As Object, ByVal third As Object, ByVal fourth As Object) As Object
+        Return CStr(first) & CStr(second) & CStr(third) & CStr(fourth)
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetComboItems(ByVal e As Object) As Object
-        Return DirectCast(e, ComponentFactory.Krypton.Toolkit.KryptonComboBox).Items
+    Friend Shared Function GetComboItems(ByVal cmb As Object) As Object
+        Return DirectCast(cmb, ComponentFactory.Krypton.Toolkit.KryptonComboBox).Items
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetSelectedPage(ByVal e As Object) As Object
-        Return DirectCast(e, ComponentFactory.Krypton.Navigator.KryptonNavigator).SelectedPage
+    Friend Shared Function GetSelectedPage(ByVal nav As Object) As Object
+        Return DirectCast(nav, ComponentFactory.Krypton.Navigator.KryptonNavigator).SelectedPage
     End Function
 
     ''' <summary>
@@ -241,13 +241,13 @@ Partial Class frmCommandXMLexport
     ''' "False" or a number throws.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function ToBooleanValue(ByVal e As Object) As Boolean
-        Return CBool(e)
+    Friend Shared Function ToBooleanValue(ByVal value As Object) As Boolean
+        Return CBool(value)
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function ToStringValue(ByVal e As Object) As Object
-        Return CStr(e)
+    Friend Shared Function ToStringValue(ByVal value As Object) As Object
+        Return CStr(value)
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
@@ -256,28 +256,29 @@ Partial Class frmCommandXMLexport
     End Sub
 
     ''' <summary>
-    ''' The point p is taken in the client coordinates of the control o, not in screen coordinates.
+    ''' The point location is taken in the client coordinates of the control ctl, not in screen
+    ''' coordinates.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub ShowDropDown(ByVal e As Object, ByVal o As Object, ByVal p As Point)
-        DirectCast(e, ToolStripDropDown).Show(DirectCast(o, Control), p)
+    Friend Shared Sub ShowDropDown(ByVal menu As Object, ByVal ctl As Object, ByVal location As Point)
+        DirectCast(menu, ToolStripDropDown).Show(DirectCast(ctl, Control), location)
     End Sub
 
     ''' <summary>
     ''' Returns False when the box is hidden or disabled and cannot take focus.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function FocusTextBox(ByVal e As Object) As Boolean
-        Return DirectCast(e, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Focus()
+    Friend Shared Function FocusTextBox(ByVal txt As Object) As Boolean
+        Return DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Focus()
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function IsCheckBoxChecked(ByVal e As Object) As Boolean
-        Return DirectCast(e, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Checked
+    Friend Shared Function IsCheckBoxChecked(ByVal chk As Object) As Boolean
+        Return DirectCast(chk, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Checked
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblSQLpassword(ByVal e As Object) As Object
-        Return DirectCast(e, frmCommandXMLexport).lblSQLpassword
+    Friend Shared Function GetLblSQLpassword(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandXMLexport).lblSQLpassword
     End Function
 End Class
