@@ -410,7 +410,7 @@ Imports System.Xml
                 If childItt.Current.Name <> "" Then
                     If lHorizontal Then
                         If lDataTable.Columns.IndexOf("node " + childItt.Current.Name) < 0 Then
-                            lDataTable.Columns.Add(New DataColumn("node " + CStr(childItt.Current.Name)))
+                            lDataTable.Columns.Add(New DataColumn("node " + childItt.Current.Name))
                         End If
                         lRow("node " + childItt.Current.Name) = childItt.Current.Value
                     Else
@@ -419,7 +419,7 @@ Imports System.Xml
                         xRow("type") = "element"
                         xRow("treeinfo") = lTreeInfo
                         xRow("value") = childItt.Current.Value
-                        xRow("Name") = CStr(childItt.Current.Name)
+                        xRow("Name") = childItt.Current.Name
                         xRow("local name") = childItt.Current.LocalName
                         xRow("prefix") = childItt.Current.Prefix
                         xRow("inner XML") = childItt.Current.InnerXml

@@ -418,7 +418,7 @@ Module modActiveDirectory
             pUser = Nothing
             Return False
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'RemoveUserFromGroup': " & CStr(ex.Message), LogMessageEnum.eError, True,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error in 'RemoveUserFromGroup': " & ex.Message, LogMessageEnum.eError, True,)
             Return False
         End Try
     End Function
@@ -575,7 +575,7 @@ Module modActiveDirectory
             End If
 
         Catch ex As Exception
-            LogMessage("Error setting the user: " & CStr(ex.Message), LogMessageEnum.eError, True)
+            LogMessage("Error setting the user: " & ex.Message, LogMessageEnum.eError, True)
         End Try
     End Sub
 
@@ -717,7 +717,7 @@ Module modActiveDirectory
             Return True
 
         Catch ex As Exception
-            If ex.Message.Trim <> "" Then Call LogMessage("Error setting property: " & CStr(ex.Message), LogMessageEnum.eError, True,)
+            If ex.Message.Trim <> "" Then Call LogMessage("Error setting property: " & ex.Message, LogMessageEnum.eError, True,)
             Return False
         End Try
 

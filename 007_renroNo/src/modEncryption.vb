@@ -146,7 +146,7 @@ Module modEncryption
             cs.Write(bytValue, 0, bytValue.Length)
             cs.FlushFinalBlock()
             'Get the encrypted array of bytes from the memory stream
-            bytEncrypted = CType(ms.ToArray(), Byte())
+            bytEncrypted = ms.ToArray()
             'Release the resources
             ms.Close()
             cs.Close()
