@@ -23,14 +23,14 @@ Partial Public Class frmCommandExportTable
         If SQLAllocEnv(iEnv) = -1 Then Exit Sub
         ' iReturn starts at 0, so the first call always runs. The loop stops at the first non-zero
         ' return, which is either the end of the list or an error.
-        Do While iReturn = 0
+        Do While iReturn = SQL_SUCCESS
             'Get next source
             sDSN = Space(1024)
             sDescription = Space(1024)
             ' Each call with direction 1 (SQL_FETCH_NEXT) returns the next data source into the
             ' 1024-character buffers. The reported lengths say how much of each buffer was filled,
             ' so a 5-character name comes back as 5 and the padding is cut off.
-            iReturn = SQLDataSources(iEnv, 1, sDSN, 1024, iLENDSN, sDescription, 1024, iLENDescription)
+            iReturn = SQLDataSources(iEnv, SQL_FETCH_NEXT, sDSN, 1024, iLENDSN, sDescription, 1024, iLENDescription)
             ' When the last call finds no more sources, it may leave the buffer as spaces and the
             ' length unchanged. The trimmed name is then all spaces, and the check below keeps it
             ' out of both lists.

@@ -37,7 +37,7 @@ Partial Public Class frmCommandXMLexport
 
             ' Both buffers are 1024 space-padded characters. The returned lengths say how much of
             ' each was filled.
-            ReturnCode = SQLDataSources(henv, 1, szDSN, 1024, pcbDSN, szDescription, 1024, pcbDescription)
+            ReturnCode = SQLDataSources(henv, SQL_FETCH_NEXT, szDSN, 1024, pcbDSN, szDescription, 1024, pcbDescription)
 
             ' Shorten Strings to returned length
             szDSN = szDSN.Substring(0, pcbDSN)
