@@ -2,7 +2,7 @@ Partial Class frmCommandJobTicket
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     'The designer's InitializeComponent, written from the fields in frmCommandJobTicket.designer.vb
-    'and .6.vb; the layout is that of the same dialog in 016_oblaLio, with the ticket source, ticket ID,
+    'and frmCommandJobTicket.LabelFields.vb; the layout is that of the same dialog in 016_oblaLio, with the ticket source, ticket ID,
     'feedback and the Send File page of this version added.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()

@@ -1,4 +1,4 @@
-' The workflow diagram (frmMain's diaWorkflow with the handlers of frmMain.6, LoadDiagram/SaveDiagram) and
+' The workflow diagram (frmMain's diaWorkflow with the handlers of frmMain.DiagramEvents, LoadDiagram/SaveDiagram) and
 ' the command dialogs it opens (EditCommand, SetupPlugin), driven as the user drives them: the diagram
 ' view's own entry points for drawing and linking, the menu items, and dialogs answered by a timer.
 ' Needs a display (xvfb-run) and MONO_IOMAP=all.
