@@ -102,25 +102,25 @@ Partial Public Class frmAccounts
             'write updated accounts
             Using sw As New IO.StreamWriter(strConfigFile, False, System.Text.Encoding.Default)
                 For Each account As modManagerCommon.clsUserRights In lAccounts
-                    Dim impacts As String = "USER"
+                    Dim accountLine As String = "USER"
                     If account.Enabled = True Then
-                        impacts = impacts & vbTab & "True" & vbTab
+                        accountLine = accountLine & vbTab & "True" & vbTab
                     Else
-                        impacts = impacts & vbTab & "False" & vbTab
+                        accountLine = accountLine & vbTab & "False" & vbTab
                     End If
-                    impacts = impacts & account.Username & vbTab & account.Password & vbTab & account.Description & vbTab & account.AuthorizedDaemons & vbTab
-                    If account.CreateWorkflows Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.DeleteWorkflows Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.EditVariables Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.ManageBackups Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.ManageDatabases Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.ManageServices Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.QueryDatabase Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.SaveConfiguration Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.MultiInstance Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    If account.EditSharedVariables Then impacts = impacts & "t" Else impacts = impacts & "f"
-                    impacts = impacts & vbTab
-                    sw.WriteLine(EncryptString128Bit(impacts, GetMachineID))
+                    accountLine = accountLine & account.Username & vbTab & account.Password & vbTab & account.Description & vbTab & account.AuthorizedDaemons & vbTab
+                    If account.CreateWorkflows Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.DeleteWorkflows Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.EditVariables Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.ManageBackups Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.ManageDatabases Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.ManageServices Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.QueryDatabase Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.SaveConfiguration Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.MultiInstance Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    If account.EditSharedVariables Then accountLine = accountLine & "t" Else accountLine = accountLine & "f"
+                    accountLine = accountLine & vbTab
+                    sw.WriteLine(EncryptString128Bit(accountLine, GetMachineID))
                 Next
             End Using
 

@@ -41,11 +41,11 @@ Partial Public Class frmCommandJobTicket
                     If gDatabase("FSTdb").TableExists("JobTickets") = True Then
 
 
-                    Dim dtAOIS As DataTable = gDatabase("FSTdb").GetDataTable("SELECT * FROM JobTickets LIMIT 0")
+                    Dim dtTickets As DataTable = gDatabase("FSTdb").GetDataTable("SELECT * FROM JobTickets LIMIT 0")
 
-                    If (dtAOIS.Rows.Count > 0) Then
+                    If (dtTickets.Rows.Count > 0) Then
 
-                        For Each row As DataRow In dtAOIS.Rows
+                        For Each row As DataRow In dtTickets.Rows
                             ' Concatenating with "" turns a DBNull name into an empty string, so a
                             ' null JobTicketName adds a blank item instead of throwing.
                             Me.txtJobTicket.Items.Add(row.Item("JobTicketName") & "")

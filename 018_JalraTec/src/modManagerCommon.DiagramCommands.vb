@@ -372,7 +372,7 @@ ErrorHandler:
 
         On Error GoTo ErrorHandler
 
-        Dim fact As KryptonForm
+        Dim dlgCommand As KryptonForm
 
         Dim dr As DialogResult, strCommand As String, i As Integer, arrTmp() As String
 
@@ -404,103 +404,103 @@ ErrorHandler:
                 ' pads missing ones with Nothing. Example: garrData(5) keeps six fields, 0 to 5.
                 ReDim Preserve garrData(5)
 
-                fact = New frmCommandErrorAction
+                dlgCommand = New frmCommandErrorAction
 
             Case "OnCondition"
 
                 ReDim Preserve garrData(3)
 
-                fact = New frmCommandOnCondition
+                dlgCommand = New frmCommandOnCondition
 
             Case "DoWhile"
 
                 ReDim Preserve garrData(10)
 
-                fact = New frmCommandDoWhile
+                dlgCommand = New frmCommandDoWhile
 
             Case "ForkWorkflow"
 
                 ReDim Preserve garrData(1)
 
-                fact = New frmCommandForkWorkflow
+                dlgCommand = New frmCommandForkWorkflow
 
             Case "IfThenElse"
 
                 ReDim Preserve garrData(15)
 
-                fact = New frmCommandIfThenElse
+                dlgCommand = New frmCommandIfThenElse
 
             Case "ForNext"
 
                 ReDim Preserve garrData(8)
 
-                fact = New frmCommandForNext
+                dlgCommand = New frmCommandForNext
 
             Case "Reschedule"
 
                 ReDim Preserve garrData(1)
 
-                fact = New frmCommandReschedule
+                dlgCommand = New frmCommandReschedule
 
             Case "SelectCase"
 
                 ReDim Preserve garrData(32)
 
-                fact = New frmCommandSelectCase
+                dlgCommand = New frmCommandSelectCase
 
             Case "CollectErrors"
 
                 ReDim Preserve garrData(3)
 
-                fact = New frmCommandCollectErrors
+                dlgCommand = New frmCommandCollectErrors
 
             Case "ForEach"
 
                 ReDim Preserve garrData(12)
 
-                fact = New frmCommandForEach
+                dlgCommand = New frmCommandForEach
 
             Case "LogControl"
 
                 ReDim Preserve garrData(2)
 
-                fact = New frmCommandLogControl
+                dlgCommand = New frmCommandLogControl
 
             Case "LoadConfig"
 
                 ReDim Preserve garrData(1)
 
-                fact = New frmCommandLoadConfig
+                dlgCommand = New frmCommandLoadConfig
 
             Case "StopDaemon"
 
                 ReDim Preserve garrData(1)
 
-                fact = New frmCommandStopDaemon
+                dlgCommand = New frmCommandStopDaemon
 
             Case "RestartDaemon"
 
                 ReDim Preserve garrData(1)
 
-                fact = New frmCommandRestartDaemon
+                dlgCommand = New frmCommandRestartDaemon
 
             Case "SetWorkflow"
 
                 ReDim Preserve garrData(26)
 
-                fact = New frmCommandSetWorkflow
+                dlgCommand = New frmCommandSetWorkflow
 
             Case Else
 
                 ' Plugin commands go through SetupPlugin, and an empty result leaves the node
-                ' untouched. fact stays Nothing, so no dialog is shown below.
+                ' untouched. dlgCommand stays Nothing, so no dialog is shown below.
                 gData = SetupPlugin(strCommand, gData)
 
                 If gData = "" Then Exit Sub
 
         End Select
 
-        If Not fact Is Nothing Then
+        If Not dlgCommand Is Nothing Then
 
             ' An unknown built-in command only gets a warning. Execution continues and the node is
             ' rewritten with gData.
@@ -510,9 +510,9 @@ ErrorHandler:
 
             Else
 
-                dr = fact.ShowDialog
+                dr = dlgCommand.ShowDialog
 
-                fact.Dispose()
+                dlgCommand.Dispose()
 
                 If dr <> DialogResult.OK Then Exit Sub
 

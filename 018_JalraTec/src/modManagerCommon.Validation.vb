@@ -11,7 +11,7 @@ Partial Module modManagerCommon
         Dim eWF As clsWorkflow
         Dim strCommand As String
         Dim strID As String
-        Dim ePFC As Object = Nothing
+        Dim lNode As Object = Nothing
         Dim strName As String
         Dim strType As String
 
@@ -234,11 +234,11 @@ MISSING_SCANNER:
 
         ' The node whose CommandIndex equals the failing command's iTag is selected and scrolled
         ' into view.
-        For Each ePFC In frmMain.diaWorkflow.Nodes
-            If TypeOf ePFC Is IconNode Then
-                If ePFC.CommandIndex = iTag Then
-                    ePFC.Selected = True
-                    frmMain.dvWorkflow.BringIntoView(ePFC)
+        For Each lNode In frmMain.diaWorkflow.Nodes
+            If TypeOf lNode Is IconNode Then
+                If lNode.CommandIndex = iTag Then
+                    lNode.Selected = True
+                    frmMain.dvWorkflow.BringIntoView(lNode)
                     Exit For
                 End If
             End If
