@@ -227,8 +227,7 @@ Class DatabaseACCESS
         On Error GoTo ErrHandler
 
         Dim lFound As Boolean = False
-        Dim ts As String = "STRSERVER_STRINSTANCE"
-        Dim lArray() As String = ts.Split("_"c)
+        Dim lArray() As String = "STRSERVER_STRINSTANCE".Split("_"c)
         ' In the ODBC Columns collection, item 2 is the table name and item 3 the column name. The
         ' table name match is case-sensitive; the column match is not.
         Dim tSchema As DataTable = dbCon.GetSchema(Odbc.OdbcMetaDataCollectionNames.Columns)
@@ -273,8 +272,7 @@ ErrHandler:
         On Error GoTo ErrHandler
 
         Dim lFound As Boolean = False
-        Dim ts As String = "STRHASH_STRSERVER_STRINSTANCE"
-        Dim lArray() As String = ts.Split("_"c)
+        Dim lArray() As String = "STRHASH_STRSERVER_STRINSTANCE".Split("_"c)
         Dim tSchema As DataTable = dbCon.GetSchema(Odbc.OdbcMetaDataCollectionNames.Columns)
         For Each lEntry As DataRow In tSchema.Rows
             If lEntry(2).ToString = strTable Then lFound = True : Exit For

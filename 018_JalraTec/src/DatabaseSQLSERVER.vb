@@ -380,9 +380,8 @@ Imports System.Text.RegularExpressions
 		On Error GoTo CreatePartnerTable_Error
 
 		Dim lstrSplit() As String
-		Dim lstrMe As String = "STRSERVER_STRINSTANCE"
 		Dim ls As String
-		lstrSplit = lstrMe.Split("_")
+		lstrSplit = "STRSERVER_STRINSTANCE".Split("_")
 
 		' ** create a table containing database and instance possibilities, to check against
 		Dim dt As DataTable = dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)
@@ -439,9 +438,8 @@ CreatePartnerTable_Error:
 		On Error GoTo CreateHashingTable_Error
 
 		Dim lstrSplit() As String
-		Dim lstrMe As String = "STRHASH_STRSERVER_STRINSTANCE"
 		Dim ls As String
-		lstrSplit = lstrMe.Split("_")
+		lstrSplit = "STRHASH_STRSERVER_STRINSTANCE".Split("_")
 
 		' ** create a table containing database and instance possibilities, to check against
 		Dim dt As DataTable = dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)

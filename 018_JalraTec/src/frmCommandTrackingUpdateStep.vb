@@ -22,7 +22,7 @@ Public Class frmCommandTrackingUpdateStep
         ErrorProvider1.SetError(listSteps, "")
         ' Field order in gData is group;flow;status;progress;step;description;queue, and the queue
         ' field has no trailing semicolon.
-        gData = CStr(cmbFlowGroup.Text) + ";"
+        gData = cmbFlowGroup.Text + ";"
         gData = CStr(gData) + cmbFlowName.Text + ";"
         gData = CStr(gData) + cmbStepStatus.Text + ";"
         gData = CStr(gData) + txtStepProgress.Text + ";"

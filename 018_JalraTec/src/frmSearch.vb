@@ -71,8 +71,7 @@ Public Class frmSearch
             If Regex.IsMatch(str, "FileScanTitle=") = True Then
                 ' Only the matched part is replaced, so "FileScanTitle=Daily" gives "Daily". An
                 ' empty string means no line held the key.
-                Dim strret As String = Regex.Replace(str, "FileScanTitle=(.*)", "$1")
-                Return strret
+                Return Regex.Replace(str, "FileScanTitle=(.*)", "$1")
             End If
         Loop
 

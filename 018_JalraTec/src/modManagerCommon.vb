@@ -272,16 +272,16 @@ ERR_PROC:
 
 
                 'CHECK IF QUERY TABLE ALREADY EXISTS!
-                Dim dtTables As DataTable = gDatabase(CStr("LOGGING")).dbCON.SchemaTables
+                Dim dtTables As DataTable = gDatabase("LOGGING").dbCON.SchemaTables
                 Dim bQueryExists As Boolean = False
 
                 For eTABL = 0 To dtTables.Rows.Count - 1
                     ' Only base tables count, so a view with the query-table name does not stop
                     ' creation.
-                    If dtTables.Rows(CInt(eTABL))("TABLE_TYPE").ToString = CStr("TABLE") Then
+                    If dtTables.Rows(eTABL)("TABLE_TYPE").ToString = "TABLE" Then
                         ' The schema name is upper-cased before comparing, so LogQueryTable only
                         ' matches when it is stored in upper case.
-                        If dtTables.Rows(CInt(eTABL))("TABLE_NAME").ToString.ToUpper = gConfiguration.LogQueryTable Then
+                        If dtTables.Rows(eTABL)("TABLE_NAME").ToString.ToUpper = gConfiguration.LogQueryTable Then
                             bQueryExists = True
                             Exit For
                         End If
@@ -535,7 +535,7 @@ PROC_ERR:
 
         ' The shared ini is loaded first, then the instance ini, so instance values are applied
         ' after the shared ones.
-        ConfigurationLoad(CStr(String.Concat(gInfo.StartupDir, "\Config\", gInfo.SharedIni)), True)
+        ConfigurationLoad(String.Concat(gInfo.StartupDir, "\Config\", gInfo.SharedIni), True)
 
         frmMain.tsMainLabel.Text = gInifile
 
