@@ -208,7 +208,7 @@ Module modOutlookReceiveMail
                                 If Data(18) = "1" Then
                                     LogMessage("Forward email to: " + Data(19) + ".", LogMessageEnum.eNormal, gAutoLog, False)
                                     Dim blSFound As Boolean
-                                    Dim lstrl() As String
+                                    Dim lRecipients() As String
 
                                     blSFound = False
                                     pSafeMail = RedemptionLoader.new_SafeMailItem
@@ -216,10 +216,10 @@ Module modOutlookReceiveMail
                                     ' Empty entries are skipped. For example, "a@x;;b@y;" gives
                                     ' two recipients. If there are none, the run stops at _lab_err
                                     ' and the remaining messages are left untouched.
-                                    lstrl = Data(19).Split(";"c)
-                                    For Lc As Integer = 0 To lstrl.Length - 1
-                                        If Not (lstrl(Lc) = "") Then
-                                            pSafeMail.Recipients.Add(lstrl(Lc))
+                                    lRecipients = Data(19).Split(";"c)
+                                    For Lc As Integer = 0 To lRecipients.Length - 1
+                                        If Not (lRecipients(Lc) = "") Then
+                                            pSafeMail.Recipients.Add(lRecipients(Lc))
                                             blSFound = True
                                         End If
                                     Next

@@ -247,14 +247,14 @@ cpcSend:
     ''' </summary>
     Private Function LoadOutlookProfiles() As Collection
         Dim Profile As String
-        Dim mCnCSendTo As New Collection
+        Dim lOutlookProfilesCollection As New Collection
         Try
             If Not My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Messaging Subsystem\Profiles") Is Nothing Then
                 Using profileKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Messaging Subsystem\Profiles")
                     Dim subkeyNames As Array = profileKey.GetSubKeyNames()
 
                     For Each Profile In subkeyNames
-                        mCnCSendTo.Add(Item:=Profile)
+                        lOutlookProfilesCollection.Add(Item:=Profile)
                     Next
                 End Using
             End If
@@ -265,7 +265,7 @@ cpcSend:
         Finally
             My.Computer.Registry.CurrentUser.Close()
         End Try
-        Return mCnCSendTo
+        Return lOutlookProfilesCollection
     End Function
 
 #End Region
