@@ -10,7 +10,7 @@ Partial Public Class frmCommandFTP
     ''' read at indexes 0 through 42, so it must hold at least 43 entries. A gCommandName that
     ''' matches no case keeps the designer visibility, and the fields are still filled.
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCommandFTP_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim myCommandColumn As DataGridViewComboBoxCell
         Dim myCommand As DataGridViewComboBoxCell
         Dim myVariable As String

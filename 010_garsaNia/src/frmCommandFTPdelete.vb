@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class frmCommandFTPdelete
 
-    Private Sub frmCommandFTPlist_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCommandFTPdelete_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Set the default first, so an empty or unrecognised stored proxy type leaves the combo on
         ' none.
