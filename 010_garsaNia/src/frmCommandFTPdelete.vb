@@ -154,7 +154,7 @@ Public Class frmCommandFTPdelete
     ''' </summary>
     Private Sub cmbProxyType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbProxyType.SelectedIndexChanged
 
-        Select Case CStr(Me.cmbProxyType.Text)
+        Select Case Me.cmbProxyType.Text
 
             Case My.Resources.msgNone
                 Me.picProxyHost.Visible = False
