@@ -118,7 +118,7 @@ Module modCommon
             Select Case mStatus
                 Case LogMessageEnum.eNormal
                     t1 = " NORMAL: "
-                    workflow = "Workflow_" & CStr(gWorkflowID.PadLeft(4, "0"c)) & _
+                    workflow = "Workflow_" & gWorkflowID.PadLeft(4, "0"c) & _
                         "_" & gWorkflowName & ".log"
 
                 Case LogMessageEnum.eWarning ' write warning into Log file
