@@ -1,4 +1,0 @@
-Partial Class frmCommandADcreateUser
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmCommandExportTable
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class frmCommandScriptObject
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

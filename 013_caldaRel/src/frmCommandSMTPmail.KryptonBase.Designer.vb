@@ -1,4 +1,0 @@
-Partial Class frmCommandSMTPmail
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

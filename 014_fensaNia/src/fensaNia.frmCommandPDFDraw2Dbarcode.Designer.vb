@@ -1,4 +1,0 @@
-Partial Class frmCommandPDFDraw2Dbarcode
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmCommandPDFCompress
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

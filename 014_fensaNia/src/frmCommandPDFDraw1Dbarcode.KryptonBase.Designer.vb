@@ -1,4 +1,0 @@
-Partial Class frmCommandPDFDraw1Dbarcode
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

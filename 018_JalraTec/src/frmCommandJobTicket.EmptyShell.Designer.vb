@@ -1,4 +1,0 @@
-Partial Class frmCommandJobTicket
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

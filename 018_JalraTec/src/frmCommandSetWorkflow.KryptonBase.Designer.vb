@@ -1,4 +1,0 @@
-Partial Class frmCommandSetWorkflow
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmCommandTracking
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmCommandrsOutput2File
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmTriggerSetup
-  Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class
