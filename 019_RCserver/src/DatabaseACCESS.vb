@@ -246,14 +246,14 @@ Class DatabaseACCESS
 			tSQLcommand.CommandType = CommandType.StoredProcedure
 
 			' ... Add the paramters to the stored procedure
-			Dim ccc As Odbc.OdbcType
+			Dim odbcParamType As Odbc.OdbcType
 			' All seven arrays are read by the same index, so they must line up. colName sets how
 			' many parameters are bound.
 			For ii = 0 To colName.Length - 1
 
 				' ... For each parameter in the list
-				ccc = [Enum].Parse(GetType(OdbcType), colType(ii))
-				tSQLcommand.Parameters.Add(colName(ii), ccc, Convert.ToInt32(colSize(ii)))
+				odbcParamType = [Enum].Parse(GetType(OdbcType), colType(ii))
+				tSQLcommand.Parameters.Add(colName(ii), odbcParamType, Convert.ToInt32(colSize(ii)))
 
 				' ... Set the direction of the parameter being passed (Default is Input only, also need to set oleDirection.INPUT for variables that we want updated)
 				tSQLcommand.Parameters(colName(ii)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(ii))

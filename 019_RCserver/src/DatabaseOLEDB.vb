@@ -198,13 +198,13 @@ Imports System.Data.OleDb
 	
 	' RunQuery and puts the results in Results and Recordsets
 	Public Function Query(ByVal sqlQuery As String) As Boolean
-		Dim relasetime As Date
+		Dim queryStart As Date
 		
 		Try
 			'Run Query
 			lLastTimeDuration = 0
 			Do
-				relasetime = Now
+				queryStart = Now
 				' Create a command
 				dbAdapter = New OleDbDataAdapter
 				
@@ -248,7 +248,7 @@ Imports System.Data.OleDb
 			End If
 			
 			Dim DiffTime As TimeSpan
-			DiffTime = Now.Subtract(relasetime)
+			DiffTime = Now.Subtract(queryStart)
 			lLastTimeDuration = DiffTime.Minutes * 60000 + DiffTime.Seconds * 1000 + DiffTime.Milliseconds
 		Catch e As Exception
 			lErrorMessage = "Error running query: " & e.Message
@@ -343,14 +343,14 @@ Imports System.Data.OleDb
 			DiffTime = Now.Subtract(StartDate)
 			lLastTimeDuration = DiffTime.Minutes * 60000 + DiffTime.Seconds * 1000 + DiffTime.Milliseconds
 			
-			Dim i_3 As Integer
+			Dim iParam As Integer
 			' This loop runs over colDirection, so colName and colVariable must be at least that
 			' long.
-			For i_3 = 0 To colDirection.Length - 1 'Read the output parameters
-				If colDirection(i_3) = "out" Then
+			For iParam = 0 To colDirection.Length - 1 'Read the output parameters
+				If colDirection(iParam) = "out" Then
 					' Export parameters to variable
-					LogMessage("Getting param " & colName(i_3) & " value to " & dbSP.Parameters(colName(i_3)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-					SetUserVar(colVariable(i_3), CStr(dbSP.Parameters(colName(i_3)).Value))
+					LogMessage("Getting param " & colName(iParam) & " value to " & dbSP.Parameters(colName(iParam)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
+					SetUserVar(colVariable(iParam), CStr(dbSP.Parameters(colName(iParam)).Value))
 				End If
 			Next 
 			

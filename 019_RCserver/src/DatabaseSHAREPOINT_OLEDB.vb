@@ -239,13 +239,13 @@ Class DatabaseSHAREPOINT_OLEDB
     Private Function QueryInterpreter(ByVal strQuery As String) As Boolean
         Dim lReplaceTableName As String = ""
         Try
-            Dim tokelLine As String
+            Dim tokenLine As String
             ' The query is rebuilt line by line, with a space after every token and CRLF after
             ' every line, so spacing in the result differs from the input.
-            For Each tokelLine In Split(strQuery, vbNewLine, -1, CompareMethod.Text)
+            For Each tokenLine In Split(strQuery, vbNewLine, -1, CompareMethod.Text)
                 Dim tokens As String
 
-                For Each tokens In tokelLine.Split(" ")
+                For Each tokens In tokenLine.Split(" ")
                     Dim matched As Boolean = False
 
                     For Each row As DataRow In lSchemaTable.Rows

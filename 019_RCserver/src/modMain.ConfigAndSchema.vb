@@ -27,8 +27,8 @@ Partial Module modMain
             Dim strValue As String = ""
             Dim strCurrentSection As String = ""
             Dim lines As String()
-            Dim asz As String()
-            Dim DBname As clsDBpreset
+            Dim presetFields As String()
+            Dim newPreset As clsDBpreset
 
             ' Both collections are replaced before reading, so a reload drops presets from an
             ' earlier load.
@@ -114,47 +114,47 @@ Partial Module modMain
                             Case "DATABASE"
 
                                 'check if enough elements in record
-                                asz = Split(strValue, "}|{", -1, CompareMethod.Text)
-                                If asz.Length <= 6 Then Continue For
+                                presetFields = Split(strValue, "}|{", -1, CompareMethod.Text)
+                                If presetFields.Length <= 6 Then Continue For
 
                                 'create a new entry
-                                DBname = New clsDBpreset
-                                DBname.dbName = asz(0)
+                                newPreset = New clsDBpreset
+                                newPreset.dbName = presetFields(0)
                                 ' An unlisted driver name leaves dbDriver at its default.
-                                Select Case asz(1)
-                                    Case "ODBC" : DBname.dbDriver = DatabaseDriver.dbOdbc
-                                    Case "OleDb" : DBname.dbDriver = DatabaseDriver.dbOLEDB
-                                    Case "SQLSERVER" : DBname.dbDriver = DatabaseDriver.dbSQLserver
-                                    Case "ORACLE" : DBname.dbDriver = DatabaseDriver.dbOracle
-                                    Case "OracleClient" : DBname.dbDriver = DatabaseDriver.dbOracleODP
-                                    Case "MSORACLE" : DBname.dbDriver = DatabaseDriver.dbmsOracle
+                                Select Case presetFields(1)
+                                    Case "ODBC" : newPreset.dbDriver = DatabaseDriver.dbOdbc
+                                    Case "OleDb" : newPreset.dbDriver = DatabaseDriver.dbOLEDB
+                                    Case "SQLSERVER" : newPreset.dbDriver = DatabaseDriver.dbSQLserver
+                                    Case "ORACLE" : newPreset.dbDriver = DatabaseDriver.dbOracle
+                                    Case "OracleClient" : newPreset.dbDriver = DatabaseDriver.dbOracleODP
+                                    Case "MSORACLE" : newPreset.dbDriver = DatabaseDriver.dbmsOracle
                                     Case Else
-                                        Select Case asz(1)
-                                            Case "MySQL" : DBname.dbDriver = DatabaseDriver.dbMYSQL
-                                            Case "MS-ACCESS" : DBname.dbDriver = DatabaseDriver.dbAccess
-                                            Case "Text" : DBname.dbDriver = DatabaseDriver.dbText
-                                            Case "XML" : DBname.dbDriver = DatabaseDriver.dbXML
-                                            Case "SharePointOLEDB" : DBname.dbDriver = DatabaseDriver.dbSharePointOLEDB
+                                        Select Case presetFields(1)
+                                            Case "MySQL" : newPreset.dbDriver = DatabaseDriver.dbMYSQL
+                                            Case "MS-ACCESS" : newPreset.dbDriver = DatabaseDriver.dbAccess
+                                            Case "Text" : newPreset.dbDriver = DatabaseDriver.dbText
+                                            Case "XML" : newPreset.dbDriver = DatabaseDriver.dbXML
+                                            Case "SharePointOLEDB" : newPreset.dbDriver = DatabaseDriver.dbSharePointOLEDB
                                         End Select
                                 End Select
-                                DBname.dbMDB = asz(2)
-                                DBname.dbDSN = asz(3)
-                                DBname.dbUID = asz(4)
-                                DBname.dbPWD = asz(5)
-                                DBname.dbDB = asz(6)
+                                newPreset.dbMDB = presetFields(2)
+                                newPreset.dbDSN = presetFields(3)
+                                newPreset.dbUID = presetFields(4)
+                                newPreset.dbPWD = presetFields(5)
+                                newPreset.dbDB = presetFields(6)
                                 ' Non-numeric timeouts or flags throw and stop the whole load.
-                                DBname.dbConnectionTimeout = CInt(asz(7))
-                                DBname.dbQueryTimeout = CInt(asz(8))
-                                DBname.dbDescription = asz(9)
-                                DBname.dbServer = asz(10)
-                                DBname.dbUseLogonIdentity = CBool(asz(11))
-                                DBname.dbPersistSecurityInfo = CBool(asz(12))
-                                DBname.dbTrustedConnection = CBool(asz(13))
+                                newPreset.dbConnectionTimeout = CInt(presetFields(7))
+                                newPreset.dbQueryTimeout = CInt(presetFields(8))
+                                newPreset.dbDescription = presetFields(9)
+                                newPreset.dbServer = presetFields(10)
+                                newPreset.dbUseLogonIdentity = CBool(presetFields(11))
+                                newPreset.dbPersistSecurityInfo = CBool(presetFields(12))
+                                newPreset.dbTrustedConnection = CBool(presetFields(13))
                                 ' Collection keys must be unique, so a repeated preset name throws
                                 ' here and the whole load ends in the Catch with False, keeping
                                 ' the presets added so far.
-                                gDatabasePresets.Add(DBname, DBname.dbName)
-                                gPresetList.Add(DBname.dbName)
+                                gDatabasePresets.Add(newPreset, newPreset.dbName)
+                                gPresetList.Add(newPreset.dbName)
                         End Select
 
                     Case Else

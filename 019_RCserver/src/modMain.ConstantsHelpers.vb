@@ -41,21 +41,21 @@ Partial Module modMain
     Friend Const TRACKING_EVENTS_ERROR As String = "Error reading tracking events: "
 
     ' the tracking tables that the group and flow calls write: groups (groupdef) and their flows
-    Friend Const cLogsDestinationTable As String = "groupdef"
-    Friend Const cLogsProtocolTable As String = "RCCONF_TRACKFLOWS"
-    Friend Const cLogDestinationIdField As String = "groupName"
-    Friend Const cLogDestinationField As String = "groupName"
-    Friend Const cLogEventField As String = "FLOWNAME"
+    Friend Const cGroupTable As String = "groupdef"
+    Friend Const cFlowTable As String = "RCCONF_TRACKFLOWS"
+    Friend Const cGroupKeyField As String = "groupName"
+    Friend Const cGroupNameField As String = "groupName"
+    Friend Const cFlowNameField As String = "FLOWNAME"
     Friend Const cTaskNameField As String = "timestamp"
     Friend Const cInformationField As String = "description"
-    Friend Const cOtherSubmitForm As String = GLOBALS_OK
-    Friend Const cMessageBetweenDatabaseOperationInformation As String = "SELECT * FROM " & cLogsDestinationTable
+    Friend Const cFlowAddOK As String = GLOBALS_OK
+    Friend Const cSelectGroups As String = "SELECT * FROM " & cGroupTable
     ' TrackingFlowAdd appends the enabled and delete flags, then name, description, group and steps
-    Friend Const cMessageBetweenDatabaseOperationETA As String = "INSERT INTO " & cLogsProtocolTable & " (ENABLED, DELETEJOBS, FLOWNAME, FLOWDESCRIPTION, GROUPNAME, STEPS) VALUES ("
-    Friend Const cMessageBetweenDatabaseOperationEnabled As String = "1, "
-    Friend Const cMessageBetweenDatabaseOperationDisabled As String = "0, "
-    Friend Const cMessageBetweenDatabaseOperationDelete As String = "1, "
-    Friend Const cMessageBetweenDatabaseOperationNoDelete As String = "0, "
+    Friend Const cInsertFlowHead As String = "INSERT INTO " & cFlowTable & " (ENABLED, DELETEJOBS, FLOWNAME, FLOWDESCRIPTION, GROUPNAME, STEPS) VALUES ("
+    Friend Const cFlowEnabled As String = "1, "
+    Friend Const cFlowDisabled As String = "0, "
+    Friend Const cFlowDeleteJobs As String = "1, "
+    Friend Const cFlowKeepJobs As String = "0, "
 
 #End Region
 

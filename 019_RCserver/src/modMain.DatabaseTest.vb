@@ -20,70 +20,70 @@ Partial Module modMain
 
         Try
             '   first, parse info string
-            Dim dbx As String()
+            Dim dbFields As String()
             ' A limit of -1 splits on every separator. Too few fields raise
             ' IndexOutOfRangeException, which the Catch below logs, so the caller gets an empty
             ' string.
-            dbx = Split(strDBinfo, sSPLIT_SEPARATOR, -1, CompareMethod.Text)
+            dbFields = Split(strDBinfo, sSPLIT_SEPARATOR, -1, CompareMethod.Text)
 
-            Select Case dbx(0)
+            Select Case dbFields(0)
                 Case gstrODBC
                     oDBPreset.dbDriver = DatabaseDriver.dbOdbc
-                    oDBPreset.dbDSN = dbx(1)
-                    oDBPreset.dbUID = dbx(2)
-                    oDBPreset.dbPWD = dbx(3)
-                    oDBPreset.dbDB = dbx(4)
+                    oDBPreset.dbDSN = dbFields(1)
+                    oDBPreset.dbUID = dbFields(2)
+                    oDBPreset.dbPWD = dbFields(3)
+                    oDBPreset.dbDB = dbFields(4)
                 Case gstrOLEDB
                     oDBPreset.dbDriver = DatabaseDriver.dbOLEDB
-                    oDBPreset.dbDB = dbx(1)
+                    oDBPreset.dbDB = dbFields(1)
                 Case gstrSQLSERVER
                     oDBPreset.dbDriver = DatabaseDriver.dbSQLserver
-                    oDBPreset.dbServer = dbx(1)
-                    oDBPreset.dbUID = dbx(2)
-                    oDBPreset.dbPWD = dbx(3)
-                    oDBPreset.dbDB = dbx(4)
+                    oDBPreset.dbServer = dbFields(1)
+                    oDBPreset.dbUID = dbFields(2)
+                    oDBPreset.dbPWD = dbFields(3)
+                    oDBPreset.dbDB = dbFields(4)
                     ' CBool throws on text it cannot read as a Boolean. That exception is also
                     ' logged, and the result stays empty.
-                    oDBPreset.dbUseLogonIdentity = CBool(dbx(5))
-                    oDBPreset.dbPersistSecurityInfo = CBool(dbx(6))
+                    oDBPreset.dbUseLogonIdentity = CBool(dbFields(5))
+                    oDBPreset.dbPersistSecurityInfo = CBool(dbFields(6))
                 Case gstrORACLE
                     oDBPreset.dbDriver = DatabaseDriver.dbOracle
-                    oDBPreset.dbDB = dbx(1)
-                    oDBPreset.dbUID = dbx(2)
-                    oDBPreset.dbPWD = dbx(3)
-                    oDBPreset.dbTrustedConnection = CBool(dbx(4))
+                    oDBPreset.dbDB = dbFields(1)
+                    oDBPreset.dbUID = dbFields(2)
+                    oDBPreset.dbPWD = dbFields(3)
+                    oDBPreset.dbTrustedConnection = CBool(dbFields(4))
                 Case gstrORACLE_ODP
                     oDBPreset.dbDriver = DatabaseDriver.dbOracleODP
-                    oDBPreset.dbDB = dbx(1)
-                    oDBPreset.dbUID = dbx(2)
-                    oDBPreset.dbPWD = dbx(3)
+                    oDBPreset.dbDB = dbFields(1)
+                    oDBPreset.dbUID = dbFields(2)
+                    oDBPreset.dbPWD = dbFields(3)
                 Case gstrMSORACLE
                     oDBPreset.dbDriver = DatabaseDriver.dbmsOracle
-                    oDBPreset.dbDB = dbx(1)
-                    oDBPreset.dbUID = dbx(2)
-                    oDBPreset.dbPWD = dbx(3)
-                    oDBPreset.dbTrustedConnection = CBool(dbx(4))
+                    oDBPreset.dbDB = dbFields(1)
+                    oDBPreset.dbUID = dbFields(2)
+                    oDBPreset.dbPWD = dbFields(3)
+                    oDBPreset.dbTrustedConnection = CBool(dbFields(4))
                 Case gstrMYSQL
                     oDBPreset.dbDriver = DatabaseDriver.dbMYSQL
-                    oDBPreset.dbServer = dbx(1)
-                    oDBPreset.dbUID = dbx(2)
-                    oDBPreset.dbPWD = dbx(3)
-                    oDBPreset.dbDB = dbx(4)
+                    oDBPreset.dbServer = dbFields(1)
+                    oDBPreset.dbUID = dbFields(2)
+                    oDBPreset.dbPWD = dbFields(3)
+                    oDBPreset.dbDB = dbFields(4)
                 Case gstrACCESS
                     oDBPreset.dbDriver = DatabaseDriver.dbAccess
-                    oDBPreset.dbMDB = dbx(1)
+                    oDBPreset.dbMDB = dbFields(1)
                 Case gstrTEXT
                     oDBPreset.dbDriver = DatabaseDriver.dbText
-                    oDBPreset.dbDB = dbx(1)
-                    oDBPreset.dbMDB = dbx(2)
+                    oDBPreset.dbDB = dbFields(1)
+                    oDBPreset.dbMDB = dbFields(2)
                 Case gstrXML
                     oDBPreset.dbDriver = DatabaseDriver.dbXML
-                    oDBPreset.dbDB = dbx(1)
+                    oDBPreset.dbDB = dbFields(1)
                 Case gstrSHAREPOINT
                     oDBPreset.dbDriver = DatabaseDriver.dbSharePointOLEDB
-                    oDBPreset.dbServer = dbx(1)
-                    oDBPreset.dbDB = dbx(2)
-                    oDBPreset.dbMDB = dbx(3)
+                    oDBPreset.dbServer = dbFields(1)
+                    oDBPreset.dbDB = dbFields(2)
+                    oDBPreset.dbMDB = dbFields(3)
                 Case Else
                     ' An unknown kind skips the connection attempt and returns an empty string
                     ' without logging anything.

@@ -37,7 +37,7 @@ Partial Module modMain
                     End If
 
                     If PresetOpenDatabase(objPreset, dbLocal) Then
-                        If dbLocal.dbCON.Query(cMessageBetweenDatabaseOperationInformation & " where " & cLogDestinationField & " = '" & DR(strGroup) & "'") Then
+                        If dbLocal.dbCON.Query(cSelectGroups & " where " & cGroupNameField & " = '" & DR(strGroup) & "'") Then
                             ' Only the first matching row is read, giving "<information>: <task
                             ' name>". For example, "Orders" and "Import" yield "Orders: Import".
                             If dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows.Count > 0 Then
@@ -95,11 +95,11 @@ Partial Module modMain
                         ' The inner join keeps only destinations with at least one protocol row. A
                         ' destination with several protocol rows appears once per row, so the list
                         ' can hold duplicates.
-                        If dbLocal.dbCON.Query("SELECT " & cLogsDestinationTable & ".* FROM " & cLogsDestinationTable & " INNER JOIN " & cLogsProtocolTable & " ON " & cLogsProtocolTable & "." & cLogDestinationIdField & " = " & cLogsDestinationTable & "." & cLogDestinationIdField & " order by " & cLogDestinationField & " ASC") Then
+                        If dbLocal.dbCON.Query("SELECT " & cGroupTable & ".* FROM " & cGroupTable & " INNER JOIN " & cFlowTable & " ON " & cFlowTable & "." & cGroupKeyField & " = " & cGroupTable & "." & cGroupKeyField & " order by " & cGroupNameField & " ASC") Then
                             For Each drRow As DataRow In dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows
                                 ' Appending "" turns a null field into an empty string before it
                                 ' is added without a key.
-                                objCollection.Add(drRow.Item(cLogDestinationField) & "", , , )
+                                objCollection.Add(drRow.Item(cGroupNameField) & "", , , )
                             Next
                             Return objCollection
                         End If
@@ -154,9 +154,9 @@ Partial Module modMain
                     If PresetOpenDatabase(objPreset, dbLocal) Then
                         ' Flows are matched by group name, not id, and come back sorted by event
                         ' name.
-                        If dbLocal.dbCON.Query("SELECT " & cLogEventField & " FROM " & cLogsProtocolTable & " INNER JOIN " & cLogsDestinationTable & " ON " & cLogsDestinationTable & "." & cLogDestinationIdField & " = " & cLogsProtocolTable & "." & cLogDestinationIdField & " WHERE " & cLogDestinationField & " = '" & DR(strGroup) & "' order by " & cLogEventField & " ASC") Then
+                        If dbLocal.dbCON.Query("SELECT " & cFlowNameField & " FROM " & cFlowTable & " INNER JOIN " & cGroupTable & " ON " & cGroupTable & "." & cGroupKeyField & " = " & cFlowTable & "." & cGroupKeyField & " WHERE " & cGroupNameField & " = '" & DR(strGroup) & "' order by " & cFlowNameField & " ASC") Then
                             For Each drRow As DataRow In dbLocal.dbCON.ReadDataset().Tables.Item(0).Rows
-                                objCollection.Add(drRow.Item(cLogEventField) & "", , , )
+                                objCollection.Add(drRow.Item(cFlowNameField) & "", , , )
                             Next
                             Return objCollection
                         End If
@@ -185,7 +185,7 @@ Partial Module modMain
     ''' </summary>
     Friend Function TrackingFlowAdd(ByVal strGroup As String, ByVal strFlowName As String, ByVal strFlowDescription As String, ByVal iSteps As Integer, ByVal bEnabled As Boolean, ByVal bDeleteJobs As Boolean) As String
 
-        ' Returns cOtherSubmitForm on success, the driver's last error on a failed insert,
+        ' Returns cFlowAddOK on success, the driver's last error on a failed insert,
         ' INVALID_CONFIGURATION for a bad preset, or the exception message. It stays empty if
         ' configuration does not load or the database does not open.
         TrackingFlowAdd = "" ' function return value
@@ -211,16 +211,16 @@ Partial Module modMain
                     If PresetOpenDatabase(objPreset, dbLocal) Then
 
                         ' define query
-                        strQuery = cMessageBetweenDatabaseOperationETA
+                        strQuery = cInsertFlowHead
                         If bEnabled Then
-                            strQuery &= cMessageBetweenDatabaseOperationEnabled
+                            strQuery &= cFlowEnabled
                         Else
-                            strQuery &= cMessageBetweenDatabaseOperationDisabled
+                            strQuery &= cFlowDisabled
                         End If
                         If bDeleteJobs Then
-                            strQuery &= cMessageBetweenDatabaseOperationDelete
+                            strQuery &= cFlowDeleteJobs
                         Else
-                            strQuery &= cMessageBetweenDatabaseOperationNoDelete
+                            strQuery &= cFlowKeepJobs
                         End If
                         ' Values go in the order name, description, group, steps. Steps is sent
                         ' quoted, as text, and this closing parenthesis ends the list the
@@ -229,7 +229,7 @@ Partial Module modMain
 
                         ' insert 
                         If dbLocal.dbCON.Query(strQuery) Then
-                            TrackingFlowAdd = cOtherSubmitForm
+                            TrackingFlowAdd = cFlowAddOK
                         Else
                             TrackingFlowAdd = dbLocal.dbCON.ErrorMessage
                         End If
