@@ -121,52 +121,52 @@ Imports System.Xml.XPath
     ''' failure only ErrorMessage is set and isOpen keeps its old value.
     ''' </summary>
     Public Function Open() As Boolean
-        Dim E As DateTime
-        Dim Eline As String
-        Dim ELineI As Integer
-        Dim E_Lines() As String
-        Dim Lvn As String
-        Dim Lns As String
-        Dim U As TimeSpan
+        Dim lStartTime As DateTime
+        Dim lLine As String
+        Dim lLineIndex As Integer
+        Dim lLines() As String
+        Dim lPrefix As String
+        Dim lNamespaceUri As String
+        Dim lSpan As TimeSpan
 
         Try
             lTransaction = False
             lLastTimeDuration = 0
             'get start time stamp
-            E = Now
+            lStartTime = Now
             'open the xml file
             xDOC = New XPathDocument(lXMLfile)
             xNAV = xDOC.CreateNavigator()
             xMAN = New XmlNamespaceManager(xNAV.NameTable)
 
             'Read the entire file to redefine the name spaces
-            E_Lines = IO.File.ReadAllLines(lXMLfile)
+            lLines = IO.File.ReadAllLines(lXMLfile)
             'read each line
-            For ELineI = 0 To E_Lines.Length - 1
-                Eline = E_Lines(ELineI)
+            For lLineIndex = 0 To lLines.Length - 1
+                lLine = lLines(lLineIndex)
                 'is this a default namespace line?
-                If System.Text.RegularExpressions.Regex.IsMatch(Eline, "xmlns[ ]*?=[ ]*?""[^""]+""", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                If System.Text.RegularExpressions.Regex.IsMatch(lLine, "xmlns[ ]*?=[ ]*?""[^""]+""", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     ' The default namespace is reachable in queries only through the prefix "df",
                     ' as in //df:item. Each default declaration found registers "df" again, and
                     ' only the first one on a line is read.
-                    xMAN.AddNamespace("df", System.Text.RegularExpressions.Regex.Replace(Eline, "^.*?xmlns[ ]*?=[ ]*?""([^""]+)"".*$", "$1"))
-                    LogMessage("Default Namespace Variable: df = " & System.Text.RegularExpressions.Regex.Replace(Eline, "^.*?xmlns[ ]*?=[ ]*?""([^""]+)"".*$", "$1"), LogMessageEnum.eNormal, gAutoLog)
+                    xMAN.AddNamespace("df", System.Text.RegularExpressions.Regex.Replace(lLine, "^.*?xmlns[ ]*?=[ ]*?""([^""]+)"".*$", "$1"))
+                    LogMessage("Default Namespace Variable: df = " & System.Text.RegularExpressions.Regex.Replace(lLine, "^.*?xmlns[ ]*?=[ ]*?""([^""]+)"".*$", "$1"), LogMessageEnum.eNormal, gAutoLog)
                     'remove the default namespace from this line
-                    Eline = System.Text.RegularExpressions.Regex.Replace(Eline, "xmlns[ ]*?=[ ]*?""[^""]+""", "")
+                    lLine = System.Text.RegularExpressions.Regex.Replace(lLine, "xmlns[ ]*?=[ ]*?""[^""]+""", "")
                 End If
                 'is this a namespace line?
-                If Eline.Contains("xmlns:") Then
+                If lLine.Contains("xmlns:") Then
                     ' Each pass removes the declaration it just read, so the next pass finds the
                     ' following one on the same line.
-                    While Eline.Contains("xmlns:")
-                        If System.Text.RegularExpressions.Regex.IsMatch(Eline, "xmlns:[ ]*?[\w]+?[ ]*?=[ ]*?""[^""]+""") Then
+                    While lLine.Contains("xmlns:")
+                        If System.Text.RegularExpressions.Regex.IsMatch(lLine, "xmlns:[ ]*?[\w]+?[ ]*?=[ ]*?""[^""]+""") Then
                             'isolate the namespace variable and the namespace string
-                            Lvn = System.Text.RegularExpressions.Regex.Replace(Eline, "^.*?xmlns:[ ]*?([\w]+?)[ ]*?=[ ]*?""[^""]+"".*$", "$1")
-                            Lns = System.Text.RegularExpressions.Regex.Replace(Eline, "^.*?xmlns:[ ]*?[\w]+?[ ]*?=[ ]*?""([^""]+)"".*$", "$1")
-                            xMAN.AddNamespace(Lvn, Lns)
-                            LogMessage("Namespace Variable: " & Lvn & " = " & Lns, LogMessageEnum.eNormal, gAutoLog)
+                            lPrefix = System.Text.RegularExpressions.Regex.Replace(lLine, "^.*?xmlns:[ ]*?([\w]+?)[ ]*?=[ ]*?""[^""]+"".*$", "$1")
+                            lNamespaceUri = System.Text.RegularExpressions.Regex.Replace(lLine, "^.*?xmlns:[ ]*?[\w]+?[ ]*?=[ ]*?""([^""]+)"".*$", "$1")
+                            xMAN.AddNamespace(lPrefix, lNamespaceUri)
+                            LogMessage("Namespace Variable: " & lPrefix & " = " & lNamespaceUri, LogMessageEnum.eNormal, gAutoLog)
                             'remove the variable from this line so it is not read again by the XPath engine
-                            Eline = System.Text.RegularExpressions.Regex.Replace(Eline, "^(.*?)xmlns:[ ]*?[\w]+?[ ]*?=[ ]*?""[^""]+""", "$1")
+                            lLine = System.Text.RegularExpressions.Regex.Replace(lLine, "^(.*?)xmlns:[ ]*?[\w]+?[ ]*?=[ ]*?""[^""]+""", "$1")
                         Else
                             ' Leaves the loop when "xmlns:" is still present but no full
                             ' declaration follows it. Without this the loop would never end.
@@ -176,9 +176,9 @@ Imports System.Xml.XPath
                 End If
             Next
             'calculate the LastTimeDuration
-            U = Now.Subtract(E)
+            lSpan = Now.Subtract(lStartTime)
             ' Worked example: 2 min 3 s 500 ms gives 123500 ms.
-            lLastTimeDuration = (U.Minutes * 60000) + (U.Seconds * 1000) + U.Milliseconds
+            lLastTimeDuration = (lSpan.Minutes * 60000) + (lSpan.Seconds * 1000) + lSpan.Milliseconds
 
             'file opened succesfully
             lOpen = True
@@ -328,50 +328,50 @@ Imports System.Xml.XPath
     ''' </summary>
     Private Function getChildren(ByRef myItt As XPathNodeIterator, ByRef lDataTable As DataTable, ByVal strTreeInfo As String, ByRef lRow As DataRow) As Boolean
         Try
-            Dim CHitt As XPathNodeIterator = myItt.Current.SelectChildren(XPathNodeType.All)
+            Dim childItt As XPathNodeIterator = myItt.Current.SelectChildren(XPathNodeType.All)
             Dim iCount As Integer
             Dim drw As DataRow
 
             iCount = 1
             ' lTreeInfo is a class field. It is set before the attribute call because
             ' getAttributes reads it for its TreeInfo column.
-            While CHitt.MoveNext
+            While childItt.MoveNext
                 'fix the treeinfo to match the current parent node
                 lTreeInfo = strTreeInfo & "." & iCount.ToString
                 'build the attributes datatable if any
-                If CHitt.Current.HasAttributes AndAlso Not getAttributes(CHitt, lDataTable, lRow) Then
+                If childItt.Current.HasAttributes AndAlso Not getAttributes(childItt, lDataTable, lRow) Then
                     Return (False)
                 End If
                 ' Nodes with an empty name, such as text nodes, get no row. Their text is already
                 ' part of the parent's Value. They still advance iCount, so the numbering of
                 ' siblings can have gaps.
-                If CHitt.Current.Name <> "" Then
+                If childItt.Current.Name <> "" Then
                     If lHorizontal Then
                         'fix the column data for horizontal output
-                        If lDataTable.Columns.IndexOf("Col_" & CHitt.Current.Name) < 0 Then
-                            lDataTable.Columns.Add(New DataColumn("Col_" & CHitt.Current.Name))
+                        If lDataTable.Columns.IndexOf("Col_" & childItt.Current.Name) < 0 Then
+                            lDataTable.Columns.Add(New DataColumn("Col_" & childItt.Current.Name))
                         End If
-                        lRow("Col_" & CHitt.Current.Name) = CHitt.Current.Value
+                        lRow("Col_" & childItt.Current.Name) = childItt.Current.Value
                     Else
                         drw = lDataTable.NewRow
                         'build the columns
                         drw("TreeLevel") = "1"
                         drw("TreeInfo") = lTreeInfo
-                        drw("Value") = CHitt.Current.Value
-                        drw("NodeName") = CHitt.Current.Name
-                        drw("LocalName") = CHitt.Current.LocalName
-                        drw("Prefix") = CHitt.Current.Prefix
-                        drw("InnerXML") = CHitt.Current.InnerXml
-                        drw("OuterXML") = CHitt.Current.OuterXml
-                        drw("BaseURI") = CHitt.Current.BaseURI
-                        drw("NamespaceURI") = CHitt.Current.NamespaceURI
+                        drw("Value") = childItt.Current.Value
+                        drw("NodeName") = childItt.Current.Name
+                        drw("LocalName") = childItt.Current.LocalName
+                        drw("Prefix") = childItt.Current.Prefix
+                        drw("InnerXML") = childItt.Current.InnerXml
+                        drw("OuterXML") = childItt.Current.OuterXml
+                        drw("BaseURI") = childItt.Current.BaseURI
+                        drw("NamespaceURI") = childItt.Current.NamespaceURI
                         'insert row to the datatable
                         lDataTable.Rows.Add(drw)
                     End If
                 End If
                 'recursive call to itself
-                If CHitt.Current.HasChildren Then
-                    If Not getChildren(CHitt, lDataTable, lTreeInfo, lRow) Then
+                If childItt.Current.HasChildren Then
+                    If Not getChildren(childItt, lDataTable, lTreeInfo, lRow) Then
                         Return (False)
                     End If
                 End If
@@ -392,35 +392,35 @@ Imports System.Xml.XPath
     ''' </summary>
     Private Function getAttributes(ByRef myItt As XPathNodeIterator, ByRef lDataTable As DataTable, ByRef lRow As DataRow) As Boolean
         Try
-            Dim ATitt As XPathNodeIterator = myItt.Clone
-            Dim xAOK As Boolean
+            Dim attributeItt As XPathNodeIterator = myItt.Clone
+            Dim onAttribute As Boolean
             Dim drw As DataRow
 
-            xAOK = ATitt.Current.MoveToFirstAttribute
-            Do While xAOK
+            onAttribute = attributeItt.Current.MoveToFirstAttribute
+            Do While onAttribute
                 If lHorizontal Then
                     'fix the column data for horizontal output
-                    If lDataTable.Columns.IndexOf("Col_" & ATitt.Current.Name) < 0 Then
-                        lDataTable.Columns.Add(New DataColumn("Col_" & ATitt.Current.Name))
+                    If lDataTable.Columns.IndexOf("Col_" & attributeItt.Current.Name) < 0 Then
+                        lDataTable.Columns.Add(New DataColumn("Col_" & attributeItt.Current.Name))
                     End If
-                    lRow("Col_" & ATitt.Current.Name) = ATitt.Current.Value
+                    lRow("Col_" & attributeItt.Current.Name) = attributeItt.Current.Value
                 Else
                     'build the DataTable
                     drw = lDataTable.NewRow
                     'build the columns
                     drw("TreeLevel") = "1"
                     drw("TreeInfo") = lTreeInfo
-                    drw("Value") = ATitt.Current.Value
-                    drw("NodeName") = ATitt.Current.Name
-                    drw("LocalName") = ATitt.Current.LocalName
-                    drw("Prefix") = ATitt.Current.Prefix
-                    drw("InnerXML") = ATitt.Current.InnerXml
-                    drw("OuterXML") = ATitt.Current.OuterXml
-                    drw("BaseURI") = ATitt.Current.BaseURI
-                    drw("NamespaceURI") = ATitt.Current.NamespaceURI
+                    drw("Value") = attributeItt.Current.Value
+                    drw("NodeName") = attributeItt.Current.Name
+                    drw("LocalName") = attributeItt.Current.LocalName
+                    drw("Prefix") = attributeItt.Current.Prefix
+                    drw("InnerXML") = attributeItt.Current.InnerXml
+                    drw("OuterXML") = attributeItt.Current.OuterXml
+                    drw("BaseURI") = attributeItt.Current.BaseURI
+                    drw("NamespaceURI") = attributeItt.Current.NamespaceURI
                     lDataTable.Rows.Add(drw)
                 End If
-                xAOK = ATitt.Current.MoveToNextAttribute
+                onAttribute = attributeItt.Current.MoveToNextAttribute
             Loop
             'return true
             Return (True)

@@ -8,23 +8,23 @@ Partial Public Class frmTriggerSetup
     ''' default".
     ''' </summary>
     Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cmbz As ComponentFactory.Krypton.Toolkit.KryptonComboBox
+        Dim securityList As ComponentFactory.Krypton.Toolkit.KryptonComboBox
 
         With Me
-            cmbz = .cmbSecurity
+            securityList = .cmbSecurity
 
             ' Items use the Security enum names so a stored name from gData(12) matches a list
             ' entry.
-            cmbz.Items.Add(Security.None.ToString)
-            cmbz.Items.Add(Security.SSL.ToString)
-            cmbz.Items.Add(Security.TLS.ToString)
-            cmbz.Items.Add(Security.Explicit.ToString)
-            cmbz.Items.Add(Security.Implicit.ToString)
-            cmbz.Items.Add(Security.SSH.ToString)
-            cmbz.Items.Add(CType(1, Security).ToString)
-            cmbz.Items.Add(Security.Sftp.ToString)
+            securityList.Items.Add(Security.None.ToString)
+            securityList.Items.Add(Security.SSL.ToString)
+            securityList.Items.Add(Security.TLS.ToString)
+            securityList.Items.Add(Security.Explicit.ToString)
+            securityList.Items.Add(Security.Implicit.ToString)
+            securityList.Items.Add(Security.SSH.ToString)
+            securityList.Items.Add(CType(1, Security).ToString)
+            securityList.Items.Add(Security.Sftp.ToString)
             ' This clears only the local alias; the combo box keeps its items.
-            cmbz = Nothing
+            securityList = Nothing
 
             ' Defaults are set before the stored values are read, so an empty stored entry leaves
             ' the default in place.
