@@ -585,7 +585,7 @@ Imports System.Text.RegularExpressions
             Dim lSchema As clsSchemaEntry
             Dim lRecordsLine, lValue As String
             Dim lColumn As clsColumn
-            Dim llauper As Integer
+            Dim iPad As Integer
 
             Try
                 For Each lTable In lDataSet.Tables
@@ -620,7 +620,7 @@ Imports System.Text.RegularExpressions
                                             ' width, and longer values are written whole rather
                                             ' than cut. "abc" in width 5 is written as "abc  ".
                                             If lValue.Length < lColumn.colDataSize Then
-                                                For llauper = 1 To lColumn.colDataSize - lValue.Length
+                                                For iPad = 1 To lColumn.colDataSize - lValue.Length
                                                     lValue = lValue & " "
                                                 Next
                                             End If
