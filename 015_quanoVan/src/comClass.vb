@@ -531,10 +531,10 @@ Public Class comClass
     ''' </summary>
     Public Sub Init()
 
-        Dim iL As Image
+        Dim catIcon As Image
 
         ' Category icon
-        iL = My.Resources.is_FTPdownload
+        catIcon = My.Resources.is_FTPdownload
 
         ' Set ImageList properties
         lIconsSmall.ImageSize = New Size(16, 16)
@@ -551,48 +551,48 @@ Public Class comClass
         lIconsLarge.Images.Add("SecureFTPdownload", My.Resources.il_SecureFTPdownload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("SecureFTPdownload", iL)
-        lCatIconsLarge.Images.Add("SecureFTPdownload", iL)
+        lCatIconsSmall.Images.Add("SecureFTPdownload", catIcon)
+        lCatIconsLarge.Images.Add("SecureFTPdownload", catIcon)
 
         ' Add images to Classes icon
         lIconsSmall.Images.Add("SecureFTPupload", My.Resources.is_SecureFTPupload)
         lIconsLarge.Images.Add("SecureFTPupload", My.Resources.il_SecureFTPupload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("SecureFTPupload", iL)
-        lCatIconsLarge.Images.Add("SecureFTPupload", iL)
+        lCatIconsSmall.Images.Add("SecureFTPupload", catIcon)
+        lCatIconsLarge.Images.Add("SecureFTPupload", catIcon)
 
         ' Add images to Classes icon
         lIconsSmall.Images.Add("FTPSrename", My.Resources.is_FTPSrename)
         lIconsLarge.Images.Add("FTPSrename", My.Resources.il_FTPSrename)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("FTPSrename", iL)
-        lCatIconsLarge.Images.Add("FTPSrename", iL)
+        lCatIconsSmall.Images.Add("FTPSrename", catIcon)
+        lCatIconsLarge.Images.Add("FTPSrename", catIcon)
 
         ' Add images to Classes icon
         lIconsSmall.Images.Add("FTPSupload", My.Resources.is_SecureFTPdownload)
         lIconsLarge.Images.Add("FTPSupload", My.Resources.il_SecureFTPdownload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("FTPSupload", iL)
-        lCatIconsLarge.Images.Add("FTPSupload", iL)
+        lCatIconsSmall.Images.Add("FTPSupload", catIcon)
+        lCatIconsLarge.Images.Add("FTPSupload", catIcon)
 
         ' Add images to Classes icon
         lIconsSmall.Images.Add("FTPSdownload", My.Resources.is_SecureFTPupload)
         lIconsLarge.Images.Add("FTPSdownload", My.Resources.il_SecureFTPupload)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("FTPSdownload", iL)
-        lCatIconsLarge.Images.Add("FTPSdownload", iL)
+        lCatIconsSmall.Images.Add("FTPSdownload", catIcon)
+        lCatIconsLarge.Images.Add("FTPSdownload", catIcon)
 
         ' Add images to Classes icon
         lIconsSmall.Images.Add("FTPSSdownload", My.Resources.is_FTPSrename)
         lIconsLarge.Images.Add("FTPSSdownload", My.Resources.il_FTPSrename)
 
         ' Add Class catagory icons
-        lCatIconsSmall.Images.Add("FTPSSdownload", iL)
-        lCatIconsLarge.Images.Add("FTPSSdownload", iL)
+        lCatIconsSmall.Images.Add("FTPSSdownload", catIcon)
+        lCatIconsLarge.Images.Add("FTPSSdownload", catIcon)
 
     End Sub
 
