@@ -166,7 +166,7 @@ Friend Class DatabaseXML
                     ' not registered.
                     xMAN.AddNamespace("xyz", Regex.Replace(chunk, "(?:<\?xml\s*)?xmlns:[a-zA-Z0-9]+\s*=\s*\""([^\""])*\""", "$1"))
                     If Not bSilent Then
-                        LogMessage("Using namespace " & CStr(Regex.Replace(chunk, "(?:<\?xml\s*)?(xmlns:[a-zA-Z0-9]+)\s*=\s*\""([^\""])*\""", "$1")), LogMessageEnum.eNormal, gAutoLog, False)
+                        LogMessage("Using namespace " & Regex.Replace(chunk, "(?:<\?xml\s*)?(xmlns:[a-zA-Z0-9]+)\s*=\s*\""([^\""])*\""", "$1"), LogMessageEnum.eNormal, gAutoLog, False)
                     End If
                     ' Drops the text before the first "<" on this line, so the loop below starts
                     ' at the tag.
