@@ -198,7 +198,7 @@ Class DatabaseMYSQL
             ' and an empty part after the colon adds no port, so the driver default is used.
             If lServer.Contains(":") = True Then
                 ServerName = lServer.Split(":"c)(0)
-                sTemp = CStr(lServer.Split(":"c)(1))
+                sTemp = lServer.Split(":"c)(1)
             End If
 
             ' valorizza la connection string

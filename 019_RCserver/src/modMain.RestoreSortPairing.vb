@@ -25,7 +25,7 @@ Partial Module modMain
                 If Not System.IO.File.Exists(Application.StartupPath & "\Config\" & oFileInfo.Name) Then
                     ' Encrypts the same-named file under the Databackup folder, not the folder
                     ' passed in.
-                    EncryptFile(Application.StartupPath & "\Databackup\" & CStr(oFileInfo.Name))
+                    EncryptFile(Application.StartupPath & "\Databackup\" & oFileInfo.Name)
                 End If
             Next
             Return True
