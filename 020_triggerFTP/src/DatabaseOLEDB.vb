@@ -137,7 +137,7 @@ Imports System.Text.RegularExpressions
         Try
             dbTrans.Rollback()
         Catch ex As Exception
-            lErrorMessage = CStr(ex.Message)
+            lErrorMessage = ex.Message
         End Try
         ' The flag is cleared even when Rollback fails.
         lTransaction = False

@@ -261,7 +261,7 @@ Class DatabaseSHAREPOINT_OLEDB
             lLastTimeDuration = lTimeDuration.Minutes * 60000 + lTimeDuration.Seconds * 1000 + lTimeDuration.Milliseconds
 
         Catch ex As Exception
-            lErrorMessage = "ERROR ON QUERY: " & CType(ex.Message, String)
+            lErrorMessage = "ERROR ON QUERY: " & ex.Message
             Return False
         End Try
 

@@ -368,9 +368,7 @@ Class DatabaseSQLSERVER
 
                     LogMessage("SP[" & colName(i) & "], Value[" & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
-                    Dim colType0 As String
-                    colType0 = colType(i)
-                    Select Case colType0
+                    Select Case colType(i)
                         Case ""
                             myCommand.Parameters(colName(i)).Value = CChar(colValue(i))
                         Case ""
