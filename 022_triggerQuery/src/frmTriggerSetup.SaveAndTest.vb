@@ -22,12 +22,12 @@ Partial Public Class frmTriggerSetup
         If SQLAllocEnv(Env) <> -1 Then
             ' RC starts at 0, so the first call always runs, and the loop stops on the first call
             ' that does not return 0.
-            Do While RC = 0
+            Do While RC = SQL_SUCCESS
                 ' Each call needs fresh 1024-character buffers, and 1024 is passed as their
                 ' capacity, so the two sizes must stay in step.
                 ServerName = Space(1024)
                 DsnDesc = Space(1024)
-                RC = SQLDataSources(Env, 1, ServerName, 1024, ServerNameLen, DsnDesc, 1024, DsnLen)
+                RC = SQLDataSources(Env, SQL_FETCH_NEXT, ServerName, 1024, ServerNameLen, DsnDesc, 1024, DsnLen)
 
                 ' Only the first ServerNameLen characters are the name; the rest of the buffer is
                 ' padding.

@@ -320,7 +320,7 @@ Partial Module modCommon
                 End If
             End If
         Catch ex As Exception
-            LogEvent("Log2WEB failed: " + CStr(ex.Message), EventLogEntryType.Error)
+            LogEvent("Log2WEB failed: " + ex.Message, EventLogEntryType.Error)
         End Try
     End Sub
 
