@@ -2,7 +2,7 @@ Option Explicit On
 
 ''' <summary>
 ''' What this part's code uses from the common module beside modCommon.vb: the separators of the hosts'
-''' data strings (the event-log and close helpers are in 015's modCommon.2.vb).
+''' data strings (the event-log and close helpers are in 015's modCommon.LogEventDbClose.vb).
 ''' </summary>
 Partial Module modCommon
 
