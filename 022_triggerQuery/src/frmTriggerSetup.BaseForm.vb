@@ -1,4 +1,0 @@
-Partial Public Class frmTriggerSetup
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
-
-End Class
