@@ -75,8 +75,8 @@ Module modCommon
         '/// Local Fields
         Dim lStatus As String
         Dim lLogFilePath As String
-        Dim lDummy As StreamWriter
-        Dim lDummy2 As StreamWriter
+        Dim lLogWriter As StreamWriter
+        Dim lAllLogWriter As StreamWriter
         Dim lLogFile As String = ""
         Dim lTimeString As String
         Dim LTriggerMatched As Boolean = False
@@ -163,20 +163,20 @@ Module modCommon
             End If
             ' All.log is opened in append mode either way; when gLogAll is off it is closed at
             ' once and only the daily file receives lines.
-            lDummy2 = New StreamWriter(gLogDir & "\Daemon" & gInstance.PadLeft(2, "0") & "\All.log", True, System.Text.Encoding.Default)
-            lDummy = New StreamWriter(lLogFilePath & "\" & lLogFile, True, System.Text.Encoding.Default)
-            If Not gLogAll Then lDummy2.Close()
+            lAllLogWriter = New StreamWriter(gLogDir & "\Daemon" & gInstance.PadLeft(2, "0") & "\All.log", True, System.Text.Encoding.Default)
+            lLogWriter = New StreamWriter(lLogFilePath & "\" & lLogFile, True, System.Text.Encoding.Default)
+            If Not gLogAll Then lAllLogWriter.Close()
 
             For Each tLine In tMessage
                 If tLine <> "" Then
-                    lDummy.WriteLine("[" & lTimeString & "]" & lStatus & " " & tLine)
+                    lLogWriter.WriteLine("[" & lTimeString & "]" & lStatus & " " & tLine)
 
-                    If gLogAll Then lDummy2.WriteLine("[" & lTimeString & "]" & lStatus & "[WF" & gWorkflowID.PadLeft(3, "0") & "] " & tLine)
+                    If gLogAll Then lAllLogWriter.WriteLine("[" & lTimeString & "]" & lStatus & "[WF" & gWorkflowID.PadLeft(3, "0") & "] " & tLine)
 
                 End If
             Next
-            lDummy.Close()
-            If gLogAll Then lDummy2.Close()
+            lLogWriter.Close()
+            If gLogAll Then lAllLogWriter.Close()
 
             If gLog2Database Then
                 Log2Database(strMessage, mStatus, lTimeString)
@@ -194,8 +194,8 @@ err_handler:
         LogEvent(Err.Description, EventLogEntryType.Error)
 
         On Error Resume Next
-        lDummy.Close()
-        lDummy2.Close()
+        lLogWriter.Close()
+        lAllLogWriter.Close()
     End Sub
     Private Sub Log2Database(ByVal strMessage As String, ByVal mStatus As LogMessageEnum, ByVal strTimestamp As String)
         On Error GoTo err_handler
