@@ -273,53 +273,53 @@ Friend Class DatabaseXML
     Private Function getChildren(ByRef myItt As System.Xml.XPath.XPathNodeIterator, ByRef lDataTable As DataTable, ByVal strTreeInfo As String, ByRef lRow As DataRow) As Boolean
         'getting the children for the given node
         Try
-            Dim somItt As xPathNodeIterator
+            Dim childItt As xPathNodeIterator
 
             'get nodes from children
-            somItt = myItt.Current.SelectChildren(XPathNodeType.All)
+            childItt = myItt.Current.SelectChildren(XPathNodeType.All)
 
             Dim newRow As DataRow
             Dim x As Integer
             x = 1
 
-            While somItt.MoveNext
+            While childItt.MoveNext
                 ' lTreeInfo must be set before getAttributes runs, because attribute rows read
                 ' the field for their path. A recursive call overwrites it, and the next
                 ' sibling resets it.
                 lTreeInfo = strTreeInfo & "/" & x.ToString
 
                 'add also attributes
-                If somItt.Current.HasAttributes Then
+                If childItt.Current.HasAttributes Then
                     ' In vertical layout a child's attribute rows come before the child's own
                     ' row.
-                    If Not getAttributes(somItt, lDataTable, lRow) Then Return False
+                    If Not getAttributes(childItt, lDataTable, lRow) Then Return False
                 End If
 
-                If somItt.Current.Name <> "" Then
+                If childItt.Current.Name <> "" Then
                     If lHorizontal Then
-                        If lDataTable.Columns.IndexOf("Qa-" & somItt.Current.Name) < 0 Then lDataTable.Columns.Add(New DataColumn("Qa-" & somItt.Current.Name))
-                        lRow("Qa-" & somItt.Current.Name) = somItt.Current.Value
+                        If lDataTable.Columns.IndexOf("Qa-" & childItt.Current.Name) < 0 Then lDataTable.Columns.Add(New DataColumn("Qa-" & childItt.Current.Name))
+                        lRow("Qa-" & childItt.Current.Name) = childItt.Current.Value
                     Else
                         newRow = lDataTable.NewRow
 
                         newRow("Qa-serialNo") = "c-"
                         newRow("Nxml-tree") = lTreeInfo
-                        newRow("Qa-value") = somItt.Current.Value
-                        newRow("Qa-name") = somItt.Current.Name
-                        newRow("Qa-localName") = somItt.Current.LocalName
-                        newRow("Qa-prefix") = somItt.Current.Prefix
-                        newRow("Qa-innerXml") = somItt.Current.InnerXml
-                        newRow("Qa-outerXml") = somItt.Current.OuterXml
-                        newRow("Qa-baseURI") = somItt.Current.BaseURI
-                        newRow("Qa-namespaceURI") = somItt.Current.NamespaceURI
+                        newRow("Qa-value") = childItt.Current.Value
+                        newRow("Qa-name") = childItt.Current.Name
+                        newRow("Qa-localName") = childItt.Current.LocalName
+                        newRow("Qa-prefix") = childItt.Current.Prefix
+                        newRow("Qa-innerXml") = childItt.Current.InnerXml
+                        newRow("Qa-outerXml") = childItt.Current.OuterXml
+                        newRow("Qa-baseURI") = childItt.Current.BaseURI
+                        newRow("Qa-namespaceURI") = childItt.Current.NamespaceURI
 
                         lDataTable.Rows.Add(newRow)
                     End If
                 End If
 
                 'check if additional children
-                If somItt.Current.HasChildren Then
-                    If Not getChildren(somItt, lDataTable, lTreeInfo, lRow) Then Return False
+                If childItt.Current.HasChildren Then
+                    If Not getChildren(childItt, lDataTable, lTreeInfo, lRow) Then Return False
                 End If
 
                 x += 1
@@ -338,40 +338,40 @@ Friend Class DatabaseXML
         Try
             Dim newRow As DataRow
 
-            Dim somItt As xPathNodeIterator
+            Dim attrItt As xPathNodeIterator
 
             ' The clone is used so the attribute moves below shift the clone's position, not
             ' the caller's iterator.
-            somItt = myItt.Clone
+            attrItt = myItt.Clone
 
             Dim y As Boolean
 
             'get all attributes of the given node
-            y = somItt.Current.MoveToFirstAttribute
+            y = attrItt.Current.MoveToFirstAttribute
 
             While y
                 ' lRow must be the row of the record being built; nothing is added to the
                 ' table here.
                 If lHorizontal Then 'if  horizontal, current line should be already present
-                    If lDataTable.Columns.IndexOf("Qa-" & somItt.Current.Name) < 0 Then lDataTable.Columns.Add(New DataColumn("Qa-" & somItt.Current.Name))
-                    lRow("Qa-" & somItt.Current.Name) = somItt.Current.Value
+                    If lDataTable.Columns.IndexOf("Qa-" & attrItt.Current.Name) < 0 Then lDataTable.Columns.Add(New DataColumn("Qa-" & attrItt.Current.Name))
+                    lRow("Qa-" & attrItt.Current.Name) = attrItt.Current.Value
                 Else
                     newRow = lDataTable.NewRow
                     newRow("Qa-serialNo") = "a-"
                     newRow("Nxml-tree") = lTreeInfo
-                    newRow("Qa-value") = somItt.Current.Value
-                    newRow("Qa-name") = somItt.Current.Name
-                    newRow("Qa-localName") = somItt.Current.LocalName
-                    newRow("Qa-prefix") = somItt.Current.Prefix
-                    newRow("Qa-innerXml") = somItt.Current.InnerXml
+                    newRow("Qa-value") = attrItt.Current.Value
+                    newRow("Qa-name") = attrItt.Current.Name
+                    newRow("Qa-localName") = attrItt.Current.LocalName
+                    newRow("Qa-prefix") = attrItt.Current.Prefix
+                    newRow("Qa-innerXml") = attrItt.Current.InnerXml
 
-                    newRow("Qa-outerXml") = somItt.Current.OuterXml
-                    newRow("Qa-baseURI") = somItt.Current.BaseURI
-                    newRow("Qa-namespaceURI") = somItt.Current.NamespaceURI
+                    newRow("Qa-outerXml") = attrItt.Current.OuterXml
+                    newRow("Qa-baseURI") = attrItt.Current.BaseURI
+                    newRow("Qa-namespaceURI") = attrItt.Current.NamespaceURI
 
                     lDataTable.Rows.Add(newRow)
                 End If
-                y = somItt.Current.MoveToNextAttribute
+                y = attrItt.Current.MoveToNextAttribute
             End While
 
             Return True

@@ -13,7 +13,7 @@ Public Class frmCommandExportDOC2PDF
     ''' Both combo lists are filled before the saved values are applied, because slots 9 and 11 are
     ''' only restored when they match an existing item.
     ''' </summary>
-    Private Sub frmCommandExportDOC2CSV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmCommandExportDOC2PDF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         With Me
 
