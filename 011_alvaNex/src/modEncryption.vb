@@ -113,8 +113,8 @@ Module modEncryption
                 vstrEncryptionKey = Left(vstrEncryptionKey, 32)
             Else
                 intLength = Len(vstrEncryptionKey)
-                Dim houses As Integer = 32 - intLength
-                vstrEncryptionKey = vstrEncryptionKey & StrDup(houses, "X")
+                Dim intPadLength As Integer = 32 - intLength
+                vstrEncryptionKey = vstrEncryptionKey & StrDup(intPadLength, "X")
             End If
 
             bytKey = System.Text.Encoding.Default.GetBytes(vstrEncryptionKey.ToCharArray)
@@ -183,8 +183,8 @@ Module modEncryption
                 vstrDecryptionKey = Left(vstrDecryptionKey, 32)
             Else
                 inLen = Len(vstrDecryptionKey)
-                Dim houses As Integer = 32 - inLen
-                vstrDecryptionKey = vstrDecryptionKey & StrDup(houses, "M")
+                Dim intPadLength As Integer = 32 - inLen
+                vstrDecryptionKey = vstrDecryptionKey & StrDup(intPadLength, "M")
             End If
 
             bytPassword = System.Text.Encoding.Default.GetBytes(vstrDecryptionKey.ToCharArray)
