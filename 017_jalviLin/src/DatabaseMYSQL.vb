@@ -106,7 +106,7 @@ Friend Class DatabaseMYSQL
     End Property
 
     Public Function Open() As Boolean
-        Dim lPort, lServerx As String
+        Dim lPort, lHost As String
         Dim tConnectString As String
         Dim tStr As String()
 
@@ -117,19 +117,19 @@ Friend Class DatabaseMYSQL
 
             'Cek jika database server MySQL mendefinisikan port number secara langsung contohnya "localhost:1234"
             lPort = ""
-            lServerx = lServer
+            lHost = lServer
             ' Only the first two colon-separated parts are used. "localhost:1234" gives
             ' Server=localhost and Port=1234; with no colon the driver's default port applies.
             If lServer.Contains(":") = True Then
                 'Ada kondisi tambahan dimana Path DB di sertai nilai port database (misal.. localhost:1234)
-                lServerx = lServer.Split(":"c)(0)
+                lHost = lServer.Split(":"c)(0)
                 lPort = lServer.Split(":"c)(1)
             End If
 
             ' With a port the result looks like
             ' "Server=localhost;Uid=u;Pwd=p;Database=d;Port=1234;Connection Timeout=15;default
             ' command timeout=30".
-            tStr = {"Server=", lServerx, ";Uid=", lUsername,
+            tStr = {"Server=", lHost, ";Uid=", lUsername,
                     ";Pwd=", lPassword, ";Database=", lDatabase, ";"}
             tConnectString = String.Concat(tStr)
 
