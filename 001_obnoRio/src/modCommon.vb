@@ -102,9 +102,7 @@ Module modCommon
 
         If Not bDoLog Then Exit Sub
 
-        Dim LDateString As String = Format(Date.Now, "dd-MM-yyyy HH:mm:ss")
-        Dim LMS As String = "."
-        lTimeString = LDateString & LMS & Date.Now.Millisecond.ToString.PadLeft(3, "0")
+        lTimeString = Format(Date.Now, "dd-MM-yyyy HH:mm:ss") & "." & Date.Now.Millisecond.ToString.PadLeft(3, "0")
         ' Messages in the same millisecond get a running suffix so timestamps stay distinct: the
         ' second ends ".01", the third ".02", and a new millisecond resets to ".00".
         If gLastLogString = lTimeString Then gLogTime += 1 Else gLogTime = 0
