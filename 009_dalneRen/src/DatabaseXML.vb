@@ -143,8 +143,7 @@ Friend Class DatabaseXML
 
                 ' "//xml/H]" gives "h" and horizontal output. Without the closing "]" the
                 ' whole query is kept, falls to Case Else and selects vertical.
-                Dim myTest As String = System.Text.RegularExpressions.Regex.Replace(sqlQuery, "^//xml/([^\]]*)\].*$", "$1").ToLower
-                Select Case myTest
+                Select Case System.Text.RegularExpressions.Regex.Replace(sqlQuery, "^//xml/([^\]]*)\].*$", "$1").ToLower
                     Case "h", "horiz"
                         lHorizontal = True
                     Case "v", "vert"
@@ -247,7 +246,7 @@ Friend Class DatabaseXML
             Return True
 
         Catch ex As Exception
-            lErrorMessage = "[XML::Query Dataset] " & CStr(ex.Message)
+            lErrorMessage = "[XML::Query Dataset] " & ex.Message
 
             Return False
         End Try
