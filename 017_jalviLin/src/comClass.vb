@@ -227,9 +227,7 @@ Public Class comClass
             ' A cancelled setup yields an empty string, so the caller keeps its previous data.
             If lSetupCanceled Then Return ""
             For i = 0 To gData.Length - 1
-                Dim stmp As String
-                stmp = gData(i)
-                s = s & stmp & MTLstr(10)
+                s = s & gData(i) & MTLstr(10)
             Next i
             ' This drops the trailing separator by cutting three characters, so the separator
             ' appended above must stay exactly three characters long. For example, entries "a" and
