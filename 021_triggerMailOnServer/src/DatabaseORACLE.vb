@@ -200,7 +200,7 @@ Imports Oracle.DataAccess.Client
         Catch ex As Exception
             ' Failures are reported only through the return value and ErrorMessage, which is not
             ' cleared on success.
-            lErrorMessage = "QUERY ERROR :" & CStr(ex.Message)
+            lErrorMessage = "QUERY ERROR :" & ex.Message
             Return False
         End Try
         Return True
@@ -285,7 +285,7 @@ Imports Oracle.DataAccess.Client
                 End If
             Next loop2
         Catch ex As Exception
-            lErrorMessage = "SP RUN ERROR :" & CStr(ex.Message)
+            lErrorMessage = "SP RUN ERROR :" & ex.Message
             RunStoredProcedure = False
             Exit Function
         End Try

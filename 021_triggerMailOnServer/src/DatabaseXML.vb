@@ -159,7 +159,7 @@ Friend Class DatabaseXML
                     ' remove the declaration it has just registered.
                     Do While strString.Contains("xmlns:")
                         If Regex.IsMatch(strString, " xmlns:.*?=") Then
-                            lARG1 = CType(Regex.Replace(strString, " xmlns:| =.*?$", ""), String)
+                            lARG1 = Regex.Replace(strString, " xmlns:| =.*?$", "")
                             lARG2 = Regex.Replace(strString, " xmlns:("","""")*?$", """")
                             xMAN.AddNamespace(lARG1, lARG2)
                             LogMessage("nsxmlXMLAdded namespace: " & lARG1 & " with URI:" & lARG2, LogMessageEnum.eNormal, gAutoLog)
