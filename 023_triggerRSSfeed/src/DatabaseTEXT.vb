@@ -432,7 +432,7 @@ Friend Class DatabaseTEXT
                             Dim lNewRecord As DataRow = lDataTable(tableID).NewRow
                             For Each strField As clsColumn In lCurrentSchema.Columns
                                 Dim iColumn As Object = Nothing
-                                Select Case CStr(strField.colDataType).ToUpper
+                                Select Case strField.colDataType.ToUpper
                                     ' Text is kept untrimmed, so FIXED padding spaces stay in the
                                     ' value; ExportDatabase pads again on write.
                                     Case "CHAR" : lNewRecord(strField.colName) = StringFields(j)

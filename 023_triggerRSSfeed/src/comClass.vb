@@ -345,7 +345,7 @@ Public Class comClass
 
 
             Catch ex As Exception
-                If Not CStr(ex.Message).Trim = "" Then
+                If Not ex.Message.Trim = "" Then
                     LogMessage("Error in ErrorList: " & ex.Message, LogMessageEnum.eError, True)
                 End If
                 ErrorList = ""

@@ -295,7 +295,7 @@ Partial Module modCommon
                     ' unchanged, because Right with length 0 matches. For example, "log" with
                     ' instance "2" becomes "LOG2".
                     If Not Right(gLogTable, gInstance.Length) = gInstance Then
-                        gLogTable = CStr(gLogTable & gInstance).ToUpper
+                        gLogTable = (gLogTable & gInstance).ToUpper
                     End If
                     Exit Sub
                 Else
@@ -375,8 +375,7 @@ BailOut:
 
     End Sub
     Friend Function CommandInterpreter(ByVal strData As String) As String
-        Dim tString As String = CStr(strData)
-        Return tString
+        Return strData
     End Function
     Private Sub dbClose(ByVal strHandle As String)
         ' Errors are ignored, so a handle that was never opened is simply skipped.
