@@ -308,8 +308,7 @@ Namespace nsoftware.IPWorks
 
         Private Function Start(ByVal mode As String) As TcpClient
             If Protocol <> RcpProtocols.rpNone Then Throw New NotSupportedException("Only the rsh-based rcp protocol is spoken here.")
-            Dim client As TcpClient = RemoteShellProtocol.StartRsh(RemoteHost, LocalPort, Timeout, Firewall, User, "rcp " & mode & " " & RemoteFile)
-            Return client
+            Return RemoteShellProtocol.StartRsh(RemoteHost, LocalPort, Timeout, Firewall, User, "rcp " & mode & " " & RemoteFile)
         End Function
 
         ''' <summary>Copies RemoteFile to LocalFile.</summary>
