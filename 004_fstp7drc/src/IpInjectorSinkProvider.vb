@@ -14,7 +14,7 @@ Class IpInjectorSinkProvider
     ''' Remoting configuration uses this signature to create providers from a config file. Both
     ''' arguments are ignored.
     ''' </summary>
-    Public Sub New(ByVal properties As IDictionary, ByVal ByValproviderdata As ICollection)
+    Public Sub New(ByVal properties As IDictionary, ByVal providerData As ICollection)
     End Sub
 
     ''' <summary>
