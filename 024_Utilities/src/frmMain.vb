@@ -183,19 +183,19 @@ EndError:
         On Error GoTo EndError
 
         ' The folders are placed beside the executable, not in the current directory.
-        strTop = IO.Path.GetDirectoryName(myAssembly.Location.ToString)
+        strTop = IO.Path.GetDirectoryName(myAssembly.Location)
 
         strPath = System.IO.Path.Combine(strTop, "Config")
 
         Call CreateFolder(strPath)
 
-        strTop = IO.Path.GetDirectoryName(myAssembly.Location.ToString)
+        strTop = IO.Path.GetDirectoryName(myAssembly.Location)
 
         strPath = IO.Path.Combine(strTop, "Logging")
 
         Call CreateFolder(strPath)
 
-        strTop = IO.Path.GetDirectoryName(myAssembly.Location.ToString)
+        strTop = IO.Path.GetDirectoryName(myAssembly.Location)
 
         strPath = IO.Path.Combine(strTop, "Backup")
 
