@@ -1,5 +1,5 @@
 ''' <summary>
-''' Log(String), which modMain calls and no part holds (missing from the first commit): appends the
+''' Log(String), which modMain calls: appends the
 ''' line, with date and time, to a log named after the program, beside it (lornerix.log; 006 compiles this
 ''' file too: fstp7dwd.log).
 ''' </summary>

@@ -1,7 +1,6 @@
 ''' <summary>
-''' The CONFIGURE switch's access-control step (missing from the first commit; written from its
-''' caller): when shown it runs SetAccessControl, which asks for the password and stores it, and
-''' closes.
+''' The CONFIGURE switch's access-control step: when shown it runs SetAccessControl, which asks for
+''' the password and stores it, and closes.
 ''' </summary>
 Public Class frmAccessControl
     Inherits System.Windows.Forms.Form

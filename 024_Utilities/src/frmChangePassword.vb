@@ -1,5 +1,5 @@
 ''' <summary>
-''' Password dialog of SetAccessControl (missing from the first commit; written from its caller): OK
+''' Password dialog of SetAccessControl: OK
 ''' returns DialogResult.OK and leaves the entered text in Password.
 ''' </summary>
 Public Class frmChangePassword

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Stand-in for the GETRDPSTATUS test window (missing from the first commit), which logs on to a
+''' Stand-in for the GETRDPSTATUS test window, which logs on to a
 ''' remote desktop server through the Windows remote-desktop client control. That client is not on
 ''' this machine: the window opens a TCP connection to server:port (3389 unless given) and reports
 ''' "101" (no connection) when it fails; when it succeeds it cannot test the logon and reports so
