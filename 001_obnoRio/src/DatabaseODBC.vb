@@ -105,6 +105,7 @@ Imports System.Data.Odbc
             If lDatabase <> "" Then
                 lConnect = lConnect & "DATABASE=" & lDatabase & ";"
             End If
+            If dbCon IsNot Nothing Then Close()
             dbCon = New OdbcConnection(lConnect)
             ' The timeout is set on the connection object, not in the string, and must be set
             ' before Open.
@@ -131,6 +132,7 @@ Imports System.Data.Odbc
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lOpen = False
 
     End Sub
 
@@ -152,6 +154,7 @@ Imports System.Data.Odbc
             ' run without a reader. Anything else, including a select or a leading tab, opens one.
             If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^( *)(?i:insert|delete|update|alter)") Then
                 dbCmd.ExecuteNonQuery()
+                dbCmd.Dispose()
                 lReadOpen = False
             Else
                 dbRead = dbCmd.ExecuteReader()
