@@ -107,6 +107,8 @@ Imports System.Data.OleDb
 				lConnect = lConnect & "User ID=" & lUsername & ";Password=" & lPassword & ";"
 			End If
 			
+			lConnect = lConnect & "Connect Timeout=" & dbConnectTimeout & ";"
+			If dbCon IsNot Nothing Then Close()
 			dbCon = New OleDbConnection(lConnect)
 			dbCon.Open()
 			
@@ -131,6 +133,7 @@ Imports System.Data.OleDb
 		dbRead.Close()
 		dbCon.Close()
 		dbCon.Dispose()
+		lOpen = False
 		
 	End Sub
 	
@@ -149,6 +152,7 @@ Imports System.Data.OleDb
 			' non-query, while a statement starting with a tab or newline opens a reader.
 			If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^( *)(?i:insert|delete|update|alter)") Then
 				dbCmd.ExecuteNonQuery()
+				dbCmd.Dispose()
 				lReadOpen = False
 			Else
 				dbRead = dbCmd.ExecuteReader()
