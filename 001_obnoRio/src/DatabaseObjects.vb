@@ -69,6 +69,7 @@ Class DatabaseACCESS
         Try
             Me.lReadOpen = False
             strCon = "Driver={Microsoft Access Driver (*.mdb)};DBQ=" & Me.lMDB & ";"
+            If dbCon IsNot Nothing Then Close()
             dbCon = New OdbcConnection(strCon)
             dbCon.ConnectionTimeout = Me.dbConnectTimeout
             dbCon.Open()
@@ -85,6 +86,7 @@ Class DatabaseACCESS
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        Me.lOpen = False
     End Sub
     Public Function Query(ByVal sqlQuery As String) As Boolean
         Dim oQuery As System.Data.Odbc.OdbcCommand
@@ -100,6 +102,7 @@ Class DatabaseACCESS
                 'it is an update / delete query
                 Me.lReadOpen = False
                 oQuery.ExecuteNonQuery()
+                oQuery.Dispose()
             Else
                 'it is a normal SELECT query
                 Me.dbRead = oQuery.ExecuteReader()
@@ -197,6 +200,8 @@ Class DatabaseORACLEmicrosoft
             strCon = strCon & "Data Source=" & Me.lDataSource & ";"
             strCon = strCon & "User ID=" & Me.lUsername & ";"
             strCon = strCon & "Password=" & Me.lPassword & ";"
+            strCon = strCon & "Connect Timeout=" & Me.dbConnectTimeout.ToString() & ";"
+            If dbCon IsNot Nothing Then Close()
             dbCon = New OleDbConnection(strCon)
             dbCon.Open()
         Catch ex As Exception
@@ -212,6 +217,7 @@ Class DatabaseORACLEmicrosoft
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        Me.lOpen = False
     End Sub
     Public Function Query(ByVal sqlQuery As String) As Boolean
         Dim oQuery As System.Data.OleDb.OleDbCommand
@@ -226,6 +232,7 @@ Class DatabaseORACLEmicrosoft
             If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^( *)(?i:insert|delete|update|alter)") Then
                 'it is an update / delete query
                 oQuery.ExecuteNonQuery()
+                oQuery.Dispose()
                 Me.lReadOpen = False
             Else
                 'it is a normal SELECT query
