@@ -133,6 +133,8 @@ Imports System.Data.OleDb
             End If
 
 
+            If dbCon IsNot Nothing Then Close()
+
             dbCon = New OleDbConnection(lConnect)
             dbCon.Open()
 
@@ -156,6 +158,7 @@ Imports System.Data.OleDb
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lOpen = False
 
     End Sub
 
@@ -178,6 +181,7 @@ Imports System.Data.OleDb
             ' select, leaves a reader open until the next Query or Close.
             If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^( *)(?i:insert|delete|update|alter)") Then
                 dbCmd.ExecuteNonQuery()
+                dbCmd.Dispose()
                 lReadOpen = False
             Else
                 dbRead = dbCmd.ExecuteReader()
