@@ -98,11 +98,14 @@ Module modCommon
                 gErrorMessage = strMessage
                 gErrorCounter = gErrorCounter + 1
                 bDoLog = True
+            Case Else
+                lStatus = "[" & CInt(mStatus).ToString & "]"
+                lLogFile = gWorkflowName & ".log"
         End Select
 
         If Not bDoLog Then Exit Sub
 
-        lTimeString = Format(Date.Now, "dd-MM-yyyy HH:mm:ss") & "." & Date.Now.Millisecond.ToString.PadLeft(3, "0")
+        lTimeString = Format(Date.Now, "dd-MM-yyyy HH:mm:ss.fff")
         ' Messages in the same millisecond get a running suffix so timestamps stay distinct: the
         ' second ends ".01", the third ".02", and a new millisecond resets to ".00".
         If gLastLogString = lTimeString Then gLogTime += 1 Else gLogTime = 0
@@ -356,8 +359,8 @@ open_failed:
     End Sub
     Friend Sub Save2Variable(ByVal strVarName As String, ByVal strVarData As String)
         ' Both arrays must already be allocated; reading Length on an unallocated array throws.
-        ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-        ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+        ReDim Preserve gUserVarName(gUserVarName.Length)
+        ReDim Preserve gUserVarData(gUserVarData.Length)
 
         ' Name and data go to the same last index, so the two arrays stay paired while their
         ' lengths match.
