@@ -137,6 +137,7 @@ Friend Class DatabaseMYSQL
         ' The flag is cleared even when Commit fails, so it says nothing about whether data was
         ' committed.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
     Public Sub RollbackTransaction()
         Try
@@ -146,6 +147,7 @@ Friend Class DatabaseMYSQL
         End Try
         ' The flag is cleared even when Rollback fails.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
     Public Function Open() As Boolean
         Dim start As Date
@@ -180,19 +182,20 @@ Friend Class DatabaseMYSQL
             ' becomes the default for every command.
             connInfo = New String() {res, ";connect timeout=", dbConnectTimeout.ToString, ";default command timeout=", dbQueryTimeout.ToString}
             res = String.Concat(connInfo)
+            If dbCon IsNot Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(res)
             dbCon.Open()
 
             duration = Now.Subtract(start)
-            ' Only the minutes, seconds and milliseconds parts are summed, so a run of 1 min 2.5 s
-            ' gives 60000 + 2000 + 500 = 62500 ms, and whole hours are not counted.
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
 
         Catch ae As Exception
             lErrorMessage = "Error Connecting: " & ae.Message
+            lOpen = False
             Return False
         End Try
-        ' lOpen is set only after a successful Open, so a failed attempt leaves the earlier value.
+        ' lOpen is set only after a successful Open; a failed attempt sets it back to False.
         lOpen = True
         Return True
     End Function
@@ -204,9 +207,9 @@ Friend Class DatabaseMYSQL
             ' Set Timing (startpoint)
             start = Now
             dbAdapter = New MySqlDataAdapter
-            ' The match is case-sensitive and not anchored, so any text with "SELECT" followed by
+            ' The match ignores case and is not anchored, so any text with "SELECT" followed by
             ' whitespace is filled into a DataSet, and everything else runs as a non-query.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "\s*SELECT\s") Then
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "\s*SELECT\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New MySqlCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -232,9 +235,8 @@ Friend Class DatabaseMYSQL
             End If
             ' Set Timing (end)
             duration = Now.Subtract(start)
-            ' Only the minutes, seconds and milliseconds parts are summed, so whole hours are not
-            ' counted in the result.
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included.
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
         Catch ae As Exception
             lErrorMessage = "Error Query: " & ae.Message
             Return False
@@ -266,23 +268,25 @@ Friend Class DatabaseMYSQL
             ' All column arrays are parallel and must be at least as long as colName.
             For i = 0 To colName.Length - 1
                 Select Case colType(i)
-                    ' "NATIVE" maps to Int32, and any other name must exactly match a MySqlDbType
-                    ' member or the call fails and returns False.
-                    Case "NATIVE"
+                    ' "NATIVE", "INT" and "SIGNED" map to Int32 and "BOOL" to Byte (TINYINT); any other
+                    ' name must match, in any case, a MySqlDbType member or the call fails and returns False.
+                    Case "NATIVE", "INT", "SIGNED"
                         lType = MySqlDbType.Int32
+                    Case "BOOL"
+                        lType = MySqlDbType.Byte
                     Case Else
-                        lType = [Enum].Parse(GetType(MySqlDbType), colType(i))
+                        lType = [Enum].Parse(GetType(MySqlDbType), colType(i), True)
                 End Select
                 dbCmd.Parameters.Add(colName(i), lType, Convert.ToInt32(colSize(i)))
-                dbCmd.Parameters(colName(i)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(i))
+                dbCmd.Parameters(colName(i)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(i), True)
                 If colDirection(i) = "OUTPUT" Then
                     modCommonDaemons.LogMessage("SP OUTPUT: " & colName(i) & " Value = " & colValue(i), modCommonAll.LogMessageEnum.eNormal, gAutoLog)
                     ' Only the listed type names get a starting value, and other output types are
                     ' left unset.
                     Select Case colType(i)
-                        Case "BOOL" : dbCmd.Parameters(colName(i)).Value = CChar(colValue(i))
+                        Case "BOOL" : dbCmd.Parameters(colName(i)).Value = CBool(colValue(i))
                         Case "DATE" : dbCmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
-                        Case "DATETIME" : dbCmd.Parameters(colName(i)).Value = CDec(colValue(i))
+                        Case "DATETIME" : dbCmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "FLOAT" : dbCmd.Parameters(colName(i)).Value = CDbl(colValue(i))
                         Case "INT" : dbCmd.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
                         Case "SIGNED" : dbCmd.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
@@ -296,14 +300,14 @@ Friend Class DatabaseMYSQL
             duration = Now.Subtract(start)
             ' Timing stops right after execution, so the logging of output values below is not
             ' included.
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
 
             ' Every output value is logged and then copied into the user variable named at the
             ' same index of colVariable.
             For i = 0 To colDirection.Length - 1
                 If colDirection(i) = "OUTPUT" Then
                     LogMessage("SP OUTPUT: " & colName(i) & " Value = " & (dbCmd.Parameters(colName(i)).Value).ToString, modCommonAll.LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(i), CStr(dbCmd.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), Convert.ToString(dbCmd.Parameters(colName(i)).Value))
                 End If
             Next
 
