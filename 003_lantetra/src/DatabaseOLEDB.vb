@@ -197,13 +197,17 @@ Friend Class DatabaseOLEDB
             lLastTimeDuration = 0
             StartTime = Now
             ' Each call builds a new connection object from the current DataSource.
+            If dbCon IsNot Nothing Then
+                dbCon.Close()
+            End If
             dbCon = New OleDbConnection(lDataSource)
             dbCon.Open()
             EndTime = Now.Subtract(StartTime)
-            ' Hours are not counted, so the value stays below 3600000; 1 min 2.5 s gives 62500.
-            lLastTimeDuration = EndTime.Minutes * 60000 + EndTime.Seconds * 1000 + EndTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(EndTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Apertura connessione:" + ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -228,7 +232,7 @@ Friend Class DatabaseOLEDB
             dbAdapter = New OleDbDataAdapter
 
             'Valuto il tipo di comando
-            If Not Regex.IsMatch(sqlQuery, "(?in)SELECT.*") Then
+            If Not Regex.IsMatch(sqlQuery, "(?in)^\s*\(*\s*(SELECT|WITH|TRANSFORM)\b") Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OleDbCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -258,7 +262,7 @@ Friend Class DatabaseOLEDB
 
             'Query eseguita, riporto il tempo impiegato
             EndTime = Now.Subtract(StartTime)
-            lLastTimeDuration = EndTime.Minutes * 60000 + EndTime.Seconds * 1000 + EndTime.Milliseconds
+            lLastTimeDuration = CInt(EndTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Errore di esecuzione query:" & vbCrLf & ex.Message
             Return False
@@ -307,6 +311,7 @@ Friend Class DatabaseOLEDB
             StartTime = Now
             SpCommand = New OleDbCommand(colSPname, dbCon)
             SpCommand.CommandType = CommandType.StoredProcedure
+            SpCommand.Transaction = dbTrans
 
             ' The arrays are read in parallel by position, and colName sets the count, so the
             ' other arrays must be at least as long.
@@ -318,6 +323,14 @@ Friend Class DatabaseOLEDB
                 If colType(index) = "OBJECT" Then
                     ' "OBJECT" is not an OleDbType name and is sent as Integer.
                     dataType = OleDbType.Integer
+                ElseIf colType(index) = "String" Then
+                    dataType = OleDbType.VarChar
+                ElseIf colType(index) = "Float" Then
+                    dataType = OleDbType.Double
+                ElseIf colType(index) = "DateTime" Then
+                    dataType = OleDbType.DBTimeStamp
+                ElseIf colType(index) = "LARGEINT" Then
+                    dataType = OleDbType.BigInt
                 Else
                     ' Enum.Parse is case-sensitive; an unknown name throws, and the whole call
                     ' then returns False.
@@ -339,11 +352,11 @@ Friend Class DatabaseOLEDB
                     ' A type name not listed here leaves the parameter without a value.
                     Select Case var
                         Case "Char"
-                            SpCommand.Parameters.Item(colName(index)).Value = CChar(colValue(index))
+                            SpCommand.Parameters.Item(colName(index)).Value = colValue(index)
                         Case "DateTime"
                             SpCommand.Parameters.Item(colName(index)).Value = Convert.ToDateTime(colValue(index))
                         Case "VarChar"
-                            SpCommand.Parameters.Item(colName(index)).Value = CDec(colValue(index))
+                            SpCommand.Parameters.Item(colName(index)).Value = colValue(index)
                         Case "Float"
                             SpCommand.Parameters.Item(colName(index)).Value = CDbl(colValue(index))
                         Case "Integer"
@@ -361,7 +374,7 @@ Friend Class DatabaseOLEDB
             ' only after it runs.
             lAffectedRecords = SpCommand.ExecuteNonQuery()
             EndTime = Now.Subtract(StartTime)
-            lLastTimeDuration = EndTime.Minutes * 60000 + EndTime.Seconds * 1000 + EndTime.Milliseconds
+            lLastTimeDuration = CInt(EndTime.TotalMilliseconds)
 
             'Acquisizione dei parametri di output
             For index As Integer = 0 To colDirection.Length - 1
