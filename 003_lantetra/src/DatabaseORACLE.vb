@@ -56,9 +56,9 @@ Imports System.Text.RegularExpressions
             If tableName = "" Then
                 Return dbCon.GetSchema(eacsfnmlb(6500))
             End If
-            ' The table name goes in the third restriction slot; slots left as Nothing do not
+            ' The table name goes in the second restriction slot; slots left as Nothing do not
             ' filter.
-            Return dbCon.GetSchema(eacsfnmlb(6518), New String() {Nothing, Nothing, tableName, Nothing})
+            Return dbCon.GetSchema(eacsfnmlb(6518), New String() {Nothing, tableName, Nothing})
         End Get
     End Property
 
@@ -144,18 +144,19 @@ Imports System.Text.RegularExpressions
             lLastTimeDuration = 0
 
             tStart = Now
+            If dbCon IsNot Nothing Then dbCon.Close()
             ' DataSource, Username, Password and ConnectionTimeout must be set before Open, since
             ' the connection string is built from them here. Assigning dbCon also attaches
             ' dbCon_InfoMessage through WithEvents.
             dbCon = New OracleConnection(eacsfnmlb(6536) & lDataSource & eacsfnmlb(6564) & lUsername & eacsfnmlb(6586) & lPassword & eacsfnmlb(6610) & dbConnectTimeout.ToString & eacsfnmlb(6654))
             dbCon.Open()
             tDuration = Now.Subtract(tStart)
-            ' Elapsed time in milliseconds, built from the minute, second and millisecond parts; a
-            ' span of 2 min 3.045 s gives 120000 + 3000 + 45 = 123045.
-            lLastTimeDuration = tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds
+            ' Elapsed time in whole milliseconds; a span of 2 min 3.045 s gives 123045.
+            lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
         Catch eException As Exception
-            ' On failure lOpen keeps its earlier value and LastDuration stays 0.
+            ' On failure lOpen is set back to False and LastDuration stays 0.
             lErrorMessage = eacsfnmlb(6660) & eException.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -196,7 +197,7 @@ Imports System.Text.RegularExpressions
             ' are reported as 0.
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             tDuration = Now.Subtract(tStart)
-            lLastTimeDuration = tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds
+            lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
         Catch eException As Exception
             lErrorMessage = eacsfnmlb(6728) & eException.Message
             Query = False
@@ -265,14 +266,14 @@ Imports System.Text.RegularExpressions
             lIsNonquery = True
             lAffectedRecords = dbCmd.ExecuteNonQuery()
             tDuration = Now.Subtract(tStart)
-            lLastTimeDuration = tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds
+            lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
 
             For i As Integer = 0 To colDirection.Length - 1
                 If colDirection(i) = eacsfnmlb(7004) Then
                     ' Output values are filled in only by ExecuteNonQuery, so they are read in
                     ' this second pass, which loops over colDirection rather than colName.
                     LogMessage(eacsfnmlb(7020) & colName(i) & eacsfnmlb(7058) & dbCmd.Parameters(colName(i)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(i), CStr(dbCmd.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), dbCmd.Parameters(colName(i)).Value.ToString())
                 End If
             Next
         Catch eException As Exception
