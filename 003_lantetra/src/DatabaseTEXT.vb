@@ -144,6 +144,7 @@ Imports System.Text.RegularExpressions
             Return True
         Catch ex As Exception
             lErrorMessage = "SqlOpen: " & ex.Message()
+            lOpen = False
             Return False
         End Try
     End Function
@@ -240,7 +241,7 @@ Imports System.Text.RegularExpressions
                                         lColumnInfo.colName = lValue.Split(" "c)(0)
                                         lColumnInfo.colDataType = lValue.Split(" "c)(1)
                                         If lValue.Split(" "c).Length >= 3 Then
-                                            lColumnInfo.colDataSize = CInt(lValue.Split(" "c)(3))
+                                            lColumnInfo.colDataSize = CInt(lValue.Split(" "c)(Math.Min(3, lValue.Split(" "c).Length - 1)))
                                         Else
                                             ' The size is only used for FIXEDWIDTH offsets and
                                             ' padding.
@@ -322,7 +323,7 @@ Imports System.Text.RegularExpressions
                                 lDataTable(tableID).Columns.Add(lClmInfo.colName, System.Type.GetType("System.String"))
                             Case "INT32"
                                 lDataTable(tableID).Columns.Add(lClmInfo.colName, System.Type.GetType("System.Int32"))
-                            Case "INT16" 'Int16 and I1 can be both, so I2 is for Int16 and I1 for Byte
+                            Case "INT16", "I2" 'Int16 and I1 can be both, so I2 is for Int16 and I1 for Byte
                                 lDataTable(tableID).Columns.Add(lClmInfo.colName, System.Type.GetType("System.Int16"))
                             Case "INT64"
                                 lDataTable(tableID).Columns.Add(lClmInfo.colName, System.Type.GetType("System.Int64"))
@@ -405,12 +406,12 @@ Imports System.Text.RegularExpressions
                                         If strLine.Length >= lineSize And strLine.Length >= lineSize + lColumnInfo.colDataSize Then
                                             'normal situation
                                             tableData(columnID) = strLine.Substring(lineSize, lColumnInfo.colDataSize)
-                                        ElseIf strLine.Length > lineSize + 1 And lineSize + 1 + lColumnInfo.colDataSize > strLine.Length And strLine.Length >= lineSize + (strLine.Length - lineSize) + 2 Then
+                                        ElseIf strLine.Length > lineSize And lineSize + lColumnInfo.colDataSize > strLine.Length Then
                                             'missing end, so take rest of string
                                             If lineSize = 0 Then
                                                 tableData(columnID) = strLine
                                             Else
-                                                tableData(columnID) = strLine.Substring(lineSize, strLine.Length - lineSize + 1)
+                                                tableData(columnID) = strLine.Substring(lineSize)
                                             End If
                                         Else
                                             If lineSize + lColumnInfo.colDataSize > strLine.Length Then
@@ -510,7 +511,9 @@ Imports System.Text.RegularExpressions
                                             lRow(lColumnInfo.colName) = Convert.ToDateTime(Trim(tableData(columnID)))
                                         End If
                                     Case "TIME"
-                                        lRow(lColumnInfo.colName) = tableData(columnID)
+                                        If Trim(tableData(columnID)) <> "" Then
+                                            lRow(lColumnInfo.colName) = tableData(columnID)
+                                        End If
                                 End Select
                                 columnID += 1
                             Next
@@ -530,7 +533,7 @@ Imports System.Text.RegularExpressions
 
     ''' <summary>
     ''' Writes every table in lDataSet back to its text file using that table's schema entry. Tables
-    ''' with no rows are not written.
+    ''' without columns are not written.
     ''' </summary>
     Private Function ExportDatabase() As Boolean
         'Uses the schema information to write all datatables to a textfile
@@ -539,13 +542,13 @@ Imports System.Text.RegularExpressions
             For Each dTable As DataTable In lDataSet.Tables
                 lSchemaInfo = New clsSchemaEntry()
                 For Each lSchemaInfo In cSchemaInfo
-                    If lSchemaInfo.TableName = dTable.TableName Then
+                    If lSchemaInfo.TableName.ToUpper = dTable.TableName.ToUpper Then
                         Exit For
                     End If
                 Next
 
-                'skip empty tables
-                If dTable.Rows.Count > 0 Then
+                'skip tables without columns
+                If dTable.Columns.Count > 0 Then
                     If File.Exists(lSchemaFolder & "\" & dTable.TableName & ".txt") Then
                         File.Delete(lSchemaFolder & "\" & dTable.TableName & ".txt")
                     End If
@@ -575,6 +578,8 @@ Imports System.Text.RegularExpressions
                                             For I = 1 To lColumnInfo.colDataSize - strVariable.Length
                                                 strVariable &= " "
                                             Next
+                                        ElseIf strVariable.Length > lColumnInfo.colDataSize Then
+                                            strVariable = strVariable.Substring(0, lColumnInfo.colDataSize)
                                         End If
                                         lRowText &= strVariable
                                     Case Else
@@ -665,10 +670,10 @@ Imports System.Text.RegularExpressions
                 If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery & " ", "(?<fromorjoin>(?<TABname>\[)?(from|join)(?<!\])\s(?<tabname>\[.+\])(?!\])\s)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     ' we need to find the table by checking the schema information
                     'loop through all result sets
-                    Dim MatchesFromJoin As MatchCollection = System.Text.RegularExpressions.Regex.Matches(sqlQuery & " ", "(from|join)\s(?<tabname>\[.+\])\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+                    Dim MatchesFromJoin As MatchCollection = System.Text.RegularExpressions.Regex.Matches(sqlQuery & " ", "(from|join)\s\[(?<tabname>.+?)\]\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                     For Each nMatch As System.Text.RegularExpressions.Match In MatchesFromJoin
                         'Add match string
-                        lDataTableNames.Add(nMatch.Value)
+                        lDataTableNames.Add(nMatch.Groups("tabname").Value)
                         LogMessage("added " & nMatch.Value & " to be replaced", LogMessageEnum.eNormal, True)
                     Next
                 ElseIf System.Text.RegularExpressions.Regex.IsMatch(sqlQuery & " ", "^\s*[;\s]*ALTER\s+TABLE\s+(?<tabname>\[.+\])(?<alter>.+)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
@@ -678,10 +683,10 @@ Imports System.Text.RegularExpressions
                         lDataTableNames.Add(nMatch.Value)
                         LogMessage("added " & nMatch.Value & " to be replaced", LogMessageEnum.eNormal, True)
                     Next
-                ElseIf System.Text.RegularExpressions.Regex.IsMatch(sqlQuery & " ", "[;\s]*\s+CREATE\s+TABLE\s+(?<tabname>\[.+\])(?<create>\s*\()(.+)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                ElseIf System.Text.RegularExpressions.Regex.IsMatch(sqlQuery & " ", "[;\s]*\s*CREATE\s+TABLE\s+(?<tabname>\[.+\])(?<create>\s*\()(.+)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     'We need to create a new datatable, by copying the schema information
-                    lDataTableNames.Add(System.Text.RegularExpressions.Regex.Replace(sqlQuery & " ", "[;\s]*\s+CREATE\s+TABLE\s+(?<tabname>\[.+\]).(?<create>.+)", "${tabname}", System.Text.RegularExpressions.RegexOptions.IgnoreCase))
-                    LogMessage("added " & "create: " & System.Text.RegularExpressions.Regex.Replace(sqlQuery & " ", "[;\s]*[;\s]*\s+CREATE\s+TABLE\s+(?<tabname>\[.+\]).(?<create>.+)", "${tabname}", System.Text.RegularExpressions.RegexOptions.IgnoreCase) & " to be replaced", LogMessageEnum.eNormal, True)
+                    lDataTableNames.Add(System.Text.RegularExpressions.Regex.Replace(sqlQuery & " ", "[;\s]*\s*CREATE\s+TABLE\s+(?<tabname>\[.+\]).(?<create>.+)", "${tabname}", System.Text.RegularExpressions.RegexOptions.IgnoreCase))
+                    LogMessage("added " & "create: " & System.Text.RegularExpressions.Regex.Replace(sqlQuery & " ", "[;\s]*[;\s]*\s*CREATE\s+TABLE\s+(?<tabname>\[.+\]).(?<create>.+)", "${tabname}", System.Text.RegularExpressions.RegexOptions.IgnoreCase) & " to be replaced", LogMessageEnum.eNormal, True)
                 Else
                     lErrorMessage = "CommandArguments.Database doesn't contain a Table option that matches the schema information: FROM '" & sqlQuery & "'"
                     Query = False
@@ -724,19 +729,20 @@ Imports System.Text.RegularExpressions
                     Next
 
                     'Gather actual record data from tables.
+                    RemoveHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
                     AddHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
 
-                    ' This match is case-sensitive and looks anywhere in the text. Only statements
-                    ' containing an upper-case "SELECT" take the result-table path. Every other
+                    ' This match ignores case and looks anywhere in the text. Only statements
+                    ' containing "SELECT" in any case take the result-table path. Every other
                     ' statement runs as a non-query and triggers ExportDatabase.
-                    If Not Regex.IsMatch(sqlQuery, "SELECT") Then
+                    If Not Regex.IsMatch(sqlQuery, "SELECT", RegexOptions.IgnoreCase) Then
 
                         lIsNonquery = True
                         lAffectedRecords = QueryADataSet.DsCommand.ExecuteNonQuery(sqlQuery, lDataSet)
                         ' A negative count from ExecuteNonQuery is reported as 0.
                         If lAffectedRecords < 0 Then lAffectedRecords = 0
 
-                        ' Every loaded table that has rows is rewritten, whether or not the
+                        ' Every loaded table with columns is rewritten, whether or not the
                         ' statement changed it.
                         If Not ExportDatabase() Then
                             Query = False
@@ -760,7 +766,7 @@ Imports System.Text.RegularExpressions
                     'timer duration
                     Dim elapsedTime As TimeSpan = Now.Subtract(dtStart)
                     ' retrieve duration in milliseconds
-                    lLastTimeDuration = elapsedTime.Minutes * 60000 + elapsedTime.Seconds * 1000 + elapsedTime.Milliseconds
+                    lLastTimeDuration = CInt(elapsedTime.TotalMilliseconds)
                     Query = True
                 Else
                     lErrorMessage = "CommandArguments.Database doesn't contain a (valid) Table option: FROM '" & sqlQuery & "'"
