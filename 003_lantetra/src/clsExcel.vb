@@ -67,6 +67,17 @@ HandleError:
 
    End Function
 
+   Private Sub CloseApp()
+      On Error Resume Next
+
+      If Not myDoc Is Nothing Then myDoc.Close(False, objMissing, objMissing)
+      If Not myApp Is Nothing Then myApp.Quit()
+
+      mySheet = Nothing
+      myDoc = Nothing
+      myApp = Nothing
+   End Sub
+
    Public Function CreateDocument(ByVal sDocName As String, ByVal sSheetName As String) As Boolean
       On Error GoTo HandleError
 
@@ -84,6 +95,7 @@ HandleError:
 
 HandleError:
       LogMessage(">>> ERROR in CreateDocument: " & Err.Description, LogMessageEnum.eError, True)
+      CloseApp()
       Return False
 
    End Function
@@ -122,6 +134,7 @@ HandleError:
 
 HandleError:
       LogMessage(">>> ERROR in OpenDocument: " & Err.Description, LogMessageEnum.eError, True)
+      CloseApp()
       Return False
 
    End Function
@@ -143,6 +156,7 @@ HandleError:
 
 HandleError:
       LogMessage(">>> ERROR in FinalizeDocument: " & Err.Description, LogMessageEnum.eError, True)
+      CloseApp()
       Return False
 
    End Function
