@@ -25,6 +25,7 @@ Partial Module modCommonDaemons
         Dim regOptions As RegexOptions
 
         Dim NotFound As Boolean = False
+        Dim strOriginal As String = strCommand
 
 
         ' Each pass takes the rightmost placeholder that holds no angle brackets, so nested calls
@@ -34,20 +35,20 @@ Partial Module modCommonDaemons
 
             NotFound = False
 
-            varSearchText = System.Text.RegularExpressions.Regex.Replace(strCommand, ".*<([^<>]+)>.*", "$1")
-            varFullSearchText = ciReplace(System.Text.RegularExpressions.Regex.Replace(strCommand, ".*(<[^<>]+>).*", "$1"))
+            varSearchText = System.Text.RegularExpressions.Regex.Replace(strCommand, ".*<([^<>]+)>.*", "$1", RegexOptions.Singleline)
+            varFullSearchText = ciReplace(System.Text.RegularExpressions.Regex.Replace(strCommand, ".*(<[^<>]+>).*", "$1", RegexOptions.Singleline))
 
             ' User variables are checked before the built-in names, and local before shared. A
             ' variable named FILENAME therefore hides the built-in one.
             If IsLocalUserVar(varSearchText) Then
                 varTemp = gVariables.Item(varSearchText)
                 ' varFullSearchText is used as a regex pattern, so Regex.Replace substitutes every
-                ' match of it in one step. The value is regex replacement text, so a $ in it is
-                ' read as a substitution token.
-                strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.varValue)
+                ' match of it in one step. A $ in the value is doubled so that it is inserted
+                ' literally.
+                strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.varValue).Replace("$", "$$"))
             ElseIf IsSharedUserVar(varSearchText) Then
                 varTemp = gVariablesShared.Item(varSearchText)
-                strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.varValue)
+                strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.varValue).Replace("$", "$$"))
             Else
 
                 ' Built-in names match in any case. The prefixes in the Case Else branch below are
@@ -56,24 +57,24 @@ Partial Module modCommonDaemons
                     'File variables
                     Case "SCANPATHFILENAME"
                         varTemp = gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile)
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.FilePathName)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.FilePathName).Replace("$", "$$"))
                     Case "FILENAME"
                         varTemp = gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile)
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.FileName)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.FileName).Replace("$", "$$"))
                     Case "FILENAMEEXT"
                         varTemp = gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile)
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.FileExt)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.FileExt).Replace("$", "$$"))
                     Case "FILENAMENOEXT"
                         varTemp = gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile)
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.FileNameNoExt)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.FileNameNoExt).Replace("$", "$$"))
                     Case "SCANDIR"
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gHotFolder)
                     Case "SCANPATH"
                         varTemp = gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile)
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.FilePath)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.FilePath).Replace("$", "$$"))
                     Case "SUBDIR"
                         varTemp = gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile)
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, varTemp.SubDir)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CStr(varTemp.SubDir).Replace("$", "$$"))
                     Case "FILESIZE"
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gActiveWorkflow.FileQueue.Item(gActiveWorkflow.CurrentFile).FileSize.ToString)
                     Case "FILETIMESTAMP"
@@ -218,7 +219,7 @@ Partial Module modCommonDaemons
                                 Select Case avarParts(0).ToUpper
                                     Case "RE_TEST" 'RE_TEST|text to test|regExp|I
                                         If avarParts.Length = 4 Then
-                                            If avarParts(3).ToUpper = "I" Then regOptions = RegexOptions.IgnoreCase
+                                            If avarParts(3).ToUpper = "I" Then regOptions = RegexOptions.IgnoreCase Else regOptions = RegexOptions.None
                                             strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, System.Text.RegularExpressions.Regex.IsMatch(avarParts(1), avarParts(2), regOptions).ToString)
                                         Else
                                             ' A call with the wrong number of parts becomes
@@ -232,11 +233,14 @@ Partial Module modCommonDaemons
                                         ' through Regex.Replace, newText may refer to groups of
                                         ' regExpCriteria with $1-style tokens.
                                         If avarParts.Length = 5 Then
-                                            If avarParts(4).ToUpper = "I" Then regOptions = RegexOptions.IgnoreCase
+                                            If avarParts(4).ToUpper = "I" Then regOptions = RegexOptions.IgnoreCase Else regOptions = RegexOptions.None
                                             strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, System.Text.RegularExpressions.Regex.Replace(avarParts(1), avarParts(2), avarParts(3), regOptions).ToString)
                                         Else
                                             strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, "??" & varSearchText & "??")
                                         End If
+
+                                    Case Else
+                                        NotFound = True '<function not found>
 
                                 End Select
 
@@ -305,6 +309,9 @@ Partial Module modCommonDaemons
                                             strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, "??" & varSearchText & "??")
                                         End If
 
+                                    Case Else
+                                        NotFound = True '<function not found>
+
                                 End Select
 
                             Case "MF_"
@@ -316,6 +323,9 @@ Partial Module modCommonDaemons
                                         Else
                                             strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, "??" & varSearchText & "??")
                                         End If
+
+                                    Case Else
+                                        NotFound = True '<function not found>
 
                                 End Select
 
@@ -335,9 +345,11 @@ Partial Module modCommonDaemons
                                             ' passed along. Its value is then read from the first
                                             ' workflow whose name matches exactly.
                                             Call DoForkWorkflow(avarParts(1), avarParts(2))
+                                            NotFound = True
                                             For Each wfX In gWorkflows
                                                 If wfX.Name = avarParts(1) Then
                                                     strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, wfX.FunctionValue)
+                                                    NotFound = False
                                                     Exit For
                                                 End If
                                             Next
@@ -366,8 +378,8 @@ Partial Module modCommonDaemons
         Loop
 
         ' Function placeholders still present after the loop stops get a fresh pass through a
-        ' recursive call.
-        If strCommand.Contains("<RS:") = True Or strCommand.Contains("<RE_") = True Or strCommand.Contains("<SF_") = True Or strCommand.Contains("<MF_") = True Or strCommand.Contains("<OF_") = True Then
+        ' recursive call when this pass changed the text.
+        If (strCommand.Contains("<RS:") = True Or strCommand.Contains("<RE_") = True Or strCommand.Contains("<SF_") = True Or strCommand.Contains("<MF_") = True Or strCommand.Contains("<OF_") = True) And strCommand <> strOriginal Then
             strCommand = CommandInterpreter(strCommand)
         End If
 
