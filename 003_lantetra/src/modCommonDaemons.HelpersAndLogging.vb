@@ -15,7 +15,7 @@ Partial Module modCommonDaemons
     ''' </summary>
     Private Function ciReplace(ByVal strData As String) As String
 
-        Dim strCItokens As String = "\$^?+*()[]{}"
+        Dim strCItokens As String = "\$^?+*()[]{}.|"
         Dim lPos As Integer
 
         For lPos = 0 To strCItokens.Length - 1
@@ -70,7 +70,7 @@ errHandler:
 
             If actChar = "+" Then
                 'Action
-                If lValue = 0 Then
+                If lastAction = "" Then
                     lValue = Val(strValue)
                 Else
                     lValue = MF_SubCalculate(lastAction, lValue, strValue)
@@ -79,7 +79,7 @@ errHandler:
                 lastAction = "+"
             ElseIf actChar = "-" Then
                 'Action
-                If lValue = 0 Then
+                If lastAction = "" Then
                     lValue = Val(strValue)
                 Else
                     lValue = MF_SubCalculate(lastAction, lValue, strValue)
@@ -88,7 +88,7 @@ errHandler:
                 lastAction = "-"
             ElseIf actChar = "*" Then
                 'Action
-                If lValue = 0 Then
+                If lastAction = "" Then
                     lValue = Val(strValue)
                 Else
                     lValue = MF_SubCalculate(lastAction, lValue, strValue)
@@ -97,7 +97,7 @@ errHandler:
                 lastAction = "*"
             ElseIf actChar = "/" Then
                 'Action
-                If lValue = 0 Then
+                If lastAction = "" Then
                     lValue = Val(strValue)
                 Else
                     lValue = MF_SubCalculate(lastAction, lValue, strValue)
@@ -113,7 +113,11 @@ errHandler:
         Next
 
         ' Applies the last pending operator to the final operand.
-        lValue = MF_SubCalculate(lastAction, lValue, strValue)
+        If lastAction = "" Then
+            lValue = Val(strValue)
+        Else
+            lValue = MF_SubCalculate(lastAction, lValue, strValue)
+        End If
 
         MF_Calculate = lValue.ToString
 
@@ -125,7 +129,7 @@ errHandler:
 
     End Function
 
-    Private Function MF_SubCalculate(ByVal lastAction As String, ByVal lValue As Integer, ByVal strValue As String) As Long
+    Private Function MF_SubCalculate(ByVal lastAction As String, ByVal lValue As Long, ByVal strValue As String) As Long
 
         Select Case lastAction
             Case "+"
@@ -155,7 +159,7 @@ errHandler:
         Dim lParentID As Integer
 
         lParentID = gActiveWorkflow.ParentScanner
-        strRootWorkflow = gWorkflows.Item("I" & lParentID.ToString).Name
+        strRootWorkflow = gActiveWorkflow.Name
 
         While lParentID <> eParentScanner.eNone
             strRootWorkflow = gWorkflows.Item("I" & lParentID.ToString).Name
@@ -345,6 +349,8 @@ errHandler:
 errHandler:
         ' Any failure turns off file logging for the rest of the process. The failure is reported
         ' to the event log, since LogMessage cannot log its own failure.
+        CloseLogWriter(objLogFile)
+        CloseLogWriter(objLogFile2)
         LogEvent(">>> ERROR in LogMessage, log2disk is now disabled! [" & Err.Description & "]", System.Diagnostics.EventLogEntryType.Error)
         gConfiguration.EnableLogging = False
         Exit Sub
@@ -430,6 +436,11 @@ errHandler:
         LogEvent(">>> ERROR in TriggerACR: " & Err.Description, System.Diagnostics.EventLogEntryType.Error)
         Exit Sub
 
+    End Sub
+
+    Private Sub CloseLogWriter(ByVal objWriter As System.IO.StreamWriter)
+        On Error Resume Next
+        If Not objWriter Is Nothing Then objWriter.Close()
     End Sub
 
     Friend Sub LogEvent(ByVal Message As String, ByVal logType As System.Diagnostics.EventLogEntryType)
