@@ -308,9 +308,9 @@ ErrorHandling:
                                 fqueue.CreationDate = finfo.CreationTime
                                 ' Strips the leading dot: ".txt" becomes "txt".
                                 fqueue.FileExt = Regex.Replace(finfo.Extension, "\.(.*)", "$1")
-                                ' The extension's dot is escaped by the "\" before it.
+                                ' The extension is escaped by Regex.Escape before matching.
                                 ' "report.txt" becomes "report".
-                                fqueue.FileNameNoExt = Regex.Replace(finfo.Name, "(.*)\" & finfo.Extension, "$1")
+                                fqueue.FileNameNoExt = Regex.Replace(finfo.Name, "(.*)" & Regex.Escape(finfo.Extension), "$1")
                                 If finfo.DirectoryName <> gHotFolder Then
                                     ' SubDir is the path between the hot folder and the file name.
                                     ' Example: gHotFolder "C:\In" (5 chars), file
