@@ -330,7 +330,7 @@ ErrorHandler:
                     LogMessage("[Start.ErrorAction]", LogMessageEnum.eNormal, gAutoLog)
                     ' The error action reuses the parameters of the ERRORACTION step recorded in
                     ' OnErrorCommandIndex.
-                    WorkArea = "]|[" & gActiveWorkflow.Commands(gActiveWorkflow.OnErrorCommandIndex).Data
+                    WorkArea = Replace("]|[" & gActiveWorkflow.Commands(gActiveWorkflow.OnErrorCommandIndex).Data, PWIDENT, "")
                     [sDataTranslated] = Split(WorkArea, "]|[", -1, CompareMethod.Text)
                     [sData] = Split(modCommonDaemons.CommandInterpreter(WorkArea), "]|[", -1, CompareMethod.Text)
                     ReDim Preserve [sDataTranslated](MAXDATA)
