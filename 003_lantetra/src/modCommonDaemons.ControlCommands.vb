@@ -318,9 +318,9 @@ ErrHandler:
             Case "ServiceRunning"
                 Return IsServiceRunning(strValue1, ".")
             Case "IsEven"
-                If Val(strValue1) Mod 2 <> 1 Then Return True
+                If Val(strValue1) Mod 2 = 0 Then Return True
             Case "IsOdd"
-                If Val(strValue1) Mod 2 = 1 Then Return True
+                If Math.Abs(Val(strValue1) Mod 2) = 1 Then Return True
             Case "WindowExists"
                 Return WindowExists(strValue1)
             Case "SubString"
@@ -357,7 +357,7 @@ ErrHandler:
                 RegExpOptions = RegexOptions.None
                 ' An options part of "I" in either case selects IgnoreCase; any other value means
                 ' no options.
-                If arrValues(2).ToUpper = "I" Then RegExpOptions = RegexOptions.IgnoreCase
+                If arrValues.Length = 3 AndAlso arrValues(2).ToUpper = "I" Then RegExpOptions = RegexOptions.IgnoreCase
                 If arrValues.Length = 3 Then
                     Return Regex.IsMatch(arrValues(0), arrValues(1), RegExpOptions)
                 End If
