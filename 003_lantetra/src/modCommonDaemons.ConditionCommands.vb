@@ -144,8 +144,7 @@ FuncCatch:
         ' Any exception, such as an unknown service, an unreachable server or denied access, gives
         ' False, so False does not only mean stopped.
         Try
-            Dim svCtrl As ServiceController
-            svCtrl = New ServiceController()
+            Using svCtrl As New ServiceController()
             svCtrl.MachineName = strServer
             svCtrl.ServiceName = strName
             Select Case svCtrl.Status
@@ -155,6 +154,7 @@ FuncCatch:
                 Case Else
                     Return False
             End Select
+            End Using
         Catch ex As Exception
             Return False
         End Try
@@ -258,8 +258,8 @@ FuncCatch:
         ' gives 2 and "3.5" gives 4.
         FNFrom = CInt(Val(Data(1)))
         FNTo = CInt(Val(Data(2)))
-        ' An empty step defaults to 1; with From 1, To 5 and Step 2 the loop runs for 1, 3 and 5.
-        If Data(3).Length = 0 Then
+        ' An empty or zero step defaults to 1; with From 1, To 5 and Step 2 the loop runs for 1, 3 and 5.
+        If Data(3).Length = 0 OrElse CInt(Val(Data(3))) = 0 Then
             FNStep = 1
         Else
             FNStep = CInt(Val(Data(3)))
