@@ -30,6 +30,7 @@ Partial Module modCommonDaemons
         Dim strSubDirList() As String
         Dim bMultiFolder As Boolean
         Dim lngLPC As Integer
+        Dim enmOrgTrigger As enumTrigger
 
         ' The first workflow whose Name matches wins. After Exit For, lngWF keeps that index, so
         ' the later gWorkflows.Item(lngWF) calls address the forked workflow.
@@ -58,6 +59,7 @@ Partial Module modCommonDaemons
         ' index, then sets ParentScanner to -2.
         gWorkflows.Item(lngIndexOfForkWF).ParentScanner = gActiveWorkflow.Index
         gActiveWorkflow = gWorkflows.Item(lngIndexOfForkWF)
+        enmOrgTrigger = gActiveWorkflow.Trigger
 
         If gActiveWorkflow.Trigger = enumTrigger.eScheduled Then
             blnSubDir = True
@@ -278,6 +280,7 @@ Partial Module modCommonDaemons
             gOnError = False
             gActiveWorkflow.CommandIndex = 0
             RunCommands()
+            gActiveWorkflow.Trigger = enmOrgTrigger
             If gRunning = False Then
                 gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
                 gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
@@ -294,6 +297,13 @@ Partial Module modCommonDaemons
 ErrHandler:
         ' Errors are logged at error level.
         LogMessage(">>> ERROR in ForkWorkflow: " & Err.Description, LogMessageEnum.eError, True)
+        If lngIndexOfForkWF <> -1 Then
+            If gActiveWorkflow.Index = gWorkflows.Item(lngIndexOfForkWF).Index Then
+                gActiveWorkflow.Trigger = enmOrgTrigger
+                gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
+                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+            End If
+        End If
     End Sub
 
 #End Region
