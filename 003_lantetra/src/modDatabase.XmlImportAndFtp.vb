@@ -91,7 +91,7 @@ Partial Module modDatabase
                         Query = Query & Data(5) & ","
                 End Select
             Next
-            Query = Query & ")"
+            Query = Query.Substring(0, Query.Length - 1) & ")"
             FieldNames = FieldNames.Substring(0, FieldNames.Length - 1)
 
             If gDatabase(Data(2)).dbCON.Query(Query) Then
@@ -171,10 +171,13 @@ ErrorHandler:
                             lFileList.Item(i).isRead = True
                             bDone = True
 
+                            Dim prevDir As String = lCurrentDirectory
                             DoCwd(lFileList.Item(i).Directory & "/" & lFileList.Item(i).Filename)
-                            le = briderixFTP.List()
-                            If GetListing(le, lCurrentDirectory) = False Then
-                                GoTo ErrorHandler
+                            If lCurrentDirectory <> prevDir Then
+                                le = briderixFTP.List()
+                                If GetListing(le, lCurrentDirectory) = False Then
+                                    GoTo ErrorHandler
+                                End If
                             End If
                         End If
                     Next
@@ -234,7 +237,7 @@ ErrorHandler:
                                 file.Group = li.Group
                                 file.Owner = li.Owner
                                 file.Permissions = li.Permissions
-                                If DoCheckLink(li.Destination) Then
+                                If Not DoCheckLink(li.Destination) Then
                                     file.IsDirectory = False
                                     file.IsLink = True
                                     file.IsFolderLink = False
@@ -331,8 +334,11 @@ ErrorHandler:
         briderixFTP = New Briderix.PowerTCP.Ftp.Ftp()
         Dim ips() As System.Net.IPAddress
         LogMessage(" • resolving host [" & Data(2) & "]...", LogMessageEnum.eNormal, gAutoLog)
-        Dim he As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(Data(2))
-        ips = he.AddressList
+        Dim he As System.Net.IPHostEntry = Nothing
+        If Data(12) <> "Pipe" Then
+            he = System.Net.Dns.GetHostEntry(Data(2))
+            ips = he.AddressList
+        End If
         lUsername = Data(4)
 
         With briderixFTP
