@@ -122,6 +122,7 @@ Partial Module modDatabase
                     intCount = intCount + 1
                     If intCount Mod 500 = 0 Then LogMessage(" " & ChrW(8226) & " processed " & intCount.ToString & " records", LogMessageEnum.eNormal, gAutoLog)
                 Next
+                colResults.Dispose()
             ' Here the search root is the group itself, named by Data(4), and its member attribute
             ' is read in blocks.
             Case "LISTUSERS"
@@ -203,6 +204,7 @@ Partial Module modDatabase
                                     Next
                                 End If
                                 gDatabase(Data(1)).rsTable1.Rows.Add(drNewRow)
+                                DEgroupMember.Dispose()
                                 intCount = intCount + 1
                                 If intCount Mod 500 = 0 Then LogMessage(" " & ChrW(8226) & " processed " & intCount.ToString & " records", LogMessageEnum.eNormal, gAutoLog)
                             End If
@@ -321,7 +323,7 @@ PROC_ERR:
         Select Case Data(5)
             Case "USER"
                 Dim UserObject As DirectoryServices.AccountManagement.UserPrincipal
-                UserObject = GetUserPrincipal(Data(2), Regex.Replace(sResult.Path, "LDAP://CN([^,]*),([^/bDC/b]*),(DC=.*)", "$2", RegexOptions.IgnoreCase), deObject.Properties("sAMAccountName").Value)
+                UserObject = GetUserPrincipal(Data(2), Regex.Replace(sResult.Path, "LDAP://CN([^,]*),(.*?),(DC=.*)", "$2", RegexOptions.IgnoreCase), deObject.Properties("sAMAccountName").Value)
                 ' When no principal is found, the status, script, home and logon columns stay
                 ' empty, but the row is still added.
                 If Not UserObject Is Nothing Then
@@ -333,6 +335,9 @@ PROC_ERR:
                     ' leaves the column unset. DataTable column lookup is case-insensitive, so
                     ' "lastLogin" resolves to "LastLogin".
                     If IsDate(UserObject.LastLogon) Then drNewRow("lastLogin") = UserObject.LastLogon.ToString
+                    Dim prContext As PrincipalContext = UserObject.Context
+                    UserObject.Dispose()
+                    prContext.Dispose()
                 End If
 
                 If Not deObject.Properties("displayName").Value Is Nothing Then drNewRow("FullName") = deObject.Properties("displayName").Value
@@ -361,9 +366,11 @@ PROC_ERR:
 
         gDatabase(Data(1)).rsTable1.Rows.Add(drNewRow)
 
+        deObject.Dispose()
         Return True
 PROC_ERR:
         LogMessage(">>> ERROR in GetADprops: " & Err.Description, LogMessageEnum.eError, True)
+        If Not deObject Is Nothing Then deObject.Dispose()
         GetADprops = False
     End Function
     Private Function colExists(ByVal dRow As System.Data.DataRow, ByVal strName As String) As Boolean
@@ -415,7 +422,9 @@ PROC_EXCEPTION:
             End If
 
             Dim prContext As PrincipalContext = New PrincipalContext(ContextType.Domain, strServer, strDomainDN)
-            Return UserPrincipal.FindByIdentity(prContext, strIdentity)
+            GetUserPrincipal = UserPrincipal.FindByIdentity(prContext, strIdentity)
+            If GetUserPrincipal Is Nothing Then prContext.Dispose()
+            Return GetUserPrincipal
 
         Catch ex As Exception
             LogMessage(">>> WARNING in GetUserPrincipal (Server=" & strServer & _
