@@ -111,6 +111,7 @@ Partial Module modDatabase
 		
 		LogMessage("-- Reading EventLog [" & Data(4) & "] from [" & strMachine & "]...", modCommonAll.LogMessageEnum.eNormal, gAutoLog)
 		
+		objEventLog.Dispose()
 		objEventLog = New EventLog(Data(4), strMachine)
 		For Each e In objEventLog.Entries
 			bMarked = False
@@ -142,8 +143,8 @@ Partial Module modDatabase
 				End If
 				
 				If Not Data(10) = "" Then
-					bMarked = False
-					If e.Category = Data(10) Then bMarked = True
+					If Data(5) = "" Then bMarked = True
+					If Not e.Category = Data(10) Then bMarked = False
 				End If
 				
 				If bMarked = True Then
@@ -210,10 +211,12 @@ Partial Module modDatabase
 		' This puts the cursor on the first row so later steps read the handle from the start.
 		gDatabase.Item(Data(3)).MoveFirst()
 		LogMessage(" • " & cRecs.ToString & " records processed", LogMessageEnum.eNormal, gAutoLog)
+		objEventLog.Dispose()
 		Exit Sub
 		
 ErrHandler: 
 		LogMessage(">>> ERROR in ReadEventLog: " & Err.Description, modCommonAll.LogMessageEnum.eError, True)
+		If objEventLog IsNot Nothing Then objEventLog.Dispose()
 	End Sub
 	
 	Private Sub InitEventLogRecordSet(ByVal strHandle As String, ByVal strProplist As String)
