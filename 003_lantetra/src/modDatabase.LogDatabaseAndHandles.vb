@@ -33,6 +33,8 @@ Friend Function OpenLogDatabase() As Boolean
             ' not add it twice. Example: "Log" with instance "01" becomes "LOG01".
             If Right(gConfiguration.LogTable, dInstance.Length) <> dInstance Then
                 gConfiguration.LogTable = (gConfiguration.LogTable & dInstance).ToUpper
+            Else
+                gConfiguration.LogTable = gConfiguration.LogTable.ToUpper
             End If
             Dim currSchema As DataTable = gDatabase.Item("LOGGING").dbCON.SchemaTables
             Dim blFound As Boolean = False
@@ -111,7 +113,7 @@ Friend Sub DoCloseHandle(ByVal Data() As String, Optional ByVal bSilent As Boole
     ' A system command closes every handle and ignores Data(1) and Data(2). Data needs at least
     ' four elements; a shorter array raises an error that is logged.
     If Data(3) = "1" Then   'Is system command!
-        CloseAllHandles(bSilent, False)
+        CloseAllHandles(bSilent, True)
         Exit Sub
     End If
     If Data(1) <> "" Then
