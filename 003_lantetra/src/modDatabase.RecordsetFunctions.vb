@@ -137,6 +137,7 @@ Partial Module modDatabase
                             myRow("ParentIndex") = -1
                             myRow("ProcessID") = IProc.Id
                             myRow("ProcessName") = IProc.ProcessName
+                            On Error Resume Next
                             myRow("ProcessFullPath") = IProc.Modules(0).FileName
                             ' Get ParentProcessID
                             Pbi = Nothing
@@ -150,6 +151,7 @@ Partial Module modDatabase
                                 myRow("ParentProcessName") = OParent.ProcessName
                                 myRow("ParentProcessFullPath") = OParent.Modules(0).FileName
                             End If
+                            On Error GoTo ERROR_Handler
                             gDatabase(Data(2)).rsTable1.Rows.Add(myRow)
 
                             cpt += 1
@@ -269,7 +271,7 @@ Partial Module modDatabase
             If Not CheckRecordSet(strHandle) Then Exit Sub
 
             ' Opération !
-            If CInt(strPosition) - 1 <= gDatabase(strHandle).intNumrec Then
+            If CInt(strPosition) - 1 < gDatabase(strHandle).intNumrec Then
                 gDatabase(strHandle).MoveTo(CInt(strPosition) - 1)
 
                 ' Gestion du journal
