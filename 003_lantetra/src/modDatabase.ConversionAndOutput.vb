@@ -205,7 +205,7 @@ ErrorHandler:
 
             Case "Double"
 
-                Return "int"
+                Return "float"
 
             Case "Int32"
 
