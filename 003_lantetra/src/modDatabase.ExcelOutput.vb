@@ -229,10 +229,11 @@ erhaExit:
         Exit Sub
 
 ErrHandler:
+        Dim strErrDescription As String = Err.Description
         ' Turns off error trapping so that a failure while logging is not caught again by this
         ' handler.
         On Error GoTo 0
-        LogMessage(">>> ERROR in Output2Excelfile: " & Err.Description, LogMessageEnum.eError, True)
+        LogMessage(">>> ERROR in Output2Excelfile: " & strErrDescription, LogMessageEnum.eError, True)
     End Sub
 
 
