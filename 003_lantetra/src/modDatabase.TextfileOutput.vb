@@ -229,8 +229,8 @@ Partial Module modDatabase
 
         '/ write until count
         sWriter.Write(DataTranslate(sBlock))
-        ' Concatenating onto Nothing gives the appended text, so the block restarts empty.
-        sBlock = Nothing
+        ' The row separator held back above starts the next block, ahead of the next row.
+        sBlock = sBeforeRows
 
         Call LogMessage(" • " & iCount.ToString & "/" & gDatabase.Item(Data(1)).intNumrec.ToString & " records exported...", modCommonAll.LogMessageEnum.eNormal, gAutoLog)
 
@@ -278,6 +278,9 @@ ErrHandler:
 
     Call LogMessage(">>> ERROR in Output2Textfile: " & Err.Description, modCommonAll.LogMessageEnum.eError, True)
     lFixedLength = Nothing
+    If sWriter IsNot Nothing Then
+      sWriter.Close()
+    End If
 
   End Sub
 
