@@ -196,7 +196,7 @@ Partial Module modDatabase
 
       ' Only variable-length lines carry a separator after each field; fixed-length fields are
       ' joined directly, so there is nothing to strip there.
-      If Data(3) = "0" Then strRegel = strRegel.Substring(0, strRegel.Length - Data(20).Length)
+      If Not Data(3) = "1" Then strRegel = strRegel.Substring(0, strRegel.Length - Data(20).Length)
 
       strRegel = strRegel & strDetail
 
