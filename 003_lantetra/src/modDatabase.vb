@@ -89,7 +89,7 @@ ErrorHandler:
         End If
         ' Cleared so the caller sees only this query's error, not one left by an earlier call.
         gDatabaseError = Nothing
-        If gDatabase.Item(strHandle).dbDriver = DatabaseDriver.dbRecordset AndAlso Not gDatabase.Item(strHandle).dbCON.isOpen Then
+        If gDatabase.Item(strHandle).dbDriver <> DatabaseDriver.dbRecordset AndAlso Not gDatabase.Item(strHandle).dbCON.isOpen Then
             LogMessage(">>> ERROR in QueryDatabase: Database " & strHandle & " not open!", LogMessageEnum.eError, True)
             Return False
         End If
@@ -341,6 +341,7 @@ ErrorHandler:
         gDatabaseError = Err.Description
 ErrorLog:
         LogMessage(">>> ERROR in OpenDatabaseCsystem: " & gDatabaseError, LogMessageEnum.eSystemError, True)
+        dbCloseHandleSystem(lDatabase.dbName, True)
         Return False
 
     End Function
