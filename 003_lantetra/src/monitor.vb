@@ -20,6 +20,8 @@ Partial Class Monitor
         If Not m_thMain.Join(100) Then
             m_thMain.Abort()
         End If
+        monitorTimer.Stop()
+        RemoveHandler monitorTimer.Elapsed, AddressOf monitorTaskCheck
 
     End Sub
 
