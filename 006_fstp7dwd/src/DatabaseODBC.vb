@@ -107,6 +107,7 @@ Friend Class DatabaseODBC
     Public Function Open() As Boolean
         Try
             lReadOpen = False
+            lOpen = False
             lLastTimeDuration = 0
 
             'Connect with timer
@@ -125,14 +126,16 @@ Friend Class DatabaseODBC
                 mCon &= "Database=" & lDatabase & ";"
             End If
 
+            If Not dbCon Is Nothing Then
+                dbCon.Close()
+            End If
             dbCon = New OdbcConnection(mCon)
             dbCon.ConnectionTimeout = dbConnectTimeout
 
             dbCon.Open()
             Dim ts As TimeSpan = Now.Subtract(timeStart)
-            ' Hours are not counted. A span of 1 min 2.5 s gives 1*60000 + 2*1000 + 500 = 62500
-            ' ms.
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As System.Exception
             lErrorMessage = ex.Message
             Return False
@@ -166,6 +169,7 @@ Friend Class DatabaseODBC
             If Text.RegularExpressions.Regex.IsMatch(sqlQuery, "DELETE |INSERT |UPDATE |CREATE |CALL ") Then
                 lIsNonquery = True
                 lAffectedRecords = cmd.ExecuteNonQuery()
+                cmd.Dispose()
                 lReadOpen = False
             Else
                 lIsNonquery = False
@@ -173,7 +177,7 @@ Friend Class DatabaseODBC
                 lReadOpen = True
             End If
             Dim ts As TimeSpan = Now.Subtract(timeStart)
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As System.Exception
             lErrorMessage = ex.Message
             Return False
@@ -212,6 +216,7 @@ Friend Class DatabaseODBC
             If Text.RegularExpressions.Regex.IsMatch(sqlQuery, "DELETE |INSERT |REPLACE |UPDATE |CREATE |CALL ") Then
                 lIsNonquery = True
                 lAffectedRecords = cmd.ExecuteNonQuery()
+                cmd.Dispose()
                 lReadOpen2 = False
             Else
                 lIsNonquery = False
@@ -219,7 +224,7 @@ Friend Class DatabaseODBC
                 lReadOpen2 = True
             End If
             Dim ts As TimeSpan = Now.Subtract(timeStart)
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As System.Exception
             lErrorMessage = ex.Message
             Return False
