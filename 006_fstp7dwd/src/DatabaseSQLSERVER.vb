@@ -155,11 +155,13 @@ Class DatabaseSQLSERVER
                 connectionString = connectionString & LiteralStrings.Lookup.eacsfnmlb(6440) & lUsername & LiteralStrings.Lookup.eacsfnmlb(6460) & lPassword & LiteralStrings.Lookup.eacsfnmlb(6484)
             End If
 
-            dbCon = New OleDb.OleDbConnection(connectionString)
-            dbCon.Open()
+            Dim newCon As New OleDb.OleDbConnection(connectionString)
+            newCon.Open()
+            If Not dbCon Is Nothing Then dbCon.Dispose()
+            dbCon = newCon
             duration = Now.Subtract(startTime)
-            ' Sums only the minutes, seconds and milliseconds parts: 1 min 2.5 s gives 62500 ms.
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
 
             '' Properly set the state
             lOpen = True
@@ -205,6 +207,7 @@ Class DatabaseSQLSERVER
                 ' AffectedRecords is only written here, so after a row-returning query it still
                 ' holds an earlier count.
                 lAffectedRecords = CInt(dbCommand.ExecuteNonQuery())
+                dbCommand.Dispose()
                 lReadOpen = False
             Else
                 lIsNonquery = False
@@ -213,7 +216,7 @@ Class DatabaseSQLSERVER
             End If
 
             duration = Now.Subtract(startTime)
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
 
         Catch ex As Exception
             '' Query failed
@@ -252,6 +255,7 @@ Class DatabaseSQLSERVER
             If Regex.IsMatch(sqlQuery, LiteralStrings.Lookup.eacsfnmlb(6694)) = True Then
                 lIsNonquery = True
                 lAffectedRecords = CInt(dbCommand.ExecuteNonQuery())
+                dbCommand.Dispose()
                 lReadOpen2 = False
             Else
                 lIsNonquery = False
@@ -260,7 +264,7 @@ Class DatabaseSQLSERVER
             End If
 
             duration = Now.Subtract(startTime)
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
 
         Catch ex As Exception
             '' Query failed
