@@ -67,14 +67,16 @@ Imports System.Data.Odbc
 
 			lReadOpen = False
 
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New Odbc.OdbcConnection("DSN = " & lMDB)
 			' The timeout has to be set before Open to apply to this connection attempt.
 			dbCon.ConnectionTimeout = dbConnectTimeout
 			dbCon.Open()
 
 		Catch excep As Exception
-			' On failure isOpen keeps its previous value and the reason is left in ErrorMessage.
+			' On failure isOpen turns False and the reason is left in ErrorMessage.
 			lErrorMessage = excep.Message
+			lOpen = False
 			Return False
 		End Try
 
@@ -105,9 +107,9 @@ Imports System.Data.Odbc
 				dbRead.Close()
 			End If
 
-			' Only statements containing lowercase "select" anywhere get a reader; everything else
+			' Only statements containing "select" (in any letter case) anywhere get a reader; everything else
 			' runs as a non-query and returns no rows.
-			If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select") Then
+			If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
 				dbRead = dbcmd.ExecuteReader()
 				lReadOpen = True
 			Else
