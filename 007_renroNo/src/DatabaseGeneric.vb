@@ -42,11 +42,11 @@ Imports Oracle.DataAccess.Types
     Public ReadOnly Property SchemaColumns(Optional ByVal tableName As String = "") As DataTable
         Get
             ' An empty name returns columns for every table the connection can see. Otherwise the
-            ' name is passed as the third restriction value.
+            ' name is passed as the second restriction value.
             If (tableName = "") Then
                 Return dbCon.GetSchema("Columns")
             Else
-                Return dbCon.GetSchema("Columns", {Nothing, Nothing, tableName, Nothing})
+                Return dbCon.GetSchema("Columns", {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -99,6 +99,7 @@ Imports Oracle.DataAccess.Types
         Try
             lReadOpen = False
             lReadOpen2 = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             ' Values are joined without escaping, so a ';' in the data source, user or password
             ' would split into extra keywords. With a timeout of 15 this adds "Connect
             ' Timeout=15;". Left unset, the timeout is 0.
@@ -108,11 +109,11 @@ Imports Oracle.DataAccess.Types
             ' ErrorMessage keeps the last failure and is never cleared, so read it only after a
             ' False return.
             lErrorMessage = "Query failed: " & e.Message
+            lOpen = False
             Return False
         End Try
 
-        ' This is set only after a successful open, and nothing in the class sets it back to
-        ' False.
+        ' This is set only after a successful open, and a failed open sets it back to False.
         lOpen = True
         Return True
 
@@ -136,10 +137,9 @@ Imports Oracle.DataAccess.Types
                 dbRead.Close()
             End If
 
-            ' Only text containing the upper-case "SELECT " followed by a space gets a reader,
-            ' anywhere in the statement. Lower-case or line-broken selects run through
-            ' ExecuteNonQuery and leave no reader.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT ") Then
+            ' Only text containing "SELECT" in any case, followed by whitespace, gets a reader,
+            ' anywhere in the statement.
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 dbRead = dbCommand.ExecuteReader()
                 lReadOpen = True
             Else
@@ -183,12 +183,12 @@ Imports Oracle.DataAccess.Types
                 dbRead2.Close()
             End If
 
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT ") Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 dbRead2 = dbCommand.ExecuteReader()
                 lReadOpen2 = True
             Else
                 dbCommand.ExecuteNonQuery()
-                lReadOpen = False
+                lReadOpen2 = False
             End If
 
         Catch e As Exception
@@ -326,10 +326,12 @@ End Class
                 )
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDb.OleDbConnection(connectionString)
             dbCon.Open()
         Catch e As Exception
             lErrorMessage = e.Message
+            lOpen = False
             Return False
         End Try
 
@@ -352,7 +354,7 @@ End Class
                 dbRead.Close()
             End If
 
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT ") Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 dbRead = dbCommand.ExecuteReader()
                 lReadOpen = True
             Else
