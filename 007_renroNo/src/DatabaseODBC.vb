@@ -97,8 +97,7 @@ Friend Class DatabaseODBC
 	
 	''' <summary>
 	''' Returns False and keeps the exception text in ErrorMessage rather than throwing.
-	''' ErrorMessage is never cleared, and isOpen is only ever set to True, so a failed reopen
-	''' leaves both as they were.
+	''' ErrorMessage is never cleared, and a failed reopen sets isOpen back to False.
 	''' </summary>
 	Public Function Open() As Boolean
 		Try
@@ -114,14 +113,16 @@ Friend Class DatabaseODBC
 				dbConnectionString = dbConnectionString & "" & lPassword & ""
 			End If
 			If lDatabase <> "" Then
-				dbConnectionString = dbConnectionString & "DATABASE=" & lDatabase & ";<"
+				dbConnectionString = dbConnectionString & "DATABASE=" & lDatabase & ";"
 			End If
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New OdbcConnection(dbConnectionString)
 			' An unset timeout is 0, which ADO.NET treats as waiting without limit.
 			dbCon.ConnectionTimeout = dbConnectTimeout
 			dbCon.Open()
 		Catch ex As Exception
 			lErrorMessage = ex.Message()
+			lOpen = False
 			Return False
 		End Try
 		lOpen = True
@@ -144,10 +145,9 @@ Friend Class DatabaseODBC
 			dbCmd = New OdbcCommand(sqlQuery, dbCon)
 			dbCmd.CommandTimeout = dbQueryTimeout
 			If lReadOpen Then dbRead.Close()
-			' The match is case-sensitive, so only a lowercase "into" between whitespace takes the
-			' reader path. Anything else runs as a non-query, and Read keeps returning the
-			' earlier, closed reader.
-			If Regex.IsMatch(sqlQuery, "\sinto\s") Then
+			' A statement that starts with "select", in any case, takes the reader path. Anything
+			' else runs as a non-query, and Read keeps returning the earlier, closed reader.
+			If Regex.IsMatch(sqlQuery, "^\s*select\b", RegexOptions.IgnoreCase) Then
 				dbRead = dbCmd.ExecuteReader()
 				lReadOpen = True
 			Else
