@@ -168,12 +168,12 @@ Imports System.Xml
 
                 xvTemp = xvArr(xvTemp3)
 
-                If Regex.IsMatch(xvTemp, "xmlns.+=.+", RegexOptions.IgnoreCase) Then
+                If Regex.IsMatch(xvTemp, "xmlns\s*=\s*[""'][^""']*[""']", RegexOptions.IgnoreCase) Then
                     ' XPath has no default namespace, so a default xmlns is registered under the
                     ' prefix "defaultNS" and queries must use that prefix. A later matching line
                     ' replaces the earlier URI.
-                    xMAN.AddNamespace("defaultNS", Regex.Replace(xvTemp, "^.*xmlns.+=(.+\/?).>?$", "$1"))
-                    If bSilent = False Then LogMessage("Output Namespace added:" + Regex.Replace(xvTemp, "^.*xmlns.+=(.+\/?).>?$", "$1"), LogMessageEnum.eNormal, gAutoLog, False)
+                    xMAN.AddNamespace("defaultNS", Regex.Replace(xvTemp, "^.*xmlns\s*=\s*[""']([^""']*)[""'].*$", "$1", RegexOptions.IgnoreCase))
+                    If bSilent = False Then LogMessage("Output Namespace added:" + Regex.Replace(xvTemp, "^.*xmlns\s*=\s*[""']([^""']*)[""'].*$", "$1", RegexOptions.IgnoreCase), LogMessageEnum.eNormal, gAutoLog, False)
 
                     ' This strips the declaration from the working copy of the line only, so the
                     ' prefixed scan below does not see it again.
@@ -190,13 +190,13 @@ Imports System.Xml
                         If Regex.IsMatch(xvTemp, "xmlns:") Then
 
                             xvTemp1 = Regex.Replace(xvTemp, "<.+xmlns:(.+)=.+", "$1")
-                            xvTemp2 = Regex.Replace(xvTemp, "<.+xmlns:.+=(.+)\/?>?$", "$1")
+                            xvTemp2 = Regex.Replace(xvTemp, "^.*<.+xmlns:[^\s=]+\s*=\s*[""']([^""']*)[""'].*$", "$1")
 
                             xMAN.AddNamespace(xvTemp1, xvTemp2)
 
                             If bSilent = False Then LogMessage("Namespace added:" + xvTemp1 + " = " + xvTemp2, LogMessageEnum.eNormal, gAutoLog, False)
 
-                            xvTemp = Regex.Replace(xvTemp, "xmlns:\S+?=\S+?(\s|>|$)", "$1")
+                            xvTemp = Regex.Replace(xvTemp, "xmlns:(?:[^\s=]*\s*=\s*\S+?(?=\s|>|$))?", "")
 
                         End If
 
@@ -206,8 +206,8 @@ Imports System.Xml
             Next
 
             Dim tFinish As TimeSpan = Now.Subtract(startTime)
-            ' Hours are dropped. For example, 1 min 2.345 s gives 60000 + 2000 + 345 = 62345 ms.
-            lLastTimeDuration = tFinish.Minutes * 60000 + tFinish.Seconds * 1000 + tFinish.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(tFinish.TotalMilliseconds)
 
             lOpen = True
 
@@ -215,6 +215,7 @@ Imports System.Xml
 
         Catch ex As Exception
             lErrorMessage = "Open ->" + ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
@@ -234,7 +235,7 @@ Imports System.Xml
             ' match. No XPath runs and the previous DataSet is kept.
             If Regex.IsMatch(sqlQuery, "------XXXX------") Then
 
-                xvSql = Regex.Replace(sqlQuery, "^\s*(\w+)\s+.*$", "$1").ToLower
+                xvSql = Regex.Replace(sqlQuery, "^\s*(\S+)\s+.*$", "$1").ToLower
                 Select Case xvSql
 
                     Case "horizontal", "<xsl:for-each"
@@ -358,7 +359,7 @@ Imports System.Xml
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             treeinfo = Now.Subtract(startTime)
-            lLastTimeDuration = treeinfo.Minutes * 60000 + treeinfo.Seconds * 1000 + treeinfo.Milliseconds
+            lLastTimeDuration = CInt(treeinfo.TotalMilliseconds)
 
             Return True
 
