@@ -452,25 +452,26 @@ Public Class comClass
             lSetupCanceled = False
             gCommandName = PluginName
             Select Case PluginName.ToUpper
-                Case "ADCREATEGROUP" : frmProperties = New frmCommandADcreateGroup
+                Case "ADCREATEGROUP" : frmProperties.Dispose() : frmProperties = New frmCommandADcreateGroup
                     If frmProperties.ShowDialog = Windows.Forms.DialogResult.OK Then
                         'Leave as is
                     Else
                         lSetupCanceled = True
                     End If
-                Case "ADDELETEGROUP" : frmProperties = New FrmCommandADdeleteGroup
+                Case "ADDELETEGROUP" : frmProperties.Dispose() : frmProperties = New FrmCommandADdeleteGroup
                     If frmProperties.ShowDialog = Windows.Forms.DialogResult.OK Then
                         'Leave as is
                     Else
                         lSetupCanceled = True
                     End If
-                Case "ADDELETEUSER" : frmProperties = New frmCommandADdeleteUser
+                Case "ADDELETEUSER" : frmProperties.Dispose() : frmProperties = New frmCommandADdeleteUser
                     If frmProperties.ShowDialog = Windows.Forms.DialogResult.OK Then
                         'Leave as is
                     Else
                         lSetupCanceled = True
                     End If
                 Case "ADMODIFYUSER", "ADCREATEUSER"
+                    frmProperties.Dispose()
                     frmProperties = New frmCommandADcreateUser
                     ' Create and modify share one form, and gCommandName, set above, is the only
                     ' value that tells them apart.
