@@ -29,11 +29,11 @@ Partial Public Class frmCommandADcreateUser
     End Sub
 
     ''' <summary>
-    ''' Only equality is checked here, with no length test.
+    ''' Equality is checked here, and an empty password also shows red.
     ''' </summary>
     Private Sub txtVerifyPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVerifyPassword.TextChanged
 
-        If Not txtPassword.Text = txtVerifyPassword.Text Then
+        If Not txtPassword.Text = txtVerifyPassword.Text OrElse txtPassword.Text.Length = 0 Then
             txtPassword.StateCommon.Back.Color1 = Color.Red
             txtVerifyPassword.StateCommon.Back.Color1 = Color.Red
         Else
@@ -81,7 +81,7 @@ Partial Public Class frmCommandADcreateUser
                         ' skipped.
                         If arr.Length = 3 Then
                             ' A first field starting with ";" marks a comment line.
-                            If arr(0).Substring(0, 1) <> ";" Then
+                            If Not arr(0).StartsWith(";", StringComparison.Ordinal) Then
 
                                 ' Set True when a row with the same friendly name already exists.
                                 ' That line is then skipped, so the first occurrence wins and
