@@ -99,7 +99,7 @@ Module modCommon
             End Select
 
             ' Time of day to the millisecond, such as "143015,007".
-            strTimeStamp = Date.Now.ToString("HHmmss") & "," & Date.Now.Millisecond.ToString.PadLeft(3, "0"c)
+            strTimeStamp = Date.Now.ToString("HHmmss,fff")
 
             ' Calls within the same millisecond continue the counter, so line stamps stay distinct
             ' and ordered, such as "143015,007,00", then "143015,007,01".
@@ -260,7 +260,7 @@ lg_empty_line:
             Count = 1
 
             If CBool(gDatabase("Logging").dbCON.ExecuteQuery("SELECT MAX(TS_ID) AS MAXID FROM " & gLogTable & " WHERE TS_ID IS NOT NULL")) Then
-                If gDatabase("Logging").dbCON.Command.DataSet.Tables(0).Rows.Count > 0 Then
+                If gDatabase("Logging").dbCON.Command.DataSet.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(gDatabase("Logging").dbCON.Command.DataSet.Tables(0).Rows.Item(0).Item("MAXID")) Then
                     Count = gDatabase("Logging").dbCON.Command.DataSet.Tables(0).Rows.Item(0).Item("MAXID") + 1
                 End If
             End If
@@ -404,8 +404,8 @@ skip_db:
     ''' </summary>
     Friend Sub Save2Variable(ByVal strVarName As String, ByVal strVarData As String)
         Try
-            ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-            ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+            ReDim Preserve gUserVarName(gUserVarName.Length)
+            ReDim Preserve gUserVarData(gUserVarData.Length)
 
             gUserVarName(gUserVarName.Length - 1) = strVarName
             gUserVarData(gUserVarData.Length - 1) = strVarData
