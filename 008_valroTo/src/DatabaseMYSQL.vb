@@ -106,7 +106,7 @@ Class DatabaseMYSQL
 
             Dim dbPort As String
             Dim tmpDbHost As String
-            If Not lServer.Contains("null") Then
+            If Not lServer.Contains(":") Then
                 dbPort = ""
                 tmpDbHost = lServer
             Else
@@ -130,10 +130,12 @@ Class DatabaseMYSQL
             ' for this connection.
             dbConStr &= "Connect Timeout=" & dbConnectTimeout.ToString & ";Default Command timeout=" & dbQueryTimeout.ToString
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(dbConStr)
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = "Database.Open Exception " & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
