@@ -207,6 +207,7 @@ Partial Friend Class DatabaseODBCxml
             If lPassword <> "" Then sConnectionString = sConnectionString & "Pwd=" & lPassword & ";"
             If lDatabase <> "" Then sConnectionString = sConnectionString & "Database=" & lDatabase & ";"
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(sConnectionString)
             ' This must be set before dbCon.Open, because it limits the open itself.
             dbCon.ConnectionTimeout = dbConnectTimeout
@@ -215,11 +216,11 @@ Partial Friend Class DatabaseODBCxml
             dbCon.Open()
 
             tStop = Now.Subtract(tStart)
-            ' The value is in milliseconds, e.g. 2 min 3.45 s gives 120000 + 3000 + 450 = 123450.
-            ' Hours are not counted, so it only covers spans under one hour.
-            lLastTimeDuration = tStop.Minutes * 60000 + tStop.Seconds * 1000 + tStop.Milliseconds
+            ' The value is in whole milliseconds, hours included, e.g. 2 min 3.45 s gives 123450.
+            lLastTimeDuration = CInt(tStop.TotalMilliseconds)
         Catch oExcep As Exception
             lErrorMessage = oExcep.Message
+            lOpen = False
             Return False
         End Try
 
@@ -253,7 +254,7 @@ Partial Friend Class DatabaseODBCxml
                 dbRead.Close()
             End If
 
-            If Regex.IsMatch(sqlQuery, "^Select.*") = True Then
+            If Regex.IsMatch(sqlQuery, "^Select.*", RegexOptions.IgnoreCase) = False Then
                 lIsNonquery = True
                 lAffectedRecords = dbCommand.ExecuteNonQuery
                 lReadOpen = False
@@ -264,7 +265,7 @@ Partial Friend Class DatabaseODBCxml
             End If
 
             tStop = Now.Subtract(tStart)
-            lLastTimeDuration = tStop.Minutes * 60000 + tStop.Seconds * 1000 + tStop.Milliseconds
+            lLastTimeDuration = CInt(tStop.TotalMilliseconds)
         Catch oExcep As Exception
             lErrorMessage = oExcep.Message
             Return False
@@ -320,7 +321,7 @@ Partial Friend Class DatabaseODBCxml
                 dbReadIndex(intIndex).Close()
             End If
 
-            If Regex.IsMatch(sqlQuery, "^Select.*") = True Then
+            If Regex.IsMatch(sqlQuery, "^Select.*", RegexOptions.IgnoreCase) = False Then
                 lIsNonquery = True
                 lAffectedRecords = dbCommand.ExecuteNonQuery
                 lReadOpen2(intIndex) = False
@@ -332,7 +333,7 @@ Partial Friend Class DatabaseODBCxml
 
             tStop = Now.Subtract(tStart)
 
-            lLastTimeDuration = tStop.Minutes * 60000 + tStop.Seconds * 1000 + tStop.Milliseconds
+            lLastTimeDuration = CInt(tStop.TotalMilliseconds)
         Catch oExcep As Exception
             lErrorMessage = oExcep.Message
             Return False
