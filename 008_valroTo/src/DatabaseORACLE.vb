@@ -102,12 +102,14 @@ Imports System.Text.RegularExpressions
             lReadOpen = False
             
             lReadOpen2 = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection("Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";Connection Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
         Catch ex As Exception
             ' The prefix sets failures from Open apart from Query failures, which store the bare
             ' message.
             lErrorMessage = "Database.Open: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -176,7 +178,7 @@ Imports System.Text.RegularExpressions
                 lReadOpen2 = True
             Else
                 Call dbCommand.ExecuteNonQuery()
-                lReadOpen = False
+                lReadOpen2 = False
             End If
 
         Catch ex As Exception
