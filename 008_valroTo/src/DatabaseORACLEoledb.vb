@@ -89,7 +89,7 @@ Friend Class DatabaseORACLEoledb
     End Property
 
     ''' <summary>
-    ''' Failures do not throw. The message goes to ErrorMessage and isOpen stays as it was.
+    ''' Failures do not throw. The message goes to ErrorMessage and isOpen turns False.
     ''' </summary>
     Public Function Open() As Boolean
 
@@ -102,6 +102,7 @@ Friend Class DatabaseORACLEoledb
             dbConstring = "Connection Timeout=" & dbConnectTimeout.ToString & ";"
             ' OleDbConnection.ConnectionTimeout cannot be assigned, so the timeout goes into the
             ' string. A value never set is written as "Connection Timeout=0;".
+            dbConstring = dbConstring & "Provider=OraOLEDB.Oracle;"
             dbConstring = dbConstring & "Data Source=" & lDataSource & ";"
 
             ' With a trusted connection, Windows credentials are used and Username and Password
@@ -112,11 +113,13 @@ Friend Class DatabaseORACLEoledb
                 dbConstring = String.Concat(dbConstring, "User Id=", lUsername, ";Password=", lPassword, ";")
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             'make the connection
             dbCon = New OleDbConnection(dbConstring)
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
 
