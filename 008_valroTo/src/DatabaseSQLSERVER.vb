@@ -163,15 +163,16 @@ Class DatabaseSQLSERVER
                 "Password=" & lPassword & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(dbConStr)
 
             dbCon.Open()
             Dim durationTime As TimeSpan = Now.Subtract(dtStart)
-            ' Hours and days are dropped from the span. For example, 1 minute 2.5 seconds gives
-            ' 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = durationTime.Minutes * 60000 + durationTime.Seconds * 1000 + durationTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(durationTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Database.Open Exception " & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -197,9 +198,11 @@ Class DatabaseSQLSERVER
             If Regex.IsMatch(sqlQuery, "SELECT") Then
                 dbRead = dbCmd.ExecuteReader
                 lReadOpen = True
+                lIsNonquery = False
             Else
-                dbCmd.ExecuteNonQuery()
+                lAffectedRecords = dbCmd.ExecuteNonQuery()
                 lReadOpen = False
+                lIsNonquery = True
             End If
         Catch ex As Exception
             ' ErrorMessage is written only on failure, so it keeps the last error through later
