@@ -103,11 +103,12 @@ Friend Class DatabaseSQLSERVERexport
 #Region " public functions calls "
     ''' <summary>
     ''' Server, catalog and timeout are always written, even when empty or zero. On failure isOpen
-    ''' keeps its previous value.
+    ''' is False.
     ''' </summary>
     Public Function Open() As Boolean
         Dim conString As String
         Try
+            If dbCon IsNot Nothing Then Close()
             lReadOpen = False
             conString = "Provider=SQLNCLI.1;Data Source=" & lServer & ";Initial Catalog=" & lDatabase & ";"
             conString = conString & "Connect Timeout=" & dbConnectTimeout.ToString() & ";"
@@ -151,7 +152,7 @@ Friend Class DatabaseSQLSERVERexport
             End If
             ' This list is shorter than the ODBC one. SET, ALTER, TRUNCATE and similar statements
             ' run through ExecuteReader. Matching is case-sensitive.
-            If Regex.IsMatch(sqlQuery, "^[\s]*INSERT|^[\s]*UPDATE|\sCREATE|^[\s]*DROP|^[\s]*DELETE") Then 'not a data set
+            If Regex.IsMatch(sqlQuery, "^[\s]*INSERT|^[\s]*UPDATE|^[\s]*CREATE|^[\s]*DROP|^[\s]*DELETE") Then 'not a data set
                 ' The affected-row count is discarded.
                 dbCmd.ExecuteNonQuery()
                 lReadOpen = False
