@@ -109,7 +109,7 @@ Imports System.Text.RegularExpressions
     End Property
 
     ''' <summary>
-    ''' Only a successful Open sets this. Nothing in this class sets it back to False.
+    ''' Only a successful Open sets this, and a failed Open sets it back to False.
     ''' </summary>
     Public ReadOnly Property isOpen() As Boolean
         Get
@@ -151,12 +151,13 @@ Imports System.Text.RegularExpressions
         Try
             'set to false the read state
             lReadOpen = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             'create variable for the connection String
             Dim lConString As String
 ' With logon identity the GoTo skips the uid/pwd part, so no credentials go into the string.
 SQLSERVER_CONNECT:
             'define the connection string
-            lConString = "Data Source=" & lServer & ";Initial Catalog=" & lDatabase & ";"
+            lConString = "Provider=SQLOLEDB;Data Source=" & lServer & ";Initial Catalog=" & lDatabase & ";"
             'add the timeout
             lConString &= "Connect Timeout=" & dbConnectTimeout.ToString & ";"
             'add security information
@@ -181,13 +182,14 @@ SQLSERVER_CONNECT:
             dbCon = New OleDb.OleDbConnection(lConString)
             'open The connection
 SQLSERVER_OPEN:
-            ' If this throws, lOpen keeps its previous value and the reason is in ErrorMessage.
+            ' If this throws, lOpen is set to False and the reason is in ErrorMessage.
             dbCon.Open()
             'return the state of the connection
             Open = True
             lOpen = True
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Open = False
         End Try
     End Function
@@ -210,7 +212,7 @@ SQLSERVER_OPEN:
                 ' must be closed before executing.
                 dbRead.Close()
             End If
-            If Regex.IsMatch(sqlQuery, "(^[A-Z\t\n ]*INSERT | ^[A-Z\t\n ]*UPDATE | ^[A-Z\t\n ]*DELETE )+") = True Then
+            If Regex.IsMatch(sqlQuery, "(^[A-Z\t\n ]*INSERT |^[A-Z\t\n ]*UPDATE |^[A-Z\t\n ]*DELETE )+") = True Then
                 dbCom.ExecuteNonQuery()
                 'set the status to closed
                 lReadOpen = False
@@ -277,7 +279,7 @@ SQLSERVER_OPEN:
             End If
             ' The match is case sensitive. Anything the pattern does not match goes to
             ' ExecuteReader, and lAffectedRecords keeps its old value.
-            If Regex.IsMatch(sqlQuery, "(^[A-Z\t\n ]*INSERT | ^[A-Z\t\n ]*UPDATE | ^[A-Z\t\n ]*DELETE | ^[A-Z\t\n ]*CREATE |^[A-Z\t\n ]*DROP )+") = True Then
+            If Regex.IsMatch(sqlQuery, "(^[A-Z\t\n ]*INSERT |^[A-Z\t\n ]*UPDATE |^[A-Z\t\n ]*DELETE |^[A-Z\t\n ]*CREATE |^[A-Z\t\n ]*DROP )+") = True Then
                 'set the variable to indicate a non-query
                 lIsNonquery = True
                 'execute the ExecuteNonQuery method of the Command object
@@ -293,9 +295,8 @@ SQLSERVER_OPEN:
                 lReadOpen2(intIndex) = True
             End If
             Dim dtTimeSpan As System.TimeSpan = Now.Subtract(dtTimeSince)
-            ' Only the minutes, seconds and milliseconds parts are summed, so hours are left out;
-            ' 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = dtTimeSpan.Minutes * 60000 + dtTimeSpan.Seconds * 1000 + dtTimeSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(dtTimeSpan.TotalMilliseconds)
             'return true
         Catch ex As Exception
             'return the error message
