@@ -397,15 +397,15 @@ Public Class comClass
         lIconsSmall.Images.Add("exporttable", My.Resources.is_ExportTable)
         lIconsLarge.Images.Add("exporttable", My.Resources.il_ExportTable)
         lCatIconsSmall.Images.Add("exporttable", img)
-        lCatIconsLarge.Images.Add("bulkimport", img)
-        lIconsSmall.Images.Add("bulkimport", My.Resources.is_XMLexport)
-        lIconsLarge.Images.Add("bulkimport", My.Resources.il_XMLexport)
-        lCatIconsSmall.Images.Add("bulkimport", img)
-        lCatIconsLarge.Images.Add("bulkimport", img)
-        lIconsSmall.Images.Add("scriptobject", My.Resources.is_DBcompact)
-        lIconsLarge.Images.Add("scriptobject", My.Resources.il_DBcompact)
-        lCatIconsSmall.Images.Add("scriptobject", img)
-        lCatIconsLarge.Images.Add("scriptobject", img)
+        lCatIconsLarge.Images.Add("exporttable", img)
+        lIconsSmall.Images.Add("xmlexport", My.Resources.is_XMLexport)
+        lIconsLarge.Images.Add("xmlexport", My.Resources.il_XMLexport)
+        lCatIconsSmall.Images.Add("xmlexport", img)
+        lCatIconsLarge.Images.Add("xmlexport", img)
+        lIconsSmall.Images.Add("compactdatabase", My.Resources.is_DBcompact)
+        lIconsLarge.Images.Add("compactdatabase", My.Resources.il_DBcompact)
+        lCatIconsSmall.Images.Add("compactdatabase", img)
+        lCatIconsLarge.Images.Add("compactdatabase", img)
         lIconsSmall.Images.Add("scriptobject", My.Resources.is_ScriptObject)
         lIconsLarge.Images.Add("scriptobject", My.Resources.il_ScriptObject)
         lCatIconsSmall.Images.Add("scriptobject", img)
@@ -440,12 +440,14 @@ Public Class comClass
             gCommandName = PluginName
             Select Case PluginName.ToUpper
                 Case "BULKIMPORT"
+                    frm.Dispose()
                     frm = New frmCommandBulkImport
                     If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True
                     Else
                     End If
                 Case "EXPORTTABLE"
+                    frm.Dispose()
                     frm = New frmCommandExportTable
                     If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True
@@ -455,6 +457,7 @@ Public Class comClass
                     ' Cleared here and set to True before RunXMLexport, so the flag tells setup
                     ' apart from a run.
                     xmlIsRunning = False
+                    frm.Dispose()
                     frm = New frmCommandXMLexport
                     If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True
@@ -462,12 +465,14 @@ Public Class comClass
 
                     End If
                 Case "COMPACTDATABASE"
+                    frm.Dispose()
                     frm = New frmCommandDBcompact
                     If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True
                     Else
                     End If
                 Case "SCRIPTOBJECT"
+                    frm.Dispose()
                     frm = New frmCommandScriptObject
                     If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True
