@@ -59,7 +59,7 @@ Public Class frmCommandDBcompact
 
     Private Sub cmdBrowseSource_Click(sender As System.Object, e As System.EventArgs) Handles cmdBrowseSource.Click
         With OpenFileDialog1
-            .Filter = "*.mdb|"
+            .Filter = "*.mdb|*.mdb"
             ' A path containing "Torbelix\" opens the picker with no file or folder preset.
             If txtSourcefile.Text <> "" And Not txtSourcefile.Text.Contains("Torbelix\") Then
                 .InitialDirectory = IO.Path.GetDirectoryName(txtSourcefile.Text)
