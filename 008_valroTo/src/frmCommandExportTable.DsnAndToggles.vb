@@ -8,6 +8,8 @@ Partial Public Class frmCommandExportTable
 
 #Region "Connect to Database"
 
+    Private Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal henv As IntPtr) As Short
+
     'Load dsn
     Private Sub LoadDSN()
         'Connection variables
@@ -42,6 +44,7 @@ Partial Public Class frmCommandExportTable
                 cmbDSN2.Items.Add(sDSN)
             End If
         Loop
+        SQLFreeEnv(iEnv)
     End Sub
 #End Region
 
