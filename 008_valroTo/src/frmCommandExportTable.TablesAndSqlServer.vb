@@ -81,8 +81,8 @@ Partial Public Class frmCommandExportTable
                 Case "SQL SERVER"
                     database = New DatabaseSQLSERVERexport
                     database.Server = txtSQLexportServer.Text
-                    database.username = decrypt(txtSQLexportUsername)
-                    database.password = txtSQLexportPassword.Text
+                    database.username = txtSQLexportUsername.Text
+                    database.password = decrypt(txtSQLexportPassword)
                     database.Database = txtSQLexportDatabase.Text
                     database.TrustedConnection = chkSQLexportTrusted.Checked
                     database.PersistSecurityInfo = chkSQLexportPersist.Checked
