@@ -8,6 +8,8 @@ Imports esmiSECghiXXOHjvrI
 Partial Public Class frmCommandXMLexport
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
+    Private Declare Function ReleaseOdbcEnv Lib "odbc32.dll" Alias "SQLFreeEnv" (ByVal henv As IntPtr) As Int16
+
     Private Sub LoadDSN()
 
         Dim pcbDSN As Int16
@@ -49,6 +51,8 @@ Partial Public Class frmCommandXMLexport
             End If
 
         Loop Until ReturnCode <> SQL_SUCCESS
+
+        ReleaseOdbcEnv(henv)
 
     End Sub
 
