@@ -115,11 +115,11 @@ Partial Public Class frmCommandXMLexport
     End Sub
 
     ''' <summary>
-    ''' With logon checked, the credential fields, the persist option and the DSN list are all
+    ''' With logon checked, the credential fields and the persist option are all
     ''' disabled.
     ''' </summary>
     Private Sub chkSQLserverUseLogon_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSQLserverUseLogon.CheckedChanged
-        cmbDSN.Enabled = Not chkSQLserverUseLogon.Checked
+        picSQLusername.Enabled = Not chkSQLserverUseLogon.Checked
         picSQLpassword.Enabled = Not chkSQLserverUseLogon.Checked
 
         txtSQLusername.Enabled = Not chkSQLserverUseLogon.Checked
