@@ -179,7 +179,9 @@ Public Class frmXMLconfiguration
                     ' Lines are shown as read, without the indentation RefreshTagTree adds.
                     lstConfig.Items.Add(tagText)
                     Dim tagItem As New clsTagTree
-                    tagItem.Tag = tagText
+                    Dim indentLength As Integer = tagText.Length - tagText.TrimStart(" "c).Length
+                    tagItem.Offset = indentLength \ 3 + 1
+                    tagItem.Tag = tagText.TrimStart(" "c)
                     xmlTagTree.Add(tagItem)
                 Next
             End If
