@@ -18,7 +18,7 @@ Module modDBcompact
             If Data(2) = "1" Then
                 LogMessage("Interrogating DB schema: " + Data(3) + " days.", LogMessageEnum.eNormal, gAutoLog, False)
 
-                Dim MyOleDbConnection As New OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; Data Source=" & Data(1))
+                Using MyOleDbConnection As New OleDbConnection("Provider = Microsoft.Jet.OLEDB.4.0; Data Source=" & Data(1))
                 MyOleDbConnection.Open()
                 DT = MyOleDbConnection.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)
 
@@ -43,6 +43,7 @@ Module modDBcompact
                 'Close and dispose connection
                 MyOleDbConnection.Close()
                 MyOleDbConnection.Dispose()
+                End Using
             End If
 
             LogMessage("Compacting DataBase " & Data(1) & ".", LogMessageEnum.eNormal, gAutoLog, False)
