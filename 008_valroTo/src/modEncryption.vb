@@ -36,6 +36,7 @@ Module modEncryption
             End With
 
         Catch e As Exception
+            Throw
         Finally
             objTripleDESCryptoService.Clear()
             objHashMD5.Clear()
@@ -132,7 +133,7 @@ Module modEncryption
             objRijndaelManaged = New RijndaelManaged
 
         Catch
-
+            Throw
         End Try
 
         Try
@@ -150,6 +151,7 @@ Module modEncryption
             objCryptoStream.Close()
 
         Catch
+            Throw
         End Try
 
         'Grab encrypted bytes and convert into base 64-encoded result
@@ -188,7 +190,7 @@ Module modEncryption
                 'Truncate if length is more than 32
                 vstrDecryptionKey = Left(vstrDecryptionKey, 32)
             Else
-                vstrDecryptionKey = vstrDecryptionKey & StrDup(32 - Len(vstrDecryptionKey), Chr(6))
+                vstrDecryptionKey = vstrDecryptionKey & StrDup(32 - Len(vstrDecryptionKey), Chr(0))
             End If
 
             bytKey = System.Text.Encoding.Default.GetBytes(vstrDecryptionKey.ToCharArray)
@@ -204,7 +206,7 @@ Module modEncryption
             ' Handle the SystemException that is thrown if
             ' vstrDecryptionKey cannot be converted to a byte
             ' array or if no padding was used, etc.
-
+            Throw
         End Try
 
         Try
@@ -219,6 +221,8 @@ Module modEncryption
             objMemoryStream.Close()
             objCryptoStream.Close()
 
+        Catch ex As CryptographicException
+            Throw
         Catch
 
         End Try
