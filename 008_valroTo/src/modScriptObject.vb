@@ -94,7 +94,7 @@ Module modScriptObject
                         Do While cn.Read().Read() = True
                             t &= cn.Read(My.Resources.SID2175).ToString.Trim & My.Resources.SID2176
                         Loop
-                        t = t.Substring(0, t.Length - 2) & My.Resources.SID2177
+                        t = t.Substring(0, Math.Max(0, t.Length - 2)) & My.Resources.SID2177
                         Save2Variable(DataOrg(14), t)
                         LogMessage(My.Resources.SID2178 & DataOrg(14), LogMessageEnum.eNormal, gAutoLog, False)
                     Else
@@ -110,7 +110,7 @@ Module modScriptObject
                         Do While cn.Read().Read() = True
                             t &= cn.Read(My.Resources.SID2185).ToString.Trim & My.Resources.SID2186
                         Loop
-                        t = t.Substring(0, t.Length - 2) & My.Resources.SID2187
+                        t = t.Substring(0, Math.Max(0, t.Length - 2)) & My.Resources.SID2187
                         Save2Variable(DataOrg(19), t)
                         LogMessage(My.Resources.SID2188 & DataOrg(19), LogMessageEnum.eNormal, gAutoLog, False)
                     Else
