@@ -10,7 +10,7 @@ Friend Class ChangeCulture
     Private Const LOCALE_SYSTEM_DEFAULT As Integer = &H800
     Private Const LOCALE_SLIST As Integer = 12
     Private Const WM_SETTINGCHANGE As UInteger = &H1A
-    Private Shared HWND_BROADCAST As IntPtr
+    Private Shared HWND_BROADCAST As IntPtr = New IntPtr(&HFFFF)
 
 
     ''' <summary>
