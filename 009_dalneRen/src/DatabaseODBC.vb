@@ -104,6 +104,7 @@ Friend Class DatabaseODBC
                 lConn = lConn & "DATABASE=" & lDatabase & ";"
             End If
 
+            If dbCon IsNot Nothing Then Close()
             dbCon = New OdbcConnection(lConn)
             ' The timeout is set through the property rather than the string, and must be set
             ' before Open.
@@ -127,6 +128,8 @@ Friend Class DatabaseODBC
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lReadOpen = False
+        lOpen = False
     End Sub
 
     Public Function Query(ByVal sqlQuery As String) As Boolean
