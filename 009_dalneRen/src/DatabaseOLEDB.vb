@@ -61,6 +61,7 @@ Public ReadOnly Property Connection As OleDbConnection
 Public Function Open() As Boolean
         Try
             lReadOpen = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(lDataSource)
             dbCon.Open()
 
@@ -68,6 +69,7 @@ Public Function Open() As Boolean
             ' Failures return False and keep their text in ErrorMessage; a later success does not
             ' clear it.
             lErrorMessage = "OLE DB error: " & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -87,12 +89,12 @@ Public Function Query(ByVal sqlQuery As String) As Boolean
             If lReadOpen = True Then
                 dbRead.Close()
             End If
-            If Regex.IsMatch(sqlQuery, "[INSERT|UPDATE|DELETE|REPLACE]") Then
-                dbRead = cmd.ExecuteReader
-                lReadOpen = True
-            Else
+            If Regex.IsMatch(sqlQuery, "^\s*(INSERT|UPDATE|DELETE|REPLACE)\b", RegexOptions.IgnoreCase) Then
                 cmd.ExecuteNonQuery()
                 lReadOpen = False
+            Else
+                dbRead = cmd.ExecuteReader
+                lReadOpen = True
             End If
 
         Catch ex As Exception
