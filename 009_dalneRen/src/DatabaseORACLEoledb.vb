@@ -89,6 +89,7 @@ Friend Class DatabaseORACLEoledb
             lReadOpen = False
             lConn = "Provider=OraOLEDB.Oracle;"
             lConn = lConn & "Data Source=" & lDataSource & ";"
+            lConn = lConn & "Connect Timeout=" & dbConnectTimeout & ";"
 
             ' OSAuthent=1 logs on with the operating-system account. The username and password are
             ' then left out of the string.
@@ -98,6 +99,7 @@ Friend Class DatabaseORACLEoledb
                 lConn += "User ID=" & lUsername & ";" & "Password=" & lPassword & ";"
             End If
 
+            If dbCon IsNot Nothing Then Close()
             dbCon = New OleDbConnection(lConn)
             dbCon.Open()
         Catch eX As System.Exception
@@ -116,6 +118,7 @@ Friend Class DatabaseORACLEoledb
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lOpen = False
     End Sub
 
     Public Function Query(ByVal sqlQuery As String) As Boolean
