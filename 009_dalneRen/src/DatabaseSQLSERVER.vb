@@ -121,6 +121,7 @@ Friend Class DatabaseSQLSERVER
                 lConn = lConn & "Integrated Security=False;" & "User ID=" & lUsername & ";Password=" & lPassword & ";"
             End If
 
+            If dbCon IsNot Nothing Then Close()
             dbCon = New OleDbConnection(lConn)
             dbCon.Open()
 
@@ -129,7 +130,7 @@ Friend Class DatabaseSQLSERVER
             Return False
         End Try
 
-        ' lOpen is set only after Open succeeds, so a failed Open leaves it unchanged.
+        ' lOpen is set only after Open succeeds, so a failed Open leaves it False.
         lOpen = True
         Return True
     End Function
@@ -141,6 +142,7 @@ Friend Class DatabaseSQLSERVER
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lOpen = False
     End Sub
 
     Public Function Query(ByVal sqlQuery As String) As Boolean
