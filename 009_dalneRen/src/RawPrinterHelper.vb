@@ -24,7 +24,7 @@ Public Class RawPrinterHelper
     'winspool
     <DllImport("winspool.Drv", EntryPoint:="OpenPrinterW", SetLastError:=True, CharSet:=CharSet.Unicode, ExactSpelling:=True, CallingConvention:=CallingConvention.StdCall)> _
         Public Shared Function OpenPrinter(ByVal src As String, ByRef hPrinter As IntPtr, _
-            ByVal pd As Long) As Boolean
+            ByVal pd As IntPtr) As Boolean
     End Function
     'winspool
     <DllImport("winspool.Drv", EntryPoint:="ClosePrinter", SetLastError:=True, CharSet:=CharSet.Unicode, ExactSpelling:=True, CallingConvention:=CallingConvention.StdCall)> _
@@ -70,7 +70,7 @@ Public Class RawPrinterHelper
             pi.pDataType = "RAW"
 
             bSuccess = False
-            If OpenPrinter(szPrinterName, hPrinter, 0) = True Then
+            If OpenPrinter(szPrinterName, hPrinter, IntPtr.Zero) = True Then
                 ' Level 1 tells the spooler that pi is a DOC_INFO_1 structure.
                 If (StartDocPrinter(hPrinter, 1, pi) = True) Then
                     If StartPagePrinter(hPrinter) = True Then
@@ -109,7 +109,7 @@ Public Class RawPrinterHelper
 
         Dim bSuccess As Boolean
         Try
-            Dim fs As New FileStream(szFileName, FileMode.Open)
+            Dim fs As New FileStream(szFileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             Dim br As New BinaryReader(fs)
             Dim bytes(fs.Length) As Byte
             Dim pseg As IntPtr
