@@ -97,6 +97,7 @@ Public Class clsWordDoc
 
     Catch ex As Exception
       ' leave bumbling honor to caller - hopefully they have a logger - I don't
+      Throw
     End Try
   End Sub
   Public Sub InsertPageBreak()
