@@ -437,21 +437,25 @@ Imports dalneRen.modDatabaseObjectsPlugins
         ' Command names match case-insensitively.
         Select Case PluginName.ToUpper
             Case "MOVEFILE"
+                Result.Dispose()
                 Result = New frmCommandMoveFile()
                 If Result.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                     lSetupCanceled = True
                 End If
             Case "PURGEFILE"
+                Result.Dispose()
                 Result = New frmCommandPurgeFile()
                 If Result.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                     lSetupCanceled = True
                 End If
             Case "CREATEDIRECTORY"
+                Result.Dispose()
                 Result = New frmCommandCreateDirectory()
                 If Result.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                     lSetupCanceled = True
                 End If
             Case "REMOVEDIRECTORY"
+                Result.Dispose()
                 Result = New frmCommandRemoveDirectory()
                 If Result.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                     lSetupCanceled = True
