@@ -26,7 +26,7 @@ Public Class frmCommandExportXLS2PDF
         Next
 
         'some default values
-        cmbPageSize.Text = "11x17"
+        cmbPageSize.Text = [Enum].GetName(GetType(Excel.XlPaperSize), Excel.XlPaperSize.xlPaper11x17)
 
         'set results of earlier input...
 

@@ -39,6 +39,7 @@ Namespace Microsoft.Office.Interop.Excel
         xlPaperB4 = 12
         xlPaperB5 = 13
         xlPaperTabloid = 3
+        xlPaper11x17 = 17
     End Enum
 
     Public Class Application
