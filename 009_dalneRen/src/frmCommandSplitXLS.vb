@@ -83,7 +83,7 @@ Public Class frmCommandSplitXLS
         With FolderBrowserDialog1
             .Description = "Where to save the output file."
 
-            If txtOutput.Text <> "" And Not txtOutput.Text.Contains(":") Then
+            If txtOutput.Text <> "" And txtOutput.Text.Contains(":") Then
                 .SelectedPath = System.IO.Path.GetDirectoryName(txtOutput.Text)
             Else : .SelectedPath = ""
             End If
@@ -98,7 +98,7 @@ Public Class frmCommandSplitXLS
         With OpenFileDialog1
             ' "*.xls*" matches both .xls and .xlsx files.
             .Filter = "Microsoft Excel Files|*.xls*"
-            If txtExcelfile.Text <> "" And Not txtExcelfile.Text.Contains(":") Then
+            If txtExcelfile.Text <> "" And txtExcelfile.Text.Contains(":") Then
                 .InitialDirectory = System.IO.Path.GetDirectoryName(txtExcelfile.Text)
                 .FileName = System.IO.Path.GetFileName(txtExcelfile.Text)
             Else : .FileName = ""
