@@ -8,10 +8,10 @@ Imports System.IO
 ''' </summary>
 Module modExportDOC2PDF
 
-    Private Declare Function WriteProfileString Lib "kernel32" Alias "WriteProfileStringA" (ByVal lpszSection As String, ByVal lpszKeyName As String, ByVal lpszString As String) As Long
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lparam As String) As Long
-    Private Const HWND_BROADCAST As Long = &HFFFF
-    Private Const WM_WININICHANGE As Long = &H1A
+    Private Declare Function WriteProfileString Lib "kernel32" Alias "WriteProfileStringA" (ByVal lpszSection As String, ByVal lpszKeyName As String, ByVal lpszString As String) As Integer
+    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lparam As String) As Integer
+    Private Const HWND_BROADCAST As Integer = &HFFFF
+    Private Const WM_WININICHANGE As Integer = &H1A
     ' Overwrite modes (Data(3)) as the Export*2PDF forms store "always overwrite" in gData(2).
     Friend Const mckForcedCreatePDF As String = "True"
     Friend Const mckCreateOnefilePDF As String = "False"
@@ -26,7 +26,7 @@ Module modExportDOC2PDF
 
         Try
 
-            If SystemInformation.UserName.ToUpper = "NT AUHORITY\SYSTEM" Then
+            If SystemInformation.UserName.ToUpper = "SYSTEM" Then
                 LogMessage("Export DOC to PDF with Word only can use under User account" _
                 , modCommon.LogMessageEnum.eError _
                 , True, False)
@@ -97,6 +97,10 @@ Module modExportDOC2PDF
             LogMessage("Error occurs in: " & gCommandName & ". " & ex.Message _
                        , modCommon.LogMessageEnum.eError _
                        , True, False)
+            If sDefaultPrinter IsNot Nothing AndAlso Data(12) <> "" AndAlso Data(12) <> ("%FLODfltPrinter%") _
+                       AndAlso sDefaultPrinter.ToUpper <> Data(12).ToUpper Then
+                SetDefaultPrinter(sDefaultPrinter, "", "")
+            End If
             Exit Sub
         Finally
             ' Runs on every exit, including the early Exit Sub returns, so Word is always
