@@ -8,8 +8,8 @@ Imports System.IO
 ''' </summary>
 Module modExportXLS2PDF
 
-    Private Declare Function WriteProfileString Lib "kernel32" Alias "WriteProfileStringA" (ByVal lpszSection As String, ByVal lpszKeyName As String, ByVal lpszString As String) As Long
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lparam As String) As Long
+    Private Declare Function WriteProfileString Lib "kernel32" Alias "WriteProfileStringA" (ByVal lpszSection As String, ByVal lpszKeyName As String, ByVal lpszString As String) As Integer
+    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lparam As String) As IntPtr
     Private Const HWND_BROADCAST As Long = &HFFFF
     Private Const WM_WININICHANGE As Long = &H1A
 
@@ -21,7 +21,7 @@ Module modExportXLS2PDF
         Dim oExcel As New clsExcel
         Dim sDefaultPrinter As String
         Try
-            If SystemInformation.UserName.ToUpper = "NT AUHORITY\SYSTEM" Then
+            If SystemInformation.UserName.ToUpper = "SYSTEM" Then
                 LogMessage("Export XLS to PDF (via Excel) can not use in this version of FLOW for flsm because property problem. Please change to using with FLOW for Excel instead or using new version of FLOW" _
                 , modCommon.LogMessageEnum.eError _
                 , True, False)
@@ -89,6 +89,10 @@ Module modExportXLS2PDF
             LogMessage("Error occurs in: " & gCommandName & ". " & ex.Message _
                        , modCommon.LogMessageEnum.eError _
                        , True, False)
+            If sDefaultPrinter IsNot Nothing AndAlso Data(16) <> "" AndAlso Data(16) <> ("%FLODfltPrinter%") _
+                       AndAlso sDefaultPrinter.ToUpper <> Data(16).ToUpper Then
+                SetDefaultPrinter(sDefaultPrinter, "", "")
+            End If
             Exit Sub
         Finally
             ' Runs on every exit, including the early Exit Sub returns, so Excel is always
@@ -107,7 +111,7 @@ Module modExportXLS2PDF
             DeviceString = PrinterName & "," & DriverName & "," & PrinterPort
             WriteProfileString("windows", "Device", DeviceString)
             ' The broadcast tells running applications to reread the default printer.
-            SendMessage(HWND_BROADCAST, WM_WININICHANGE, 0, "windows")
+            SendMessage(New IntPtr(HWND_BROADCAST), CInt(WM_WININICHANGE), IntPtr.Zero, "windows")
 
             Return
         Catch ex As Exception
