@@ -53,6 +53,8 @@ Module modFilterLog
 
 ErrHandler:
         LogMessage(">>> ERROR in " & gCommandName & ": " & Err.Description, LogMessageEnum.eError, True)
+        If oFileRead IsNot Nothing Then oFileRead.Close()
+        If oFileWrite IsNot Nothing Then oFileWrite.Close()
 
     End Sub
 
