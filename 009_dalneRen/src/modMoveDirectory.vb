@@ -7,6 +7,7 @@ Imports System.IO
 Module modMoveDirectory
     Dim moveError As Boolean = False
     Friend Sub RunMoveDirectory(ByVal Data() As String, ByVal orgData() As String)
+        moveError = False
         Try
             ' Trailing backslashes are stripped so the last-segment split below and the later path
             ' joins work. An empty path throws here and is logged by the outer handler.
