@@ -63,6 +63,7 @@ Module modPS2PDF
 ErrHand:
         ' An error skips cleanup, so the PostScript source is never deleted after a failure here.
         LogMessage(">>> ERROR in " & gCommandName & " (phase=" & strPhase & "): " & Err.Description, LogMessageEnum.eError, True)
+        gMessages = New Collection
     End Sub
 
     Private Sub SaveLogfile(ByVal PDFfile As String)
@@ -70,7 +71,7 @@ ErrHand:
 
         Dim sMessage As String
         For Each sMessage In gMessages
-            IO.File.AppendAllText(IO.Path.GetDirectoryName(PDFfile) & "\" & IO.Path.GetFileNameWithoutExtension(PDFfile) & ".log", sMessage)
+            IO.File.AppendAllText(IO.Path.GetDirectoryName(PDFfile) & "\" & IO.Path.GetFileNameWithoutExtension(PDFfile) & ".log", sMessage & Environment.NewLine)
         Next
         LogMessage("Saved logfile [" & IO.Path.GetDirectoryName(PDFfile) & "\" & IO.Path.GetFileNameWithoutExtension(PDFfile) & ".log]", LogMessageEnum.eNormal, gAutoLog)
         Exit Sub
