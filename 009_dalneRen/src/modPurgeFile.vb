@@ -8,6 +8,7 @@ Module modPurgeFile
     ''' </summary>
     Friend Sub RunPurgeFile(ByVal Data() As String, ByVal orgData() As String)
         On Error GoTo ErrHand
+        bDidSomething = False
 
         Dim fInfo As IO.FileInfo
         Dim dInfo As IO.DirectoryInfo
@@ -17,7 +18,7 @@ Module modPurgeFile
         Select Case Data(3)
             Case "FILE"
                 fInfo = New IO.FileInfo(Data(2))
-                Call ProcesFile(fInfo, Data(1), Data(7), Data(8), Data(9), Data(2))
+                Call ProcesFile(fInfo, Data(1), Data(7), Data(8), Data(9), fInfo.DirectoryName)
             Case "DIR"
                 dInfo = New IO.DirectoryInfo(Data(2))
 
