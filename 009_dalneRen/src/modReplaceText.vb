@@ -20,6 +20,8 @@ Module modReplaceText
         Dim lLine As Integer = 0
         Dim sSourceBookmark As String = ""
         Dim sDestinBookmark As String = ""
+        Dim sr As IO.StreamReader = Nothing
+        Dim sw As IO.StreamWriter = Nothing
 
         On Error GoTo PROC_ERR
 
@@ -43,10 +45,10 @@ Module modReplaceText
         Dim SourceFile As New FileInfo(Data(1))
 
         'Create the reader & writer
-        Dim sr As New IO.StreamReader(Data(1), System.Text.Encoding.Default)
+        sr = New IO.StreamReader(Data(1), System.Text.Encoding.Default)
         ' The writer appends, so existing content in Data(7) is kept and the results follow it.
         ' The temp file starts empty, so appending adds nothing extra there.
-        Dim sw As New IO.StreamWriter(sTempfile, True, System.Text.Encoding.Default)
+        sw = New IO.StreamWriter(sTempfile, True, System.Text.Encoding.Default)
 
         'Do the replacing
         While Not sr.EndOfStream
@@ -86,8 +88,24 @@ PROC_EXIT:
 
 PROC_ERR:
         LogMessage(">>> ERROR in " & gCommandName & ": " & Err.Description, LogMessageEnum.eError, True)
+        CloseAndDeleteTemp(sr, sw, If(Data(8) = "1", sTempfile, ""))
         GoTo PROC_EXIT
 
+    End Sub
+
+    Private Sub CloseAndDeleteTemp(ByVal sr As IO.StreamReader, ByVal sw As IO.StreamWriter, ByVal sTempfile As String)
+        Try
+            If sr IsNot Nothing Then sr.Close()
+        Catch
+        End Try
+        Try
+            If sw IsNot Nothing Then sw.Close()
+        Catch
+        End Try
+        Try
+            If sTempfile <> "" Then File.Delete(sTempfile)
+        Catch
+        End Try
     End Sub
 
     ''' <summary>
