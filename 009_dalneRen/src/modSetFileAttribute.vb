@@ -39,7 +39,7 @@ Module modSetFileAttribute
             Select Case Data(7)
                 Case "ABSOLUTE"
                     ' Each flag is added at most once to 0, so + works like Or here.
-                    If Data(2) = "1" Then lAttr = lAttr + System.IO.FileAttributes.Normal : sMsgText = sMsgText & "Normal"
+                    If Data(2) = "1" Then lAttr = lAttr + System.IO.FileAttributes.Normal : sMsgText = sMsgText & "Normal,"
                     If Data(3) = "1" Then lAttr = lAttr + System.IO.FileAttributes.ReadOnly : sMsgText = sMsgText & "ReadOnly,"
                     If Data(4) = "1" Then lAttr = lAttr + System.IO.FileAttributes.Hidden : sMsgText = sMsgText & "Hidden,"
                     If Data(5) = "1" Then lAttr = lAttr + System.IO.FileAttributes.System : sMsgText = sMsgText & "System,"
@@ -159,7 +159,7 @@ Module modSetFileAttribute
             If Data(13) = "1" Then file.LastWriteTime = newLastWriteTime
 
             'Message
-            LogMessage(sMsgText, LogMessageEnum.eError, gAutoLog)
+            LogMessage(sMsgText, LogMessageEnum.eNormal, gAutoLog)
         End If
 
 PROC_EXIT:
