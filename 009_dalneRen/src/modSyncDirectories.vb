@@ -16,6 +16,7 @@ Module modSyncDirectories
     Private gSourceDir As String
     Private bUseCRC As Boolean
     Private bContinueOnError As Boolean
+    Private bListError As Boolean
 
     Friend Sub RunSyncDirectories(ByVal Data() As String, ByVal orgData() As String)
         On Error GoTo Err_
@@ -28,7 +29,9 @@ Module modSyncDirectories
         LogMessage("-- Reading contents of Master directory [" & Data(1) & "]...", LogMessageEnum.eNormal, gAutoLog)
         gSourceDir = Data(1)
         gMasterDir = New Collection
+        bListError = False
         CreateTreeList(Data(1), CType(Data(2), Boolean), CType(Data(3), Boolean), gMasterDir)
+        Dim fMasterListed As Boolean = Not bListError
 
         LogMessage("-- Reading contents of Slave directory [" & Data(4) & "]...", LogMessageEnum.eNormal, gAutoLog)
         ' ListFiles builds each FileSubdir relative to gSourceDir, so it has to point at the
@@ -48,7 +51,7 @@ Module modSyncDirectories
         If Data(6) = "0" Or Data(5) = "1" Then LogMessage(" • slaveDirectory [" & Data(4) & "] contains " & gSlaveDir.Count.ToString & " item(s)", LogMessageEnum.eNormal, gAutoLog)
 
         'delete surplus files
-        If Data(5) = "1" Then
+        If Data(5) = "1" AndAlso fMasterListed Then
             LogMessage("-- Checking if surplus files need to be deleted from [" & Data(4) & "]...", LogMessageEnum.eNormal, gAutoLog)
             For Each slaveItem In gSlaveDir
                 fIsDeleted = False
@@ -165,12 +168,13 @@ Err_:
             ' Existing target files are overwritten.
             IO.File.Copy(strSource, strDestination, True)
         Catch ex As Exception
-            ' The error is logged in both cases and never rethrown. bContinueOnError only chooses
-            ' the log level, and the sync always moves on.
+            ' The error is logged in both cases. When bContinueOnError is False it is rethrown,
+            ' which stops the sync; otherwise the sync moves on.
             If bContinueOnError Then
                 LogMessage(">>> WARNING copying file: " & ex.Message, LogMessageEnum.eWarning, True)
             Else
                 LogMessage(">>> ERROR copying file: " & ex.Message, LogMessageEnum.eError, True)
+                Throw
             End If
         End Try
     End Sub
@@ -228,6 +232,7 @@ Err_:
         ListFiles(dir_info, IncludeSubdir, IncludeHidden, colResult)
         Exit Sub
 Err_:
+        bListError = True
         LogMessage(">>> ERROR in CreateTreeList: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
 
@@ -252,15 +257,12 @@ Err_:
                 End If
                 newItem.Filename = file_info.Name
                 newItem.Filesize = file_info.Length
-                ' Date comparisons during sync use the creation time, not the last write time.
-                newItem.FileTimeStamp = file_info.CreationTime
+                ' Date comparisons during sync use the last write time, not the creation time.
+                newItem.FileTimeStamp = file_info.LastWriteTime
                 If bUseCRC Then
                     ' The file is opened read-only while still allowing other readers, and it is
                     ' read only to compute the checksum.
-                    Dim fs As New IO.FileStream(file_info.FullName, IO.FileMode.Open, _
-                                                IO.FileAccess.Read, IO.FileShare.Read, 8192)
-                    newItem.FileCRC = objFile.GetCrc32(fs)
-                    fs.Close()
+                    newItem.FileCRC = GetFileCrc(objFile, file_info.FullName)
                 End If
                 newItem.isFile = True
                 colResult.Add(newItem)
@@ -295,8 +297,16 @@ Err_:
 ' An error stops listing the rest of this folder and its remaining subfolders. Items already added
 ' stay in colResult.
 Err_:
+        bListError = True
         LogMessage(">>> ERROR in ListFiles: " & Err.Description, LogMessageEnum.eError, True)
     End Sub
+
+    Private Function GetFileCrc(ByVal objFile As CRC32, ByVal strFile As String) As Integer
+        Using fs As New IO.FileStream(strFile, IO.FileMode.Open, _
+                                      IO.FileAccess.Read, IO.FileShare.Read, 8192)
+            Return objFile.GetCrc32(fs)
+        End Using
+    End Function
 
     'recursieve procedure to make a tree list of the specified subdirectories
     Private Sub CreateTreeListDir(ByVal strDirectory As String, ByVal IncludeSubdir As Boolean, ByRef colResult As Collection)
