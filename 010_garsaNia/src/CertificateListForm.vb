@@ -130,6 +130,7 @@ Public Class CertificateListForm
             Next
 
             If (menuOptionsAllLocations.Checked) Then
+                RemoveLocations()
                 AddLocations()
             End If
         Else
@@ -177,11 +178,15 @@ Public Class CertificateListForm
     Private Sub RemoveLocations()
         Dim i As Integer
 
-        ' This assumes the first two root nodes are CurrentUser and LocalMachine from BuildTree.
-        ' Everything after them was added by AddLocations. Running backwards keeps the unvisited
-        ' indices valid.
-        For i = treeView.Nodes.Count - 1 To 2 Step -1
-            treeView.Nodes.RemoveAt(i)
+        ' Everything but CurrentUser and LocalMachine from BuildTree was added by AddLocations;
+        ' either of the two is missing where none of its stores opened. Running backwards keeps
+        ' the unvisited indices valid.
+        For i = treeView.Nodes.Count - 1 To 0 Step -1
+            Select Case CType(treeView.Nodes(i).Tag, Briderix.PowerTCP.Ftp.CertificateStoreLocation)
+                Case Briderix.PowerTCP.Ftp.CertificateStoreLocation.CurrentUser, Briderix.PowerTCP.Ftp.CertificateStoreLocation.LocalMachine
+                Case Else
+                    treeView.Nodes.RemoveAt(i)
+            End Select
         Next
     End Sub
 
@@ -267,7 +272,7 @@ Public Class CertificateListForm
             Else
                 lblStatus.Text = store.Count & " Certificates"
             End If
-            lblStatus.Text = lblStatus.Text & " in " & store.Name & " store"
+            lblStatus.Text = lblStatus.Text & " in " & store.Name.ToString() & " store"
         Else
             lblStatus.Text = "Select a store to view the certificates"
         End If
