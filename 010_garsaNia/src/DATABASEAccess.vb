@@ -105,6 +105,7 @@ Friend Class DatabaseACCESS
             '------------------------------------------------------------------------------------------
             ' OPEN ODBC CONNECTION TO THE MDB FILE
             '------------------------------------------------------------------------------------------
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection("Driver={Microsoft Access Driver (*.mdb)}; DBQ=" & lMDB & ";")
 
             ' SET TIMEOUT
@@ -116,6 +117,7 @@ Friend Class DatabaseACCESS
 
         Catch e As Exception
             lErrorMessage = e.Message
+            lOpen = False
             Return False
 
         End Try
@@ -176,7 +178,11 @@ Friend Class DatabaseACCESS
                 lReadOpen = False
 
                 ' The affected row count is not kept.
-                dbCmd.ExecuteNonQuery()
+                Try
+                    dbCmd.ExecuteNonQuery()
+                Finally
+                    dbCmd.Dispose()
+                End Try
 
             End If
 
