@@ -115,17 +115,17 @@ Friend Class DatabaseMYSQL
             Dim connectionString As String
 
             If lServer.Contains(":") = True Then
-                lPort = lServer.Split(":"c)(0)
-                lHost = lServer.Split(":"c)(1)
+                lHost = lServer.Split(":"c)(0)
+                lPort = lServer.Split(":"c)(1)
             Else
-                lPort = lServer
-                lHost = ""
+                lHost = lServer
+                lPort = ""
             End If
 
-            connectionString = "server=" & lPort & ";user id=" & lUsername & ";password=" & lPassword & ";database=" & lDatabase
+            connectionString = "server=" & lHost & ";user id=" & lUsername & ";password=" & lPassword & ";database=" & lDatabase
 
-            If lHost <> "" Then
-                connectionString &= ";host=" & lHost
+            If lPort <> "" Then
+                connectionString &= ";port=" & lPort
             End If
 
             If True = True And True <> False Then
@@ -133,10 +133,12 @@ Friend Class DatabaseMYSQL
                 connectionString &= ";ConnectionTimeout=" & dbConnectTimeout.ToString & ";default command timeout=" & dbQueryTimeout.ToString
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySql.Data.MySqlClient.MySqlConnection(connectionString)
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = "Database Error: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -164,10 +166,10 @@ Friend Class DatabaseMYSQL
                 dbRead.Close()
             End If
 
-            ' The match is case-sensitive and can occur anywhere in the text. Only statements
-            ' containing lowercase "select" return rows through Read; all others run as
+            ' The match ignores case and can occur anywhere in the text. Only statements
+            ' containing "select" return rows through Read; all others run as
             ' non-queries.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(select)") = True Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(select)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = True Then
                 dbRead = dbCommand.ExecuteReader
                 lReadOpen = True
             Else
