@@ -100,7 +100,7 @@ Imports System.Text.RegularExpressions
 
     ''' <summary>
     ''' Builds the connection string from whichever of username, password and database are
-    ''' non-empty, then connects. Returns False on failure and leaves isOpen as it was.
+    ''' non-empty, then connects. Returns False on failure and sets isOpen to False.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -111,22 +111,23 @@ Imports System.Text.RegularExpressions
             lReadOpen2 = False
 
             ' Data Source
-            _connectionString = "Data Source=" & lDataSource & ";"
+            _connectionString = "DSN=" & lDataSource & ";"
 
             ' Username
             If lUsername <> "" Then
                 ' use username
-                _connectionString &= ";User ID=" & lUsername & ";"
+                _connectionString &= ";UID=" & lUsername & ";"
 
             End If
 
             If lPassword <> "" Then
-                _connectionString &= ";Password=" & lPassword & ";"
+                _connectionString &= ";PWD=" & lPassword & ";"
             End If
             If lDatabase <> "" Then
-                _connectionString &= ";Initial Catalog=" & lDatabase & ";"
+                _connectionString &= ";DATABASE=" & lDatabase & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(_connectionString)
             ' Setting Connection Timeout, Default is 15 second(s)
             dbCon.ConnectionTimeout = dbConnectTimeout
@@ -140,6 +141,7 @@ Imports System.Text.RegularExpressions
 
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
