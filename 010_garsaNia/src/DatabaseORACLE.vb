@@ -50,7 +50,7 @@ Imports System.Text.RegularExpressions
 			If tableName = "" Then
 				SchemaColumns = dbCon.GetSchema("Columns")
 			Else
-				SchemaColumns = dbCon.GetSchema("Columns", New String() {Nothing, Nothing, tableName, Nothing})
+				SchemaColumns = dbCon.GetSchema("Columns", New String() {Nothing, tableName, Nothing})
 			End If
 		End Get
 	End Property
@@ -109,6 +109,7 @@ Imports System.Text.RegularExpressions
 			lReadOpen = False
 			lReadOpen2 = False
 
+			If Not dbCon Is Nothing Then dbCon.Close()
 			' Values go into the string as given. Connect Timeout is in seconds; with no
 			' constructor here both timeouts stay 0 unless set.
 			dbCon = New OracleConnection("Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
@@ -117,11 +118,12 @@ Imports System.Text.RegularExpressions
 			
 		Catch ex As Exception
 			lErrorMessage = "Failed the [Open] operation with the following message: " & ex.Message
+			lOpen = False
 			Open = False
 			Exit Function
 		End Try
 		
-		' Set only after dbCon.Open succeeds; a failed Open leaves the flag as it was.
+		' Set only after dbCon.Open succeeds; a failed Open sets the flag back to False.
 		lOpen = True
 		
 		Open = True
@@ -152,7 +154,7 @@ Imports System.Text.RegularExpressions
 			
 			''If true, then it's something like an update query or the like.
 			''If false, then an Execute statement that returns data.
-			If Not Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
+			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
 				dbComm.ExecuteNonQuery()
 				
 				lReadOpen = False
@@ -207,10 +209,10 @@ Imports System.Text.RegularExpressions
 				dbRead2.Close()
 			End If
 
-			If Not Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
+			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
 				dbComm.ExecuteNonQuery()
 
-				lReadOpen = False
+				lReadOpen2 = False
 			Else
 				dbRead2 = dbComm.ExecuteReader()
 
