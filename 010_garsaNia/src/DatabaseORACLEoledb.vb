@@ -154,6 +154,7 @@ Imports System.Text.RegularExpressions
 				cString = cString & "User Id=" & lUsername & ";Password=" & lPassword & ";"
 			End If
 			
+			If Not dbCon Is Nothing Then dbCon.Close()
 			' With TrustedConnection, "User Id=/" asks Oracle for an operating-system login, and
 			' Username and Password are not used.
 			dbCon = New OleDbConnection(cString)
@@ -162,11 +163,12 @@ Imports System.Text.RegularExpressions
 			
 		Catch ex As Exception
 			lErrorMessage = ex.Message
+			lOpen = False
 			Open = False
 			Exit Function
 		End Try
 		
-		' Set only on success; a failed Open leaves the flag as it was.
+		' Set only on success; a failed Open sets the flag back to False.
 		lOpen = True
 		
 		Open = True
@@ -196,7 +198,7 @@ Imports System.Text.RegularExpressions
 
 	        ''If true, then it's something like an update query or the like.
 	        ''If false, then an Execute statement that returns data.
-			If Not Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
+			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
 				dbComm.ExecuteNonQuery()
 				
 				lReadOpen = False
