@@ -172,21 +172,20 @@ Imports System.Text.RegularExpressions
                 _connectionString = _connectionString & "uid=" & lUsername & ";pwd=" & lPassword & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(_connectionString)
             dbCon.Open()
 
             ' mengambil selisih waktu
             spInBuilt = Now.Subtract(dtGetTime)
-            ' Example: 1 min 2 s 345 ms gives 60000 + 2000 + 345 = 62345 ms. Whole hours are not
-            ' included.
-            lLastTimeDuration = (spInBuilt.Minutes * 60000) + _
-                                (spInBuilt.Seconds * 1000) + _
-                                spInBuilt.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2 s 345 ms gives 62345.
+            lLastTimeDuration = CInt(spInBuilt.TotalMilliseconds)
 
             lOpen = True
             Return True
         Catch ex As Exception
             lErrorMessage = "ERROR : " & ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
@@ -218,9 +217,11 @@ Imports System.Text.RegularExpressions
             If Regex.IsMatch(sqlQuery, Chr(83) & Chr(69) & Chr(76) & Chr(69) & Chr(67) & Chr(84)) Then
                 dbRead = dbCom.ExecuteReader()
                 lReadOpen = True
+                lIsNonquery = False
             Else
-                dbCom.ExecuteNonQuery()
+                lAffectedRecords = dbCom.ExecuteNonQuery()
                 lReadOpen = False
+                lIsNonquery = True
             End If
 
             Return True
