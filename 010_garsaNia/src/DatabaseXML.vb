@@ -216,7 +216,7 @@ Friend Class DatabaseXML
                 'First we try to find the default namespace....
                 If Regex.IsMatch(lLine, "xmlns=""[^\<\>]+""", RegexOptions.IgnoreCase) Then
 
-                    Dim lData As String = Regex.Replace(lLine, "^[^\<\>]*xmlns=""(?<defaultNamespace>[^\<\>]+)"".*?$", "${defaultNamespace}")
+                    Dim lData As String = Regex.Replace(lLine, "^.*?xmlns=""(?<defaultNamespace>[^\<\>\""]+)"".*?$", "${defaultNamespace}")
 
                     'A doc should not have 2 default NS, so knowing this, no worries here
                     xMAN.AddNamespace("", lData)
@@ -227,7 +227,7 @@ Friend Class DatabaseXML
 
 
                     'Remove the declaration so it does not disturb the second kind of declaration
-                    lLine = Regex.Replace(lLine, "\s*xmlns=""[^\<\>]+""", "")
+                    lLine = Regex.Replace(lLine, "\s*xmlns=""[^\<\>\""]+""", "")
 
                 End If
 
@@ -272,11 +272,8 @@ Friend Class DatabaseXML
             End While
 
             Dim lDuration As TimeSpan = Now.Subtract(lStarttime)
-            ' Only minutes, seconds and milliseconds are added together. For example, 2 min 3.004
-            ' s gives 123004.
-            lLastTimeDuration = lDuration.Minutes * 60000 + _
-                lDuration.Seconds * 1000 + _
-                lDuration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3.004 s gives 123004.
+            lLastTimeDuration = CInt(lDuration.TotalMilliseconds)
 
 
             'all done fine
@@ -286,7 +283,7 @@ Friend Class DatabaseXML
 
         Catch ex As Exception
 
-            ' lOpen is not touched on failure, so isOpen keeps whatever state it had before.
+            lOpen = False
             lErrorMessage = "Error while opening connection: " & ex.Message
             Open = False
 
@@ -436,9 +433,7 @@ Friend Class DatabaseXML
             End If
 
             Dim lDuration As TimeSpan = Now.Subtract(lStarttime)
-            lLastTimeDuration = lDuration.Minutes * 60000 + _
-                lDuration.Seconds * 1000 + _
-                lDuration.Milliseconds
+            lLastTimeDuration = CInt(lDuration.TotalMilliseconds)
 
         Catch ex As Exception
 
