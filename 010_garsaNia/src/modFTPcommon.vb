@@ -930,7 +930,7 @@ skip2:
 
             If lCheckStableTime Then
                 If FileStable(lFile.FileName, lFile.Timestamp, lFile.FileSize, lFile.Directory) = False Then
-                    Exit Function
+                    Return True
                 End If
             End If
 
@@ -969,7 +969,7 @@ skip2:
 
                 If File.Exists(strLocalFile) Then
                     Call LogMessage(ts(29592) & strRemoteFile & ts(29630), LogMessageEnum.eNormal, gAutoLog)
-                    Exit Function
+                    Return True
                 End If
             Else
 
@@ -1220,6 +1220,7 @@ skip2:
                                 If Not DoCwd(lFileList(i).directory & ts(30644) & lFileList(i).FileName) Then
                                     Return False
                                 End If
+                                le = Nothing
                                 Try
                                     le = briderixFTP.List("", True)
                                 Catch ex As Exception
@@ -1304,12 +1305,12 @@ skip2:
                                     fi.Directory = strDir
                                     If DoCheckLink(lep.Destination) Then
                                         fi.isDirectory = False
-                                        fi.isLink = True
-                                        fi.isFolderLink = False
-                                    Else
-                                        fi.isDirectory = False
                                         fi.isLink = False
                                         fi.isFolderLink = True
+                                    Else
+                                        fi.isDirectory = False
+                                        fi.isLink = True
+                                        fi.isFolderLink = False
                                     End If
 
                                     If bStableList Then
