@@ -122,9 +122,9 @@ Module modDatabaseObjectsPlugins
                 Case DatabaseDriver.dbAccess
                     lDatabase.dbCON = New DatabaseACCESS
                     lDatabase.dbCON.dbMDB = lPreset.dbMDB
-                Case DatabaseDriver.dbRecordset
-                Case DatabaseDriver.dbText
-                Case DatabaseDriver.dbXML
+                Case DatabaseDriver.dbRecordset, DatabaseDriver.dbText, DatabaseDriver.dbXML, DatabaseDriver.dbSharePointOLEDB
+                    gDatabaseError = "Database driver not supported for connection: " & lPreset.dbDriver.ToString()
+                    Return False
                 Case DatabaseDriver.dbOLEDB
                     lDatabase.dbCON = New DatabaseOLEDB
                     lDatabase.dbCON.dbDSN = lPreset.dbDSN
