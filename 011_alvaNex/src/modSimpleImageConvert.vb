@@ -37,10 +37,10 @@ Module modSimpleImageConvert
             LogMessage("Width: " & ig.GetWidth(imageID).ToString() & "  Height: " & ig.GetHeight(imageID).ToString() & " pixels", LogMessageEnum.eNormal, gAutoLog, False)
 
 
-            ' Matching is on the exact upper-cased extension, so ".JPG" and ".TIF" fall to Case
+            ' Matching is on the exact upper-cased extension; an unlisted extension falls to Case
             ' Else and nothing is written.
             Select Case System.IO.Path.GetExtension(Data(2)).ToUpper()
-                Case ".JPEG"
+                Case ".JPEG", ".JPG"
                     LogMessage("Saving image did see jpeg im" & Data(2) & ".", LogMessageEnum.eNormal, gAutoLog, False)
                     ' 100 is the JPEG quality passed to the engine.
                     If ig.SaveAsJPEG(imageID, Data(2), 100) <> GdPicture9.GdPictureStatus.OK Then
@@ -69,7 +69,7 @@ Module modSimpleImageConvert
                     Else
                         LogMessage("SAVE complete", LogMessageEnum.eNormal, gAutoLog, False)
                     End If
-                Case ".TIFF"
+                Case ".TIFF", ".TIF"
                     LogMessage("Saving image did see bmp im" & Data(2) & ".", LogMessageEnum.eNormal, gAutoLog, False)
                     If ig.SaveAsTIFF(imageID, Data(2), GdPicture9.TiffCompression.TiffCompressionAUTO, 100) <> GdPicture9.GdPictureStatus.OK Then
                         LogMessage("Imaging ENGINE failed to SAVE data: " + ig.GetStat.ToString(), LogMessageEnum.eError, True, False)
