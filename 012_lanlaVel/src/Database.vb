@@ -154,7 +154,7 @@ Imports System.Text.RegularExpressions
             If dbPersistSecurityInfo Then
                 sTempMsg = sTempMsg & "Persist Security Info=True"
             Else
-                sTempMsg = sTempMsg & "Integrated Security=SSPI"
+                sTempMsg = sTempMsg & "Persist Security Info=False"
             End If
 
             If dbUseLogonIdentity Then
@@ -163,18 +163,19 @@ Imports System.Text.RegularExpressions
                 sTempMsg = sTempMsg & ";Uid=" & lUsername & ";Pwd=" & lPassword & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(sTempMsg)
 
             dbCon.Open()
 
             Dim dbTimeEnd As TimeSpan = DateAndTime.Now.Subtract(dbTimeStart)
-            ' Hours are not counted. For example, 1 minute 2.5 seconds gives 60000 + 2000 + 500 =
-            ' 62500.
-            lLastTimeDuration = (dbTimeEnd.Minutes * 60000) + (dbTimeEnd.Seconds * 1000) + dbTimeEnd.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(dbTimeEnd.TotalMilliseconds)
         Catch ex As Exception
-            ' Failures leave lOpen unchanged. ErrorMessage keeps the last failure and is not
+            ' Failures set lOpen back to False. ErrorMessage keeps the last failure and is not
             ' cleared by a later success.
             lErrorMessage = "lErrorMessage = " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -203,11 +204,13 @@ Imports System.Text.RegularExpressions
                 dbRead.Close()
             End If
 
-            If Not Regex.IsMatch(sqlQuery, "(upd|ins|del|create|drop|use|grant|revoke|replace|truncate|analyze) *? ") Then
-                dbCmd.ExecuteNonQuery()
+            If Regex.IsMatch(sqlQuery, "(upd|ins|del|create|drop|use|grant|revoke|replace|truncate|analyze) *? ") Then
+                lAffectedRecords = dbCmd.ExecuteNonQuery()
+                lIsNonquery = True
                 lReadOpen = False
             Else
                 dbRead = dbCmd.ExecuteReader()
+                lIsNonquery = False
                 lReadOpen = True
             End If
 
@@ -369,12 +372,14 @@ End Class
                 ";DEFAULT COMMAND TIMEOUT=" & dbQueryTimeout.ToString
 
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySql.Data.MySqlClient.MySqlConnection(tPath)
 
             dbCon.Open()
 
         Catch ex As Exception
             lErrorMessage = "Database.Open(): " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -404,7 +409,7 @@ End Class
             End If
 
 
-            If Not Regex.IsMatch(sqlQuery, "(upd|ins|del|create) *? ") Then
+            If Regex.IsMatch(sqlQuery, "(upd|ins|del|create) *? ") Then
                 dbCmd.ExecuteNonQuery()
                 lReadOpen = False
             Else
