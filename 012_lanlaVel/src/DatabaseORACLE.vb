@@ -108,7 +108,8 @@ Imports System.Text.RegularExpressions
             lReadOpen = False
             If True Then
 
-                dbCon = New OleDbConnection("Driver={Microsoft ODBC for Oracle};Server=" & lDataSource & ";Uid=" & lUsername & ";Pwd=" & lPassword & ";Connect Timeout=" & dbConnectTimeout & ";")
+                If Not dbCon Is Nothing Then dbCon.Close()
+                dbCon = New OleDbConnection("Provider=MSDASQL;Driver={Microsoft ODBC for Oracle};Server=" & lDataSource & ";Uid=" & lUsername & ";Pwd=" & lPassword & ";Connect Timeout=" & dbConnectTimeout & ";")
 
 
             End If
@@ -116,11 +117,11 @@ Imports System.Text.RegularExpressions
         Catch ex As Exception
 
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
 
-        ' lOpen is set only after Open succeeds. On failure it keeps its previous value, and this
-        ' class never sets it back to False.
+        ' lOpen is set only after Open succeeds, and a failed Open sets it back to False.
         lOpen = True
         Return True
 
@@ -155,7 +156,7 @@ Imports System.Text.RegularExpressions
             End If
             ' The match is case-sensitive and finds the words anywhere in the text. So lowercase
             ' "insert" does not match, and a column named LAST_UPDATE does.
-            If Not Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE") Then
+            If Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE") Then
                 ' For updates, deletes use executeNonQuery
                 dbCmd.ExecuteNonQuery()
 
@@ -259,9 +260,9 @@ End Class
                 ' restriction.
                 SchemaColumns = dbCon.GetSchema("Columns")
             Else
-                ' Only the third restriction is filled in, so only the table name narrows the
-                ' result.
-                SchemaColumns = dbCon.GetSchema("Columns", {Nothing, Nothing, tableName, Nothing})
+                ' Only the second (table) restriction is filled in, so only the table name narrows
+                ' the result.
+                SchemaColumns = dbCon.GetSchema("Columns", {Nothing, tableName, Nothing})
             End If
 
 
@@ -321,6 +322,7 @@ End Class
 
             ' The timeout and credentials go into the connection string exactly as they were set.
             ' An unset timeout adds 0.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Oracle.DataAccess.Client.OracleConnection("Data Source=" & lDataSource & "; User Id=" & lUsername & "; Password=" & lPassword & "; Connect Timeout=" & dbConnectTimeout)
             dbCon.Open()
         Catch ex As Exception
@@ -328,11 +330,11 @@ End Class
             ' This prefix tells open failures apart from query failures, which store the bare
             ' message.
             lErrorMessage = "Open Connection: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
-        ' lOpen is set only after Open succeeds. On failure it keeps its previous value, and this
-        ' class never sets it back to False.
+        ' lOpen is set only after Open succeeds, and a failed Open sets it back to False.
         lOpen = True
         Return True
 
@@ -367,7 +369,7 @@ End Class
             End If
             ' The match is case-sensitive and finds the words anywhere in the text. So lowercase
             ' "insert" does not match, and a column named LAST_UPDATE does.
-            If Not Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE") Then
+            If Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE") Then
                 ' For updates, deletes use executeNonQuery
                 dbCmd.ExecuteNonQuery()
 
@@ -427,11 +429,11 @@ End Class
                 ' Does this properly close the reader? 
                 dbRead2.Close()
             End If
-            If Not Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE") Then
+            If Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE") Then
                 ' For updates, deletes use executeNonQuery
                 dbCmd.ExecuteNonQuery()
 
-                lReadOpen = False
+                lReadOpen2 = False
 
             Else
                 ' A query type command to retrieve a recordset:
