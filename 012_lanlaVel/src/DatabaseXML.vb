@@ -134,7 +134,7 @@ Imports System.IO
                 ''' FIRST --IF HAS NAMESPACE, READ IT
                 If Text.RegularExpressions.Regex.IsMatch(lContent, "(?<=(XMLNS_)).*?(?==)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     '''ADD NAMESPACE TO NAMESPACE MANAGER
-                    xMAN.AddNamespace("NS", Text.RegularExpressions.Regex.Replace(lContent, "(?<=(XMLNS_NS_)).*?(?===)", ""))
+                    xMAN.AddNamespace("NS", Text.RegularExpressions.Regex.Match(lContent, "(?<=(XMLNS_NS_)).*?(?===)").Value)
                     If Not bSilent Then LogMessage("Added Namespace NS with content " & Text.RegularExpressions.Regex.Replace(lContent, "(?<=(XMLNS_)).*?(?==)", ""), LogMessageEnum.eNormal, gAutoLog, False)
                     lContent = Text.RegularExpressions.Regex.Replace(lContent, "xmlns.*?(?="" = "")", "")
                 End If
@@ -142,22 +142,26 @@ Imports System.IO
                 If lContent.Contains("$prefix_start$") Then
                     While lContent.Contains("$prefix_start$")
                         If Text.RegularExpressions.Regex.IsMatch(lContent, "(?<=(XMLNS_))\w*\:{0}") Then
-                            lNamespace = Text.RegularExpressions.Regex.Replace(lContent, "\:{0}", "")
+                            lNamespace = Text.RegularExpressions.Regex.Match(lContent, "(?<=(XMLNS_))\w*\:{0}").Value
                             lNamespaceURI = Text.RegularExpressions.Regex.Replace(lContent, "(?<=(XMLNS_)).*?(?==)", "")
                             '''ADD NAMESPACE TO NAMESPACE MANAGER
                             xMAN.AddNamespace(lNamespace, lNamespaceURI)
                             If Not bSilent Then LogMessage("Added Namespace " & lNamespace & " with content " & lNamespaceURI, LogMessageEnum.eNormal, gAutoLog, False)
                             lContent = Text.RegularExpressions.Regex.Replace(lContent, "xmlns_[a-z_A-Z]*=.+?(?="">)", "")
                         End If
+                        If lContent.Contains("$prefix_start$") Then
+                            lContent = lContent.Remove(lContent.IndexOf("$prefix_start$"), "$prefix_start$".Length)
+                        End If
                     End While
                 End If
             Next
             With CType((Now.Subtract(initTime)), TimeSpan)
-                ' Hours are not counted. 1 min 2.5 s gives 62500, while 1 h 0 min 5 s gives 5000.
-                lLastTimeDuration = (.Minutes * 60000) + (.Seconds * 1000) + .Milliseconds
+                ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+                lLastTimeDuration = CInt(.TotalMilliseconds)
             End With
         Catch ex As Exception
             lErrorMessage = "XML file error " & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -168,7 +172,7 @@ Imports System.IO
             ' When this branch is taken only the layout flag changes, and the dataset from the
             ' previous query is kept.
             If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(?<=(\nQUERY\s)).*?(?==)") Then
-                Dim lExpression As String = System.Text.RegularExpressions.Regex.Replace(sqlQuery, vbNewLine, " ").ToLower
+                Dim lExpression As String = System.Text.RegularExpressions.Regex.Match(sqlQuery, "(?<=(\nQUERY\s)).*?(?==)").Value.Trim.ToLower
                 Select Case lExpression
                     Case "xml", "horizontal"
                         lHorizontal = True
@@ -257,7 +261,7 @@ Imports System.IO
                 lAffectedRecords = lDataTable.Rows.Count
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
                 With CType((Now.Subtract(initTime)), TimeSpan)
-                    lLastTimeDuration = (.Minutes * 60000) + (.Seconds * 1000) + .Milliseconds
+                    lLastTimeDuration = CInt(.TotalMilliseconds)
                 End With
             End If
             Return True
