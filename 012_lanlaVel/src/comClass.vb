@@ -487,13 +487,12 @@ Public Class comClass
         lIconsLarge.Images.Add("TFTPupload", My.Resources.il_TFTPupload)
         lCatIconsSmall.Images.Add("TFTPclient", img)
         ' ImageList keeps both images added under a repeated key, and a lookup by key returns the
-        ' first one. Keys also compare without case, so "ImapReceiveMail" below resolves to the
-        ' "IMAPreceiveMail" image.
+        ' first one. Keys also compare without case.
         lCatIconsLarge.Images.Add("TFTPclient", img)
 
         'adding command IcoPop mailbox
-        lIconsSmall.Images.Add("ImapReceiveMail", My.Resources.is_ImapReceiveMail) '16*16
-        lIconsLarge.Images.Add("ImapReceiveMail", My.Resources.il_ImapReceiveMail) '32*32
+        lIconsSmall.Images.Add("POPreceiveMail", My.Resources.is_ImapReceiveMail) '16*16
+        lIconsLarge.Images.Add("POPreceiveMail", My.Resources.il_ImapReceiveMail) '32*32
         lCatIconsSmall.Images.Add("NetworkClients", img)                '16*16
         lCatIconsLarge.Images.Add("NetworkClients", img)                '32*32
 
@@ -544,6 +543,7 @@ Public Class comClass
             ' Matching ignores case, so every name tested below must be written in upper case.
             Dim q = PluginName.ToUpper
             If q = "RCP" Then
+                dummy.Dispose()
                 dummy = New frmCommandRCP
                 ' Any result other than OK, including closing the window, counts as canceled.
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -551,24 +551,28 @@ Public Class comClass
                     lSetupCanceled = True
                 End If
             ElseIf q = "REXEC" Then
+                dummy.Dispose()
                 dummy = New frmCommandREXEC
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
             ElseIf q = "RSH" Then
+                dummy.Dispose()
                 dummy = New frmCommandRSH
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
             ElseIf q = "IMAPRECEIVEMAIL" Then
+                dummy.Dispose()
                 dummy = New frmCommandIMAPreceiveMail
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
             ElseIf q = "TFTPDOWNLOAD" Then
+                dummy.Dispose()
                 dummy = New frmCommandTFTPdownload
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
@@ -576,6 +580,7 @@ Public Class comClass
                 End If
 
             ElseIf q = "TFTPUPLOAD" Then
+                dummy.Dispose()
                 dummy = New frmCommandTFTPupload
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
@@ -583,6 +588,7 @@ Public Class comClass
                 End If
 
             ElseIf q = "POPRECEIVEMAIL" Then
+                dummy.Dispose()
                 dummy = New frmCommandPOPreceiveMail
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
@@ -590,6 +596,7 @@ Public Class comClass
                 End If
 
             ElseIf q = "GETURL" Then
+                dummy.Dispose()
                 dummy = New frmCommandGetURL
                 If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
