@@ -93,8 +93,10 @@ Partial Module modCommon
                     gErrorMessage = strMessage
                     gErrorCounter = gErrorCounter + 1
                     bDoLog = True
+                Case Else
+                    strLogStatus = "[" & gWorkflowID.PadLeft(4, "0"c) & "] " & "[" & gWorkflowName & "] :"
             End Select
-            strLastLogString = Now.ToString("dd-MM-yyyy HH:mm:ss") & "." & Now.Millisecond.ToString.PadLeft(3, "0"c)
+            strLastLogString = Now.ToString("dd-MM-yyyy HH:mm:ss.fff")
             ' Calls within the same millisecond share strLastLogString, so gLogTime keeps counting
             ' to give each entry a distinct suffix, e.g. two calls at 12:00:00.123 give ".123.00"
             ' and ".123.01".
@@ -244,7 +246,7 @@ Partial Module modCommon
                 ' be opened or returns no row.
                 Dim rc As Integer = 1
                 If gDatabase("LOGGING").connection.OpenRecordset("SELECT MAX(Seq) FROM " & gLogTable) Then
-                    If gDatabase("LOGGING").connection.Recordset.DataSet.Tables(0).Rows.Count > 0 Then
+                    If gDatabase("LOGGING").connection.Recordset.DataSet.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(gDatabase("LOGGING").connection.Recordset.DataSet.Tables(0).Rows.Item(0).Item("MAX(Seq)")) Then
                         rc = gDatabase("LOGGING").connection.Recordset.DataSet.Tables(0).Rows.Item(0).Item("MAX(Seq)") + 1
                     End If
                 End If
@@ -398,8 +400,8 @@ CloseDB:
 
     Friend Sub Save2Variable(ByVal strVarName As String, ByVal strVarData As String)
         Try
-            ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-            ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+            If gUserVarName Is Nothing Then ReDim gUserVarName(0) Else ReDim Preserve gUserVarName(gUserVarName.Length)
+            If gUserVarData Is Nothing Then ReDim gUserVarData(0) Else ReDim Preserve gUserVarData(gUserVarData.Length)
             gUserVarName(gUserVarName.Length - 1) = strVarName
             gUserVarData(gUserVarData.Length - 1) = strVarData
         Catch e As Exception
