@@ -181,6 +181,12 @@ Module modPOPreceiveMail
            Catch ex As Exception
                ' Any failure ends the run; later messages are not processed.
                LogMessage(ERRORCALL & " " & gCommandName & " - " & ex.Message, LogMessageEnum.eError, True, False)
+               If lPOP IsNot Nothing Then
+                   Try
+                       lPOP.Disconnect()
+                   Catch
+                   End Try
+               End If
            End Try
 
 	End Sub
@@ -256,8 +262,15 @@ Module modPOPreceiveMail
                    If m.Parts(x).Filename <> "" And bSaveAttachments = True Then
                        Dim target As String = AttachmentPath(m.Parts(x).Filename)
                        If target IsNot Nothing Then
+                           Dim stem As String = Path.Combine(Path.GetDirectoryName(target), Path.GetFileNameWithoutExtension(target))
+                           Dim ext As String = Path.GetExtension(target)
+                           Dim n As Integer = 1
+                           Do While File.Exists(target)
+                               target = stem & "(" & n.ToString() & ")" & ext
+                               n += 1
+                           Loop
                            Dim attachmentName As String = Path.GetFileName(target)
-                           ' Moves the decoded file; throws if the target already exists.
+                           ' Moves the decoded file to the free name found above.
                            Rename(m.Parts(x).DecodedFile, target)
                            LogMessage(POP5 & " " & attachmentName & POP0 & strOutputdir & BRANONIX8 & attachmentName & ".", LogMessageEnum.eNormal, gAutoLog, False)
                        End If
