@@ -95,7 +95,7 @@ Class DatabaseORACLEoledb
 
     ''' <summary>
     ''' Returns True only after the connection opens. On failure, Nothing converts to False and the
-    ''' exception text is kept in ErrorMessage; lOpen is left unchanged.
+    ''' exception text is kept in ErrorMessage; lOpen is set back to False.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -113,6 +113,7 @@ Class DatabaseORACLEoledb
             Else
                 connection_str = connection_str & "User Id=" & lUsername & ";Password=" & lPassword & ";"
             End If
+            If Not dbCon Is Nothing Then dbCon.Close()
             ' dbCon is declared WithEvents, so assigning a new connection moves the InfoMessage
             ' handler to it.
             dbCon = New OleDbConnection(connection_str)
@@ -120,9 +121,10 @@ Class DatabaseORACLEoledb
 
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return Nothing
         End Try
-        ' Only reached when dbCon.Open succeeded; nothing in this class sets lOpen back to False.
+        ' Only reached when dbCon.Open succeeded; a failed Open sets lOpen back to False.
         lOpen = True
 
         Return True
@@ -153,10 +155,9 @@ Class DatabaseORACLEoledb
 
                 dbRead.Close()
             End If
-            ' The match is case-sensitive and looks anywhere in the text. Lowercase "select" goes
-            ' to ExecuteNonQuery, and INSERT, DELETE and UPDATE get a reader that stays open until
-            ' the next Query.
-            If Regex.IsMatch(sqlQuery, "(?<operation>SELECT|INSERT|DELETE|UPDATE)") = True Then
+            ' The match ignores case and looks anywhere in the text. INSERT, DELETE and UPDATE get
+            ' a reader that stays open until the next Query.
+            If Regex.IsMatch(sqlQuery, "(?<operation>SELECT|INSERT|DELETE|UPDATE)", RegexOptions.IgnoreCase) = True Then
 
                 dbRead = cmd.ExecuteReader
                 lReadOpen = True
@@ -297,7 +298,7 @@ Class DatabaseODBC
             ' Both reader flags are cleared because Open replaces dbCon, and any reader on the old
             ' connection is no longer tracked.
             lReadOpen2 = False
-            connection_string = "Data Source=" & lDataSource & ";"
+            connection_string = "DSN=" & lDataSource & ";"
             ' Empty username, password or database is left out of the string, so the data source's
             ' own settings apply.
             If lUsername <> "" Then
@@ -310,6 +311,7 @@ Class DatabaseODBC
                 connection_string &= "Database=" & lDatabase & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(connection_string)
             ' ODBC takes the connect timeout as a property, set before Open, rather than as a
             ' connection string key.
@@ -318,6 +320,7 @@ Class DatabaseODBC
 
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return Nothing
         End Try
         lOpen = True
@@ -341,7 +344,7 @@ Class DatabaseODBC
             If lReadOpen = True Then
                 dbRead.Close()
             End If
-            If Regex.IsMatch(sqlQuery, "(?<operation>SELECT|INSERT|DELETE|UPDATE)") = True Then
+            If Regex.IsMatch(sqlQuery, "(?<operation>SELECT|INSERT|DELETE|UPDATE)", RegexOptions.IgnoreCase) = True Then
 
                 dbRead = cmd.ExecuteReader
                 lReadOpen = True
@@ -384,7 +387,7 @@ Class DatabaseODBC
             If lReadOpen2 = True Then
                 dbRead2.Close()
             End If
-            If Regex.IsMatch(sqlQuery, "(?<operation>SELECT|INSERT|DELETE|UPDATE)") = True Then
+            If Regex.IsMatch(sqlQuery, "(?<operation>SELECT|INSERT|DELETE|UPDATE)", RegexOptions.IgnoreCase) = True Then
                 dbRead2 = cmd.ExecuteReader
                 lReadOpen2 = True
             Else
