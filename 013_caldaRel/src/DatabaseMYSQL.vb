@@ -128,6 +128,7 @@ Friend Class DatabaseMYSQL
             sSQLCOnnect = sSQLCOnnect + ";connect timeout=" + dbConnectTimeout.ToString + ";default command timeout=" + dbQueryTimeout.ToString
             ' Both timeouts also go into the connection string, while Query sets the command
             ' timeout again on each command.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(sSQLCOnnect)
             ' lOpen becomes True only after this call succeeds. On failure ErrorMessage holds the
             ' reason.
@@ -139,6 +140,7 @@ Friend Class DatabaseMYSQL
         Catch ex As Exception
             ' Kesalahan
             lErrorMessage = "Unable to Open the database : " + ex.Message
+            lOpen = False
             ' Return value (gagal)
             Return False
         End Try
@@ -161,15 +163,15 @@ Friend Class DatabaseMYSQL
             ' Pengaturan timeout query
             sqlCMD.CommandTimeout = dbQueryTimeout
 
-            ' Matching is case-sensitive and can hit anywhere in the text. Only lowercase select
-            ' or show choose the reader path, and insert and update run through ExecuteNonQuery
+            ' Matching ignores case and can hit anywhere in the text. Select or show in any case
+            ' choose the reader path, and insert and update run through ExecuteNonQuery
             ' here.
             If lReadOpen Then
                 dbRead.Close()
             End If
 
             ' Mulai eksekusi sekarang
-            If Regex.IsMatch(sqlQuery, "select|show") = False Then
+            If Regex.IsMatch(sqlQuery, "select|show", RegexOptions.IgnoreCase) = False Then
                 '
                 ' Bukan menampilkan / select, tetapi lainnya (insert, update, delete dll)
                 ' Dieksekusi, karena hasilnya tidak ditampung ke tempat penampungan
