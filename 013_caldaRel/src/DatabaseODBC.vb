@@ -111,7 +111,7 @@ Friend Class DatabaseODBC
 #Region "Database Connection and Query"
     ''' <summary>
     ''' Builds a new connection on each call. On failure it returns False, stores the message in
-    ''' ErrorMessage and leaves isOpen as it was.
+    ''' ErrorMessage and sets isOpen to False.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -126,6 +126,7 @@ Friend Class DatabaseODBC
             If lPassword <> "" Then ocn = ocn & ";pwd=" & lPassword & ";"
             If lDatabase <> "" Then ocn = ocn & ";database=" & lDatabase & ";"
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(ocn)
             ' Set on the connection before Open, since the timeout is not part of the connection
             ' string here.
@@ -136,13 +137,14 @@ Friend Class DatabaseODBC
             Return True
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
 
     ''' <summary>
-    ''' Only statements containing upper-case SELECT anywhere get a reader. Everything else, a
-    ''' lower-case select too, runs as a non-query. On error the read flag keeps its earlier value.
+    ''' Only statements containing SELECT anywhere, in any letter case, get a reader. Everything
+    ''' else runs as a non-query. On error the read flag keeps its earlier value.
     ''' </summary>
     Public Function Query(ByVal sqlQuery As String) As Boolean
         Try
@@ -167,7 +169,7 @@ Friend Class DatabaseODBC
             If lReadOpen Then dbRead.Close()
 
             ' Check if we are expecting a return or othe type of command
-            If Not Regex.IsMatch(sqlQuery, "SELECT") Then
+            If Not Regex.IsMatch(sqlQuery, "SELECT", RegexOptions.IgnoreCase) Then
                 ' Its NOT a select so return the count of anything affected
                 dbCmd.ExecuteNonQuery()
                 lReadOpen = False
@@ -215,7 +217,7 @@ Friend Class DatabaseODBC
                 dbRead2.Close()
             End If
 
-            If Not Regex.IsMatch(sqlQuery, "SELECT") Then
+            If Not Regex.IsMatch(sqlQuery, "SELECT", RegexOptions.IgnoreCase) Then
                 cmd.ExecuteNonQuery()
                 lReadOpen2 = False
             Else
