@@ -29,7 +29,7 @@ Class DatabaseORACLE
         End Get
     End Property
     ''' <summary>
-    ''' An empty name lists the columns of every table. Otherwise the name fills the third
+    ''' An empty name lists the columns of every table. Otherwise the name fills the second
     ''' restriction slot and the other slots stay unrestricted.
     ''' </summary>
     Public ReadOnly Property SchemaColumns(Optional ByVal tableName As String = "") As DataTable
@@ -37,7 +37,7 @@ Class DatabaseORACLE
             If tableName = "" Then
                 Return dbCon.GetSchema("Columns")
             Else
-                Return dbCon.GetSchema("Columns", New String() {Nothing, Nothing, tableName, Nothing})
+                Return dbCon.GetSchema("Columns", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -79,7 +79,7 @@ Class DatabaseORACLE
 
     ''' <summary>
     ''' Builds a new connection on every call from the values set through the write-only properties.
-    ''' isOpen only turns True here, and nothing in this class sets it back. With pooling off, each
+    ''' isOpen turns True here and back to False when an Open fails. With pooling off, each
     ''' call starts its own server session.
     ''' </summary>
     Public Function Open() As Boolean
@@ -87,11 +87,13 @@ Class DatabaseORACLE
             lReadOpen = False
             lReadOpen2 = False
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection("Data Source=" & lDataSource & ";Persist Security Info=True;User ID=" & lUsername & ";Password=" & lPassword & ";connect timeout=" & dbConnectTimeout.ToString & ";pooling=false")
             dbCon.Open()
         Catch ex As Exception
             ' Only Open failures carry this prefix. Query failures store the bare message.
             lErrorMessage = "ACCESS ERROR: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -117,10 +119,9 @@ Class DatabaseORACLE
 
             If lReadOpen Then dbRead.Close()
 
-            ' The match is case-sensitive and can hit anywhere in the text. Lowercase "select"
-            ' runs as a non-query, while any statement containing uppercase SELECT uses
-            ' ExecuteReader.
-            If System.Text.RegularExpressions.Regex.IsMatch(SqlQuery, "SELECT") Then 'If we have results then set the dbRead and use ExecuteReader
+            ' The match ignores case and can hit anywhere in the text. Any statement
+            ' containing SELECT, in any case, uses ExecuteReader.
+            If System.Text.RegularExpressions.Regex.IsMatch(SqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then 'If we have results then set the dbRead and use ExecuteReader
                 dbRead = dbCmd.ExecuteReader()
                 lReadOpen = True
             Else 'No results only run the query
@@ -159,7 +160,7 @@ Class DatabaseORACLE
 
             If lReadOpen2 Then dbRead2.Close()
 
-            If System.Text.RegularExpressions.Regex.IsMatch(SqlQuery, "SELECT") Then 'If we have results then set the dbRead2 and use ExecuteReader
+            If System.Text.RegularExpressions.Regex.IsMatch(SqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then 'If we have results then set the dbRead2 and use ExecuteReader
                 dbRead2 = dbCmd.ExecuteReader()
                 lReadOpen2 = True
             Else 'No results only run the query
