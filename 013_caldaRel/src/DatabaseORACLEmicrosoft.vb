@@ -68,8 +68,7 @@ Class DatabaseORACLEmicrosoft
 
     ''' <summary>
     ''' Builds a new connection on every call from the values set through the write-only properties,
-    ''' so those must be set first. isOpen only turns True here, and nothing in this class sets it
-    ''' back to False.
+    ''' so those must be set first. isOpen turns True here and back to False when an Open fails.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -77,11 +76,13 @@ Class DatabaseORACLEmicrosoft
 
             ' With pooling off, each Open starts its own server session. An unset
             ' ConnectionTimeout leaves the value at 0.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection("provider=OraOLEDB.Oracle;Data Source=" & lDataSource & ";Persist Security Info=True;User ID=" & lUsername & ";Password=" & lPassword & ";connect timeout=" & dbConnectTimeout.ToString & ";pooling=false;OLEDB_CONNECT_FORMAT=SELECT")
             dbCon.Open()
         Catch aEx As Exception
             ' The message is kept until the next failure. A successful call does not clear it.
             lErrorMessage = aEx.Message
+            lOpen = False
             Return False
         End Try
 
@@ -107,10 +108,10 @@ Class DatabaseORACLEmicrosoft
 
             If lReadOpen Then dbRead.Close()
 
-            ' The match is case-sensitive and can hit anywhere in the text. Lowercase "select"
-            ' runs as a non-query, while any statement containing uppercase SELECT goes through
+            ' The match ignores case and can hit anywhere in the text. Any statement
+            ' containing SELECT, in any case, goes through
             ' ExecuteReader.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT") Then 'If we have results then set the dbRead and use ExecuteReader
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then 'If we have results then set the dbRead and use ExecuteReader
                 dbRead = dbCmd.ExecuteReader()
                 lReadOpen = True
             Else 'No results only run the query
