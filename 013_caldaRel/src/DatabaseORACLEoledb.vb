@@ -108,7 +108,7 @@ Friend Class DatabaseORACLEoledb
 #Region "Database Connection and Query"
     ''' <summary>
     ''' Builds a new connection on each call. On failure it returns False, stores the message in
-    ''' ErrorMessage and leaves isOpen as it was.
+    ''' ErrorMessage and sets isOpen to False.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -124,6 +124,7 @@ Friend Class DatabaseORACLEoledb
             Else
                 ocn = ocn & ";User ID=" & lUsername & "; Password=" & lPassword & ";PersistSecurityInfo=True"
             End If
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(ocn)
             dbCon.Open()
 
@@ -131,13 +132,14 @@ Friend Class DatabaseORACLEoledb
             Return True
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
 
     ''' <summary>
-    ''' Only statements containing upper-case SELECT anywhere, even inside a subquery or a literal,
-    ''' get a reader. Everything else, a lower-case select too, runs as a non-query. On error the
+    ''' Only statements containing SELECT in any letter case anywhere, even inside a subquery or a literal,
+    ''' get a reader. Everything else runs as a non-query. On error the
     ''' read flag keeps its earlier value.
     ''' </summary>
     Public Function Query(ByVal sqlQuery As String) As Boolean
@@ -162,7 +164,7 @@ Friend Class DatabaseORACLEoledb
             If lReadOpen Then dbRead.Close()
 
             ' Check if we are expecting a return or othe type of command
-            If Not Regex.IsMatch(sqlQuery, "SELECT") Then
+            If Not Regex.IsMatch(sqlQuery, "SELECT", RegexOptions.IgnoreCase) Then
                 ' Its NOT a select so return the count of anything affected
                 dbCmd.ExecuteNonQuery()
                 lReadOpen = False
