@@ -165,14 +165,14 @@ Friend Class DatabaseSQLSERVER
                 sSQLCOnnect = sSQLCOnnect + "User ID=" + lUsername + ";Password=" + lPassword + ""
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(sSQLCOnnect)
-            ' lOpen becomes True only after this call succeeds. On failure it keeps its earlier
-            ' value and ErrorMessage holds the reason.
+            ' lOpen becomes True only after this call succeeds. On failure it is set to False
+            ' and ErrorMessage holds the reason.
             dbCon.Open()
             Dim difference = Now.Subtract(startTime)
-            ' Summed from the minute, second and millisecond parts. For example, 1 min 2.5 s gives
-            ' 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (difference.Minutes * 60000) + (difference.Seconds * 1000) + difference.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(difference.TotalMilliseconds)
             ' Jika tidak ada error
             lOpen = True
             ' Return value (berhasil)
@@ -180,6 +180,7 @@ Friend Class DatabaseSQLSERVER
         Catch ex As Exception
             ' Kesalahan
             lErrorMessage = "Unable to Open the database : " + ex.Message
+            lOpen = False
             ' Return value (gagal)
             Return False
         End Try
@@ -205,8 +206,8 @@ Friend Class DatabaseSQLSERVER
             ' Pengaturan timeout query
             sqlCMD.CommandTimeout = dbQueryTimeout
 
-            ' Matching is case-sensitive and can hit anywhere in the text. Only lowercase select,
-            ' insert, update or show choose the reader path, and everything else runs through
+            ' Matching ignores case and can hit anywhere in the text. Only select, insert,
+            ' update or show choose the reader path, and everything else runs through
             ' ExecuteNonQuery.
             If lReadOpen Then
                 dbRead.Close()
@@ -215,10 +216,11 @@ Friend Class DatabaseSQLSERVER
             ' Cek dulu:
             ' Apakah perintahnya merupakan perintah SELECT, INSERT, UPDATE, SHOW, atau yang lain. Jika yang lain, maka dijalankan dengan .ExecuteNonQuery() karena tidak harus menerima hasil
             '
-            If Regex.IsMatch(sqlQuery, "select|insert|update|show") = False Then
+            If Regex.IsMatch(sqlQuery, "select|insert|update|show", RegexOptions.IgnoreCase) = False Then
                 ' Operasi ini tidak bisa menerima hasil, karena DDL, DML, dst.
                 ' Eksekusi query
-                sqlCMD.ExecuteNonQuery()
+                lAffectedRecords = sqlCMD.ExecuteNonQuery()
+                lIsNonquery = True
                 ' Tutup pembacaan
                 lReadOpen = False
                 ' Selesai
@@ -228,6 +230,7 @@ Friend Class DatabaseSQLSERVER
                 ' Disiapkan untuk dibaca datanya
                 ' Eksekusi query
                 dbRead = sqlCMD.ExecuteReader()
+                lIsNonquery = False
                 ' Tandai
                 lReadOpen = True
             End If
