@@ -173,11 +173,11 @@ Friend Class DatabaseXML
                     ' otherwise repeat forever.
                     Do While xsQuery.Contains("xmlns:")
                         If Regex.IsMatch(xsQuery, "xmlns:([^=]+[^ =]+=""[^"" ]+"")") Then
-                            sPrefix = Regex.Replace(xsQuery, ".+(xmlns:([^=]+[^ =]+=""[^"" ]+""))+.+", "$2")
-                            sSpace = Regex.Replace(xsQuery, ".*(xmlns:([^=]+[^ =]+=""[^"" ]+""))+.*", "$1")
+                            sPrefix = Regex.Match(xsQuery, "xmlns:([^=]+[^ =]+)=""([^"" ]+)""").Groups(1).Value
+                            sSpace = Regex.Match(xsQuery, "xmlns:([^=]+[^ =]+)=""([^"" ]+)""").Groups(2).Value
                             xMAN.AddNamespace(sPrefix, sSpace)
                             If Not bSilent Then LogMessage("Add: sNameSpacePrefix=" & sPrefix & " sNameSpaceURI=" & sSpace, LogMessageEnum.eNormal, gAutoLog, False)
-                            xsQuery = Regex.Replace(xsQuery, "(xmlns:([^=]+[^ =]+=""[^"" ]+""))+", "")
+                            xsQuery = New Regex("xmlns:[^=]+[^ =]+=""[^"" ]+""").Replace(xsQuery, "", 1)
                         Else
                             Exit Do
                         End If
@@ -188,12 +188,13 @@ Friend Class DatabaseXML
             '-- menentukan waktu yang diperlukan untuk perintah query
             sStopTime = Now.Subtract(sStartTime)
             'catat lama eksekusi
-            lLastTimeDuration = (sStopTime.Minutes * 60000) + (sStopTime.Seconds * 1000) + sStopTime.Milliseconds
+            lLastTimeDuration = CInt(sStopTime.TotalMilliseconds)
             '------------------------------------------------------
             lOpen = True
             Return True
         Catch ex As Exception
             lErrorMessage = "Open: " & ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
@@ -322,7 +323,7 @@ Friend Class DatabaseXML
                 Dim sStopTime As TimeSpan
                 sStopTime = Now.Subtract(sStartTime)
                 'catat lama eksekusi
-                lLastTimeDuration = (sStopTime.Minutes * 60000) + (sStopTime.Seconds * 1000) + sStopTime.Milliseconds
+                lLastTimeDuration = CInt(sStopTime.TotalMilliseconds)
                 '------------------------------------------------------
                 Query = True
             End If
@@ -349,14 +350,6 @@ Friend Class DatabaseXML
                 Do While xChild.MoveNext
                     lTreeInfo = strTreeInfo & "." & i.ToString
 
-                    ' lTreeInfo is already set to this child's path, so its attribute rows get
-                    ' that path.
-                    If xChild.Current.HasAttributes Then
-                        If Not getAttributes(xChild, lDataTable, lRow) Then
-                            Return False
-                        End If
-                    End If
-
                     ' Text nodes have an empty Name. Their value still shows up inside the
                     ' parent's Value and InnerXml.
                     If xChild.Current.Name <> "" Then
@@ -379,6 +372,14 @@ Friend Class DatabaseXML
                             xRow("uri") = xChild.Current.NamespaceURI
 
                             lDataTable.Rows.Add(xRow)
+                        End If
+                    End If
+
+                    ' lTreeInfo is already set to this child's path, so its attribute rows get
+                    ' that path.
+                    If xChild.Current.HasAttributes Then
+                        If Not getAttributes(xChild, lDataTable, lRow) Then
+                            Return False
                         End If
                     End If
 
