@@ -121,16 +121,18 @@ Partial Public Class frmCommandOutlookReceiveMail
 
             ' Returns an empty collection when this key is absent. If an error occurs, the
             ' profiles added before it are still returned.
-            If My.Computer.Registry.CurrentUser.OpenSubKey(gCurrentUser & gOutlookProfilesNTKey) IsNot Nothing Then
+            Using lProfilesKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(gCurrentUser & gOutlookProfilesNTKey)
+            If lProfilesKey IsNot Nothing Then
                 ' This opens a different key from the one tested above.
                 Using lRegistryKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(gCurrentUser & gOutlookProfilesNTOfficeKey)
-                    lStringArray = lRegistryKey.GetSubKeyNames()
+                    lStringArray = If(lRegistryKey IsNot Nothing, lRegistryKey.GetSubKeyNames(), New String() {})
                     For Each lString In lStringArray
                         lOutlookProfilesCollection.Add(lString)
                     Next
                 End Using
 
             End If
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(gOutlookProfilesError & ex.Message, gOutlookProfiles, MessageBoxButtons.OK, MessageBoxIcon.Error)
