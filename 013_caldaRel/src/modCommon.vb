@@ -139,11 +139,14 @@ Module modCommon
                     gErrorCounter = gErrorCounter + 1
                     bDoLog = True
 
+                Case Else
+                    workflow = "Workflow_" & gWorkflowID.PadLeft(4, "0"c) & _
+                        "_" & gWorkflowName & ".log"
+
             End Select
 
             ' prepare timestamp
-            t2 = Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & _
-                "." & Date.Now.Millisecond.ToString.PadLeft(3, "0"c)
+            t2 = Date.Now.ToString("yyyy-MM-dd HH:mm:ss.fff")
 
             ' gLastLogString holds only the millisecond timestamp. Entries in the same millisecond
             ' get a rising two-digit suffix so they still sort in order, e.g. two calls at ".123"
@@ -330,7 +333,8 @@ Module modCommon
 
             ' get the next ID of the log table
             If gDatabase("Default").dbDBengine.ExecuteSQLquery("select max(id) as maxid from " & gLogTable & " where id is not null") Then
-                If gDatabase("Default").dbDBengine.Result.Dataset.Tables(0).Rows.Count > 0 Then
+                If gDatabase("Default").dbDBengine.Result.Dataset.Tables(0).Rows.Count > 0 AndAlso _
+                    Not IsDBNull(gDatabase("Default").dbDBengine.Result.Dataset.Tables(0).Rows.Item(0).Item("maxid")) Then
                     id = gDatabase("Default").dbDBengine.Result.Dataset.Tables(0).Rows.Item(0).Item("maxid") + 1
                 End If
             End If
@@ -371,8 +375,8 @@ Module modCommon
                 ' insert data into tables
                 If Not gDatabase("monitor").dbDBengine.ExecuteSQLquery( _
                     "insert into monitor005 (node,timestamp,instance,plugin,status,message) " & _
-                    "values ('" & System.Environment.MachineName & "','" & strTimestamp & "','" & gInstance & "','" & _
-                    Replace(gTitle, "  ", " ") & ": " & Replace(gWorkflowName, "'", "") & ", " & gWorkflowID.PadLeft(4, "0"c) & "'," & CStr(CInt(mStatus)) & _
+                    "values ('" & System.Environment.MachineName & "','" & strTimestamp & "','" & Replace(gInstance, "'", "''") & "','" & _
+                    Replace(Replace(gTitle, "  ", " "), "'", "''") & ": " & Replace(gWorkflowName, "'", "") & ", " & gWorkflowID.PadLeft(4, "0"c) & "'," & CStr(CInt(mStatus)) & _
                     ",'" & Replace(strMessage, "'", "") & "')") Then
 
                     ' Failures here go only to the event log. Calling LogMessage would re-enter
@@ -518,8 +522,8 @@ Module modCommon
 
         Try
             ' for logging reasons we need to keep track of previous variables
-            ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-            ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+            If gUserVarName Is Nothing Then ReDim gUserVarName(0) Else ReDim Preserve gUserVarName(gUserVarName.Length)
+            If gUserVarData Is Nothing Then ReDim gUserVarData(0) Else ReDim Preserve gUserVarData(gUserVarData.Length)
             gUserVarName(gUserVarName.Length - 1) = strVarName
             gUserVarData(gUserVarData.Length - 1) = strVarData
 
