@@ -15,6 +15,7 @@ Module modEncryption
             Return System.Text.ASCIIEncoding.ASCII.GetString(des.CreateDecryptor().TransformFinalBlock(lbtDecode, 0, lbtDecode.Length))
 
         Catch ex As Exception
+            Throw
         Finally
             'clean-up code
             des.Clear()
@@ -153,7 +154,7 @@ Module modEncryption
             objCryptoStream = New CryptoStream(objMemoryStream, objRijndaelManaged.CreateDecryptor(bytDecryptionKey, bytIV), System.Security.Cryptography.CryptoStreamMode.Read)
 
             objCryptoStream.Read(bytTemp, 0, bytTemp.Length)
-            objCryptoStream.FlushFinalBlock()
+            If objCryptoStream.CanWrite Then objCryptoStream.FlushFinalBlock()
 
             objMemoryStream.Close()
             objCryptoStream.Close()
@@ -169,7 +170,7 @@ Module modEncryption
             StripNullCharacters = vstrStringWithNulls
 
             Do While intPosition > 0
-                intPosition = InStr(intPosition, vstrStringWithNulls, Chr(0))
+                intPosition = InStr(intPosition, StripNullCharacters, Chr(0))
 
                 If intPosition > 0 Then
                     StripNullCharacters = Left$(StripNullCharacters, intPosition - 1) & Right$(StripNullCharacters, Len(StripNullCharacters) - intPosition)
