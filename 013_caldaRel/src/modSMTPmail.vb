@@ -166,9 +166,9 @@ Module modSMTPmail
                                ChrW(10) & _
                                ChrW(84), 1, -1, vbBinaryCompare)
 
-        ' Data(5) is not tested for empty, unlike the CC and BCC fields. A trailing separator
+        ' An empty Data(5) gives no To entries, like the CC and BCC fields. A trailing separator
         ' yields an empty entry, which fails the pattern or, with checking off, throws.
-        Dim me_to() As String = Data(5).Split(ChrW(59))
+        Dim me_to() As String = If(Data(5) <> "", Data(5).Split(ChrW(59)), New String() {})
         Dim me_strTo As String
 
         For Each me_strTo In me_to
