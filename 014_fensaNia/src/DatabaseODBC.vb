@@ -104,17 +104,18 @@ Imports System.Text.RegularExpressions
             Dim sCon As String
             ' Username, password and database are appended only when non-empty, so unset values
             ' are left out of the string.
-            sCon = "Data Source=" & lDataSource & ";"
-            If lUsername <> "" Then sCon = sCon & ";User ID=" & lUsername & ";"
-            If lPassword <> "" Then sCon = sCon & ";Password=" & lPassword & ";"
-            If lDatabase <> "" Then sCon = sCon & ";Initial Catalog=" & lDatabase & ";"
+            sCon = "DSN=" & lDataSource & ";"
+            If lUsername <> "" Then sCon = sCon & ";UID=" & lUsername & ";"
+            If lPassword <> "" Then sCon = sCon & ";PWD=" & lPassword & ";"
+            If lDatabase <> "" Then sCon = sCon & ";DATABASE=" & lDatabase & ";"
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(sCon)
             ' Must be set before Open to apply to this connection attempt.
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
         Catch ex As Exception
-            ' isOpen is not reset here, so it keeps whatever an earlier successful Open left.
             lErrorMessage = ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -131,9 +132,9 @@ Imports System.Text.RegularExpressions
             Dim cmd As New OdbcCommand(sqlQuery, dbCon)
             cmd.CommandTimeout = dbQueryTimeout
             If lReadOpen Then dbRead.Close()
-            ' Matching is case-sensitive and anywhere in the text. A lowercase "select" runs as a
-            ' non-query, and an UPDATE containing a SELECT subquery opens a reader.
-            If Regex.IsMatch(sqlQuery, "SELECT|EXEC|EXECUTE|SHOW") Then
+            ' Matching ignores case and is anywhere in the text, so an UPDATE containing a SELECT
+            ' subquery opens a reader.
+            If Regex.IsMatch(sqlQuery, "SELECT|EXEC|EXECUTE|SHOW", RegexOptions.IgnoreCase) Then
                 dbRead = cmd.ExecuteReader
                 lReadOpen = True
             Else
@@ -168,7 +169,7 @@ Imports System.Text.RegularExpressions
             Dim cmd As New OdbcCommand(sqlQuery, dbCon)
             cmd.CommandTimeout = dbQueryTimeout
             If lReadOpen2 Then dbRead2.Close()
-            If Regex.IsMatch(sqlQuery, "SELECT|SHOW") Then
+            If Regex.IsMatch(sqlQuery, "SELECT|SHOW", RegexOptions.IgnoreCase) Then
                 dbRead2 = cmd.ExecuteReader
                 lReadOpen2 = True
             Else
