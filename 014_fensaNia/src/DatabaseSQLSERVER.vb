@@ -139,7 +139,7 @@ Imports System.Text.RegularExpressions
                 started = Now
                 Dim sCon As String
                 ' Initial Catalog is always written, even when no database was set.
-                sCon = "Connect Timeout=" & dbConnectTimeout.ToString & ";Data Source=" & lServer & ";Initial Catalog=" & lDatabase & ";"
+                sCon = "Connect Timeout=" & dbConnectTimeout.ToString & ";Data Source=" & QuoteValue(lServer) & ";Initial Catalog=" & QuoteValue(lDatabase) & ";"
                 ' With False, the password is not kept in ConnectionString once the connection is
                 ' open.
                 If dbPersistSecurityInfo Then
@@ -151,19 +151,20 @@ Imports System.Text.RegularExpressions
                 If dbUseLogonIdentity Then
                     sCon = sCon & "Trusted_Connection=yes;"
                 Else
-                    sCon = sCon & "User ID=" & lUsername & ";Password=" & lPassword & ";"
+                    sCon = sCon & "User ID=" & QuoteValue(lUsername) & ";Password=" & QuoteValue(lPassword) & ";"
                 End If
+                If Not dbCon Is Nothing Then dbCon.Close()
                 dbCon = New SqlConnection(sCon)
                 dbCon.Open()
                 Dim ended As Date
                 ended = Now
                 Dim ts As TimeSpan = ended.Subtract(started)
-                ' Hours are not counted, so the value is only right below one hour. Example: 2.5 s
-                ' gives 0*60000 + 2*1000 + 500 = 2500.
-                lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+                ' Elapsed time in whole milliseconds, hours included; 2.5 s gives 2500.
+                lLastTimeDuration = CInt(ts.TotalMilliseconds)
             End If
         Catch ex As Exception
             lErrorMessage = "Error opening: " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -181,15 +182,16 @@ Imports System.Text.RegularExpressions
             Dim cmd As New SqlCommand(sqlQuery, dbCon)
             cmd.CommandTimeout = dbQueryTimeout
             If lReadOpen Then dbRead.Close()
-            ' Case-sensitive: lowercase "exec" and "EXECUTE" open a reader, but "EXEC proc" runs
-            ' as a non-query.
-            If Regex.IsMatch(sqlQuery, "SELECT|exec|EXECUTE|SHOW") Then
+            ' Case-insensitive: "select", "exec" and "EXECUTE" in any case open a reader.
+            If Regex.IsMatch(sqlQuery, "SELECT|exec|EXECUTE|SHOW", RegexOptions.IgnoreCase) Then
                 dbRead = cmd.ExecuteReader
+                lIsNonquery = False
                 lReadOpen = True
             Else
-                ' The affected-row count is discarded, and Read keeps returning the previous,
-                ' closed reader.
-                cmd.ExecuteNonQuery()
+                ' The affected-row count is kept, and Read returns Nothing.
+                lAffectedRecords = cmd.ExecuteNonQuery()
+                lIsNonquery = True
+                dbRead = Nothing
                 lReadOpen = False
             End If
         Catch ex As Exception
@@ -202,6 +204,11 @@ Imports System.Text.RegularExpressions
 
     Public Function Read() As SqlDataReader
         Read = dbRead
+    End Function
+
+    Private Function QuoteValue(ByVal value As String) As String
+        If value Is Nothing Then value = ""
+        Return """" & value.Replace("""", """""") & """"
     End Function
 
     ''' <summary>
