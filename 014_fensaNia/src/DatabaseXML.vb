@@ -141,7 +141,7 @@ Friend Class DatabaseXML
   End Sub
 
   ''' <summary>
-  ''' On failure returns False with ErrorMessage set, and isOpen keeps its earlier value. The file
+  ''' On failure returns False with ErrorMessage set, and isOpen turns False. The file
   ''' is read twice: as a document for XPath, and as text lines to find namespace declarations.
   ''' </summary>
   Public Function Open(Optional bSilent As Boolean = False) As Boolean
@@ -175,7 +175,8 @@ Friend Class DatabaseXML
         If Regex.IsMatch(lLine, "<[^\>]*xmlns:([\w]*)=", RegexOptions.IgnoreCase) Then
           'found a line with namespace
           'add to the xml name space
-          xMAN.AddNamespace("$1", Regex.Replace(lLine, "^<[^\>]*xmlns:([\w]*)=(.*?)\s.*", "$2"))
+          Dim nsMatch As Match = Regex.Match(lLine, "xmlns:([\w]*)=[""']([^""']*)[""']", RegexOptions.IgnoreCase)
+          xMAN.AddNamespace(nsMatch.Groups(1).Value, nsMatch.Groups(2).Value)
           If Not bSilent Then LogMessage("Namespace:" & Regex.Replace(lLine, "^<[^\>]*xmlns:([\w]*)=(.*?)\s.*", "$2"), LogMessageEnum.eNormal, gAutoLog, False)
           ' Drops the xmlns attribute so the DBTO scan below sees only the rest of the line.
           lLine = Regex.Replace(lLine, "^(<[^\>]*)(xmlns[\w:]*)=(.*?)(\s.*|>)$", "$1$4")
@@ -187,11 +188,11 @@ Friend Class DatabaseXML
           While lLine.Contains("<DBTO>")
             ' Only a match at the start of a comment line changes lLine; without the Exit While a
             ' marker elsewhere would loop forever.
-            If Regex.IsMatch(lLine, "^\<\![\s]*\<dbto\>") Then
+            If Regex.IsMatch(lLine, "^\<\![\s]*\<dbto\>", RegexOptions.IgnoreCase) Then
 
               'found a line with a commented out database
-              xDBfromTable = Regex.Replace(lLine, "^\<\![\s]*\<dbto\>(.*)\<\/dbto\>.*$", "$1")
-              xDBtoTable = Regex.Replace(lLine, "^\<\![\s]*\<dbto\>(.*)\<dbfrom\>(.*)\<\/dbfrom\>(.*)\<\/dbto\>.*$", "$1<easy />$3</easy>")
+              xDBfromTable = Regex.Replace(lLine, "^\<\![\s]*\<dbto\>(.*)\<\/dbto\>.*$", "$1", RegexOptions.IgnoreCase)
+              xDBtoTable = Regex.Replace(lLine, "^\<\![\s]*\<dbto\>(.*)\<dbfrom\>(.*)\<\/dbfrom\>(.*)\<\/dbto\>.*$", "$1<easy />$3</easy>", RegexOptions.IgnoreCase)
               xMAN.AddNamespace(xDBfromTable, xDBtoTable)
 
               If Not bSilent Then
@@ -199,7 +200,10 @@ Friend Class DatabaseXML
               End If
               'added db namespace line
               'removing a line with a commented database
-              lLine = Regex.Replace(lLine, "^(\<\![\s]*\<dbto\>.*\<\/dbto.*\>)$", "")
+              Dim lMarkerLine As String = lLine
+              lLine = Regex.Replace(lLine, "^(\<\![\s]*\<dbto\>.*\<\/dbto.*\>)$", "", RegexOptions.IgnoreCase)
+              ' A marker line that does not end in its closing tag stays as it is, so the loop stops.
+              If lLine = lMarkerLine Then Exit While
             Else
               Exit While
             End If
@@ -209,11 +213,12 @@ Friend Class DatabaseXML
 
       Next
       dtSince = Now.Subtract(dtStart)
-      ' Example: 2 min 3.004 s gives 123004. Whole hours are not added.
-      lLastTimeDuration = dtSince.Minutes * 60000 + dtSince.Seconds * 1000 + dtSince.Milliseconds
+      ' Example: 2 min 3.004 s gives 123004. Whole hours are added too.
+      lLastTimeDuration = CInt(dtSince.TotalMilliseconds)
 
     Catch ex As Exception
       lErrorMessage = "Open Error: " & ex.Message
+      lOpen = False
       Return False
 
     End Try
@@ -347,7 +352,7 @@ Friend Class DatabaseXML
         End If
 
         dtSince = Now.Subtract(dtStart)
-        lLastTimeDuration = dtSince.Minutes * 60000 + dtSince.Seconds * 1000 + dtSince.Milliseconds
+        lLastTimeDuration = CInt(dtSince.TotalMilliseconds)
 
       End If
 
@@ -391,13 +396,6 @@ Friend Class DatabaseXML
         ' the recursion below does not carry over.
         lTreeInfo = strTreeInfo & "." & li.ToString
 
-        ' In vertical mode a child's attribute rows come before the child's own row.
-        If tempitt.Current.HasAttributes Then
-          If Not getAttributes(tempitt, lDataTable, lRow) Then
-            Return False
-          End If
-        End If
-
         ' Text and comment nodes have an empty name and get no row; their text is already in the
         ' parent's Value.
         If Not (tempitt.Current.Name = "") Then
@@ -430,6 +428,13 @@ Friend Class DatabaseXML
             lDataTable.Rows.Add(lNewRow)
           End If
 
+        End If
+
+        ' In vertical mode a child's attribute rows follow the child's own row.
+        If tempitt.Current.HasAttributes Then
+          If Not getAttributes(tempitt, lDataTable, lRow) Then
+            Return False
+          End If
         End If
 
 
