@@ -230,7 +230,7 @@ Partial Class frmCommandPDFAddWatermarkText
         Me.KryptonLabel2.Name = "KryptonLabel2"
         Me.KryptonLabel2.Size = New System.Drawing.Size(95, 20)
         Me.KryptonLabel2.TabIndex = 156
-        Me.KryptonLabel2.Values.Text = "Source file"
+        Me.KryptonLabel2.Values.Text = "Output file"
         '
         'txtSourcefile
         '
@@ -254,7 +254,7 @@ Partial Class frmCommandPDFAddWatermarkText
         Me.KryptonLabel1.Name = "KryptonLabel1"
         Me.KryptonLabel1.Size = New System.Drawing.Size(94, 20)
         Me.KryptonLabel1.TabIndex = 154
-        Me.KryptonLabel1.Values.Text = "Output file"
+        Me.KryptonLabel1.Values.Text = "Source file"
         '
         'picOutput
         '
