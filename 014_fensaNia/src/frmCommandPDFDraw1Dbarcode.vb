@@ -221,7 +221,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
         F = OpenFileDialog1
         With F
             .Filter = "PDF Files (*.pdf)|*.pdf"
-            If txtSourcefile.Text <> "" And Not txtSourcefile.Text.Contains("\") Then
+            If txtSourcefile.Text <> "" And txtSourcefile.Text.Contains("\") Then
                 .InitialDirectory = Path.GetDirectoryName(txtSourcefile.Text)
                 .FileName = Path.GetFileName(txtSourcefile.Text)
             Else
@@ -241,7 +241,7 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
         F = SaveFileDialog1
         With F
             .Filter = "PDF Files (*.pdf)|*.pdf"
-            If txtOutput.Text <> "" And Not txtOutput.Text.Contains("\") Then
+            If txtOutput.Text <> "" And txtOutput.Text.Contains("\") Then
                 .InitialDirectory = Path.GetDirectoryName(txtOutput.Text)
                 .FileName = Path.GetFileName(txtOutput.Text)
             Else
