@@ -110,7 +110,7 @@ Public Class frmCommandPDFExtractText
 
         With OpenFileDialog1
             .Filter = "All files (*.*)|*.*"
-            If txtSourcefile1.Text <> "" And Not txtSourcefile1.Text.Contains(":\") Then
+            If txtSourcefile1.Text <> "" And txtSourcefile1.Text.Contains(":\") Then
                 .InitialDirectory = System.IO.Path.GetDirectoryName(txtSourcefile1.Text)
                 .FileName = System.IO.Path.GetFileName(txtSourcefile1.Text)
             Else
@@ -126,7 +126,7 @@ Public Class frmCommandPDFExtractText
             Case Else
                 With SaveFileDialog1
                     .Filter = "All files (*.*)|*.*"
-                    If txtOutput.Text <> "" And Not txtOutput.Text.Contains(":\") Then
+                    If txtOutput.Text <> "" And txtOutput.Text.Contains(":\") Then
                         .InitialDirectory = System.IO.Path.GetDirectoryName(txtOutput.Text)
 
                         .FileName = System.IO.Path.GetFileName(txtOutput.Text)
