@@ -67,6 +67,13 @@ Public Class frmCommandPDFFillAcroForm
 
         End If
 
+        For Each grid In gridFields.Rows
+            If (Convert.ToString(grid.Cells(0).Value) & Convert.ToString(grid.Cells(1).Value)).IndexOfAny({";"c, ControlChars.Tab}) >= 0 Then
+                MessageBox.Show("Field names and values must not contain a tab or a semicolon!", "PDF Fill form", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return
+            End If
+        Next
+
         ' gData holds the source path at 0, the output path at 1 and the field pairs at 2, which
         ' is the layout the Load handler reads back.
         gData = New String(3) {}
