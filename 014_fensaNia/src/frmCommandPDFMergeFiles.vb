@@ -66,7 +66,7 @@ Public Class frmCommandPDFMergeFiles
     Private Sub cmdBrowseOutput_Click(sender As Object, e As EventArgs) Handles cmdBrowseOutput.Click
         With SaveFileDialog1
             .Filter = "Pdf files (*.pdf)|*.pdf|All files (*.*)|*.*"
-            If Me.txtOutput.Text <> "" And Not Me.txtOutput.Text.Contains(".") Then
+            If Me.txtOutput.Text <> "" And Me.txtOutput.Text.Contains(".") Then
                 .InitialDirectory = Path.GetDirectoryName(txtOutput.Text)
                 .FileName = Path.GetFileName(Me.txtOutput.Text)
             Else
