@@ -58,7 +58,7 @@ Public Class frmCommandPDFRemovePages
 
         With OpenFileDialog1
             .Filter = "All files (*.*)|*.*"
-            If txtSourcefile.Text <> "" And Not txtSourcefile.Text.Contains("\") Then
+            If txtSourcefile.Text <> "" And txtSourcefile.Text.Contains("\") Then
                 .InitialDirectory = System.IO.Path.GetDirectoryName(txtSourcefile.Text)
                 .FileName = System.IO.Path.GetFileName(txtSourcefile.Text)
             Else
@@ -75,7 +75,7 @@ Public Class frmCommandPDFRemovePages
 
         With SaveFileDialog1
             .Filter = "All files (*.*)|*.*"
-            If txtOutput.Text <> "" And Not txtOutput.Text.Contains("\") Then
+            If txtOutput.Text <> "" And txtOutput.Text.Contains("\") Then
                 .InitialDirectory = System.IO.Path.GetDirectoryName(txtOutput.Text)
                 .FileName = System.IO.Path.GetFileName(txtOutput.Text)
             Else
