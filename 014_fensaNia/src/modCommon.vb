@@ -102,7 +102,7 @@ Partial Module modCommon
             ' the same millisecond: the first call gets suffix _00, and a three-part message then
             ' uses _00, _01 and _02, leaving gLogTime at 3, so a second call in the same
             ' millisecond starts at _04.
-            cTimeStamp = Date.Now.ToString("yyyyMMdd_hhmmss") & "_" & DateTime.Now.Millisecond.ToString.PadLeft(3, "0"c)
+            cTimeStamp = Date.Now.ToString("yyyyMMdd_HHmmss") & "_" & DateTime.Now.Millisecond.ToString.PadLeft(3, "0"c)
             If gLastLogString = cTimeStamp Then
                 gLogTime += 1
             Else
@@ -129,7 +129,7 @@ Partial Module modCommon
                     cE.WorkflowName = gWorkflowName
                     ' The file name is the status prefix plus the padded WID and workflow name, so
                     ' each workflow and status has its own file in the day folder.
-                    cE.Logfile = wfLogDir & "\" & MessageString
+                    cE.Logfile = wfLogDir & "\" & MessageString.Replace(":", "").Trim
                     gErrorList.Add(cE)
                 End If
 
@@ -142,12 +142,12 @@ Partial Module modCommon
                         For Each t As clsTrigger In gACRlist
                             ' varTrigger is a regular expression. Every trigger is tested, and
                             ' each match appends to strMessage, so later triggers also see the
-                            ' text added by earlier ones. ACRTrigger is overwritten on each match,
-                            ' so only the last matching trigger reaches TriggerACR.
+                            ' text added by earlier ones. ACRTrigger collects each match, so every
+                            ' matching trigger reaches TriggerACR.
                             If Regex.IsMatch(strMessage, t.varTrigger) = True Then
                                 'write to event
                                 strMessage = strMessage & vbTab & vbTab & "Trigger=" & t.varTrigger & vbTab & " Calling: " & t.varDescription
-                                ACRTrigger = t.varTrigger & " - " & t.varDescription & vbCr
+                                ACRTrigger &= t.varTrigger & " - " & t.varDescription & vbCr
                                 bTriggerACR = True
                             End If
                         Next
@@ -169,7 +169,7 @@ Partial Module modCommon
                     ' writer would throw.
                     Using swLogAll As New System.IO.StreamWriter(wfAllLog, True, System.Text.Encoding.Default)
 
-                        wfLog = wfLogDir & "\" & MessageString
+                        wfLog = wfLogDir & "\" & MessageString.Replace(":", "").Trim
                         Using swLog As New System.IO.StreamWriter(wfLog, True, System.Text.Encoding.Default)
 
                             If gLogAll = False Then
@@ -255,7 +255,7 @@ Partial Module modCommon
             ' pOk stays 1 when the query fails or returns no rows. Reading MAX(SEQ) and the insert
             ' are separate statements.
             If gDatabase("gLog2Database").dbObject.dbExecute("SELECT MAX(SEQ) FROM " & gLogTable) Then
-                If gDatabase("gLog2Database").dbObject.dbRecordset.DataSet.Tables(0).Rows.Count > 0 Then
+                If gDatabase("gLog2Database").dbObject.dbRecordset.DataSet.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(gDatabase("gLog2Database").dbObject.dbRecordset.DataSet.Tables(0).Rows.Item(0).Item("MAX(SEQ)")) Then
                     pOk = gDatabase("gLog2Database").dbObject.dbRecordset.DataSet.Tables(0).Rows.Item(0).Item("MAX(SEQ)") + 1
                 End If
             End If
@@ -414,12 +414,12 @@ xError:
 
         Try
 
-            ' An upper bound of Length+1 makes each array two elements longer, and the value goes
-            ' into the last slot; for example, 3 elements become 5 and the value is stored at
-            ' index 4. The arrays must already be allocated, because otherwise the exception is
+            ' An upper bound of Length makes each array one element longer, and the value goes
+            ' into the last slot; for example, 3 elements become 4 and the value is stored at
+            ' index 3. The arrays must already be allocated, because otherwise the exception is
             ' swallowed and nothing is stored.
-            ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-            ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+            ReDim Preserve gUserVarName(gUserVarName.Length)
+            ReDim Preserve gUserVarData(gUserVarData.Length)
 
             gUserVarName(gUserVarName.Length - 1) = strVarName
             gUserVarData(gUserVarData.Length - 1) = strVarData
