@@ -133,11 +133,15 @@ Module modPDFCompareFiles
                 Dim fileLine As Long = 1
                 Dim line1 As String
                 Dim line2 As String
-                Using sr1 As New System.IO.StreamReader(file1, System.Text.Encoding.Default), sr2 As New System.IO.StreamReader(file2, System.Text.Encoding.Default)
-                    ' Only the first file drives the loop, so extra lines at the end of the second
-                    ' file are never reported.
-                    Do While Not sr1.EndOfStream
-                        line1 = sr1.ReadLine
+                Using sr1 As New System.IO.StreamReader(file1, System.Text.Encoding.UTF8), sr2 As New System.IO.StreamReader(file2, System.Text.Encoding.UTF8)
+                    ' The loop runs until both files are read, so extra lines at the end of either
+                    ' file are reported against an empty line.
+                    Do While Not sr1.EndOfStream OrElse Not sr2.EndOfStream
+                        If Not sr1.EndOfStream Then
+                            line1 = sr1.ReadLine
+                        Else
+                            line1 = ""
+                        End If
                         If Not sr2.EndOfStream Then
                             line2 = sr2.ReadLine
                         Else
