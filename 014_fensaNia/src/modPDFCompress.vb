@@ -11,6 +11,8 @@ Module modPDFCompress
 	''' </summary>
 	Friend Sub RunPDFCompress(ByVal Data() As String, ByVal orgData() As String)
 		
+		Dim TempFile As String = ""
+		
 		Try
 			
 			Dim OutFile As String
@@ -44,6 +46,7 @@ Module modPDFCompress
 				' GetTempFileName creates an empty file on disk, which the compressor then writes
 				' over.
 				OutFile = System.IO.Path.GetTempFileName
+				TempFile = OutFile
 				
 			Else
 				
@@ -474,11 +477,14 @@ Module modPDFCompress
 				
 				If Data(3) = esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(62796) Then
 					
-					' File.Move will not overwrite an existing file, so the original must be
-					' deleted first.
-					File.Delete(Data(1))
+					' The compressed copy is first moved beside the original, then swapped in
+					' with File.Replace so the original stays intact if a step fails.
+					Dim NewFile As String = Data(1) & "." & System.Guid.NewGuid.ToString("N")
 					
-					File.Move(OutFile, Data(1))
+					File.Move(OutFile, NewFile)
+					TempFile = NewFile
+					
+					File.Replace(NewFile, Data(1), Nothing)
 					
 					' The size is read again from the replaced file so the log compares before and
 					' after.
@@ -515,6 +521,15 @@ Module modPDFCompress
 			' gCommandName goes into the error text so the failing command can be found in the
 			' log.
 			LogMessage(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(62918) & gCommandName & esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(62948) & excppUnexpected.Message, modCommon.LogMessageEnum.eError, True)
+			
+		Finally
+			
+			If TempFile <> "" AndAlso File.Exists(TempFile) Then
+				Try
+					File.Delete(TempFile)
+				Catch
+				End Try
+			End If
 			
 		End Try
 		
