@@ -51,11 +51,11 @@ Partial Public Class CertificateListForm : Inherits Form
 
         BuildTree()
 
-        If Me.startLocation IsNot String.Empty Then
+        If Not String.IsNullOrEmpty(Me.startLocation) Then
             ' if specific starting store is selected, find it and display
             For Each locationNode As TreeNode In treeView.Nodes
                 If locationNode.Text = startLocation Then
-                    If Me.startName IsNot String.Empty Then
+                    If Not String.IsNullOrEmpty(Me.startName) Then
                         For Each storeNode As TreeNode In locationNode.Nodes
                             If storeNode.Text = Me.startName Then
                                 treeView.SelectedNode = storeNode
@@ -128,6 +128,7 @@ Partial Public Class CertificateListForm : Inherits Form
             Next
             ' update all containing locations as well
             If menuOptionsAllLocations.Checked Then
+                RemoveLocations()
                 Me.AddLocations()
             End If
         Else
@@ -165,10 +166,12 @@ Partial Public Class CertificateListForm : Inherits Form
 
     Private Sub RemoveLocations()
         Dim n As Integer
-        ' Keeps the first two top-level nodes, which BuildTree adds for CurrentUser and
-        ' LocalMachine.
-        For n = Me.treeView.Nodes.Count - 1 To 2 Step -1
-            treeView.Nodes.RemoveAt(n)
+        ' Keeps the CurrentUser and LocalMachine nodes, which BuildTree adds. Either is missing
+        ' when none of its stores opens, so the extra locations are told apart by their tag.
+        For n = Me.treeView.Nodes.Count - 1 To 0 Step -1
+            If Not {CertificateStoreLocation.CurrentUser, CertificateStoreLocation.LocalMachine}.Contains(CType(treeView.Nodes(n).Tag, CertificateStoreLocation)) Then
+                treeView.Nodes.RemoveAt(n)
+            End If
         Next
     End Sub
 
@@ -258,7 +261,7 @@ Partial Public Class CertificateListForm : Inherits Form
             Else
                 lblStatus.Text = eacsfnmlb(9482) & CStr(store.Count) & eacsfnmlb(9506)
             End If
-            lblStatus.Text = lblStatus.Text & eacsfnmlb(9536) & store.Name & eacsfnmlb(9570)
+            lblStatus.Text = lblStatus.Text & eacsfnmlb(9536) & store.Name.ToString() & eacsfnmlb(9570)
         Else
             lblStatus.Text = eacsfnmlb(9576)
         End If
