@@ -80,12 +80,14 @@ Friend Class DatabaseORACLEmicrosoft
             lReadOpen = False
             ' DataSource, Username, Password and ConnectionTimeout are read only here, so they
             ' must be set before Open.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New System.Data.OleDb.OleDbConnection("Provider=MSDAORA;Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";Connection Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
         Catch e As Exception
-            ' On failure Open returns False, the message goes to ErrorMessage, and isOpen keeps
-            ' its previous value.
+            ' On failure Open returns False, the message goes to ErrorMessage, and isOpen turns
+            ' False.
             lErrorMessage = e.Message
+            lOpen = False
             Return False
         End Try
 
@@ -113,10 +115,9 @@ Friend Class DatabaseORACLEmicrosoft
             End If
 
             ' The statement goes through a reader only when it starts, after any spaces, tabs, CR
-            ' or LF, with lowercase select, begin or declare. The match is case-sensitive, so "
-            ' select 1 from dual" gets a reader, but "SELECT 1 FROM dual" runs as a non-query and
-            ' leaves no new reader.
-            If Regex.IsMatch(sqlQuery, "^( |" & vbTab & "|" & vbCr & "|" & vbLf & ")*(select|begin|declare)") Then
+            ' or LF, with select, begin, declare or with. The match ignores case, so "SELECT 1
+            ' FROM dual" gets a reader too.
+            If Regex.IsMatch(sqlQuery, "^( |" & vbTab & "|" & vbCr & "|" & vbLf & ")*(select|begin|declare|with)", RegexOptions.IgnoreCase) Then
                 dbRead = sqlCmd.ExecuteReader
                 lReadOpen = True
             Else
@@ -175,11 +176,11 @@ Friend Class DatabaseORACLE
     Public ReadOnly Property SchemaColumns(Optional ByVal tableName As String = "") As DataTable
         Get
             ' An empty name returns the columns of every table. Otherwise the name goes in the
-            ' third restriction slot and Nothing slots match anything.
+            ' second restriction slot and Nothing slots match anything.
             If tableName = "" Then
                 Return dbCon.GetSchema("Columns")
             Else
-                Return dbCon.GetSchema("Columns", New String() {Nothing, Nothing, tableName, Nothing})
+                Return dbCon.GetSchema("Columns", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -230,11 +231,13 @@ Friend Class DatabaseORACLE
         Try
             lReadOpen = False
             lReadOpen2 = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Oracle.DataAccess.Client.OracleConnection("Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";" & "Connection Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
         Catch e As Exception
             ' The prefix is joined to the provider text with no separator.
             lErrorMessage = "dbCon.Connect" & e.Message
+            lOpen = False
             Return False
         End Try
 
@@ -258,7 +261,7 @@ Friend Class DatabaseORACLE
                 dbRead.Close()
             End If
 
-            If Regex.IsMatch(sqlQuery, "^( |" & vbTab & "|" & vbCr & "|" & vbLf & ")*(select|begin|declare)") Then
+            If Regex.IsMatch(sqlQuery, "^( |" & vbTab & "|" & vbCr & "|" & vbLf & ")*(select|begin|declare|with)", RegexOptions.IgnoreCase) Then
                 dbRead = sqlCmd.ExecuteReader
                 lReadOpen = True
             Else
@@ -295,12 +298,12 @@ Friend Class DatabaseORACLE
                 dbRead2.Close()
             End If
 
-            If Regex.IsMatch(sqlQuery, "^( |" & vbTab & "|" & vbCr & "|" & vbLf & ")*(select|begin|declare)") Then
+            If Regex.IsMatch(sqlQuery, "^( |" & vbTab & "|" & vbCr & "|" & vbLf & ")*(select|begin|declare|with)", RegexOptions.IgnoreCase) Then
                 dbRead2 = sqlCmd2.ExecuteReader
                 lReadOpen2 = True
             Else
                 sqlCmd2.ExecuteNonQuery()
-                lReadOpen = False
+                lReadOpen2 = False
             End If
 
 
