@@ -107,12 +107,14 @@ Friend Class DatabaseORACLEoledb
                 sCon = sCon + "User ID=" + lUsername + "; Password=" + lPassword + "; "
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(sCon)
             dbCon.Open()
         Catch ex As Exception
             ' Failures are never thrown to the caller. The message is kept in ErrorMessage and
             ' stays there after a later success.
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -136,9 +138,9 @@ Friend Class DatabaseORACLEoledb
             If lReadOpen Then
                 dbRead.Close()
             End If
-            ' Only text that begins, after spaces, tabs or line breaks, with lowercase select gets
-            ' a reader. The match is case-sensitive, so "SELECT ..." goes through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "^[ \t\r\n]*select") Then
+            ' Only text that begins, after spaces, tabs or line breaks, with select or with gets
+            ' a reader. The match ignores case, so "SELECT ..." also gets a reader.
+            If Regex.IsMatch(sqlQuery, "^[ \t\r\n]*(select|with)\b", RegexOptions.IgnoreCase) Then
                 dbRead = cmd.ExecuteReader()
                 lReadOpen = True
             Else
