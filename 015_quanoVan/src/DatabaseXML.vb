@@ -164,7 +164,7 @@ Friend Class DatabaseXML
                 If Regex.IsMatch(chunk, "(?:<\?xml\s*)?(xmlns:[a-zA-Z0-9]+)\s*=\s*\""([^\""])*\""", RegexOptions.IgnoreCase) Then
                     ' The namespace scan is line by line, so a declaration split across lines is
                     ' not registered.
-                    xMAN.AddNamespace("xyz", Regex.Replace(chunk, "(?:<\?xml\s*)?xmlns:[a-zA-Z0-9]+\s*=\s*\""([^\""])*\""", "$1"))
+                    xMAN.AddNamespace("xyz", Regex.Match(chunk, "(?:<\?xml\s*)?xmlns:[a-zA-Z0-9]+\s*=\s*\""([^\""]*)\""").Groups(1).Value)
                     If Not bSilent Then
                         LogMessage("Using namespace " & Regex.Replace(chunk, "(?:<\?xml\s*)?(xmlns:[a-zA-Z0-9]+)\s*=\s*\""([^\""])*\""", "$1"), LogMessageEnum.eNormal, gAutoLog, False)
                     End If
@@ -196,12 +196,12 @@ Friend Class DatabaseXML
             Next
 
             dur = Now.Subtract(dtm)
-            ' Only the minute, second and millisecond parts are summed, e.g. 2 min 3 s 45 ms gives
-            ' 123045.
-            lLastTimeDuration = dur.Minutes * 60000 + dur.Seconds * 1000 + dur.Milliseconds ' convert to ms.
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3 s 45 ms gives 123045.
+            lLastTimeDuration = CInt(dur.TotalMilliseconds) ' convert to ms.
 
         Catch ex As Exception
             lErrorMessage = "dbOpen: " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -217,7 +217,7 @@ Friend Class DatabaseXML
             If Regex.IsMatch(sqlQuery, "select property=\w") Then
                 Dim property_name As String
 
-                property_name = Regex.Replace(sqlQuery, "(?:select property=)([a-zA-Z0-9]+)\s(.*)?", "$1").ToLower()
+                property_name = Regex.Replace(sqlQuery, "(?:select property=)([a-zA-Z0-9]+)(?:\s.*)?", "$1").ToLower()
 
                 ' Any name other than h or horizontal selects vertical output.
                 If property_name = "h" OrElse property_name = "horizontal" Then
@@ -315,7 +315,7 @@ Friend Class DatabaseXML
                 If (lAffectedRecords < 0) Then lAffectedRecords = 0
 
                 dur = Now.Subtract(dtm)
-                lLastTimeDuration = dur.Minutes * 60000 + dur.Seconds * 1000 + dur.Milliseconds ' convert to ms.
+                lLastTimeDuration = CInt(dur.TotalMilliseconds) ' convert to ms.
             End If
         Catch ex As Exception
             lErrorMessage = "dbQuery: " & ex.Message
@@ -350,11 +350,6 @@ Friend Class DatabaseXML
                 ' read so they share it.
                 lTreeInfo = strTreeInfo & "." & counter.ToString()
 
-                'Attributes of the child level
-                If childItt.Current.HasAttributes AndAlso Not getAttributes(childItt, lDataTable, lRow) Then
-                    Return False
-                End If
-
                 ' Skips nameless nodes such as text, whose content is already part of the parent's
                 ' Value.
                 If childItt.Current.Name <> "" Then
@@ -379,6 +374,11 @@ Friend Class DatabaseXML
                         childDRow("NamespaceURI") = childItt.Current.NamespaceURI
                         lDataTable.Rows.Add(childDRow)
                     End If
+                End If
+
+                'Attributes of the child level
+                If childItt.Current.HasAttributes AndAlso Not getAttributes(childItt, lDataTable, lRow) Then
+                    Return False
                 End If
 
                 '...then get children of CHILD LEVEL
