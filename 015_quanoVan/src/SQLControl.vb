@@ -146,7 +146,7 @@ Friend Class DatabaseSQLSERVER
     End Property
 
     ''' <summary>
-    ''' On failure lOpen keeps its previous value, and lLastTimeDuration stays 0.
+    ''' On failure lOpen turns False, and lLastTimeDuration stays 0.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -156,7 +156,7 @@ Friend Class DatabaseSQLSERVER
             lLastTimeDuration = 0
 
             timeBefore = Now
-            connectionString = "Connect Timeout=" & dbConnectTimeout.ToString() & ";Data Source=" & lServer & ";Initial Catalog=" & lDatabase & ";"
+            connectionString = "Connect Timeout=" & dbConnectTimeout.ToString() & ";Data Source=" & QuoteValue(lServer) & ";Initial Catalog=" & QuoteValue(lDatabase) & ";"
             If dbPersistSecurityInfo = True Then
                 connectionString &= ";Persist Security Info=True"
             Else
@@ -168,24 +168,25 @@ Friend Class DatabaseSQLSERVER
             If dbUseLogonIdentity = True Then
                 connectionString &= ";Integrated Security=SSPI"
             Else
-                connectionString = connectionString & ";User ID=" & lUsername & ";Password=" & lPassword & ";"
+                connectionString = connectionString & ";User ID=" & QuoteValue(lUsername) & ";Password=" & QuoteValue(lPassword) & ";"
             End If
 
             ' Because dbCon is declared WithEvents, assigning it here is what attaches
             ' dbCon_InfoMessage.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlClient.SqlConnection(connectionString)
             dbCon.Open()
 
             exOperation = Now.Subtract(timeBefore)
-            ' This adds up the components of the elapsed time. For example, 1 min 2.5 s gives
-            ' 60000 + 2000 + 500 = 62500 ms. Hours are not part of the sum.
-            lLastTimeDuration = exOperation.Minutes * 60000 + exOperation.Seconds * 1000 + exOperation.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(exOperation.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Cannot Open Database. " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' This is only reached when the connection opened. lOpen is never set back to False.
+        ' This is only reached when the connection opened.
         lOpen = True
 
         Return True
@@ -208,11 +209,14 @@ Friend Class DatabaseSQLSERVER
             If lReadOpen = True Then
                 dbRead.Close()
             End If
-            If Regex.IsMatch(sqlQuery, "INSERT INTO|insert into|UPDATE|update|DELETE FROM|delete from|CREATE DATABASE|create database|ALTER DATABASE|alter database|CREATE PROCEDURE|create procedure|ALTER PROCEDURE|alter procedure") = False Then
-                dbCommand.ExecuteNonQuery()
+            If Regex.IsMatch(sqlQuery, "INSERT INTO|insert into|UPDATE|update|DELETE FROM|delete from|CREATE DATABASE|create database|ALTER DATABASE|alter database|CREATE PROCEDURE|create procedure|ALTER PROCEDURE|alter procedure") = True Then
+                lAffectedRecords = dbCommand.ExecuteNonQuery()
+                lIsNonquery = True
+                dbRead = Nothing
                 lReadOpen = False
             Else
                 dbRead = dbCommand.ExecuteReader()
+                lIsNonquery = False
                 lReadOpen = True
             End If
 
@@ -229,6 +233,12 @@ Friend Class DatabaseSQLSERVER
     ''' </summary>
     Public Function Read() As SqlDataReader
         Return dbRead
+    End Function
+
+    ' A connection-string value in double quotes, so a ";" or "=" in it stays part of the value.
+    Friend Shared Function QuoteValue(ByVal value As String) As String
+        If value Is Nothing Then value = ""
+        Return """" & value.Replace("""", """""") & """"
     End Function
 
     ''' <summary>
@@ -358,20 +368,22 @@ Friend Class DatabaseMYSQL
                 connectionStringPort = lServer.Split(":"c)(1)
             End If
 
-            connectionStringData = "Data Source=" & connectionString & ";User Id=" & lUsername & ";Password=" & lPassword & ";Database=" & lDatabase & ";"
+            connectionStringData = "Data Source=" & DatabaseSQLSERVER.QuoteValue(connectionString) & ";User Id=" & DatabaseSQLSERVER.QuoteValue(lUsername) & ";Password=" & DatabaseSQLSERVER.QuoteValue(lPassword) & ";Database=" & DatabaseSQLSERVER.QuoteValue(lDatabase) & ";"
             If connectionStringPort <> "" Then
                 connectionStringData = connectionStringData & "Port=" & connectionStringPort & ";"
             End If
             ' Command Timeout is set here for the connection and again per command in Query.
             connectionStringData = connectionStringData & ";Connect Timeout=" & dbConnectTimeout.ToString() & ";Command Timeout=" & dbQueryTimeout.ToString()
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySql.Data.MySqlClient.MySqlConnection(connectionStringData)
             dbCon.Open()
 
         Catch ex As Exception
             lErrorMessage = "Cannot Open Database. " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' This is only reached when the connection opened. lOpen is never set back to False.
+        ' This is only reached when the connection opened.
         lOpen = True
 
         Return True
@@ -390,8 +402,9 @@ Friend Class DatabaseMYSQL
             Dim dbCommand As New MySql.Data.MySqlClient.MySqlCommand(sqlQuery, dbCon)
             dbCommand.CommandTimeout = dbQueryTimeout
             If lReadOpen = True Then dbRead.Close()
-            If Regex.IsMatch(sqlQuery, "INSERT INTO|insert into|UPDATE|update|DELETE FROM|delete from|CREATE DATABASE|create database|ALTER DATABASE|alter database|CREATE PROCEDURE|create procedure|ALTER PROCEDURE|alter procedure") = False Then
+            If Regex.IsMatch(sqlQuery, "INSERT INTO|insert into|UPDATE|update|DELETE FROM|delete from|CREATE DATABASE|create database|ALTER DATABASE|alter database|CREATE PROCEDURE|create procedure|ALTER PROCEDURE|alter procedure") = True Then
                 dbCommand.ExecuteNonQuery()
+                dbRead = Nothing
                 lReadOpen = False
             Else
                 dbRead = dbCommand.ExecuteReader()
