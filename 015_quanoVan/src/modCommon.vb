@@ -131,7 +131,7 @@ Module modCommon
                             If Regex.IsMatch(strMessage, newTRIGGER.varTrigger) Then
                                 strMessage = strMessage & _
                                               gLanguage.GetString(254) & newTRIGGER.varTrigger & gLanguage.GetString(358) & newTRIGGER.varDescription & gLanguage.GetString(366)
-                                strTRIGGERstring = newTRIGGER.varTrigger & gLanguage.GetString(380) & newTRIGGER.varDescription & gLanguage.GetString(388)
+                                strTRIGGERstring &= newTRIGGER.varTrigger & gLanguage.GetString(380) & newTRIGGER.varDescription & gLanguage.GetString(388)
                                 bDoACR = True
                             End If
                         Next
@@ -224,7 +224,7 @@ Module modCommon
                     intId = CallByName(CallByName(CallByName(CallByName(CallByName(CallByName(CallByName(gDatabase(gLanguage.GetString(1048)), gLanguage.GetString(1066), CallType.Get), gLanguage.GetString(1080), CallType.Get), gLanguage.GetString(1106), CallType.Get), gLanguage.GetString(1122), CallType.Get, 0), gLanguage.GetString(1134), CallType.Get), gLanguage.GetString(1146), CallType.Get, 0), gLanguage.GetString(1158), CallType.Get, gLanguage.GetString(1170)) + 1
                 End If
             End If
-            If Not CallByName(CallByName(gDatabase(gLanguage.GetString(1190)), gLanguage.GetString(1208), CallType.Get), gLanguage.GetString(1222), CallType.Get, gLanguage.GetString(1236) & gLogTable & gLanguage.GetString(1264) & intId.ToString & gLanguage.GetString(1394) & strTimestamp & gLanguage.GetString(1404) & strType & gLanguage.GetString(1414) & strMessage & gLanguage.GetString(1424)) Then
+            If Not CallByName(CallByName(gDatabase(gLanguage.GetString(1190)), gLanguage.GetString(1208), CallType.Get), gLanguage.GetString(1222), CallType.Get, gLanguage.GetString(1236) & gLogTable & gLanguage.GetString(1264) & intId.ToString & gLanguage.GetString(1394) & strTimestamp & gLanguage.GetString(1404) & strType & gLanguage.GetString(1414) & Replace(strMessage, gLanguage.GetString(2366), gLanguage.GetString(2372)) & gLanguage.GetString(1424)) Then
                 gLog2Database = False
                 LogMessage(gLanguage.GetString(1432) & CallByName(CallByName(gDatabase(gLanguage.GetString(1490)), gLanguage.GetString(1508), CallType.Get), gLanguage.GetString(1522), CallType.Get), LogMessageEnum.eSystemError, True)
                 LogMessage(gLanguage.GetString(1550), LogMessageEnum.eSystemError, True)
@@ -352,8 +352,8 @@ ERROR_HANDLER:
 
     Friend Sub Save2Variable(ByVal strVarName As String, ByVal strVarData As String)
         Try
-            ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-            ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+            ReDim Preserve gUserVarName(gUserVarName.Length)
+            ReDim Preserve gUserVarData(gUserVarData.Length)
             gUserVarName(gUserVarName.Length - 1) = strVarName
             gUserVarData(gUserVarData.Length - 1) = strVarData
         Catch ex As Exception
