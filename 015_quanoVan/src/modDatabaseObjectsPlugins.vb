@@ -337,6 +337,16 @@ Class DatabaseACCESS
         Try
             lReadOpen = False
 
+            If Not dbRead Is Nothing Then
+                If dbRead.IsClosed() = False Then
+                    dbRead.Close()
+                End If
+            End If
+
+            If Not dbCon Is Nothing Then
+                dbCon.Dispose()
+            End If
+
             dbCon = New System.Data.Odbc.OdbcConnection("DRIVER={Microsoft Access Driver (*.mdb)};DBQ=" & lMDB & ";")
             dbCon.ConnectionTimeout = dbConnectTimeout
 
@@ -345,6 +355,7 @@ Class DatabaseACCESS
         Catch ex As Exception
 
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
 
         End Try
