@@ -125,7 +125,7 @@ Module modFTPcommon
             If lTrace Then
                 ' Append mode creates the file if absent. The stream is opened and closed for
                 ' every segment.
-                Dim fstreamTrace As New IO.FileStream(lTraceLogfile, IO.FileMode.Append)
+                Using fstreamTrace As New IO.FileStream(lTraceLogfile, IO.FileMode.Append)
                 Dim bytArray As [Byte]()
                 Dim strTrace As String
                 Dim strSegment As String
@@ -140,7 +140,7 @@ Module modFTPcommon
                 ' ASCII encoding yields exactly one byte per character, so strTrace.Length equals
                 ' the byte count written.
                 fstreamTrace.Write(bytArray, 0, strTrace.Length)
-                fstreamTrace.Close()
+                End Using
             End If
         Catch ex As Exception
             LogMessage(ERROR_3012 & ex.Message, LogMessageEnum.eError, True, False)
@@ -796,6 +796,7 @@ Done:
             LogMessage(INFO_5020 & lCurrentDirectory, LogMessageEnum.eNormal, gAutoLog, False)
             lRemoteDirectory = lCurrentDirectory
 
+            lFileList = New Collection
             RetrieveFilelist(Data(7))
 
             If lFileList.Count > 0 Then
@@ -928,9 +929,9 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
     End Function
 
     ''' <summary>
-    ''' Returns False, which stops the caller's pass, when the file is unstable, resolves outside
-    ''' LocalDir, already exists without OVERWRITE_RECREATE, its directory cannot be entered, or any
-    ''' step throws.
+    ''' Returns True without downloading when the file is unstable or already exists without
+    ''' OVERWRITE_RECREATE. Returns False, which stops the caller's pass, when it resolves outside
+    ''' LocalDir, its directory cannot be entered, or any step throws.
     ''' </summary>
     Private Function GetFile(ByVal lFile As clsFileInfo, ByVal LocalDir As String, ByVal KeepDir As String, ByVal Overwrite As String, ByVal TransferMode As String, ByVal AutoDelete As String) As Boolean
         Dim start, endtime As DateTime
@@ -946,7 +947,7 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
             If lCheckStableTime Then
                 ' Runs before anything local is created or deleted.
                 If Not FileStable(lFile.FileName, lFile.Timestamp, lFile.FileSize, lFile.Directory) Then
-                    Return False
+                    Return True
                 End If
             End If
 
@@ -981,7 +982,7 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
             End If
 
             ' OVERWRITE_RECREATE deletes the local copy before downloading; otherwise an existing
-            ' local file stops the pass.
+            ' local file is skipped.
             If Overwrite = OVERWRITE_RECREATE Then
                 If File.Exists(localFilename) Then
                     File.Delete(localFilename)
@@ -989,7 +990,7 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
             Else
                 If File.Exists(localFilename) Then
                     LogMessage(INFO_5038 & RemoteFilename & INFO_5039, LogMessageEnum.eNormal, gAutoLog, False)
-                    Return False
+                    Return True
                 End If
             End If
 
@@ -1241,6 +1242,7 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
                                     Return False
                                 End If
 
+                                oListing = Nothing
                                 Try
                                     oListing = briderixFTP.List("", True)
                                 Catch ex As Exception
@@ -1316,12 +1318,12 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
                                 lFile.Directory = strDir
                                 If DoCheckLink(entry.Destination) Then
                                     lFile.isDirectory = False
-                                    lFile.isLink = True
-                                    lFile.isFolderLink = False
-                                Else
-                                    lFile.isDirectory = False
                                     lFile.isLink = False
                                     lFile.isFolderLink = True
+                                Else
+                                    lFile.isDirectory = False
+                                    lFile.isLink = True
+                                    lFile.isFolderLink = False
                                 End If
                             Else
                                 lFile = New clsFileInfo
@@ -1412,6 +1414,7 @@ Exitsub:    LogMessage(INFO_5031, LogMessageEnum.eNormal, gAutoLog, False)
             lIgnoreName = CType(Data(22), Boolean)
             lIgnoreDate = CType(Data(23), Boolean)
             lTraceLogfile = Data(30)
+            lCertificateInfo = Data(33)
             'Establish connection with remote server
             If Not FTPconnect(Data, DataOrg) Then
                 GoTo Closeconnection
