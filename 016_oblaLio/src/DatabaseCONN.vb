@@ -49,9 +49,9 @@ Friend Class DatabaseORACLE
 			If tableName = "" Then
 				Return dbCon.GetSchema("Columns")
 			Else
-				' The third restriction slot is the table name; the Nothing slots leave the other
-				' restrictions open.
-				Return dbCon.GetSchema("Columns", New String() {Nothing, Nothing, tableName, Nothing})
+				' The second restriction slot is the table name; the Nothing slot leaves the owner
+				' restriction open.
+				Return dbCon.GetSchema("Columns", New String() {Nothing, tableName})
 			End If
 		End Get
 	End Property
@@ -119,10 +119,12 @@ Friend Class DatabaseORACLE
 			lReadOpen = False
 
 			lReadOpen2 = False
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New OracleConnection("Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";Connection Timeout=" & dbConnectTimeout.ToString & ";")
 			dbCon.Open()
 		Catch ex As Exception
 			lErrorMessage = "Error connecting to database: " & ex.Message
+			lOpen = False
 			Return False
 		End Try
 		' lOpen is set only after a successful Open, so a failed attempt leaves isOpen False and
@@ -153,7 +155,7 @@ Friend Class DatabaseORACLE
 				dbRead.Close()
 			End If
 
-			If Not Regex.IsMatch(sqlQuery, "^(BEGIN|DECLARE)") Then
+			If Regex.IsMatch(sqlQuery, "^(BEGIN|DECLARE)") Then
 				dbCom.ExecuteNonQuery()
 				lReadOpen = False
 			Else
@@ -197,9 +199,9 @@ Friend Class DatabaseORACLE
 				dbRead2.Close()
 			End If
 
-			If Not Regex.IsMatch(sqlQuery, "^(BEGIN|DECLARE)") Then
+			If Regex.IsMatch(sqlQuery, "^(BEGIN|DECLARE)") Then
 				dbCom.ExecuteNonQuery()
-				lReadOpen = False
+				lReadOpen2 = False
 			Else
 				dbRead2 = dbCom.ExecuteReader()
 				lReadOpen2 = True
@@ -394,12 +396,14 @@ Friend Class DatabaseMYSQL
 			If dbPort <> "" Then
 				connectStr &= ";Port=" & dbPort & ";"
 			End If
-			connectStr &= ";Connection Timeout=" & dbConnectTimeout.ToString & ";" & dbQueryTimeout.ToString
+			connectStr &= ";Connection Timeout=" & dbConnectTimeout.ToString & ";Default Command Timeout=" & dbQueryTimeout.ToString
 
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New MySqlConnection(connectStr)
 			dbCon.Open()
 		Catch ex As Exception
 			lErrorMessage = "Error connecting to database: " & ex.Message
+			lOpen = False
 			Return False
 		End Try
 
@@ -427,7 +431,7 @@ Friend Class DatabaseMYSQL
 				dbRead.Close()
 			End If
 
-			If Not Regex.IsMatch(sqlQuery, "^(INSERT|UPDATE|DELETE|ALTER|DROP|LOCK|UNLOCK|CREATE|REPLACE)") Then
+			If Regex.IsMatch(sqlQuery, "^(INSERT|UPDATE|DELETE|ALTER|DROP|LOCK|UNLOCK|CREATE|REPLACE)") Then
 				dbCom.ExecuteNonQuery()
 				lReadOpen = False
 			Else
