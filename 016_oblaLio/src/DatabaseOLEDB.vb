@@ -71,10 +71,12 @@ Friend Class DatabaseOLEDB
     Public Function Open() As Boolean
         Try
             lReadOpen = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(lDataSource)
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = "Unable to connect to the database: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -96,10 +98,9 @@ Friend Class DatabaseOLEDB
 
             If lReadOpen Then dbRead.Close()
 
-            ' Case-sensitive and unanchored, so any text containing uppercase SELECT plus
-            ' whitespace, even after other words, runs as a reader. Lowercase select runs as a
-            ' non-query and its rows are lost.
-            If Regex.IsMatch(sqlQuery, "\s*SELECT\s+") Then
+            ' Case-insensitive and anchored at the start, so only a statement that begins with
+            ' SELECT plus whitespace runs as a reader.
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT\s+", RegexOptions.IgnoreCase) Then
                 dbRead = cmd.ExecuteReader()
                 lReadOpen = True
             Else
