@@ -93,6 +93,7 @@ ErrHandler:
     If bInteractive = False Then
       modCommon.LogMessage(">>> ERROR in GetTicketVariable: " & Err.Description, modCommon.LogMessageEnum.eError, True)
     End If
+    CloseStream(srData)
 
   End Function
 
@@ -152,6 +153,8 @@ ErrHandler:
     If bInteractive = False Then
       modCommon.LogMessage(">>> ERROR in TicketWriteValue: " & Err.Description, modCommon.LogMessageEnum.eError, True)
     End If
+    CloseStream(srData)
+    CloseStream(swDataNew)
 
   End Sub
 
@@ -201,6 +204,8 @@ ErrHandler:
     If bInteractive = False Then
       modCommon.LogMessage(">>> ERROR in TicketAddValue: " & Err.Description, modCommon.LogMessageEnum.eError, True)
     End If
+    CloseStream(srData)
+    CloseStream(swData)
 
   End Sub
 
@@ -254,6 +259,8 @@ ErrHandler:
     If bInteractive = False Then
       modCommon.LogMessage(">>> ERROR in TicketRemoveValue: " & Err.Description, modCommon.LogMessageEnum.eError, True)
     End If
+    CloseStream(srData)
+    CloseStream(swDataNew)
 
   End Sub
 
@@ -301,7 +308,20 @@ ErrHandler:
     If bInteractive = False Then
       modCommon.LogMessage(">>> ERROR in RemoveEmptyLines: " & Err.Description, modCommon.LogMessageEnum.eError, True)
     End If
+    CloseStream(srData)
+    CloseStream(swDataNew)
 
+  End Sub
+
+  '-------------------------------------------------
+  ' CloseStream (PRIVATE)
+  '-------------------------------------------------
+  Private Sub CloseStream(ByVal oStream As IDisposable)
+    If oStream Is Nothing Then Exit Sub
+    Try
+      oStream.Dispose()
+    Catch
+    End Try
   End Sub
 
   '-------------------------------------------------
