@@ -21,10 +21,10 @@ Friend Module modKillProcess
       ' The pattern is unanchored and matches anywhere in the name: "word" also hits "winword".
       For Each objProcess In procarry
         If System.Text.RegularExpressions.Regex.IsMatch(objProcess.ProcessName, Data(1)) Then ' Pattern Match
-          ' An exception from Kill jumps to the handler and ends the loop, so later matches keep
-          ' running.
-          objProcess.Kill()
-          modCommon.LogMessage("Killed processID: " & objProcess.Id.ToString & ", processNAME: " & objProcess.ProcessName, modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
+          ' A failed kill is logged and the loop goes on to the later matches.
+          If TryKillProcess(objProcess) Then
+            modCommon.LogMessage("Killed processID: " & objProcess.Id.ToString & ", processNAME: " & objProcess.ProcessName, modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
+          End If
         End If
       Next
 
@@ -46,5 +46,15 @@ ErrHandler:
     modCommon.LogMessage(">>> ERROR in " & modCommon.gCommandName & ": " & Err.Description, modCommon.LogMessageEnum.eError, True)
 
   End Sub
+
+  Private Function TryKillProcess(ByVal objProcess As Process) As Boolean
+    Try
+      objProcess.Kill()
+      Return True
+    Catch ex As Exception
+      modCommon.LogMessage(">>> ERROR in " & modCommon.gCommandName & ": " & ex.Message, modCommon.LogMessageEnum.eError, True)
+      Return False
+    End Try
+  End Function
 
 End Module
