@@ -85,6 +85,7 @@ Public Class clsExcel
 
             Catch
                 'try some more
+                FinalizeDocument()
                 If OpenApp() = False Then
                     Return False
                 End If
@@ -184,6 +185,10 @@ Public Class clsExcel
         Catch ex As Exception
             ' Errors are only logged, so the caller cannot tell whether the file was written.
             LogMessage(sErrExtractSheet & ex.Message, LogMessageEnum.eError, True, False)
+            Try
+                If Not (xlsApp Is Nothing) Then xlsApp.Close(False)
+            Catch
+            End Try
         Finally
             xlsApp = Nothing
         End Try
@@ -273,7 +278,7 @@ Public Class clsExcel
                 myApp.Quit()
 
                 ' This only releases the Process handle. It does not end Excel.
-                lProcess.Close() 'see if buggy office closes
+                If Not (lProcess Is Nothing) Then lProcess.Close() 'see if buggy office closes
 
                 Marshal.FinalReleaseComObject(myApp)
                 myApp = Nothing
@@ -310,6 +315,7 @@ Public Class clsExcel
                 End If
             Catch ex As Exception
             End Try
+            ProcesID = 0
 
         End Try
     End Sub
@@ -358,7 +364,7 @@ Public Class clsExcel
                 End Select
 
                 'A0, A1 etc or "unbekannt"
-                If (Data(11) <> "" And Data(11) <> "unbekannt") Then xlSheet.PageSetup.PaperSize = DirectCast([Enum].Parse(GetType(Microsoft.Office.Interop.Excel.XlPaperSize), Data(11)), Microsoft.Office.Interop.Excel.XlPaperSize)
+                If (Data(11) <> "" And Data(11) <> "unbekannt") Then xlSheet.PageSetup.PaperSize = DirectCast([Enum].Parse(GetType(Microsoft.Office.Interop.Excel.XlPaperSize), If(Char.IsLetter(Data(11)(0)) AndAlso Not Data(11).StartsWith("xlPaper"), "xlPaper" & Data(11), Data(11))), Microsoft.Office.Interop.Excel.XlPaperSize)
 
                 ' original pagebreaks set in Daten-Layout-Datei (.ft3)
                 '[Seitenansicht]-[Seitenumbruch] is of importance!
@@ -369,12 +375,15 @@ Public Class clsExcel
                         'starten und Seitenzahl festlegen
                         If Data(13) <> "beliebig" Then
                             'fix pagecount
+                            xlSheet.PageSetup.Zoom = False
                             xlSheet.PageSetup.FitToPagesWide = CInt(Data(13))
                         End If
 
                     Case "fixe Seitenzahl"
-                        'Wide and Tall same
-                        xlSheet.PageSetup.Zoom = CInt(Data(15))
+                        'Wide and Tall as given
+                        xlSheet.PageSetup.Zoom = False
+                        xlSheet.PageSetup.FitToPagesWide = CInt(Data(14))
+                        xlSheet.PageSetup.FitToPagesTall = CInt(Data(15))
 
                         ' -> pagewide and paggetall > 1 can be ignored
 
