@@ -471,7 +471,7 @@ Public Class comClass
         ' Names are matched case-insensitively. For any other name no dialog is shown, the plain
         ' form is just disposed, and SetupCanceled stays False.
         Select Case PluginName.ToUpper
-            Case "SETVARIABLE" : frmSetup = New frmCommandSetVariable()
+            Case "SETVARIABLE" : frmSetup.Dispose() : frmSetup = New frmCommandSetVariable()
                 ' Any result other than OK, including closing the window, counts as canceled.
                 If frmSetup.ShowDialog <> DialogResult.OK Then lSetupCanceled = True
         End Select
