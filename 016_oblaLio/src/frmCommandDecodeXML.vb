@@ -34,11 +34,11 @@ Public Class frmCommandDecodeXML
                 Exit Sub
             End If
             .SetError(Me.txtXMLfile, cBlank)
-            If Me.txtXMLfile.Text = cBlank Then
-                .SetError(Me.txtXMLfile, "Insert XML file name")
+            If Me.txtOutputDirectory.Text = cBlank Then
+                .SetError(Me.txtOutputDirectory, "Insert output directory")
                 Exit Sub
             Else
-                .SetError(Me.txtXMLfile, cBlank)
+                .SetError(Me.txtOutputDirectory, cBlank)
             End If
             If Me.cmbXMLtag.Text = cBlank Then
                 .SetError(Me.cmbXMLtag, "Insert the XML tag to decode")
@@ -89,10 +89,10 @@ Public Class frmCommandDecodeXML
             .Filter = "XML files|*.xml|All files|*.*"
 
             'Prendo solo il path della directory
-            If Me.txtXMLfile.Text <> cBlank And Not Me.txtXMLfile.Text.Contains(":") Then
+            If Me.txtXMLfile.Text <> cBlank And Me.txtXMLfile.Text.Contains(":") Then
                 .InitialDirectory = System.IO.Path.GetDirectoryName(Me.txtXMLfile.Text)
-                ' The dialog is prefilled only for a non-empty path without a colon. For
-                ' data\in.xml it opens in data with the name in.
+                ' The dialog is prefilled only for a non-empty path with a drive colon. For
+                ' C:\data\in.xml it opens in C:\data with the name in.
                 .FileName = System.IO.Path.GetFileNameWithoutExtension(Me.txtXMLfile.Text)
             End If
 
@@ -115,7 +115,7 @@ Public Class frmCommandDecodeXML
     Private Sub cmdBrowseOutoutDirectory_Click(sender As System.Object, e As System.EventArgs) Handles cmdBrowseOutoutDirectory.Click
 
         With FolderBrowserDialog1
-            If Me.txtOutputDirectory.Text <> cBlank And Not Me.txtOutputDirectory.Text.Contains(":") Then
+            If Me.txtOutputDirectory.Text <> cBlank And Me.txtOutputDirectory.Text.Contains(":") Then
                 .SelectedPath = Me.txtOutputDirectory.Text
             End If
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
