@@ -161,8 +161,7 @@ Module modCommon
         strLogString = ""                                   '1st part of timestamp (date and milliseconds)
 
         Try
-            ' Only the three workflow levels set a tag and a status file name. System levels and
-            ' eDebug leave both empty.
+            ' System levels and eDebug write to the same status file as the workflow levels.
             Select Case mStatus                                 'Define the properties of the different log types
                 Case LogMessageEnum.eNormal                 'Normal logging
                     strErrorMessage = "NOR"
@@ -187,6 +186,9 @@ Module modCommon
                     gErrorCounter = gErrorCounter + 1
                     bDoLog = True
 
+                Case Else                                   'System levels and debugging
+                    strErrorMessage = If(mStatus = LogMessageEnum.eDebug, "DBG", "SYS")
+                    strStat = "workflow_" & gWorkflowID.PadLeft(4, "0") & "_" & gWorkflowName & ".status"
             End Select
             Dim strDate As String = Date.Now.ToString(ciLongDate) 'create a short dateFormat with untis of time (uniform for filenames
             Dim strStamp As String = "-"
@@ -598,8 +600,8 @@ LogError:
         Try
             ' gUserVarName and gUserVarData must already be dimensioned. On Nothing, Length
             ' throws, the exception is swallowed and the value is dropped.
-            ReDim Preserve gUserVarName(gUserVarName.Length + 1)
-            ReDim Preserve gUserVarData(gUserVarData.Length + 1)
+            ReDim Preserve gUserVarName(gUserVarName.Length)
+            ReDim Preserve gUserVarData(gUserVarData.Length)
             gUserVarName(gUserVarName.Length - 1) = strVarName
             gUserVarData(gUserVarData.Length - 1) = strVarData
         Catch ex As Exception
