@@ -42,6 +42,21 @@ Public Class ImagingTests
     End Sub
 
     <Theory>
+    <InlineData("a.jpg")>
+    <InlineData("a.tif")>
+    Public Sub SimpleImageConvert_ShortExtensionReplacesAnExistingTarget(ByVal name As String)
+        Dim dir As String = NewDir()
+        Dim p As Object = NewPlugin("ixvoloralvaNex.comClass", dir)
+        Dim source As String = NewImage(dir, "a.png", Color.Red), target As String = Path.Combine(dir, name)
+        File.WriteAllText(target, "old")
+        Run(p, "SimpleImageConvert", source & "]|[" & target)
+        Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
+        Using img As Image = Image.FromFile(target)
+            Assert.Equal(If(name.EndsWith(".jpg"), Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Tiff).Guid, img.RawFormat.Guid)
+        End Using
+    End Sub
+
+    <Theory>
     <InlineData("optPercentage", 20, 10)>
     <InlineData("optResize", 30, 10)>
     Public Sub CMYK2Composite_CombinesThePlatesAtTheChosenSize(ByVal mode As String, ByVal width As Integer, ByVal height As Integer)
