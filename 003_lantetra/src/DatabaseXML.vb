@@ -182,13 +182,14 @@ Imports System.Text.RegularExpressions
                 End If
             Next
             lTimeInterval = Now.Subtract(lNow)
-            ' Hours are not counted; 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = (lTimeInterval.Minutes * 60000) + (lTimeInterval.Seconds * 1000) + lTimeInterval.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(lTimeInterval.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open: " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' lOpen is set only on success, so a failed Open leaves the previous value in place.
+        ' lOpen is set only on success, and a failed Open sets it back to False.
         lOpen = True
         Return True
     End Function
@@ -301,7 +302,7 @@ Imports System.Text.RegularExpressions
                 lAffectedRecords = 0
             End If
             lTimeInterval = Now.Subtract(xNow)
-            lLastTimeDuration = (lTimeInterval.Minutes * 60000) + (lTimeInterval.Seconds * 1000) + lTimeInterval.Milliseconds
+            lLastTimeDuration = CInt(lTimeInterval.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Query: " & ex.Message
             Return False
