@@ -204,6 +204,31 @@ Public Class DaemonTests
         Assert.Equal("<YYYY>_<nothing>", CommandInterpreter("<YYYY>_<nothing>"))
     End Sub
 
+    <Fact>
+    Public Sub CommandInterpreterTakesValuesAndOptionsAsWritten()
+        gConfiguration = New clsConfiguration With {.EnableLogging = False}
+        gVariables = New Collection
+        gVariables.Add(New clsVariable With {.varName = "price", .varValue = "cost: 5$$"}, "price")
+        gActiveWorkflow = New clsWorkflow With {.Name = "WF"}
+
+        Assert.Equal("cost: 5$$", CommandInterpreter("<price>"))
+        Assert.Equal(Format(Date.Now, "yyyy") & vbCrLf & "x", CommandInterpreter("<YYYY><CRLF>x"))
+        ' each RE_ call has its own case option
+        Assert.Equal("False_True", CommandInterpreter("<RE_TEST¦ABC¦abc¦>_<RE_TEST¦ABC¦abc¦I>"))
+        ' left to right, also through a zero, past 32 bits and for a single number
+        Assert.Equal("1", CommandInterpreter("<MF_CALCULATE¦2-2*3+1>"))
+        Assert.Equal("5000000001", CommandInterpreter("<MF_CALCULATE¦50000*100000+1>"))
+        Assert.Equal("7", CommandInterpreter("<MF_CALCULATE¦7>"))
+    End Sub
+
+    <Fact>
+    Public Sub EvenAndOddTakeTheSign()
+        Assert.True(CBool(CallDaemon("ExecuteOperator", "IsOdd", "-3", "", "", "")))
+        Assert.False(CBool(CallDaemon("ExecuteOperator", "IsEven", "-3", "", "", "")))
+        Assert.True(CBool(CallDaemon("ExecuteOperator", "IsEven", "-4", "", "", "")))
+        Assert.False(CBool(CallDaemon("ExecuteOperator", "IsEven", "2.5", "", "", "")))
+    End Sub
+
     ''' <summary>
     ''' The service fstp7d2 as the service stand-in runs it (the program fstp7d2.exe beside the daemon's): this
     ''' edition builds one daemon, so the second instance is a program that runs until it is stopped (or for
