@@ -142,6 +142,7 @@ Friend Class DatabaseMYSQL
             tConnectString = String.Concat(tStr)
 
             'Create connection object
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(tConnectString)
 
 
@@ -150,8 +151,9 @@ Friend Class DatabaseMYSQL
 
 
         Catch ex As Exception
-            ' On failure lOpen keeps its previous value. The message is never cleared on success.
+            ' The message is never cleared on success.
             lErrorMessage = "Connect: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -181,7 +183,7 @@ Friend Class DatabaseMYSQL
             End If
 
             'BOOLEAN MATCH
-            If Regex.IsMatch(sqlQuery, "select") = False Then
+            If Regex.IsMatch(sqlQuery, "select", RegexOptions.IgnoreCase) = False Then
                 'NON QUERY
                 cmd.ExecuteNonQuery()
                 lReadOpen = False
