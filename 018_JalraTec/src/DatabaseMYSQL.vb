@@ -138,6 +138,7 @@ Imports MySql.Data.MySqlClient
 		End Try
 		' The transaction flag is cleared even when the commit fails.
 		lTransaction = False
+		dbTrans = Nothing
 	End Sub
 
 	Public Sub RollbackTransaction()
@@ -147,6 +148,7 @@ Imports MySql.Data.MySqlClient
 			lErrorMessage = e.Message
 		End Try
 		lTransaction = False
+		dbTrans = Nothing
 	End Sub
 
 	Public Function Open() As Boolean
@@ -180,16 +182,18 @@ Imports MySql.Data.MySqlClient
 			' Assign the additional info
 			tConnectionString = tConnectionString & ";Connection Timeout=" & dbConnectTimeout.ToString() & ";Default Command Timeout=" & dbQueryTimeout.ToString()
 			' Start connection
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New MySqlConnection(tConnectionString)
 			dbCon.Open()
 			' Copuute delay
 			Dim tDuration As System.TimeSpan = Now.Subtract(tStartTime)
-			' Elapsed milliseconds. Example: 1 min 2.345 s gives 60000 + 2000 + 345 = 62345.
-			lLastTimeDuration = tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds
+			' Elapsed milliseconds, hours included. Example: 1 min 2.345 s gives 62345.
+			lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
 		Catch ex As Exception
 			' Return error
 			lErrorMessage = "System error on connection: " & ex.Message
-			' On failure lOpen is left as it was and the reason is kept in ErrorMessage.
+			lOpen = False
+			' On failure lOpen turns False and the reason is kept in ErrorMessage.
 			Return False
 		End Try
 		' Successful
@@ -242,7 +246,7 @@ Imports MySql.Data.MySqlClient
 			If lAffectedRecords < 0 Then lAffectedRecords = 0
 			' Copuute delay
 			tDuration = Now().Subtract(tStartTime)
-			lLastTimeDuration = tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds
+			lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
 		Catch ex As Exception
 			lErrorMessage = "Unexpected error on Query method: " & ex.Message
 			' Return error
@@ -286,13 +290,13 @@ Imports MySql.Data.MySqlClient
 			tCommand = New MySqlCommand(colSPname, dbCon)
 			tCommand.CommandType = CommandType.StoredProcedure
 			For i = 0 To colName.Length - 1
-				' "INT" is mapped by hand. Every other type name must exactly match a MySqlDbType
-				' member name, or Enum.Parse throws and the call returns False.
+				' "INT" is mapped by hand. Every other type name must match a MySqlDbType member
+				' name in any case, or Enum.Parse throws and the call returns False.
 				Select Case colType(i)
 					Case "INT"
 						tType = MySqlDbType.Int32
 					Case Else
-						tType = CType([Enum].Parse(GetType(MySqlDbType), colType(i)), MySqlDbType)
+						tType = CType([Enum].Parse(GetType(MySqlDbType), colType(i), True), MySqlDbType)
 				End Select
 				' The size text must be a whole number, or Convert throws and the call returns
 				' False.
@@ -328,13 +332,13 @@ Imports MySql.Data.MySqlClient
 			lAffectedRecords = tCommand.ExecuteNonQuery()
 			' Compute delay
 			Dim tDuration As System.TimeSpan = Now().Subtract(tStartTime)
-			lLastTimeDuration = tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds
+			lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
 			' Log parameter values
 			For j = 0 To colDirection.Length - 1
 				If colDirection(j) = "Output" Then
 					LogMessage("Assign " & colName(j) & " = " & tCommand.Parameters.Item(colName(j)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
 					' Each output value is stored in the user variable named at the same index.
-					SetUserVar(colVariable(j), CStr(tCommand.Parameters.Item(colName(j)).Value))
+					SetUserVar(colVariable(j), Convert.ToString(tCommand.Parameters.Item(colName(j)).Value))
 				End If
 			Next
 		Catch ex As Exception
