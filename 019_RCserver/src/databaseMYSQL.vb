@@ -155,6 +155,7 @@ Class DatabaseMYSQL
         ' The flag is cleared even when the commit fails, so ErrorMessage is the only sign of a
         ' failed commit.
         lTransaction = False
+        dbTrans = Nothing
 
     End Sub
 
@@ -172,6 +173,7 @@ Class DatabaseMYSQL
 
         ' The flag is cleared even when the rollback fails.
         lTransaction = False
+        dbTrans = Nothing
 
     End Sub
 
@@ -213,24 +215,24 @@ Class DatabaseMYSQL
 
 
             ' connette al database
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(ConnectionString)
             dbCon.Open()
 
             timeDiff = Now.Subtract(lNow)
-            ' Hours are not counted, so the result stays below 3,600,000 ms; a 1 min 2.5 s connect
-            ' gives 1*60000 + 2*1000 + 500 = 62500.
-            lLastTimeDuration = timeDiff.Minutes * 60000 + timeDiff.Seconds * 1000 + timeDiff.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; a 1 min 2.5 s connect gives 62500.
+            lLastTimeDuration = CInt(timeDiff.TotalMilliseconds)
 
         Catch ex As Exception
 
             lErrorMessage = "Errore nella connessione al database: " & ex.Message
+            lOpen = False
             Return False
 
         End Try
 
 
-        ' The flag is only raised after a successful connect; a failed attempt leaves it
-        ' unchanged.
+        ' The flag is only raised after a successful connect; a failed attempt clears it.
         lOpen = True
 
         Return True
@@ -283,7 +285,7 @@ Class DatabaseMYSQL
             End If
 
             timeDiff = Now.Subtract(lNow)
-            lLastTimeDuration = timeDiff.Minutes * 60000 + timeDiff.Seconds * 1000 + timeDiff.Milliseconds
+            lLastTimeDuration = CInt(timeDiff.TotalMilliseconds)
 
         Catch ex As Exception
 
@@ -346,7 +348,7 @@ Class DatabaseMYSQL
                 If lTipoStringa = "STRING" Then
                     lType = MySql.Data.MySqlClient.MySqlDbType.Int32
                 Else
-                    lType = CType(MySqlDbType.Parse(GetType(MySqlDbType), colType(paramCount)), MySqlDbType)
+                    lType = CType(MySqlDbType.Parse(GetType(MySqlDbType), colType(paramCount), True), MySqlDbType)
                 End If
 
                 ' assegna il tipo
@@ -386,7 +388,7 @@ Class DatabaseMYSQL
             lAffectedRecords = dbAdoCmd.ExecuteNonQuery()
 
             timeDiff = Now.Subtract(lNow)
-            lLastTimeDuration = timeDiff.Minutes * 60000 + timeDiff.Seconds * 1000 + timeDiff.Milliseconds
+            lLastTimeDuration = CInt(timeDiff.TotalMilliseconds)
 
             ' Output values are copied to user variables only after a successful execute, using
             ' colVariable at the same index.
@@ -396,9 +398,7 @@ Class DatabaseMYSQL
                 If colDirection(x) = "Output" Then
                     LogMessage("Lettura valore di uscita parametro <" & colName(x) & ">=<" & dbAdoCmd.Parameters(colName(x)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
 
-                    ' A null output value makes this conversion throw, so the method returns False
-                    ' even though the procedure has already run.
-                    SetUserVar(colVariable(x), CStr(dbAdoCmd.Parameters(colName(x)).Value))
+                    SetUserVar(colVariable(x), Convert.ToString(dbAdoCmd.Parameters(colName(x)).Value))
                 End If
 
             Next
