@@ -142,6 +142,7 @@ Friend Class DatabaseMYSQL
 
         ' Cleared whether or not the commit succeeded.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     Public Sub RollbackTransaction()
@@ -153,6 +154,7 @@ Friend Class DatabaseMYSQL
 
         ' Cleared whether or not the rollback succeeded.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     'Open the database connection
@@ -187,22 +189,23 @@ Friend Class DatabaseMYSQL
             ' User variables allow @name in SQL text without it being taken as a parameter.
             sConnectString = sConnectString & "Allow Zero Datetime=true;Allow User Variables=true;Convert Zero Datetime=true;Connect Timeout=" & dbConnectTimeout.ToString & ";Default Command Timeout=" & dbQueryTimeout.ToString
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(sConnectString)
             dbCon.Open()
 
             'Measure the query time
             Dim ts As System.TimeSpan = Now.Subtract(sTimeStart)
-            ' Duration in milliseconds from the minute, second and millisecond parts. For example,
-            ' 1 min 2 s 345 ms gives 60000 + 2000 + 345 = 62345.
-            lLastTimeDuration = (ts.Minutes * 60000) + (ts.Seconds * 1000) + ts.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2 s 345 ms gives 62345.
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Open failed: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
         ' Set only after a successful open. A failed Open returns False with ErrorMessage set and
-        ' leaves isOpen unchanged.
+        ' isOpen False.
         lOpen = True
         Return True
     End Function
@@ -217,9 +220,9 @@ Friend Class DatabaseMYSQL
 
             sTimeStart = Now
             dbAdapter = New MySqlDataAdapter 'MySqlDataAdapter
-            ' Text containing lowercase "select" followed by whitespace is filled into a new
+            ' Text containing "select" in any case followed by whitespace is filled into a new
             ' DataSet, and any other text runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "\s*select\s+") Then
+            If Regex.IsMatch(sqlQuery, "\s*select\s+", RegexOptions.IgnoreCase) Then
                 'SELECT QUERY:
                 lIsNonquery = False
 
@@ -260,7 +263,7 @@ Friend Class DatabaseMYSQL
 
             'Measure the query time
             Dim ts As System.TimeSpan = Now.Subtract(sTimeStart)
-            lLastTimeDuration = (ts.Minutes * 60000) + (ts.Seconds * 1000) + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Query failed: " & ex.Message
@@ -347,7 +350,7 @@ Friend Class DatabaseMYSQL
             'Measure the query time
             Dim sTimeEnd As DateTime = Now
             Dim ts As TimeSpan = sTimeEnd.Subtract(sTimeStart)
-            lLastTimeDuration = (ts.Minutes * 60000) + (ts.Seconds * 1000) + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
 
 
             ' Output values are read only after ExecuteNonQuery has run, then copied into the
@@ -355,7 +358,7 @@ Friend Class DatabaseMYSQL
             For i = 0 To colDirection.Length - 1
                 If colDirection(i) = "Output" Then
                     LogMessage("Set procedure output paramater " & colName(i) & " to " & cmdSP.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(i), CType(cmdSP.Parameters(colName(i)).Value, String))
+                    SetUserVar(colVariable(i), Convert.ToString(cmdSP.Parameters(colName(i)).Value))
                 End If
             Next
         Catch ex As Exception
