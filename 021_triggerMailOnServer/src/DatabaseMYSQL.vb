@@ -132,6 +132,7 @@ Friend Class DatabaseMYSQL
             lErrorMessage = ex.Message
         End Try
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     Public Sub RollbackTransaction()
@@ -141,6 +142,7 @@ Friend Class DatabaseMYSQL
             lErrorMessage = ex.Message
         End Try
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     ''' <summary>
@@ -169,15 +171,17 @@ Friend Class DatabaseMYSQL
 
 no_port:
             conString += "Connect Timeout=" & dbConnectTimeout.ToString & ";Default Command Timeout=" & dbQueryTimeout.ToString
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySql.Data.MySqlClient.MySqlConnection(conString)
             dbCon.Open()
             Dim deltaTime As TimeSpan = Now.Subtract(timeBefore)
-            lLastTimeDuration = deltaTime.Minutes * 60000 + deltaTime.Seconds * 1000 + deltaTime.Milliseconds
+            lLastTimeDuration = CInt(deltaTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open connection error. " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' lOpen is set only after a successful Open and is never cleared here.
+        ' lOpen is set only after a successful Open.
         lOpen = True
         Return True
     End Function
@@ -194,9 +198,9 @@ no_port:
             timeBefore = Now
 
             dbAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-            ' The match is case-sensitive and unanchored, so lowercase "select" anywhere in the
-            ' text takes the Fill path and uppercase "SELECT" takes the ExecuteNonQuery path.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select\b") Then
+            ' The match ignores case and is unanchored, so "select" anywhere in the text takes the
+            ' Fill path.
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
 
                 dbAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(sqlQuery, dbCon)
@@ -222,9 +226,8 @@ no_port:
             ' as 0.
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             deltaTime = Now.Subtract(timeBefore)
-            ' Only the minutes, seconds and milliseconds parts are summed, so 1 min 2.5 s gives
-            ' 62500 and any whole hours are not counted.
-            lLastTimeDuration = deltaTime.Minutes * 60000 + deltaTime.Seconds * 1000 + deltaTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(deltaTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Execute query error: " & ex.Message
             Return False
@@ -296,14 +299,12 @@ continue_0:
             lIsNonquery = True
             lAffectedRecords = dbCommand.ExecuteNonQuery
             Dim deltaTime As TimeSpan = Now.Subtract(timeBefore)
-            lLastTimeDuration = deltaTime.Minutes * 60000 + deltaTime.Seconds * 1000 + deltaTime.Milliseconds
+            lLastTimeDuration = CInt(deltaTime.TotalMilliseconds)
             'save output parameters
             For j = 0 To colDirection.Length - 1
                 If colDirection(j) = "Output" Then
                     LogMessage("Output parameter " & colName(j) & " is " & dbCommand.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    ' A NULL output makes CStr raise, so the call reports failure even though the
-                    ' procedure has already run.
-                    SetUserVar(colVariable(j), CStr(dbCommand.Parameters(colName(j)).Value))
+                    SetUserVar(colVariable(j), Convert.ToString(dbCommand.Parameters(colName(j)).Value))
                 End If
             Next
         Catch ex As Exception
