@@ -140,6 +140,7 @@ Friend Class DatabaseMYSQL
         End Try
         ' The flag is cleared even when Commit fails.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     Public Sub RollbackTransaction()
@@ -151,6 +152,7 @@ Friend Class DatabaseMYSQL
 
         ' The flag is cleared even when Rollback fails.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     Public Function Open() As Boolean
@@ -203,17 +205,17 @@ Friend Class DatabaseMYSQL
             timeoutParts(4) = dbQueryTimeout.ToString
             conStr = String.Concat(timeoutParts)
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(conStr)
             dbCon.Open()
             elapsed = Now.Subtract(Started)
-            ' Hours are dropped, so timings wrap every hour. For example, 1 h 2 min 3.5 s gives
-            ' 2*60000 + 3000 + 500 = 123500 ms.
-            lLastTimeDuration = elapsed.Minutes * 60000 + elapsed.Seconds * 1000 + elapsed.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 h 2 min 3.5 s gives 3723500.
+            lLastTimeDuration = CInt(elapsed.TotalMilliseconds)
 
         Catch ex As Exception
-            ' Errors from both building and opening the connection end up here. isOpen keeps its
-            ' earlier value.
+            ' Errors from both building and opening the connection end up here.
             lErrorMessage = "ConnectionString: " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
 
@@ -236,10 +238,10 @@ Friend Class DatabaseMYSQL
             '   else use Command & ExecuteNonQuery
             dbAdapter = New MySqlDataAdapter
 
-            ' SELECT must be uppercase, preceded only by spaces and followed by a space. Text such
-            ' as "select ..." or "SELECT" followed by a newline takes the ExecuteNonQuery branch
-            ' and fills no DataSet. The rest of the text may span lines.
-            If Regex.IsMatch(sqlQuery, "^ *(?-i:SELECT) (?s-i:.*)$") Then
+            ' SELECT, in any case, must be preceded only by spaces and followed by a space. Text
+            ' such as "SELECT" followed by a newline takes the ExecuteNonQuery branch and fills no
+            ' DataSet. The rest of the text may span lines.
+            If Regex.IsMatch(sqlQuery, "^ *(?i:SELECT) (?s-i:.*)$") Then
                 ' for Select statements
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New MySqlCommand(sqlQuery, dbCon)
@@ -274,8 +276,8 @@ Friend Class DatabaseMYSQL
             End If
 
             elapsed = Now.Subtract(Started)
-            ' Same hour-dropping millisecond formula as in Open.
-            lLastTimeDuration = elapsed.Minutes * 60000 + elapsed.Seconds * 1000 + elapsed.Milliseconds
+            ' Same millisecond formula as in Open.
+            lLastTimeDuration = CInt(elapsed.TotalMilliseconds)
 
         Catch ex As Exception
             ' ErrorMessage is never cleared on success, so read it only after a False return.
@@ -388,14 +390,14 @@ Friend Class DatabaseMYSQL
             elapsed = Ended.Subtract(Started)
             ' Timing stops before the output parameters are read, so it covers only the procedure
             ' call.
-            lLastTimeDuration = elapsed.Minutes * 60000 + elapsed.Seconds * 1000 + elapsed.Milliseconds
+            lLastTimeDuration = CInt(elapsed.TotalMilliseconds)
 
             ' Output values are read after the procedure has run. An exception here still returns
             ' False even though the procedure's work is done.
             For p = 0 To colDirection.Length - 1
                 If colDirection(p) = modCommon.ParameterDirEnum.Output Then
                     LogMessage("Parameter " & colName(p) & " (OUTPUT)" & " = " & dbCmd.Parameters(colName(p)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(p), CType(dbCmd.Parameters.Item(colName(p)).Value, String))
+                    SetUserVar(colVariable(p), Convert.ToString(dbCmd.Parameters.Item(colName(p)).Value))
                 End If
             Next
 
