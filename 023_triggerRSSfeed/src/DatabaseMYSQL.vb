@@ -138,6 +138,7 @@ Imports MySql.Data.MySqlClient
         ' The flag is cleared even if Commit threw. Check ErrorMessage to learn whether the commit
         ' happened.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     Public Sub RollbackTransaction()
@@ -150,6 +151,7 @@ Imports MySql.Data.MySqlClient
 
         ' As with commit, the flag is cleared whatever the outcome.
         lTransaction = False
+        dbTrans = Nothing
     End Sub
 
     Public Function Open() As Boolean
@@ -189,17 +191,17 @@ Imports MySql.Data.MySqlClient
                                 "Persist Security Info=False;Connect Timeout=" & dbConnectTimeout.ToString() & _
                                 ";default command timeout=" & dbQueryTimeout.ToString()
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New MySqlConnection(dbConnectionString)
             dbCon.Open()
 
             Dim tsTimeSpan As TimeSpan = Now.Subtract(dbTempTimeConnect)
-            ' Only minutes, seconds and milliseconds are summed. For example, 1 min 2.5 s gives
-            ' 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = tsTimeSpan.Minutes * 60000 + tsTimeSpan.Seconds * 1000 + tsTimeSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(tsTimeSpan.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Error during connecting. Error message: " & ex.Message
-            ' lOpen is not changed here, so isOpen still reflects the last successful Open.
+            lOpen = False
             Open = False
 
             Exit Function
@@ -224,9 +226,9 @@ Imports MySql.Data.MySqlClient
 
             ' create a dataadapter to run the query
             dbAdapter = New MySqlDataAdapter()
-            ' The match is case-sensitive and looks anywhere in the text. Any query containing
-            ' uppercase "SELECT" fills the DataSet, and every other query runs as a non-query.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT") Then
+            ' The match ignores case and looks anywhere in the text. Any query containing
+            ' "SELECT" fills the DataSet, and every other query runs as a non-query.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
 
                 dbAdapter.UpdateCommand = New MySqlCommand(sqlQuery, dbCon)
@@ -261,7 +263,7 @@ Imports MySql.Data.MySqlClient
             dbTempTimeQuery = Now()
 
             Dim tsTimeSpan As TimeSpan = dbTempTimeQuery.Subtract(dbTempTimeConnect)
-            lLastTimeDuration = tsTimeSpan.Minutes * 60000 + tsTimeSpan.Seconds * 1000 + tsTimeSpan.Milliseconds
+            lLastTimeDuration = CInt(tsTimeSpan.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Error during query. Error message: " & ex.Message
@@ -307,8 +309,8 @@ Imports MySql.Data.MySqlClient
                 If colType(intParaCount) = "date" Then
                     dbDataTypeEnum = MySqlDbType.Int32
                 Else
-                    ' Enum.Parse is case-sensitive and needs a MySqlDbType member name.
-                    dbDataTypeEnum = [Enum].Parse(GetType(MySqlDbType), colType(intParaCount))
+                    ' Enum.Parse needs a MySqlDbType member name, in any case.
+                    dbDataTypeEnum = [Enum].Parse(GetType(MySqlDbType), colType(intParaCount), True)
                 End If
 
                 ' Add the parameters
@@ -362,7 +364,7 @@ Imports MySql.Data.MySqlClient
 
             ' Calculate the time
             Dim tsTimeSpan As TimeSpan = Now.Subtract(dbTempTimeConnect)
-            lLastTimeDuration = tsTimeSpan.Minutes * 60000 + tsTimeSpan.Seconds * 1000 + tsTimeSpan.Milliseconds
+            lLastTimeDuration = CInt(tsTimeSpan.TotalMilliseconds)
 
             'Return the variables
             For intParaCount As Integer = 0 To colDirection.Length - 1
@@ -373,7 +375,7 @@ Imports MySql.Data.MySqlClient
                     modCommon.LogMessage("Return parameter " & colName(intParaCount) & ": " & dbSPcommand.Parameters(colName(intParaCount)).Value.ToString(), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
 
                     ' Set the variable
-                    modRSSfeed.SetUserVar(colVariable(intParaCount), CStr(dbSPcommand.Parameters(colName(intParaCount)).Value))
+                    modRSSfeed.SetUserVar(colVariable(intParaCount), Convert.ToString(dbSPcommand.Parameters(colName(intParaCount)).Value))
                 End If
             Next
 
