@@ -83,10 +83,12 @@ Friend Class DatabaseOLEDB
         Try
             lReadOpen = False
 
+            If dbCon IsNot Nothing Then dbCon.Close()
             dbCon = New System.Data.OleDb.OleDbConnection(lDataSource)
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = "Database Error: " & ex.Message
+            lOpen = False
             Open = False : GoTo Err
         End Try
 
