@@ -134,17 +134,19 @@ Friend Class DatabaseOLEDB
         Try
             lLastTimeDuration = 0
             startTime = Now()
+            If dbCon IsNot Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(lDataSource)
             dbCon.Open()
             endTime = Now().Subtract(startTime)
-            ' Hours are not counted: 1 min 2.5 s gives 62500 ms, but 1 h 0 min 5 s gives 5000.
-            lLastTimeDuration = endTime.Minutes * 60000 + endTime.Seconds * 1000 + endTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(endTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open : " & ex.Message
+            lOpen = False
             Return False
         End Try
 
-        ' Set only after a successful open; nothing here sets it back to False.
+        ' Set only after a successful open.
         lOpen = True
         Return True
     End Function
@@ -161,10 +163,10 @@ Friend Class DatabaseOLEDB
 
             dbAdapter = New OleDbDataAdapter
 
-            ' Routing is case-sensitive: exactly "SELECT", or "SELECT" followed by whitespace
-            ' anywhere in the text (so "INSERT ... SELECT x" too), or either named routine goes
-            ' through Fill. Everything else, including lowercase "select", runs as a non-query.
-            If Regex.IsMatch(sqlQuery, "\ASELECT\Z|\s*SELECT\s|calceEvolDoc|getTaskDependencies") Then
+            ' Routing is case-sensitive: exactly "SELECT", or text starting with "SELECT" followed
+            ' by whitespace, or either named routine goes through Fill. Everything else, including
+            ' lowercase "select" and "INSERT ... SELECT x", runs as a non-query.
+            If Regex.IsMatch(sqlQuery, "\ASELECT\Z|\A\s*SELECT\s|calceEvolDoc|getTaskDependencies") Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
                 ' An unset query timeout stays 0, which lets the command wait without limit.
@@ -193,7 +195,7 @@ Friend Class DatabaseOLEDB
                 lAffectedRecords = 0
             End If
             endTime = Now().Subtract(startTime)
-            lLastTimeDuration = endTime.Minutes * 60000 + endTime.Seconds * 1000 + endTime.Milliseconds
+            lLastTimeDuration = CInt(endTime.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Query: " & ex.Message
@@ -235,6 +237,7 @@ Friend Class DatabaseOLEDB
             startTime = Now()
             sdtcmd = New OleDbCommand(colSPname, dbCon)
             sdtcmd.CommandType = CommandType.StoredProcedure
+            sdtcmd.Transaction = dbTrans
 
             ' All parameter arrays are indexed by position, so each must be at least as long as
             ' colName.
@@ -278,7 +281,7 @@ Friend Class DatabaseOLEDB
             lAffectedRecords = sdtcmd.ExecuteNonQuery()
             endTime = Now().Subtract(startTime)
 
-            lLastTimeDuration = endTime.Minutes * 60000 + endTime.Seconds * 1000 + endTime.Milliseconds
+            lLastTimeDuration = CInt(endTime.TotalMilliseconds)
 
             For j = 0 To colDirection.Length - 1
                 If colDirection(j) = "Output" Then
