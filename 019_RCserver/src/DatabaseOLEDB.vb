@@ -172,17 +172,18 @@ Imports System.Data.OleDb
 				StartDate = Now
 				' Assigning to the WithEvents field moves the InfoMessage handler to the new
 				' connection.
+				If dbCon IsNot Nothing Then dbCon.Close()
 				dbCon = New OleDbConnection(lDataSource)
 				dbCon.Open()
 				Dim DiffTime As TimeSpan
 				DiffTime = Now.Subtract(StartDate)
-				' Only minutes, seconds and milliseconds are counted. For example, 2 min 3.5 s
-				' gives 2*60000 + 3*1000 + 500 = 123500.
-				lLastTimeDuration = DiffTime.Minutes * 60000 + DiffTime.Seconds * 1000 + DiffTime.Milliseconds
+				' Elapsed time in whole milliseconds, hours included; 2 min 3.5 s gives 123500.
+				lLastTimeDuration = CInt(DiffTime.TotalMilliseconds)
 				Exit Do
 			Loop 
 		Catch e As Exception
 			lErrorMessage = "Error opening database: " & e.Message
+			lOpen = False
 			Open = False
 			
 			Exit Function
@@ -249,7 +250,7 @@ Imports System.Data.OleDb
 			
 			Dim DiffTime As TimeSpan
 			DiffTime = Now.Subtract(queryStart)
-			lLastTimeDuration = DiffTime.Minutes * 60000 + DiffTime.Seconds * 1000 + DiffTime.Milliseconds
+			lLastTimeDuration = CInt(DiffTime.TotalMilliseconds)
 		Catch e As Exception
 			lErrorMessage = "Error running query: " & e.Message
 			Query = False
@@ -291,6 +292,7 @@ Imports System.Data.OleDb
 				' Create command
 				dbSP = New OleDbCommand(colSPname, dbCon)
 				dbSP.CommandType = CommandType.StoredProcedure
+				dbSP.Transaction = dbTrans
 				
 				' Add parameters
 				Dim i As Integer
@@ -341,7 +343,7 @@ Imports System.Data.OleDb
 			'Add to the last time date
 			Dim DiffTime As TimeSpan
 			DiffTime = Now.Subtract(StartDate)
-			lLastTimeDuration = DiffTime.Minutes * 60000 + DiffTime.Seconds * 1000 + DiffTime.Milliseconds
+			lLastTimeDuration = CInt(DiffTime.TotalMilliseconds)
 			
 			Dim iParam As Integer
 			' This loop runs over colDirection, so colName and colVariable must be at least that
