@@ -151,14 +151,15 @@ Imports System.Text.RegularExpressions
             lLastTimeDuration = 0
             startTime = Now
             ' Assigning the WithEvents field rewires dbCon_InfoMessage to the new connection.
+            If dbCon IsNot Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(lDataSource)
             dbCon.Open()
             Dim diff As TimeSpan = Now.Subtract(startTime)
-            ' Duration in ms from the minutes, seconds and milliseconds parts only. For
-            ' example, 2 min 3.456 s gives 2*60000 + 3*1000 + 456 = 123456.
-            lLastTimeDuration = diff.Minutes * 60000 + diff.Seconds * 1000 + diff.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3.456 s gives 123456.
+            lLastTimeDuration = CInt(diff.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Failed to open connection to database: " & ex.Message
+            lOpen = False
             Return False
         End Try
         ' lOpen is set only after a successful open. A failure leaves the reason in
@@ -199,7 +200,7 @@ Imports System.Text.RegularExpressions
             ' is clamped to 0 here.
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             Dim diff As TimeSpan = Now.Subtract(startTime)
-            lLastTimeDuration = diff.Minutes * 60000 + diff.Seconds * 1000 + diff.Milliseconds
+            lLastTimeDuration = CInt(diff.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Query Error: " & ex.Message
             Return False
@@ -238,6 +239,7 @@ Imports System.Text.RegularExpressions
             '/* Set dbCommand object and set command parameters */
             dbCommand = New OleDbCommand(colSPname, dbCon)
             dbCommand.CommandType = CommandType.StoredProcedure
+            dbCommand.Transaction = dbTrans
             '/* Loop through array of given parameters */
             For counter = 0 To colName.Length - 1
                 '/* Convert given data type parameter to OleDb data type (OleDbType) */
@@ -291,7 +293,7 @@ Imports System.Text.RegularExpressions
 
             Dim endTime As DateTime = Now
             Dim diff As TimeSpan = endTime.Subtract(startTime)
-            lLastTimeDuration = diff.Minutes * 60000 + diff.Seconds * 1000 + diff.Milliseconds
+            lLastTimeDuration = CInt(diff.TotalMilliseconds)
 
             '/* Loop through array of parameters and display the values */
             For i = 0 To colDirection.Length - 1
