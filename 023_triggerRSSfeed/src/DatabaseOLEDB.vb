@@ -126,14 +126,15 @@
         Try
             lLastTimeDuration = 0
             start = Now
+            If dbCon IsNot Nothing Then dbCon.Close()
             dbCon = New OleDb.OleDbConnection(lDataSource)
             Connection.Open()
             diff = Now.Subtract(start)
-            ' Only the minutes, seconds and milliseconds of the span are summed, so hours are not
-            ' counted. For example, 1 h 2 min 3.5 s gives 2*60000 + 3*1000 + 500 = 123500.
-            lLastTimeDuration = diff.Minutes * 60000 + diff.Seconds * 1000 + diff.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 h 2 min 3.5 s gives 3723500.
+            lLastTimeDuration = CInt(diff.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = gDatabasePrefix & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -178,7 +179,7 @@
             End If
             finish = Now
             diff = finish.Subtract(start)
-            lLastTimeDuration = diff.Minutes * 60000 + diff.Seconds * 1000 + diff.Milliseconds
+            lLastTimeDuration = CInt(diff.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = gDatabasePrefix & ex.Message
             Return False
@@ -206,6 +207,7 @@
             start = Now
             spCommand = New OleDb.OleDbCommand(colSPname, dbCon)
             spCommand.CommandType = CommandType.StoredProcedure
+            spCommand.Transaction = dbTrans
             ' The arrays are parallel and indexed by colName. Each other array must be at least as
             ' long.
             For i = 0 To colName.Length - 1
@@ -247,7 +249,7 @@
             ' loop below.
             lAffectedRecords = spCommand.ExecuteNonQuery
             Dim diff As TimeSpan = Now.Subtract(start)
-            lLastTimeDuration = diff.Minutes * 60000 + diff.Seconds * 1000 + diff.Milliseconds
+            lLastTimeDuration = CInt(diff.TotalMilliseconds)
             For i = 0 To colDirection.Length - 1
                 If StrComp(colDirection(i), "OUT") = 0 Then
                     LogMessage("Reading out parameter name " & colName(i) & " of value " & spCommand.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
