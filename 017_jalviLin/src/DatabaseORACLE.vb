@@ -65,9 +65,9 @@ Imports System.Text.RegularExpressions
             If (tableName = "") Then
                 SchemaColumns = dbCon.GetSchema("COLUMNS")
             Else
-                ' Nothing in a restriction slot leaves that slot unfiltered, so only the third
-                ' slot narrows the result.
-                SchemaColumns = dbCon.GetSchema("COLUMNS", New String() {Nothing, Nothing, tableName, Nothing})
+                ' Nothing in a restriction slot leaves that slot unfiltered, so only the second
+                ' slot (table) narrows the result.
+                SchemaColumns = dbCon.GetSchema("COLUMNS", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
