@@ -68,7 +68,7 @@ Friend Class DatabaseORACLE
             If tableName = "" Then
                 Return dbCon.GetSchema("Columns")
             Else
-                Return dbCon.GetSchema("Columns", New String() {Nothing, Nothing, tableName, Nothing})
+                Return dbCon.GetSchema("Columns", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -159,22 +159,23 @@ Friend Class DatabaseORACLE
             lLastTimeDuration = 0
 
             firstTime = Now
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection("Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";Connection Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
             secondTime = Now
 
             diffResult = secondTime.Subtract(firstTime)
-            ' Hours are not counted, so durations of an hour or more wrap. For example, 1 min 2.5
-            ' s gives 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = diffResult.Minutes * 60000 + diffResult.Seconds * 1000 + diffResult.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500 ms.
+            lLastTimeDuration = CInt(diffResult.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Connessione non riuscita: " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
 
-        ' lOpen becomes True only after a successful Open. A failure leaves it unchanged, and
-        ' dbCon still holds the connection object that failed.
+        ' lOpen becomes True only after a successful Open. A failure clears it, and dbCon still
+        ' holds the connection object that failed.
         lOpen = True
 
         Open = True
@@ -229,7 +230,7 @@ Friend Class DatabaseORACLE
             secondTime = Now
 
             diffResult = secondTime.Subtract(firstTime)
-            lLastTimeDuration = diffResult.Minutes * 60000 + diffResult.Seconds * 1000 + diffResult.Milliseconds
+            lLastTimeDuration = CInt(diffResult.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Errore durante la query: " & ex.Message
             ' Leaving here returns the function's default, False. lLastTimeDuration stays 0 and
@@ -321,14 +322,14 @@ Friend Class DatabaseORACLE
 
             diffResult = secondTime.Subtract(firstTime)
 
-            lLastTimeDuration = diffResult.Minutes * 60000 + diffResult.Seconds * 1000 + diffResult.Milliseconds
+            lLastTimeDuration = CInt(diffResult.TotalMilliseconds)
 
             ' Output values can be read only after ExecuteNonQuery has run. Each one is logged and
             ' then copied into the user variable named at the same index.
             For j = 0 To colDirection.Length - 1
                 If colDirection(j) = "Output" Then
                     LogMessage("Parametro restituito: " & colName(j) & "=" & mySP.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(j), CStr(mySP.Parameters(colName(j)).Value))
+                    SetUserVar(colVariable(j), mySP.Parameters(colName(j)).Value.ToString())
                 End If
             Next j
         Catch ex As Exception
