@@ -55,8 +55,8 @@ Imports Oracle.DataAccess.Client
             If tableName = "" Then
                 SchemaColumns = dbCon.GetSchema("Columns")
             Else
-                ' The third restriction position limits the result to one table name.
-                SchemaColumns = dbCon.GetSchema("Columns", New [String]() {Nothing, Nothing, tableName, Nothing})
+                ' The second restriction position limits the result to one table name.
+                SchemaColumns = dbCon.GetSchema("Columns", New [String]() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -135,15 +135,16 @@ Imports Oracle.DataAccess.Client
 
             tickStart = Now
             ' Connection Timeout is in seconds, and a pooled connection is requested.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection("Data Source=" & lDataSource & ";User Id=" & lUsername & ";Password=" & lPassword & ";Connection Timeout=" & dbConnectTimeout.ToString & ";Pooling=true;")
             dbCon.Open()
 
             tickDuration = Now.Subtract(tickStart)
-            ' Hours and days are dropped, so the value stays below 3600000; for example 2 min 3.4
-            ' s gives 2*60000 + 3*1000 + 400 = 123400 ms.
-            lLastTimeDuration = tickDuration.Minutes * 60000 + tickDuration.Seconds * 1000 + tickDuration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3.4 s gives 123400 ms.
+            lLastTimeDuration = CInt(tickDuration.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Database connection error: " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -193,7 +194,7 @@ Imports Oracle.DataAccess.Client
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             tickDuration = Now.Subtract(tickStart)
-            lLastTimeDuration = tickDuration.Minutes * 60000 + tickDuration.Seconds * 1000 + tickDuration.Milliseconds
+            lLastTimeDuration = CInt(tickDuration.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Database query error: " & ex.Message
             Query = False
@@ -276,7 +277,7 @@ Imports Oracle.DataAccess.Client
             lIsNonquery = True
             lAffectedRecords = oraCmd.ExecuteNonQuery()
             tickDuration = Now.Subtract(tickStart)
-            lLastTimeDuration = tickDuration.Minutes * 60000 + tickDuration.Seconds * 1000 + tickDuration.Milliseconds
+            lLastTimeDuration = CInt(tickDuration.TotalMilliseconds)
 
             'Read output parameters
             For pIndex = 0 To colDirection.Length - 1
@@ -284,7 +285,7 @@ Imports Oracle.DataAccess.Client
                     LogMessage("Get parameter " & colName(pIndex) & " = " & oraCmd.Parameters(colName(pIndex)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' Each output value is stored as a string in the user variable named at the
                     ' same index.
-                    SetUserVar(colVariable(pIndex), CStr(oraCmd.Parameters(colName(pIndex)).Value))
+                    SetUserVar(colVariable(pIndex), oraCmd.Parameters(colName(pIndex)).Value.ToString())
                 End If
             Next
         Catch ex As Exception
