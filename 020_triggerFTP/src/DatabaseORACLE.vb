@@ -92,7 +92,7 @@ Option Explicit On
             If tableName = "" Then
                 Return dbCon.GetSchema("Columns")
             Else
-                Return dbCon.GetSchema("Columns", New String() {Nothing, Nothing, tableName, Nothing})
+                Return dbCon.GetSchema("Columns", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -123,8 +123,7 @@ Option Explicit On
     End Property
 
     ''' <summary>
-    ''' This becomes True only after a successful Open. Nothing in this class sets it back to
-    ''' False.
+    ''' This becomes True only after a successful Open, and False again when an Open fails.
     ''' </summary>
     Public ReadOnly Property isOpen() As Boolean
         Get
@@ -192,6 +191,7 @@ Option Explicit On
             ' Pooling is off, so every Open builds a new physical session. Connect Timeout is
             ' in seconds, and the credentials are joined into the string exactly as they were
             ' set.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Oracle.DataAccess.Client.OracleConnection("data source=" & lDataSource & ";user id=" & lUsername & ";password=" & lPassword & "; Connect Timeout=" & dbConnectTimeout.ToString & "; pooling=false")
             dbCon.Open()
             dtEndTime = Now()
@@ -200,15 +200,15 @@ Option Explicit On
             tTimeDiff = dtEndTime.Subtract(dtStartTime)
             ' Worked example: an elapsed time of 1 min 2.345 s gives 60000 + 2000 + 345 =
             ' 62345 ms.
-            lLastTimeDuration = (tTimeDiff.Minutes * 60000) + (tTimeDiff.Seconds * 1000) + (tTimeDiff.Milliseconds)
+            lLastTimeDuration = CInt(tTimeDiff.TotalMilliseconds)
         Catch excErr As Exception
             lErrorMessage = "Error in connection: " & excErr.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
 
-        ' This is reached only when the connection opened, so a failed Open leaves the state
-        ' unchanged.
+        ' This is reached only when the connection opened.
         lOpen = True
         Return True
     End Function
@@ -251,7 +251,7 @@ Option Explicit On
 
             'Determine the query's duration and calculate the difference between starting- and ending time
             tTimeDiff = Now.Subtract(dtStartTime)
-            lLastTimeDuration = (tTimeDiff.Minutes * 60000) + (tTimeDiff.Seconds * 1000) + (tTimeDiff.Milliseconds)
+            lLastTimeDuration = CInt(tTimeDiff.TotalMilliseconds)
 
         Catch excErr As Exception
             lErrorMessage = "Error executing query: " & excErr.Message
@@ -334,7 +334,7 @@ Option Explicit On
             'Determine the query's duration and calculate the difference between starting- and ending time
             Dim dtEndTime As Date = Now()
             tTimeDiff = dtEndTime.Subtract(dtStartTime)
-            lLastTimeDuration = (tTimeDiff.Minutes * 60000) + (tTimeDiff.Seconds * 1000) + (tTimeDiff.Milliseconds)
+            lLastTimeDuration = CInt(tTimeDiff.TotalMilliseconds)
 
             ' Only parameters marked exactly "Output" are logged and copied into user
             ' variables. By this point the procedure has already run, so a failure here still
@@ -342,8 +342,7 @@ Option Explicit On
             For dCount = 0 To colDirection.Length - 1
                 If colDirection(dCount) = "Output" Then
                     LogMessage("Param '" & colName(dCount) & "' set to '" & dbStoredPRoc.Parameters(colName(dCount)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    ' A DBNull output makes CStr throw, which is caught below.
-                    SetUserVar(colVariable(dCount), CStr(dbStoredPRoc.Parameters(colName(dCount)).Value))
+                    SetUserVar(colVariable(dCount), dbStoredPRoc.Parameters(colName(dCount)).Value.ToString())
                 End If
             Next
 
