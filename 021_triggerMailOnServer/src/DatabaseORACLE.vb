@@ -62,7 +62,7 @@ Imports Oracle.DataAccess.Client
             If tableName = "" Then
                 SchemaColumns = dbCon.GetSchema("columns")
             Else
-                SchemaColumns = dbCon.GetSchema("columns", New String() {Nothing, Nothing, tableName, Nothing})
+                SchemaColumns = dbCon.GetSchema("columns", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -147,17 +147,18 @@ Imports Oracle.DataAccess.Client
             ' DataSource, Username, Password and ConnectionTimeout must be set before Open, since
             ' they are read only here. Persist Security Info=False keeps the password out of
             ' ConnectionString once the connection is open.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection("DATA SOURCE=" & lDataSource & ";USER ID=" & lUsername & ";PASSWORD=" & lPassword & ";CONNECT TIMEOUT=" & dbConnectTimeout.ToString & ";Persist Security Info=False;")
             dbCon.Open()
             dbTime = Now.Subtract(dbOpeningTime)
-            ' Only the minute, second and millisecond parts are counted, so 1 min 2.5 s gives
-            ' 62500 ms.
-            lLastTimeDuration = dbTime.Minutes * 60000 + dbTime.Seconds * 1000 + dbTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500 ms.
+            lLastTimeDuration = CInt(dbTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "OPEN ERROR :" & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' Reached only when Open succeeds; a failure leaves the earlier state unchanged.
+        ' Reached only when Open succeeds.
         lOpen = True
         Return True
     End Function
@@ -196,7 +197,7 @@ Imports Oracle.DataAccess.Client
                 lAffectedRecords = 0
             End If
             dbTime = Now.Subtract(dbOpeningTime)
-            lLastTimeDuration = dbTime.Minutes * 60000 + dbTime.Seconds * 1000 + dbTime.Milliseconds
+            lLastTimeDuration = CInt(dbTime.TotalMilliseconds)
         Catch ex As Exception
             ' Failures are reported only through the return value and ErrorMessage, which is not
             ' cleared on success.
@@ -274,14 +275,14 @@ Imports Oracle.DataAccess.Client
             ' after it.
             lAffectedRecords = dbSPcommand.ExecuteNonQuery
             dbTime = Now.Subtract(dbOpeningTime)
-            lLastTimeDuration = dbTime.Minutes * 60000 + dbTime.Seconds * 1000 + dbTime.Milliseconds
+            lLastTimeDuration = CInt(dbTime.TotalMilliseconds)
             'Handle possible Output
             For loop2 = 0 To colDirection.Length - 1
                 If colDirection(loop2) = "Output" Then
                     ' If an output value is Nothing, ToString throws and False is returned even
                     ' though the procedure has already run.
                     LogMessage("ORACLE SP OUTPUT '" & colName(loop2) & "' = " & dbSPcommand.Parameters(colName(loop2)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(loop2), CStr(dbSPcommand.Parameters(colName(loop2)).Value))
+                    SetUserVar(colVariable(loop2), dbSPcommand.Parameters(colName(loop2)).Value.ToString())
                 End If
             Next loop2
         Catch ex As Exception
