@@ -60,7 +60,7 @@ Friend Class DatabaseORACLE
             If tableName = "" Then
                 Return dbCon.GetSchema("COLUMNS")
             Else
-                Return dbCon.GetSchema("COLUMNS", New String() {Nothing, Nothing, tableName, Nothing})
+                Return dbCon.GetSchema("COLUMNS", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -147,18 +147,19 @@ Friend Class DatabaseORACLE
             ' The Connection Timeout comes from ConnectionTimeout, so set that before Open; if
             ' never set it is 0.
             sConnectionString = "Data Source=" + lDataSource + ";Persist Security Info=True;User ID=" + lUsername + ";Password=" + lPassword + ";Connection Timeout=" + dbConnectTimeout.ToString + ";"
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection(sConnectionString)
             dbCon.Open()
             lTime = Now.Subtract(lTimeStart)
-            ' Minutes, seconds and milliseconds are summed, e.g. 1 min 2 s 500 ms gives 60000 +
-            ' 2000 + 500 = 62500.
-            lLastTimeDuration = (lTime.Minutes * 60000) + (lTime.Seconds * 1000) + lTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2 s 500 ms gives 62500.
+            lLastTimeDuration = CInt(lTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Database open " + ex.Message
+            lOpen = False
             Return False
         End Try
 
-        ' Reached only when Open succeeded; a failure leaves isOpen unchanged and the reason in
+        ' Reached only when Open succeeded; a failure clears isOpen and leaves the reason in
         ' ErrorMessage.
         lOpen = True
         Return True
@@ -199,7 +200,7 @@ Friend Class DatabaseORACLE
             ' below zero after a successful call.
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             lTime = Now.Subtract(lTimeStart)
-            lLastTimeDuration = (lTime.Minutes * 60000) + (lTime.Seconds * 1000) + lTime.Milliseconds
+            lLastTimeDuration = CInt(lTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Database Query " + ex.Message
             Return False
@@ -290,13 +291,13 @@ Friend Class DatabaseORACLE
             ' loop below.
             lAffectedRecords = dbCommand.ExecuteNonQuery()
             lTime = Now.Subtract(lTimeStart)
-            lLastTimeDuration = (lTime.Minutes * 60000) + (lTime.Seconds * 1000) + lTime.Milliseconds
+            lLastTimeDuration = CInt(lTime.TotalMilliseconds)
 
             'Set output variables as user variables
             For j = 0 To (colDirection.Length - 1)
                 If colDirection(j) = "Output" Then
                     LogMessage("Out parameter found : " + colName(j) + " = " + dbCommand.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(j), CType(dbCommand.Parameters(colName(j)).Value, String))
+                    SetUserVar(colVariable(j), dbCommand.Parameters(colName(j)).Value.ToString())
                 End If
             Next
         Catch ex As Exception
