@@ -49,9 +49,9 @@ Friend Class DatabaseORACLE
             If tableName = "" Then
                 Return Me.dbCon.GetSchema("COLUMNS")
             Else
-                ' The table name goes in the third restriction position, and the others stay
+                ' The table name goes in the second restriction position, and the others stay
                 ' unrestricted.
-                Return Me.dbCon.GetSchema("COLUMNS", New String() {Nothing, Nothing, tableName, Nothing})
+                Return Me.dbCon.GetSchema("COLUMNS", New String() {Nothing, tableName, Nothing})
             End If
         End Get
     End Property
@@ -135,9 +135,8 @@ Friend Class DatabaseORACLE
             dbCon = New Oracle.DataAccess.Client.OracleConnection("server=" & lDataSource & ";user id=" & lUsername & ";password=" & lPassword & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
             ldDuration = Now.Subtract(ldStartTime)
-            ' Only the minutes, seconds and milliseconds parts are added up. For example, 1 minute
-            ' 2.5 seconds gives 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (ldDuration.Minutes * 60000 + ldDuration.Seconds * 1000 + ldDuration.Milliseconds)
+            ' Elapsed time in whole milliseconds, hours included; 1 minute 2.5 seconds gives 62500.
+            lLastTimeDuration = CInt(ldDuration.TotalMilliseconds)
             '
         Catch e As Exception
             lErrorMessage = "OPEN: " & e.Message
@@ -183,7 +182,7 @@ Friend Class DatabaseORACLE
                 lAffectedRecords = 0
             End If
             ldDuration = Now.Subtract(ldStartTime)
-            lLastTimeDuration = (ldDuration.Minutes * 60000 + ldDuration.Seconds * 1000 + ldDuration.Milliseconds)
+            lLastTimeDuration = CInt(ldDuration.TotalMilliseconds)
         Catch e As Exception
             lErrorMessage = "QUERY: " & e.Message
             Return False
@@ -257,7 +256,7 @@ Friend Class DatabaseORACLE
             Dim ldEndTime As DateTime = Now
             'Duration calculation
             ldDuration = ldEndTime.Subtract(ldStartTime)
-            lLastTimeDuration = (ldDuration.Minutes * 60000 + ldDuration.Seconds * 1000 + ldDuration.Milliseconds)
+            lLastTimeDuration = CInt(ldDuration.TotalMilliseconds)
 
             ' Variables
             For n = 0 To colDirection.Length - 1
@@ -265,7 +264,7 @@ Friend Class DatabaseORACLE
                     LogMessage("OutputSP:" & colName(n) & " = " + oraCMD.Parameters(colName(n)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' Each Output value is copied to the user variable named in colVariable at the
                     ' same index.
-                    modRSSfeed.SetUserVar(colVariable(n), CType(oraCMD.Parameters(colName(n)).Value, String))
+                    modRSSfeed.SetUserVar(colVariable(n), oraCMD.Parameters(colName(n)).Value.ToString())
                 End If
             Next
 
