@@ -266,7 +266,7 @@ Friend Class DatabaseTEXT
                                             lColumnInfo.colName = sValues.Split(" "c)(0)
                                             lColumnInfo.colDataType = sValues.Split(" "c)(1)
                                             If sValues.Split(" "c).Length >= 3 Then
-                                                lColumnInfo.colDataSize = CInt(sValues.Split(" "c)(3))
+                                                lColumnInfo.colDataSize = CInt(sValues.Split(" "c)(Math.Min(3, sValues.Split(" "c).Length - 1)))
                                             Else
                                                 lColumnInfo.colDataSize = 1	' only one cell "length"
                                             End If
@@ -448,15 +448,15 @@ Friend Class DatabaseTEXT
 									For Each lColumn In lCurrentSchema.Columns
 										' Fixed-length slicing by declared width. With sizes 5 and
 										' 3, "ABCDE123" gives "ABCDE" and "123"; "ABCDE12" gives
-										' "ABCDE" and ""; "AB" gives "AB" and "".
+										' "ABCDE" and "12"; "AB" gives "AB" and "".
 										If strLine.Length >= lLength And strLine.Length >= (lLength + lColumn.colDataSize) Then
 											lColumnarray(lPosition) = strLine.Substring(lLength, lColumn.colDataSize)
-										ElseIf strLine.Length > (lLength + 1) And (lLength + 1 + lColumn.colDataSize) > strLine.Length And strLine.Length >= lLength + (strLine.Length - lLength) + 2 Then
+										ElseIf strLine.Length > lLength And (lLength + lColumn.colDataSize) > strLine.Length Then
 											' line read is longer than fixed length -> value was just truncated
 											If lLength = 0 Then
 												lColumnarray(lPosition) = strLine
 											Else
-												lColumnarray(lPosition) = strLine.Substring(lLength, strLine.Length - lLength + 1)
+												lColumnarray(lPosition) = strLine.Substring(lLength)
 											End If
 										ElseIf lLength + lColumn.colDataSize <= strLine.Length Then
 											' ------ no action
@@ -583,14 +583,14 @@ Friend Class DatabaseTEXT
 				Dim lSchemaInfo As clsSchemaEntry = New clsSchemaEntry
 
 				For Each lSchemaInfo In cSchemaInfo
-					If lSchemaInfo.TableName = lDataTable.TableName Then
+					If lSchemaInfo.TableName.ToUpper = lDataTable.TableName.ToUpper Then
 						Exit For
 					End If
 				Next
 
-				' A table with no rows is skipped, so its file on disk is neither deleted nor
+				' A table without columns is skipped, so its file on disk is neither deleted nor
 				' rewritten.
-				If lDataTable.Rows.Count > 0 Then
+				If lDataTable.Columns.Count > 0 Then
 					If System.IO.File.Exists(lSchemaFolder & "\" & lDataTable.TableName & ".txt") Then
 						System.IO.File.Delete(lSchemaFolder & "\" & lDataTable.TableName & ".TXT")
 					End If
@@ -740,9 +740,10 @@ Friend Class DatabaseTEXT
                         Next
                     Next
 
+                    RemoveHandler QueryADataSet.DsCommand.Print, AddressOf Me.dsCommandWriteline
                     AddHandler QueryADataSet.DsCommand.Print, AddressOf Me.dsCommandWriteline
 
-                    If Not Regex.IsMatch(sqlQuery, "^\s*select\s+") Then
+                    If Not Regex.IsMatch(sqlQuery, "^\s*select\s+", RegexOptions.IgnoreCase) Then
                         lIsNonquery = True
                         lAffectedRecords = QueryADataSet.DsCommand.ExecuteNonQuery(sqlQuery, lDataSet)
                         ' A negative count from the engine is reported as zero affected records.
@@ -774,8 +775,8 @@ Friend Class DatabaseTEXT
                     End If
 
                     Dim lTempTime As TimeSpan = Now.Subtract(dtmStartTime)
-                    ' Hours are not counted: a run of 1 h 0 min 2.5 s reports 2500 ms.
-                    lLastTimeDuration = lTempTime.Minutes * 60000 + lTempTime.Seconds * 1000 + lTempTime.Milliseconds
+                    ' Hours are counted too: a run of 1 h 0 min 2.5 s reports 3602500 ms.
+                    lLastTimeDuration = CInt(lTempTime.TotalMilliseconds)
 
                     Query = True
                     Exit Function
