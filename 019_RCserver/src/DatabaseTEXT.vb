@@ -265,7 +265,7 @@ Imports System.Text.RegularExpressions
                                         lCol.colDataType = lValue.Split(" "c)(1)
 
                                         If lValue.Split(" "c).Length >= 3 Then
-                                            lCol.colDataSize = lValue.Split(" "c)(3)
+                                            lCol.colDataSize = lValue.Split(" "c)(Math.Min(3, lValue.Split(" "c).Length - 1))
                                         Else
                                             'Single character data type.
                                             lCol.colDataSize = 1
@@ -449,13 +449,13 @@ Imports System.Text.RegularExpressions
                                         '1) Copy blocklength from the begin.
                                         lSplit(lColID) = lBuf.Substring(lValue, lCol.colDataSize)
 
-                                    ElseIf lBuf.Length > lValue + 1 And lValue + 1 + lCol.colDataSize > lBuf.Length And lBuf.Length >= lValue + (lBuf.Length - lValue) + 2 Then
+                                    ElseIf lBuf.Length > lValue And lValue + lCol.colDataSize > lBuf.Length Then
                                         '2) Blocklength exeeds. copy from current position to nul byte position
                                         If lValue = 0 Then
                                             'First column
                                             lSplit(lColID) = lBuf
                                         Else
-                                            lSplit(lColID) = lBuf.Substring(lValue, lBuf.Length - lValue + 1)
+                                            lSplit(lColID) = lBuf.Substring(lValue)
                                         End If
 
                                     ElseIf lValue + lCol.colDataSize > lBuf.Length Then
@@ -584,18 +584,16 @@ Imports System.Text.RegularExpressions
                 Dim lRec As DataRow
                 Dim lCol As clsColumn
 
-                ' This lookup compares names case-sensitively, while the import lookup in Query
-                ' upper-cases both sides. Here the DataTable name is the spelling used in the
-                ' statement, so it must match the schema entry's case exactly.
+                ' Like the import lookup in Query, this upper-cases both sides, so the spelling
+                ' used in the statement may differ in case from the schema entry.
                 For Each lSchema In cSchemaInfo
-                    If lSchema.TableName = lTable.TableName Then
+                    If lSchema.TableName.ToUpper = lTable.TableName.ToUpper Then
                         Exit For
                     End If
                 Next
 
-                ' Tables with no rows are skipped, so a statement that removes every row leaves
-                ' the existing .txt file as it was.
-                If lTable.Rows.Count > 0 Then
+                ' Tables without columns are skipped; a table left with no rows is written empty.
+                If lTable.Columns.Count > 0 Then
                     If File.Exists(lSchemaFolder & "\" & lTable.TableName & ".txt") Then
                         File.Delete(lSchemaFolder & "\" & lTable.TableName & ".txt")
                     End If
@@ -780,6 +778,7 @@ Imports System.Text.RegularExpressions
                     'Perform a query on the database
 
                     'Add a printout handler so we can see the output of the query
+                    RemoveHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
                     AddHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
 
                     ' Unlike the earlier matches, this one is case-sensitive. Only a statement
@@ -815,10 +814,8 @@ Imports System.Text.RegularExpressions
 
                     Dim lTempElapsedTime As TimeSpan
                     lTempElapsedTime = Now.Subtract(lTempStartTime)
-                    ' Only minutes, seconds and milliseconds are summed, so hours and days are
-                    ' dropped. For example, 1 h 2 min 3.004 s gives 2*60000 + 3*1000 + 4 = 123004
-                    ' ms.
-                    lLastTimeDuration = lTempElapsedTime.Minutes * 60000 + lTempElapsedTime.Seconds * 1000 + lTempElapsedTime.Milliseconds
+                    ' Elapsed time in whole milliseconds, hours included; 2 min 3.004 s gives 123004.
+                    lLastTimeDuration = CInt(lTempElapsedTime.TotalMilliseconds)
 
                     Return True
                 Else
