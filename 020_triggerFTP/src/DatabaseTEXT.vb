@@ -416,11 +416,11 @@ Class DatabaseTEXT
                                             ' 5, "ABCDEFGH" gives "ABC" and "DEFGH".
                                             If tpResult.Length >= tPos And tpResult.Length >= tPos + tColumn.colDataSize Then
                                                 ImportResult(cResultLine) = tpResult.Substring(tPos, tColumn.colDataSize)
-                                            ElseIf tpResult.Length > tPos + 1 And tPos + 1 + tColumn.colDataSize > tpResult.Length And tpResult.Length >= tPos + (tpResult.Length - tPos) + 2 Then
+                                            ElseIf tpResult.Length > tPos And tPos + tColumn.colDataSize > tpResult.Length Then
                                                 If tPos = 0 Then
                                                     ImportResult(cResultLine) = tpResult
                                                 Else
-                                                    ImportResult(cResultLine) = tpResult.Substring(tPos, tpResult.Length - tPos + 1)
+                                                    ImportResult(cResultLine) = tpResult.Substring(tPos)
                                                 End If
                                             ElseIf tPos + tColumn.colDataSize > tpResult.Length Then
                                                 If (tPos = 0) Then
@@ -564,8 +564,8 @@ nextColumn:
                         tColumnEnum = cSchemaInfo.GetEnumerator
                         Do While tColumnEnum.MoveNext
                             tColumnInfo = CType(tColumnEnum.Current, clsSchemaEntry)
-                            ' The match is case-sensitive, unlike the lookup in Query.
-                            If (tColumnInfo.TableName = tTable.TableName) Then
+                            ' The match ignores case, like the lookup in Query.
+                            If (tColumnInfo.TableName.ToUpper = tTable.TableName.ToUpper) Then
                                 Exit Do
                             End If
                         Loop
@@ -575,8 +575,8 @@ nextColumn:
                         End If
                     End Try
 
-                    ' A table with no rows is skipped, so its existing file is left unchanged.
-                    If tTable.Rows.Count > 0 Then
+                    ' A table without columns is skipped; a table left with no rows is written empty.
+                    If tTable.Columns.Count > 0 Then
                         If System.IO.File.Exists(lSchemaFolder & eacsfnmlb(3116) & tTable.TableName & eacsfnmlb(3122)) Then
                             System.IO.File.Delete(lSchemaFolder & eacsfnmlb(3134) & tTable.TableName & eacsfnmlb(3140))
                         End If
@@ -837,8 +837,8 @@ nextColumn:
                     If lAffectedRecords < 0 Then lAffectedRecords = 0
 
                     tDuration = Now.Subtract(tStarttime)
-                    ' Only minutes, seconds and milliseconds are summed. 1 min 2.5 s gives 62500.
-                    lLastTimeDuration = CInt(tDuration.Minutes * 60000 + tDuration.Seconds * 1000 + tDuration.Milliseconds)
+                    ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+                    lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
                     Return True
                 Else
                     lErrorMessage = eacsfnmlb(4252)
