@@ -459,11 +459,11 @@ Imports System.Text.RegularExpressions
                                                 ' the line. Offsets are the running sum of widths:
                                                 ' widths 5 and 3 read characters 0-4 and 5-7.
                                                 lData(lCount) = lLine.Substring(lPos, lColumn.colDataSize)
-                                            ElseIf lLine.Length > lPos + 1 And lPos + 1 + lColumn.colDataSize > lLine.Length And lLine.Length >= (lPos + (lLine.Length - lPos) + 2) Then
+                                            ElseIf lLine.Length > lPos And lPos + lColumn.colDataSize > lLine.Length Then
                                                 If lPos = 0 Then
                                                     lData(lCount) = lLine
                                                 Else
-                                                    lData(lCount) = lLine.Substring(lPos, lLine.Length - lPos + 1)
+                                                    lData(lCount) = lLine.Substring(lPos)
                                                 End If
                                             ElseIf lPos + lColumn.colDataSize > lLine.Length Then
                                                 If lPos = 0 Then
@@ -592,13 +592,13 @@ Imports System.Text.RegularExpressions
                     lSchema = New clsSchemaEntry
 
                     For Each lSchema In cSchemaInfo
-                        If lSchema.TableName = lTable.TableName Then
+                        If lSchema.TableName.ToUpper = lTable.TableName.ToUpper Then
                             Exit For
                         End If
                     Next
-                    ' A table left with no rows is not rewritten, so its file keeps its previous
-                    ' content.
-                    If lTable.Rows.Count > 0 Then
+                    ' A table without columns is not rewritten; a table left with no rows is
+                    ' written empty.
+                    If lTable.Columns.Count > 0 Then
                         If File.Exists(lSchemaFolder & "\" & lTable.TableName & ".txt") Then
                             File.Delete(lSchemaFolder & "\" & lTable.TableName & ".txt")
                         End If
@@ -762,6 +762,7 @@ Imports System.Text.RegularExpressions
                             Next
                         Next
 
+                        RemoveHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
                         AddHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
 
                         If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "insert[\s]{1,}into[\s]{0,}") Then
@@ -791,9 +792,8 @@ Imports System.Text.RegularExpressions
                             lAffectedRecords = 0
                         End If
                         lDuration = Now.Subtract(lStart)
-                        ' Hours are left out, so the value wraps. 1 min 2.5 s gives 62500, while 1
-                        ' h 0 min 2.5 s gives only 2500.
-                        lLastTimeDuration = lDuration.Minutes * 60000 + lDuration.Seconds * 1000 + lDuration.Milliseconds
+                        ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+                        lLastTimeDuration = CInt(lDuration.TotalMilliseconds)
                         Return True
                     Else
                         lErrorMessage = "No table specified in the statement. Schema should be accessed with prefix"
