@@ -258,7 +258,7 @@ Friend Class DatabaseTEXT
                                         If strColumn.Split(" "c).Length >= 3 Then
                                             ' The size is the fourth token: "Title Char Width 80"
                                             ' gives 80.
-                                            lColumnInfo.colDataSize = CInt(strColumn.Split(" "c)(3))
+                                            lColumnInfo.colDataSize = CInt(strColumn.Split(" "c)(Math.Min(3, strColumn.Split(" "c).Length - 1)))
                                         Else
                                             ' With fewer than three tokens the width defaults to
                                             ' 1.
@@ -400,11 +400,11 @@ Friend Class DatabaseTEXT
                                         ' and 15.
                                         If strLine.Length >= i And strLine.Length >= (i + strField.colDataSize) Then
                                             StringFields(j) = strLine.Substring(i, strField.colDataSize)
-                                        ElseIf strLine.Length > (i + 1) And (i + 1 + strField.colDataSize) > strLine.Length And (strLine.Length >= (i + (strLine.Length - i) + 2)) Then
+                                        ElseIf strLine.Length > i And (i + strField.colDataSize) > strLine.Length Then
                                             If i = 0 Then
                                                 StringFields(j) = strLine
                                             Else
-                                                StringFields(j) = strLine.Substring(i, strLine.Length - i + 1)
+                                                StringFields(j) = strLine.Substring(i)
                                             End If
                                         ElseIf (i + strField.colDataSize) > strLine.Length Then
                                             If i = 0 Then
@@ -516,12 +516,12 @@ Friend Class DatabaseTEXT
                 For Each tmpSchemaEntry As clsSchemaEntry In cSchemaInfo
                     lSchemaEntry = tmpSchemaEntry
 
-                    If lSchemaEntry.TableName = tblTable.TableName Then
+                    If lSchemaEntry.TableName.ToUpper = tblTable.TableName.ToUpper Then
                         Exit For
                     End If
                 Next
-                ' A table with no rows is not written, so its existing file is kept unchanged.
-                If tblTable.Rows.Count > 0 Then
+                ' A table without columns is not written; a table left with no rows is written empty.
+                If tblTable.Columns.Count > 0 Then
                     ' The file is removed before the rewrite. If writing fails part way, the
                     ' table's file is left missing or partial, and the error goes to
                     ' lErrorMessage.
@@ -655,13 +655,13 @@ Friend Class DatabaseTEXT
                             End If
                         Next
                     Next tableCount
+                    RemoveHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
                     AddHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
 
-                    ' This test is case-sensitive, unlike the IgnoreCase patterns above. Only a
-                    ' query starting with upper-case SELECT is run as a select. Anything else,
-                    ' including "select ...", goes through ExecuteNonQuery and ExportDatabase,
-                    ' which rewrites the text files.
-                    If (Not Regex.IsMatch(sqlQuery, "^SELECT")) Then
+                    ' Like the patterns above, this test ignores case. Only a query starting with
+                    ' SELECT is run as a select. Anything else goes through ExecuteNonQuery and
+                    ' ExportDatabase, which rewrites the text files.
+                    If (Not Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase)) Then
                         lIsNonquery = True
                         ' Changes the in-memory tables; ExportDatabase then writes them back. A
                         ' negative count is reported as 0.
@@ -682,8 +682,8 @@ Friend Class DatabaseTEXT
                     If lAffectedRecords < 0 Then lAffectedRecords = 0
                     Dim tsTime As TimeSpan
                     tsTime = Now.Subtract(dtStartTime)
-                    ' Hours are not counted: 1 h 2 min 3.004 s gives 123004.
-                    lLastTimeDuration = tsTime.Minutes * 60000 + tsTime.Seconds * 1000 + tsTime.Milliseconds
+                    ' Hours are counted: 1 h 2 min 3.004 s gives 3723004.
+                    lLastTimeDuration = CInt(tsTime.TotalMilliseconds)
                     Return True
                 Else
                     lErrorMessage = "Database: Sqlquery is empty"
