@@ -95,8 +95,20 @@ ErrorHandler:
         Return True
 ErrorHandler:
         LogMessage(">>> ERROR in FinalizeDocument: " & Err.Description, LogMessageEnum.eError, True)
+        CloseApp()
         Return False
     End Function
+
+    Private Sub CloseApp()
+        On Error Resume Next
+
+        If Not myDoc Is Nothing Then myDoc.Close(False, objMissing, objMissing)
+        If Not myApp Is Nothing Then myApp.Quit()
+
+        mySheet = Nothing
+        myDoc = Nothing
+        myApp = Nothing
+    End Sub
 
 
     Public Function Export2CSV(ByVal strOutputfile As String) As Boolean
