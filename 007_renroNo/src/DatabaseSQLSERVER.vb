@@ -143,7 +143,7 @@ Friend Class DatabaseSQLSERVER
 	
 	''' <summary>
 	''' Returns False on failure, with the message prefixed "SqlConnection: " in ErrorMessage.
-	''' isOpen is only ever set to True.
+	''' A failed Open sets isOpen back to False.
 	''' </summary>
 	Public Function Open() As Boolean
 		Dim dblTimeStart As Date
@@ -170,14 +170,15 @@ Friend Class DatabaseSQLSERVER
 				arrCon = New String(5) {connectionString, "", lUsername, ";Password=", lPassword, ";"}
 				connectionString = String.Concat(arrCon)
 			End If
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New SqlConnection(connectionString)
 			dbCon.Open()
 			tsDuration = Now.Subtract(dblTimeStart)
-			' Only minutes, seconds and milliseconds are summed. For example, 1 min 2.345 s gives
-			' 60000 + 2000 + 345 = 62345.
-			lLastTimeDuration = tsDuration.Minutes * 60000 + tsDuration.Seconds * 1000 + tsDuration.Milliseconds
+			' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+			lLastTimeDuration = CInt(tsDuration.TotalMilliseconds)
 		Catch ex As Exception
 			lErrorMessage = "SqlConnection: " & ex.Message()
+			lOpen = False
 			Return False
 		End Try
 		lOpen = True
@@ -203,9 +204,9 @@ Friend Class DatabaseSQLSERVER
 			transaction.CommandTimeout = dbQueryTimeout
 			If lReadOpen Then dbRead.Close()
 			
-			' The match is case-sensitive, so only a lowercase "into" between whitespace yields a
-			' reader. Other statements run as non-queries.
-			If Regex.IsMatch(sqlQuery, "\sinto\s") Then
+			' A statement that starts with "select", in any case, yields a reader. Other statements
+			' run as non-queries.
+			If Regex.IsMatch(sqlQuery, "^\s*select\b", RegexOptions.IgnoreCase) Then
 				dbRead = transaction.ExecuteReader()
 				lReadOpen = True
 			Else
