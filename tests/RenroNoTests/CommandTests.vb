@@ -221,6 +221,31 @@ Public Class CommandTests
         Assert.Equal(String.Concat(lines.Select(Function(l, i) Split(l, ":")(1) & "!!" & Split(l, ":")(2) & "!!" & Split(l, ":")(0) & "!!" & If(i = 0, "555-1234", "") & "^^")), Split(data, "]|[")(12))
     End Sub
 
+    ' A list line whose first field is empty is no comment line: loading goes on with the lines after it.
+    <Fact>
+    Public Sub CreateUser_LoadPropertyList_ALineWithoutName_TheLinesAfterItStillLoad()
+        Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
+        Dim list As String = Path.Combine(dir, "properties.txt")
+        File.WriteAllLines(list, {":General:No name", "mail:General:E-mail"})
+        p.GetType().Assembly.GetType("renroNo.modCommon").GetField("gCmdUsersPathName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, String.Concat(Enumerable.Repeat("/..", 30)) & list)
+        Dim messages As New List(Of String)
+        Dim data As String = Setup(p, "ADcreateUser", "", Sub(f)
+                                                              Using t As New Timer With {.Interval = 100}
+                                                                  AddHandler t.Tick, Sub()
+                                                                                         For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible And x.GetType().Name.Contains("MessageBox")).ToList()
+                                                                                             messages.Add(m.Text)
+                                                                                             m.Close()
+                                                                                         Next
+                                                                                     End Sub
+                                                                  t.Start()
+                                                                  Press(Ctl(f, "cmdLoadPropertyList"))
+                                                              End Using
+                                                              Fill(f, "txtDomain", "corp.local", "txtLogonName", "jdoe")
+                                                          End Sub)
+        Assert.Empty(messages)
+        Assert.Contains("General!!E-mail!!mail!!^^", Split(data, "]|[")(12))
+    End Sub
+
     <Fact>
     Public Sub ServerOutOfReach_ErrorsReachTheDaemonsErrorList()
         Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
