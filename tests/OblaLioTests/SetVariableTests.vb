@@ -165,4 +165,31 @@ Public Class SetVariableTests
         End Using
     End Sub
 
+    ' A name the ticket's pattern match cannot take ("C++") makes the save fail; the ticket is let go,
+    ' so whatever writes it next (here a line added to it) still can.
+    <Fact>
+    Public Sub JobTicketDialog_SaveFailsOnOneName_TheTicketCanStillBeWritten()
+        Dim ticket As String = Path.Combine(dir, "cpp.txt")
+        File.WriteAllText(ticket, "C++:yes" & vbCrLf & "Pages:12" & vbCrLf)
+        Dim data(35) As String
+        data(0) = ticket
+        Dim p As Object = NewPlugin(dir)
+        p.SetupInit()
+        p.SetVariables("")
+        p.Popup = New ContextMenuStrip
+        p.PropertiesTrial("JobTicket", String.Join("]|[", data.Select(Function(x) If(x, ""))))
+        Using f As New oblaLio.frmCommandJobTicket
+            f.Show()
+            Application.DoEvents()
+            Press(Ctl(f, "cmdImportJobticket"))
+            Ctl(f, "cmbInteractiveVariable").SelectedIndex = 0
+            Ctl(f, "txtInteractiveValue").Text = "no"
+            Using AnswerYes()
+                Press(Ctl(f, "cmdInteractiveSave"))
+            End Using
+            File.AppendAllText(ticket, "Copies:2" & vbCrLf)
+            Assert.Equal({"C++:yes", "Pages:12", "Copies:2"}, File.ReadAllLines(ticket))
+        End Using
+    End Sub
+
 End Class
