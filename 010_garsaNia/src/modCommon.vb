@@ -190,11 +190,12 @@ Module modCommon
                     strErrorMessage = If(mStatus = LogMessageEnum.eDebug, "DBG", "SYS")
                     strStat = "workflow_" & gWorkflowID.PadLeft(4, "0") & "_" & gWorkflowName & ".status"
             End Select
-            Dim strDate As String = Date.Now.ToString(ciLongDate) 'create a short dateFormat with untis of time (uniform for filenames
+            Dim dtNow As Date = Date.Now
+            Dim strDate As String = dtNow.ToString(ciLongDate) 'create a short dateFormat with untis of time (uniform for filenames
             Dim strStamp As String = "-"
             ' First part of the timestamp: the date string, a dash, then the millisecond padded to
             ' three digits. For example, 7 ms becomes "007".
-            strLogString = strDate & strStamp & Date.Now.Millisecond.ToString.PadLeft(3, "0")     'put it all together
+            strLogString = strDate & strStamp & dtNow.Millisecond.ToString.PadLeft(3, "0")     'put it all together
 
             ' this part is a bit tricky. as log time is two blocks (1. milliseconds and 2. an increasing number)
             ' only the first part is being set in timestamp, the second part will only be added if a logcollision occurs
