@@ -110,7 +110,7 @@ Module modCommon
                     bDoLog = True
             End Select
 
-            strTimestamp = Date.Now.ToString("yyyy-MM-dd HH.mm.ss") + "." + Date.Now.Millisecond.ToString().PadLeft(3, "0")
+            strTimestamp = Date.Now.ToString("yyyy-MM-dd HH.mm.ss.fff")
 
             ' A counter separates messages within the same millisecond. Three lines logged in one
             ' millisecond get suffixes -00, -01 and -02.
@@ -262,7 +262,7 @@ Module modCommon
                 Dim strSQL = "select max(PROC_ID) as NEXT_KEY from " & gLogTable
 
                 If gDatabase("log").dbCON.Execute(strSQL) Then
-                    If gDatabase("log").dbCON.QueryResult.DataSet.Tables(0).Rows.Count > 0 Then
+                    If gDatabase("log").dbCON.QueryResult.DataSet.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(gDatabase("log").dbCON.QueryResult.DataSet.Tables(0).Rows.Item(0).Item("NEXT_KEY")) Then
                         intNextKey = gDatabase("log").dbCON.QueryResult.DataSet.Tables(0).Rows.Item(0).Item("NEXT_KEY") + 1
                     End If
                 End If
