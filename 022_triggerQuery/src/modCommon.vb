@@ -147,7 +147,7 @@ Partial Module modCommon
                 ' The counter suffix keeps lines from the same millisecond in order. The first
                 ' gets "-00", and a second message in that millisecond continues from the last
                 ' suffix used.
-                strNewTimestamp = DateTime.Now.ToString("yyyyMMdd-HH:mm:ss") & "." & DateTime.Now.Millisecond.ToString.PadLeft(3, "0")
+                strNewTimestamp = DateTime.Now.ToString("yyyyMMdd-HH:mm:ss.fff")
                 If gLastLogString = strNewTimestamp Then
                     gLogTime += 1
                 Else
