@@ -233,7 +233,7 @@ Partial Module modCommon
                 ' The ID is MAX(ID)+1, and stays 1 when the query fails or returns no rows.
                 i = 1
                 If gDatabase.Item("LOGGING").dbCON.dbQuery("SELECT MAX(ID) as maxId FROM " & gLogTable & " ") Then
-                    If gDatabase.Item("LOGGING").dbCON.dbRS.DataSet.Tables(0).Rows.Count > 0 Then
+                    If gDatabase.Item("LOGGING").dbCON.dbRS.DataSet.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(gDatabase.Item("LOGGING").dbCON.dbRS.DataSet.Tables(0).Rows.Item(0).Item("maxId")) Then
                         i = gDatabase.Item("LOGGING").dbCON.dbRS.DataSet.Tables(0).Rows.Item(0).Item("maxId") + 1
                     End If
                 End If
