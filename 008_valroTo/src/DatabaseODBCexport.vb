@@ -109,7 +109,7 @@ Friend Class DatabaseODBCexport
 #End Region
 #Region " public function calls "
     ''' <summary>
-    ''' Returns False on failure and leaves isOpen unchanged. A successful call does not clear an
+    ''' Returns False on failure and sets isOpen to False. A successful call does not clear an
     ''' earlier ErrorMessage.
     ''' </summary>
     Public Function Open() As Boolean
@@ -133,15 +133,16 @@ Friend Class DatabaseODBCexport
                 conString &= "DATABASE=" & lDatabase & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(conString)
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
             lDelta = Now.Subtract(lStartTime)
-            ' Hours are not counted, so the range is 0 to 3,599,999. For example, 2 min 3 s 45 ms
-            ' gives 123045.
-            lLastTimeDuration = (lDelta.Minutes * 60000) + (lDelta.Seconds * 1000) + lDelta.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3 s 45 ms gives 123045.
+            lLastTimeDuration = CInt(lDelta.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -165,10 +166,10 @@ Friend Class DatabaseODBCexport
             If lReadOpen Then
                 dbRead.Close()
             End If
-            ' Matching is case-sensitive. CREATE matches anywhere after a whitespace character.
-            ' The other keywords match only at the start, after optional whitespace. Any other
-            ' text, including lowercase statements, runs through ExecuteReader.
-            If Regex.IsMatch(sqlQuery, "^[\s]*INSERT|^[\s]*UPDATE|\sCREATE|^[\s]*DROP|^[\s]*DELETE|^[\s]*ALTER|^[\s]*SET|^[\s]*CALL|^[\s]*TRUNCATE|^[\s]*REPLACE") Then
+            ' Matching is case-sensitive. Each keyword matches only at the start, after optional
+            ' whitespace. Any other text, including lowercase statements, runs through
+            ' ExecuteReader.
+            If Regex.IsMatch(sqlQuery, "^[\s]*INSERT|^[\s]*UPDATE|^[\s]*CREATE|^[\s]*DROP|^[\s]*DELETE|^[\s]*ALTER|^[\s]*SET|^[\s]*CALL|^[\s]*TRUNCATE|^[\s]*REPLACE") Then
                 ' simple non-query
                 lIsNonquery = True
                 ' get the affected records.
@@ -182,7 +183,7 @@ Friend Class DatabaseODBCexport
             ' Same millisecond formula as Open. After a failure the value stays 0 from the reset
             ' above.
             lDelta = Now.Subtract(lStartTime)
-            lLastTimeDuration = (lDelta.Minutes * 60000) + (lDelta.Seconds * 1000) + lDelta.Milliseconds
+            lLastTimeDuration = CInt(lDelta.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = ex.Message
             Return False
