@@ -36,6 +36,7 @@ Module modEncryption
                        CreateDecryptor().TransformFinalBlock(lbteEncryptedString, 0, _
                        lbteEncryptedString.Length))
         Catch loError As Exception
+            Throw
         Finally
             'Clear these variables
             loDESprovider.Clear()
@@ -135,6 +136,7 @@ Module modEncryption
             ' the abstract base class SymmetricAlgorithm.
             objRijndaelManaged = New RijndaelManaged
         Catch ex As Exception
+            Throw
         End Try
 
         Try
@@ -151,6 +153,7 @@ Module modEncryption
             ms.Close()
             cs.Close()
         Catch ex As Exception
+            Throw
         End Try
         'Return the encrypted bytes as a BASE64 encoded string
         EncryptString128Bit = Convert.ToBase64String(bytEncrypted)
@@ -188,7 +191,7 @@ Module modEncryption
             Else
                 intLength = Len(vstrDecryptionKey)
                 intRemaining = 32 - intLength
-                vstrDecryptionKey = vstrDecryptionKey & New String(Chr(6), intRemaining)
+                vstrDecryptionKey = vstrDecryptionKey & New String(Chr(0), intRemaining)
             End If
             bytKey = Encoding.Default.GetBytes(vstrDecryptionKey.ToCharArray)
 
@@ -198,6 +201,7 @@ Module modEncryption
             'Put encrypted array in the memory stream
             ms = New System.IO.MemoryStream(bytDataToBeDecrypted)
         Catch ex As Exception
+            Throw
         End Try
 
         Try
@@ -210,6 +214,8 @@ Module modEncryption
             cs.FlushFinalBlock()
             ms.Close()
             cs.Close()
+        Catch ex As CryptographicException
+            Throw
         Catch ex As Exception
         End Try
 
