@@ -41,6 +41,30 @@ Public Class CommandTests
         Assert.Equal("1;one" & vbCr & "2;two" & vbCr, File.ReadAllText(dir & "/out.txt"))
     End Sub
 
+    ' A query whose column name starts with CREATE is still a query: its rows reach the file.
+    <Fact>
+    Public Sub ExportTable_WritesTheRowsOfAQueryWithACreatedAtColumn()
+        Using con As New OdbcConnection("DSN=WorkflowMariaDB;UID=workflows;PWD=workflows;")
+            con.Open()
+            Call New OdbcCommand("DROP TABLE IF EXISTS export48", con).ExecuteNonQuery()
+            Call New OdbcCommand("CREATE TABLE export48 (id INT, CREATED_AT VARCHAR(10))", con).ExecuteNonQuery()
+            Call New OdbcCommand("INSERT INTO export48 VALUES (1, 'monday'), (2, 'tuesday')", con).ExecuteNonQuery()
+        End Using
+        Dim data As String = Setup(p, "ExportTable", "", Sub(f)
+                                                              Ctl(f, "cmbDSN").Text = "WorkflowMariaDB"
+                                                              Ctl(f, "txtODBCusername").Text = "workflows"
+                                                              Ctl(f, "txtODBCpassword").Text = "workflows"
+                                                              Ctl(f, "txtODBCdatabase").Text = "workflows"
+                                                              CType(Ctl(f, "chkUseQuery"), CheckBox).Checked = True
+                                                              Ctl(f, "rtQuery").Text = "SELECT id, CREATED_AT FROM export48 ORDER BY id"
+                                                              Ctl(f, "txtDelimiter").Text = ";"
+                                                              Ctl(f, "txtOutputFile").Text = dir & "/out.txt"
+                                                          End Sub)
+        Run(p, "ExportTable", data)
+        Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
+        Assert.Equal("1;monday" & vbCr & "2;tuesday" & vbCr, File.ReadAllText(dir & "/out.txt"))
+    End Sub
+
     <Fact>
     Public Sub ExportTable_ChoosingSqlOrTableExportShowsItsPage()
         Setup(p, "ExportTable", "", Sub(f)
@@ -124,6 +148,20 @@ Public Class CommandTests
         Assert.True(CBool(p.RunError))
         Assert.StartsWith("658", CStr(p.ErrorMessage))
         Assert.Contains("Microsoft Access Driver (*.mdb)", CStr(p.ErrorMessage))
+    End Sub
+
+    ' The SQL Server logon box greys out only the SQL Server credentials, not the ODBC data source list.
+    <Fact>
+    Public Sub XMLexport_TickingSqlServerLogonLeavesTheDataSourceListEnabled()
+        Setup(p, "XMLexport", "", Sub(f)
+                                      CType(Ctl(f, "chkSQLserverUseLogon"), CheckBox).Checked = True
+                                      Assert.False(Ctl(f, "txtSQLusername").Enabled)
+                                      Assert.True(Ctl(f, "cmbDSN").Enabled)
+                                      CType(Ctl(f, "cmbOutputConfiguration"), ComboBox).Items.Add("1:Orders")
+                                      CType(Ctl(f, "cmbOutputConfiguration"), ComboBox).SelectedIndex = 0
+                                      Ctl(f, "cmbDSN").Text = "WorkflowMariaDB"
+                                      Ctl(f, "txtXMLOutputFile").Text = dir & "/out.xml"
+                                  End Sub)
     End Sub
 
     <Fact>
