@@ -82,6 +82,18 @@ Public Class CommandTests
     End Sub
 
     <Fact>
+    Public Sub PurgeFile_SingleFileMovesIntoTheDestinationAndALaterIdleRunSaysNothingToDo()
+        Touch("a.txt") : Touch("b.txt")
+        Run(p, "PurgeFile", "0]|[" & dir & "/a.txt]|[FILE]|[0]|[0]|[0]|[1]|[" & dir & "/old]|[1")
+        Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
+        Assert.Equal("a.txt", Names("old"))
+        Assert.False(File.Exists(dir & "/a.txt"))
+        Run(p, "PurgeFile", "5]|[" & dir & "/b.txt]|[FILE]|[0]|[0]|[0]|[0]|[]|[0")
+        Assert.True(File.Exists(dir & "/b.txt"))
+        Assert.Contains("Nothing to do.", String.Join("", Directory.GetFiles(dir, "*.log", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f))))
+    End Sub
+
+    <Fact>
     Public Sub MissingSource_MoveAndPurgeFail_RemoveDirectoryOnlyWarns()
         Run(p, "MoveFile", dir & "/none.txt]|[" & dir & "/out/]|[1]|[1]|[0")
         Assert.True(CBool(p.RunError))
