@@ -99,7 +99,7 @@ ERR:
     End Function
 
     ''' <summary>
-    ''' The earlier reader is closed first. Only text containing lowercase "select" opens a reader,
+    ''' The earlier reader is closed first. Text containing "select" in any case opens a reader,
     ''' and a previously returned reader is unusable afterwards.
     ''' </summary>
     Public Function Query(ByVal sqlQuery As String) As Boolean
@@ -117,7 +117,7 @@ ERR:
                 dbRead.Close()
             End If
 
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(select)") = True Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(select)", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = True Then
                 dbRead = dbCommand.ExecuteReader
                 lReadOpen = True
             Else
