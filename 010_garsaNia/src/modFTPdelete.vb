@@ -129,6 +129,7 @@ Module modFTPdelete
 
                                 FlagAgain = True
                                 DoCwd(lFileList(i).Directory & "/" & lFileList(i).FileName)
+                                mydir = Nothing
                                 Try
                                     mydir = briderixFTP.List("", True)
                                 Catch ex As Exception
