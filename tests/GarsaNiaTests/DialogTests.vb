@@ -121,4 +121,28 @@ Public Class DialogTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CertificatePicker_ListsEachLocationOnceAndNamesTheSelectedStore()
+        ' The picker lists a location only where its personal store exists.
+        Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+        store.Open(OpenFlags.ReadWrite)
+        store.Close()
+        Dim p As Object = NewPlugin(NewDir(), "ixvolorgarsaNia.comClass")
+        Assert.Null(Setup(p, "FTP Upload", "", "", Sub(f)
+            Dim selectCertificate As Control = f.GetType().GetProperty("cmdSelectCertificate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+            Answer(Sub() Press(selectCertificate), Sub(d)
+                ' All Locations, then All Names while All Locations is on.
+                d.Menu.MenuItems(0).MenuItems(0).PerformClick()
+                d.Menu.MenuItems(0).MenuItems(1).PerformClick()
+                Dim tree As TreeView = Ctl(d, "treeView")
+                Dim locations As List(Of String) = tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToList()
+                Assert.Contains("CurrentUserGroupPolicy", locations)
+                Assert.Equal(locations.Distinct(), locations)
+                tree.SelectedNode = tree.Nodes(0).Nodes(0)
+                Assert.EndsWith(" in " & tree.SelectedNode.Text & " store", CStr(Ctl(d, "lblStatus").Text))
+                d.Close()
+            End Sub)
+        End Sub))
+    End Sub
+
 End Class
