@@ -144,9 +144,14 @@ Public Class CertificateListForm
     Private Sub RemoveLocations()
         Dim locationIndex As Integer = treeView.Nodes.Count - 1
 
-        ' Keeps the first two nodes, the locations BuildTree adds before any extra ones.
-        While locationIndex >= 2
-            treeView.Nodes.RemoveAt(locationIndex)
+        ' Keeps CurrentUser and LocalMachine, the locations BuildTree adds before any extra ones;
+        ' either is missing where none of its stores opened.
+        While locationIndex >= 0
+            Select Case CType(treeView.Nodes(locationIndex).Tag, CertificateStoreLocation)
+                Case CertificateStoreLocation.CurrentUser, CertificateStoreLocation.LocalMachine
+                Case Else
+                    treeView.Nodes.RemoveAt(locationIndex)
+            End Select
             locationIndex -= 1
         End While
     End Sub
@@ -231,7 +236,7 @@ Public Class CertificateListForm
                 Me.lblStatus.Text = "Found " & CStr(store.Count) & " certificates"
             End If
 
-            Me.lblStatus.Text = Me.lblStatus.Text & " in store '" & store.Name & "'"
+            Me.lblStatus.Text = Me.lblStatus.Text & " in store '" & store.Name.ToString() & "'"
         Else
             Me.lblStatus.Text = "Select a certificate store to receive the certificate"
         End If
