@@ -130,6 +130,7 @@ Public Class CertificateListForm
                 AddStores(node)
             Next node
             If menuOptionsAllLocations.Checked = True Then
+                RemoveLocations()
                 AddLocations()
             End If
         Else
@@ -171,10 +172,14 @@ Public Class CertificateListForm
         Dim index As Integer
 
         index = treeView.Nodes.Count - 1
-        ' Keep the first two nodes, the CurrentUser and LocalMachine locations that BuildTree adds
-        ' first. Extra locations are always appended after them.
-        While index >= 2
-            treeView.Nodes.RemoveAt(index)
+        ' Keep the CurrentUser and LocalMachine locations that BuildTree adds first; either is
+        ' missing where none of its stores opened. Extra locations are appended after them.
+        While index >= 0
+            Select Case CType(treeView.Nodes(index).Tag, CertificateStoreLocation)
+                Case CertificateStoreLocation.CurrentUser, CertificateStoreLocation.LocalMachine
+                Case Else
+                    treeView.Nodes.RemoveAt(index)
+            End Select
             index -= 1
         End While
     End Sub
@@ -272,7 +277,7 @@ Public Class CertificateListForm
             lblStatus.Text = "Store contains " + CStr(store.Count) + " certificates"
         End If
 
-        lblStatus.Text += " -- " + "Selected Store " + store.Name + ": "
+        lblStatus.Text += " -- " + "Selected Store " + store.Name.ToString() + ": "
     End Sub
 
     Private Sub listView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listView.SelectedIndexChanged
