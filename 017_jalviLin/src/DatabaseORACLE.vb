@@ -131,6 +131,7 @@ Imports System.Text.RegularExpressions
 
             ' PERSIST SECURITY INFO=True keeps the password visible in Connection.ConnectionString
             ' after opening.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OracleConnection("DATA SOURCE=" & lDataSource & _
                                          ";PERSIST SECURITY INFO=True;USER ID=" & lUsername & _
                                          ";PASSWORD=" & lPassword & _
@@ -143,6 +144,7 @@ Imports System.Text.RegularExpressions
             ' The prefix lets callers tell open failures apart from query failures in
             ' ErrorMessage.
             lErrorMessage = "Error during Open call: " + excError.Message
+            lOpen = False
             Return False
         End Try
 
@@ -228,7 +230,7 @@ Imports System.Text.RegularExpressions
             Else
                 ' Don't return a reader for the query
                 sqlCmd.ExecuteNonQuery()
-                lReadOpen = False
+                lReadOpen2 = False
             End If
         Catch excError As Exception
             lErrorMessage = excError.Message
