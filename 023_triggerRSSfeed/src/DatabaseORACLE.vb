@@ -132,6 +132,7 @@ Friend Class DatabaseORACLE
             ldStartTime = Now
             ' The timeout is concatenated into the connection string, so it must be set before
             ' Open is called; changing it later has no effect on this connection.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Oracle.DataAccess.Client.OracleConnection("server=" & lDataSource & ";user id=" & lUsername & ";password=" & lPassword & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
             ldDuration = Now.Subtract(ldStartTime)
@@ -140,10 +141,10 @@ Friend Class DatabaseORACLE
             '
         Catch e As Exception
             lErrorMessage = "OPEN: " & e.Message
+            lOpen = False
             Return False
         End Try
-        ' The flag is set only after the connection has opened, so a failed Open leaves isOpen as
-        ' it was.
+        ' The flag is set only after the connection has opened; a failed Open clears it.
         lOpen = True
         Return True
     End Function
@@ -154,10 +155,10 @@ Friend Class DatabaseORACLE
             lLastTimeDuration = 0
             ldStartTime = Now
             dbAdapter = New Oracle.DataAccess.Client.OracleDataAdapter
-            ' The match is case-sensitive, so only the lowercase keywords count. Text without them
-            ' goes through ExecuteNonQuery and stores its row count; text with them is filled into
-            ' a new DataSet.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "insert into|delete from|update") Then
+            ' The match is case-sensitive, so only the lowercase keywords count. Text with them
+            ' goes through ExecuteNonQuery and stores its row count; text without them is filled
+            ' into a new DataSet.
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "insert into|delete from|update") Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New Oracle.DataAccess.Client.OracleCommand(sqlQuery, Me.dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
