@@ -206,19 +206,19 @@ Friend Class DatabaseORACLEoledb
             End If
 
             'Connect
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(dbConnectionstring)
-            ' If this throws, dbCon still holds the failed connection and lOpen keeps its previous
-            ' value.
+            ' If this throws, dbCon still holds the failed connection and lOpen turns False.
             dbCon.Open()
 
             'Log time for connection
             timeSpan = Now.Subtract(startTime)
-            ' Only minutes, seconds and milliseconds are counted. For example, 1 min 2.5 s gives
-            ' 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (timeSpan.Minutes * 60000) + (timeSpan.Seconds * 1000) + timeSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(timeSpan.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Error opening database : " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -252,7 +252,7 @@ Friend Class DatabaseORACLEoledb
             dbAdapter = New OleDbDataAdapter
 
             'Execute query
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(update|insert|delete)") Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(update|insert|delete)") Then
 
                 'SQL is an update/delete/insert
                 lIsNonquery = True
@@ -297,7 +297,7 @@ Friend Class DatabaseORACLEoledb
 
             'Log time for connection
             timeSpan = Now.Subtract(startTime)
-            lLastTimeDuration = (timeSpan.Minutes * 60000) + (timeSpan.Seconds * 1000) + timeSpan.Milliseconds
+            lLastTimeDuration = CInt(timeSpan.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Error running query : " & ex.Message
@@ -411,7 +411,7 @@ Friend Class DatabaseORACLEoledb
             'Log time for connection
             timeSpan = Now.Subtract(startTime)
             ' The timing stops before the output parameters are logged and stored.
-            lLastTimeDuration = (timeSpan.Minutes * 60000) + (timeSpan.Seconds * 1000) + timeSpan.Milliseconds
+            lLastTimeDuration = CInt(timeSpan.TotalMilliseconds)
 
             'Log values
             For colIndex = 0 To colDirection.Length - 1
