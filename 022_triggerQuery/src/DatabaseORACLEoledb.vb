@@ -190,18 +190,19 @@ Friend Class DatabaseORACLEoledb
             End If
 
             'Create the db object with the connection string
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(ConStr)
             dbCon.Open()
 
             'Stop timer
             dur = Now.Subtract(tDateStart)
-            ' Only minutes, seconds and milliseconds are summed. For example, 1 min 2.5 s gives
-            ' 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = dur.Minutes * 60000 + dur.Seconds * 1000 + dur.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(dur.TotalMilliseconds)
 
         Catch e As Exception
-            ' A failed Open leaves the isOpen flag as it was.
+            ' A failed Open clears the isOpen flag.
             lErrorMessage = "Error in connection open: " & e.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -224,7 +225,7 @@ Friend Class DatabaseORACLEoledb
             dbAdapter = New System.Data.OleDb.OleDbDataAdapter
 
             'Execute the query
-            If Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(?i)^[\s]*insert|^[\s]*update|^[\s]*create|^[\s]*delete|^[\s]*drop|^[\s]*alter") Then
+            If Not Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(?i)^[\s]*insert|^[\s]*update|^[\s]*create|^[\s]*delete|^[\s]*drop|^[\s]*alter") Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
                 dbAdapter.SelectCommand.CommandTimeout = dbQueryTimeout
@@ -254,7 +255,7 @@ Friend Class DatabaseORACLEoledb
 
             'Stop timer
             dur = Now.Subtract(tDateStart)
-            lLastTimeDuration = dur.Minutes * 60000 + dur.Seconds * 1000 + dur.Milliseconds
+            lLastTimeDuration = CInt(dur.TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "Error in running query: " & e.Message
@@ -352,7 +353,7 @@ Friend Class DatabaseORACLEoledb
 
             'Stop timer
             dur = Now.Subtract(tDateStart)
-            lLastTimeDuration = dur.Minutes * 60000 + dur.Seconds * 1000 + dur.Milliseconds
+            lLastTimeDuration = CInt(dur.TotalMilliseconds)
 
             'Get output parameter values
             For j = 0 To colDirection.Length - 1
