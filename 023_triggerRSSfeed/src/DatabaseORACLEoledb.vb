@@ -160,19 +160,21 @@ Friend Class DatabaseORACLEoledb
                 conStr = conStr & ";User ID=" & lUsername & ";Password=" & lPassword & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(conStr)
             dbCon.Open()
 
             'measure time taken
             Dim ts As TimeSpan = Now.Subtract(iStart)
-            ' Example: 1 minute 2.5 seconds gives 1*60000 + 2*1000 + 500 = 62500 ms.
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            ' Example: 1 minute 2.5 seconds gives 62500 ms; hours are included.
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch e As Exception
             ' Errors are not rethrown. Callers must check the False result and read ErrorMessage.
             lErrorMessage = "Open: " & e.Message
+            lOpen = False
             Return False
         End Try
-        ' isOpen is set only after a successful open. A failed Open leaves it unchanged.
+        ' isOpen is set only after a successful open. A failed Open clears it.
         lOpen = True    'Mark open
         Return True
     End Function
@@ -185,7 +187,7 @@ Friend Class DatabaseORACLEoledb
             iStart = Now
 
             dbAdapter = New OleDbDataAdapter
-            If Regex.IsMatch(sqlQuery, "(\binsert\b | \bupdate\b | \bdelete\b)") Then
+            If Not Regex.IsMatch(sqlQuery, "(\binsert\b | \bupdate\b | \bdelete\b)") Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
                 ' An unset QueryTimeout stays 0, which OleDbCommand treats as no time limit.
@@ -211,7 +213,7 @@ Friend Class DatabaseORACLEoledb
 
             'measure time taken
             Dim ts As TimeSpan = Now.Subtract(iStart)
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch e As Exception
             lErrorMessage = "Query: " & e.Message
             Return False
@@ -297,7 +299,7 @@ Friend Class DatabaseORACLEoledb
 
             'measure time taken
             Dim ts As TimeSpan = Now.Subtract(iStart)
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
 
             'grab user variables
             For loopCnt = 0 To colDirection.Length - 1
