@@ -209,9 +209,11 @@ Friend Class DatabaseSQLSERVER
 			If Regex.IsMatch(sqlQuery, "^\s*select\b", RegexOptions.IgnoreCase) Then
 				dbRead = transaction.ExecuteReader()
 				lReadOpen = True
+				lIsNonquery = False
 			Else
-				transaction.ExecuteNonQuery()
+				lAffectedRecords = transaction.ExecuteNonQuery()
 				lReadOpen = False
+				lIsNonquery = True
 			End If
 			
 		Catch ex As Exception
