@@ -174,19 +174,19 @@ Friend Class DatabaseSQLSERVER
             End If
 
             'Create connection object
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(tConnectString)
 
             'Open the database and record time duration
             dbCon.Open()
             dt = Now.Subtract(tStart)
-            ' Hours of the TimeSpan are not counted. For example, 1 min 2.5 s gives 60000 + 2000 +
-            ' 500 = 62500 ms.
-            lLastTimeDuration = dt.Minutes * 60000 + dt.Seconds * 1000 + dt.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(dt.TotalMilliseconds)
 
         Catch ex As Exception
-            ' On failure lOpen keeps its previous value. Success never clears the message, so it
-            ' stays until the next failure.
+            ' Success never clears the message, so it stays until the next failure.
             lErrorMessage = "Connect: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -219,14 +219,16 @@ Friend Class DatabaseSQLSERVER
             'BOOLEAN MATCH
             If Regex.IsMatch(sqlQuery, "select") = False Then
                 'NON QUERY
-                cmd.ExecuteNonQuery()
+                lAffectedRecords = cmd.ExecuteNonQuery()
                 lReadOpen = False
+                lIsNonquery = True
             Else
                 'QUERY
                 dbRead = cmd.ExecuteReader()
                 ' The reader stays open for the caller to walk through Read. The next Query closes
                 ' it.
                 lReadOpen = True
+                lIsNonquery = False
             End If
 
         Catch ex As Exception
