@@ -85,6 +85,7 @@ Friend Class DatabaseACCESS
 
             ' The Database property must be set before Open, because its value is the DBQ file
             ' path.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New System.Data.Odbc.OdbcConnection("DRIVER={Microsoft Access Driver (*.mdb)};DBQ=" & lMDB & ";")
 
             ' This must be set before Open to take effect. For ODBC, 0 means wait without limit.
@@ -93,6 +94,7 @@ Friend Class DatabaseACCESS
 
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -123,7 +125,11 @@ Friend Class DatabaseACCESS
             ' still returns the earlier reader, which is now closed.
             If Not Regex.IsMatch(sqlQuery, _QUERYREG) Then
                 lReadOpen = False
-                ocnd.ExecuteNonQuery()
+                Try
+                    ocnd.ExecuteNonQuery()
+                Finally
+                    ocnd.Dispose()
+                End Try
                 Return True
             End If
 
