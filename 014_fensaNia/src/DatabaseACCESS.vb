@@ -98,13 +98,15 @@ Friend Class DatabaseACCESS
 
             ' The value set through Database is used as the data source name, so it must name a
             ' configured ODBC data source rather than a file path.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection("Dsn=" & lMDB & ";")
             ' Set before Open so the timeout applies to this connection attempt.
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
         Catch ex As Exception
-            ' On failure isOpen keeps its earlier value and the reason is kept in ErrorMessage.
+            ' On failure isOpen turns False and the reason is kept in ErrorMessage.
             lErrorMessage = ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -144,7 +146,11 @@ Friend Class DatabaseACCESS
                 lReadOpen = True
             Else
                 lReadOpen = False
-                cmd.ExecuteNonQuery()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    cmd.Dispose()
+                End Try
             End If
 
         Catch ex As Exception
