@@ -108,15 +108,17 @@ Class DatabaseACCESS
         Try
             Dim lBeginTime As Date
             lReadOpen = False : lLastTimeDuration = 0 : lBeginTime = Now
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection("Driver={Microsoft Access Driver (*.mdb)};DBQ=" + lMDB + ";")
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
             Dim ts1 As TimeSpan = Now.Subtract(lBeginTime)
-            ' Hours are dropped. For example, 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms, but
-            ' 1 h 0 min 5 s gives 5000. It is measured with Now, so clock changes affect it.
-            lLastTimeDuration = ts1.Minutes * 60000 + ts1.Seconds * 1000 + ts1.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500. It is
+            ' measured with Now, so clock changes affect it.
+            lLastTimeDuration = CInt(ts1.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
         ' lOpen is set only after a successful connect.
@@ -129,6 +131,7 @@ Class DatabaseACCESS
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lOpen = False
     End Sub
     Public Function Query(ByVal sqlQuery As String) As Boolean
         Try
@@ -144,7 +147,11 @@ Class DatabaseACCESS
             ' ExecuteReader, so AffectedRecords keeps its previous value.
             If Regex.IsMatch(sqlQuery, "^( *)(?i:insert|delete|update|alter)") Then
                 lIsNonquery = True
-                lAffectedRecords = lQuery.ExecuteNonQuery()
+                Try
+                    lAffectedRecords = lQuery.ExecuteNonQuery()
+                Finally
+                    lQuery.Dispose()
+                End Try
                 lReadOpen = False
             Else
                 lIsNonquery = False
@@ -152,7 +159,7 @@ Class DatabaseACCESS
                 lReadOpen = True
             End If
             Dim ts1 As TimeSpan = Now.Subtract(lBeginTime)
-            lLastTimeDuration = ts1.Minutes * 60000 + ts1.Seconds * 1000 + ts1.Milliseconds
+            lLastTimeDuration = CInt(ts1.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = ex.Message
             Return False
@@ -200,7 +207,7 @@ Class DatabaseACCESS
             lAffectedRecords = lQuery.ExecuteNonQuery()
             ' The timing covers execution only, not the output readback.
             Dim ts1 As TimeSpan = Now.Subtract(lBeginTime)
-            lLastTimeDuration = ts1.Minutes * 60000 + ts1.Seconds * 1000 + ts1.Milliseconds
+            lLastTimeDuration = CInt(ts1.TotalMilliseconds)
 
             'return ouput variables
             For lIndex As Integer = 0 To colDirection.Length - 1
