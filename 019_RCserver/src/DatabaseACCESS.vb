@@ -148,14 +148,15 @@ Class DatabaseACCESS
 			TimeDuration = Now
 			' Database must be set before Open, since the path is placed into the connection
 			' string here.
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New OdbcConnection("Driver={Microsoft Access Driver (*.mdb, *.accdb)};Dbq=" & lMDB & ";")
 			dbCon.ConnectionTimeout = dbConnectTimeout
 			dbCon.Open()
 			lLastDuration = Now.Subtract(TimeDuration)
-			lLastTimeDuration = lLastDuration.Minutes * 60000 + lLastDuration.Seconds * 1000 + lLastDuration.Milliseconds
+			lLastTimeDuration = CInt(lLastDuration.TotalMilliseconds)
 		Catch ex As Exception
 			lErrorMessage = "Open: " & ex.Message
-			' lOpen is left unchanged on failure.
+			lOpen = False
 			Return False
 		End Try
 		lOpen = True
@@ -210,9 +211,8 @@ Class DatabaseACCESS
 			EndTimeDuration = Now
 
 			lLastDuration = EndTimeDuration.Subtract(StartTimeDuration)
-			' Sums only the minute, second and millisecond parts of the span, so 2 min 3.004 s
-			' gives 123004 ms.
-			lLastTimeDuration = lLastDuration.Minutes * 60000 + lLastDuration.Seconds * 1000 + lLastDuration.Milliseconds
+			' Elapsed time in whole milliseconds, hours included; 2 min 3.004 s gives 123004.
+			lLastTimeDuration = CInt(lLastDuration.TotalMilliseconds)
 
 		Catch ex As Exception
 			lErrorMessage = "Query: " & ex.Message
@@ -288,7 +288,7 @@ Class DatabaseACCESS
 
 			Dim tTimeDuration As TimeSpan
 			tTimeDuration = lEndDate.Subtract(lStartDate)
-			lLastTimeDuration = tTimeDuration.Minutes * 60000 + tTimeDuration.Seconds * 1000 + tTimeDuration.Milliseconds
+			lLastTimeDuration = CInt(tTimeDuration.TotalMilliseconds)
 			' ... Retrieve the return values and set the corresponding variables
 			For ii = 0 To colDirection.Length - 1
 				If colDirection(ii) = "Output" Then LogMessage("  " & colName(ii) & " = " & tSQLcommand.Parameters(colName(ii)).Value.ToString, LogMessageEnum.eNormal, gAutoLog) : SetUserVar(colVariable(ii), CStr(tSQLcommand.Parameters(colName(ii)).Value)) ' Write out the output returned
