@@ -129,6 +129,7 @@ Friend Class DatabaseACCESS
             StartDate = Now
 
             ' Each call builds a new connection from the path last set through Database.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection("DBQ=" & lMDB & ";")
 
             ' The timeout must be set before Open, since it only governs the connect attempt.
@@ -136,13 +137,13 @@ Friend Class DatabaseACCESS
             dbCon.Open()
 
             DurationTime = Now.Subtract(StartDate)
-            ' Elapsed time in milliseconds. For example, 1 min 2.5 s gives 60000 + 2000 + 500 =
-            ' 62500.
-            lLastTimeDuration = DurationTime.Minutes * 60000 + DurationTime.Seconds * 1000 + DurationTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(DurationTime.TotalMilliseconds)
             lOpen = True
 
         Catch Err As Exception
             lErrorMessage = "Database was not opened by: " & Err.Message
+            lOpen = False
             Return False
         End Try
         Return True
@@ -193,7 +194,7 @@ Friend Class DatabaseACCESS
             End If
 
             DurationTime = Now.Subtract(StartDate)
-            lLastTimeDuration = DurationTime.Minutes * 60000 + DurationTime.Seconds * 1000 + DurationTime.Milliseconds
+            lLastTimeDuration = CInt(DurationTime.TotalMilliseconds)
 
         Catch Err As Exception
             lErrorMessage = "Database could not be queried: " & Err.Message
@@ -269,7 +270,7 @@ Friend Class DatabaseACCESS
             lIsNonquery = True
             lAffectedRecords = dbParameters.ExecuteNonQuery
             DurationTime = Now.Subtract(StartDate)
-            lLastTimeDuration = DurationTime.Minutes * 60000 + DurationTime.Seconds * 1000 + DurationTime.Milliseconds
+            lLastTimeDuration = CInt(DurationTime.TotalMilliseconds)
 
             ' Output values exist only after execution, so they are read back in a second pass.
             ' Only the exact direction "Output" is copied into user variables.
