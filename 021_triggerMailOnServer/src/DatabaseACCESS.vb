@@ -143,14 +143,16 @@ Class DatabaseACCESS
 			lLastTimeDuration = 0
 			time_start = Now
 			' The Database property supplies the DSN name.
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New OdbcConnection("Dsn=" & lMDB & ";")
 			dbCon.ConnectionTimeout = dbConnectTimeout
 			dbCon.Open()
 			time_end = Now
-			lLastTimeDuration = time_end.Subtract(time_start).Minutes * 60000 + time_end.Subtract(time_start).Seconds * 1000 + time_end.Subtract(time_start).Milliseconds
+			lLastTimeDuration = CInt(time_end.Subtract(time_start).TotalMilliseconds)
 		Catch ex As Exception
 			' Each method prefixes its error message, so the stored text shows which call failed.
 			lErrorMessage = "Open::" & ex.Message
+			lOpen = False
 			Return False
 		End Try
 		lOpen = True
@@ -196,9 +198,8 @@ Class DatabaseACCESS
                 lAffectedRecords = 0
             End If
             time_span = Now.Subtract(time_start)
-            ' Only the minute, second and millisecond parts are summed, so the value stays below
-            ' 3,600,000. For example, 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = time_span.Minutes * 60000 + time_span.Seconds * 1000 + time_span.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(time_span.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Query_" & ex.Message
             Return False
@@ -282,7 +283,7 @@ nextParam:
 			' Execute commands
 			lAffectedRecords = msSQL.ExecuteNonQuery()
 			time_end = Now
-			lLastTimeDuration = time_end.Subtract(time_start).Minutes * 60000 + time_end.Subtract(time_start).Seconds * 1000 + time_end.Subtract(time_start).Milliseconds
+			lLastTimeDuration = CInt(time_end.Subtract(time_start).TotalMilliseconds)
 
 			' Get result command
 			For iParam2 = 0 To colDirection.Length - 1
