@@ -143,20 +143,21 @@ Class DatabaseACCESS
             lStartTime = Now
             ' Each Open creates a new connection from the current Database value, so Database must
             ' be set first. WithEvents moves the InfoMessage handler to this new connection.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection("DRIVER={Microsoft Access Driver (*.mdb, *.accdb)};DBQ=" & lMDB & ";")
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
             lEndTime = Now
-            ' Built only from the Minutes, Seconds and Milliseconds parts of the span. For
-            ' example, 1 min 2.5 s gives 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (lEndTime.Subtract(lStartTime)).Minutes * 60000 + (lEndTime.Subtract(lStartTime)).Seconds * 1000 + (lEndTime.Subtract(lStartTime)).Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt((lEndTime.Subtract(lStartTime)).TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "DatabaseACCESS::Open> " & e.Message
+            lOpen = False
             Return False
         End Try
 
-        ' lOpen is set only after a successful Open. A failed Open leaves its earlier value.
+        ' lOpen is set only after a successful Open.
         lOpen = True
         Return True
     End Function
@@ -200,7 +201,7 @@ Class DatabaseACCESS
 
             Dim lEndTime As Date = Now
             Dim oTS As TimeSpan = lEndTime.Subtract(lStartTime)
-            lLastTimeDuration = (oTS.Minutes * 60000) + (oTS.Seconds * 1000) + oTS.Milliseconds
+            lLastTimeDuration = CInt(oTS.TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "DatabaseACCESS::Query> " & e.Message
@@ -276,7 +277,7 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
 
             lEndTime = Now
             lTimeSpan = lEndTime.Subtract(lStartTime)
-            lLastTimeDuration = (lTimeSpan.Minutes * 60000) + (lTimeSpan.Seconds * 1000) + lTimeSpan.Milliseconds
+            lLastTimeDuration = CInt(lTimeSpan.TotalMilliseconds)
 
             ' Output values exist only after ExecuteNonQuery, so they are copied into user
             ' variables here. Each one goes to the variable at the same index.
