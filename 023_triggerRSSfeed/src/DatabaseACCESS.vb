@@ -129,16 +129,17 @@ Friend Class DatabaseACCESS
             lLastTimeDuration = Nothing
             Dim t As Date = Now
             ' Builds a DSN connection string, so Database must be set before Open.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection("dsn=" & lMDB & ";")
             ' Set before Open because this timeout applies to establishing the connection.
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
             Dim duration As TimeSpan = Now.Subtract(t)
-            ' Only the minute, second and millisecond parts are summed, so 1 min 2.5 s gives 60000
-            ' + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open Connection Failed with Error: " & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -173,7 +174,7 @@ Friend Class DatabaseACCESS
             ' to avoid oracle's error when we non-approperiate get the value
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             Dim duration As TimeSpan = Now.Subtract(t)
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open Query Failed with Error: " & ex.Message
             Return False
@@ -234,7 +235,7 @@ Friend Class DatabaseACCESS
             lIsNonquery = True
             lAffectedRecords = dbComm.ExecuteNonQuery
             Dim duration As TimeSpan = Now.Subtract(t)
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
             ' Output values are only available after ExecuteNonQuery, so they are read in a second
             ' pass.
             For i As Integer = 0 To colDirection.Length - 1
