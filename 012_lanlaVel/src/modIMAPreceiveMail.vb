@@ -225,6 +225,12 @@ Module modIMAPreceiveMail
         Catch ex As Exception
             ' Errors are always logged, regardless of gAutoLog.
             LogMessage("Error while exceuting " & gCommandName & ". Error: " & ex.Message, LogMessageEnum.eError, True, False)
+            If lIMAP IsNot Nothing Then
+                Try
+                    lIMAP.Disconnect()
+                Catch
+                End Try
+            End If
         End Try
     End Sub
     Private Sub MimeDecode(ByVal EntityHeaders As String, ByVal Entity As String)
