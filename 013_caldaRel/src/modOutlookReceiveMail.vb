@@ -602,13 +602,15 @@ _lab_err:
         lColl = New Collection
 
         Try
-            If Not (My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles") Is Nothing) Then
+            Using lProfilesKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles")
+            If Not (lProfilesKey Is Nothing) Then
                 Using lKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles\")
                     For Each lKeyName As String In lKey.GetSubKeyNames
                         lColl.Add(lKeyName)
                     Next
                 End Using
             End If
+            End Using
 
         Catch ex As System.Exception
             ' Only exceptions with a non-blank message are logged.
