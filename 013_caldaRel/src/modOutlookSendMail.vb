@@ -249,7 +249,8 @@ cpcSend:
         Dim Profile As String
         Dim lOutlookProfilesCollection As New Collection
         Try
-            If Not My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Messaging Subsystem\Profiles") Is Nothing Then
+            Using lProfilesKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Messaging Subsystem\Profiles")
+            If Not lProfilesKey Is Nothing Then
                 Using profileKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Messaging Subsystem\Profiles")
                     Dim subkeyNames As Array = profileKey.GetSubKeyNames()
 
@@ -258,6 +259,7 @@ cpcSend:
                     Next
                 End Using
             End If
+            End Using
         Catch ex As Exception
             If ex.Message.Trim <> "" Then
                 LogMessage(SR.GetString(MsgProfilesError) & ex.Message, LogMessageEnum.eError, True, False)
