@@ -62,6 +62,23 @@ Public Class MailTests
     End Sub
 
     <Fact>
+    Public Sub SmtpMailWhoseToIsEmptyAtRunTimeSendsToTheCcRecipient()
+        Dim dir As String = NewDir()
+        Dim port As Integer = FreePort()
+        Dim sink As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & port & " -c aiosmtpd.handlers.Mailbox " & Path.Combine(dir, "box")) With {.UseShellExecute = False})
+        Try
+            WaitForPort(port)
+            ' The To slot held a variable that was empty when the daemon filled it in.
+            Dim p As Object = NewPlugin(ProgId, dir)
+            Run(p, "SMTPmail", "127.0.0.1]|[Me]|[me@example.org]|[]|[]|[]|[cc@example.org]|[]|[Report]|[Hello]|[]|[" & port & "]|[10]|[me]|[secret")
+            Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
+            Assert.Equal("cc@example.org", MimeMessage.Load(Directory.GetFiles(Path.Combine(dir, "box", "new")).Single()).Cc.ToString())
+        Finally
+            sink.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SmtpMailWithAMissingAttachmentIsARunErrorWithErrorRecordsTheDaemonCanSplit()
         Dim p As Object = NewPlugin(ProgId, NewDir())
         Run(p, "SMTPmail", "127.0.0.1]|[Me]|[me@example.org]|[]|[ann@example.org]|[]|[]|[]|[Report]|[Hello]|[/nonexistent/report.pdf]|[25]|[10")
