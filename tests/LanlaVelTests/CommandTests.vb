@@ -153,6 +153,28 @@ Public Class CommandTests
         Assert.Contains("body 2", text)
     End Sub
 
+    ' Established connections from this machine to port, counted at the client's end.
+    Private Shared Function Sessions(ByVal server As String) As Integer
+        Dim mark As String = ":" & CInt(server.Split(":"c)(1)).ToString("X4") & " 01 "
+        Return {"/proc/net/tcp", "/proc/net/tcp6"}.Sum(Function(t) File.ReadAllLines(t).Count(Function(l) l.Contains(mark)))
+    End Function
+
+    <Theory>
+    <InlineData("POPreceiveMail")>
+    <InlineData("IMAPreceiveMail")>
+    Public Sub A_mail_run_that_fails_after_connecting_closes_its_session(ByVal cmd As String)
+        Dim p As Object = NewPlugin(Id, NewDir())
+        Dim server As String = If(cmd = "IMAPreceiveMail", S.Imap, S.Pop)
+        Dim data As String = If(cmd = "IMAPreceiveMail",
+            Setup(p, cmd, "", Sub(f) Fill(f, "txtIMAPserver", server, "txtUsername", "imapwrong", "txtPassword", "wrong", "txtMailbox", "INBOX",
+                "txtMessageBodyFilename", "mail", "txtDirectory", NewDir(), "txtTimeout", "10", "txtFilterSubject", "^Report"), Vars),
+            PopSetup(p, "wrong", NewDir()))
+        Dim before As Integer = Sessions(server)
+        Run(p, cmd, data)
+        Assert.True(p.RunError)
+        Assert.Equal(before, Sessions(server))
+    End Sub
+
     <Fact>
     Public Sub A_wrong_password_gives_RunError_with_a_message_and_an_error_record_the_daemon_can_split()
         Dim p As Object = NewPlugin(Id, NewDir())
