@@ -139,9 +139,9 @@ Friend Class DatabaseACCESS
                 dbRead.Close()
             End If
 
-            ' Only statements containing upper-case "SELECT" followed by a space, anywhere in the
-            ' text, return rows. A lower-case select runs as a non-query.
-            If (Regex.IsMatch(sqlQuery, "SELECT ")) Then
+            ' Only statements containing "SELECT" (in any case) followed by a space, anywhere in
+            ' the text, return rows.
+            If (Regex.IsMatch(sqlQuery, "SELECT ", RegexOptions.IgnoreCase)) Then
                 dbRead = cmd.ExecuteReader()
                 lReadOpen = True
             Else
