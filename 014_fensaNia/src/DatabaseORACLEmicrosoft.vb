@@ -117,12 +117,14 @@ Friend Class DatabaseORACLEmicrosoft
             ' OleDbConnection.ConnectionTimeout is read-only, so the timeout is passed in the
             ' connection string. With the default of 30 this adds "Connection Timeout=30;".
             ' DataSource, Username and Password are inserted as given.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDb.OleDbConnection("Provider=MSDAORA.1;Data Source=" & lDataSource & ";User ID=" & lUsername & ";Password=" & lPassword & ";Connection Timeout=" & dbConnectTimeout.ToString & ";")
 
             dbCon.Open()
         Catch ex As Exception
-            ' On failure isOpen keeps its earlier value and the reason is kept in ErrorMessage.
+            ' On failure isOpen turns False and the reason is kept in ErrorMessage.
             lErrorMessage = ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
@@ -155,9 +157,9 @@ Friend Class DatabaseORACLEmicrosoft
                 dbRead.Close()
             End If
 
-            ' Only statements containing upper-case "SELECT" followed by a space return rows. For
-            ' others lReadOpen is cleared only after ExecuteNonQuery succeeds.
-            If (Not Regex.IsMatch(sqlQuery, "SELECT ")) Then
+            ' Only statements containing "SELECT" (in any case) followed by a space return rows.
+            ' For others lReadOpen is cleared only after ExecuteNonQuery succeeds.
+            If (Not Regex.IsMatch(sqlQuery, "SELECT ", RegexOptions.IgnoreCase)) Then
                 cmd.ExecuteNonQuery()
                 lReadOpen = False
             Else
