@@ -95,7 +95,7 @@ Friend Class DatabaseODBC
             ' An empty or unset Username, Password or Database leaves its key out; in VB a Nothing
             ' string equals "".
             sCon = "Provider=MSDASQL; " & _
-                   "Data Source=" & lDataSource & "; "
+                   "DSN=" & lDataSource & "; "
             If lUsername <> "" Then
                 sCon = sCon + "Uid=" + lUsername + "; "
             End If
@@ -105,6 +105,7 @@ Friend Class DatabaseODBC
             If lDatabase <> "" Then
                 sCon = sCon + "Database=" + lDatabase + "; "
             End If
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(sCon)
             ' Set on the connection before Open because this connection string carries no timeout.
             ' A value of 0 means no limit.
@@ -112,6 +113,7 @@ Friend Class DatabaseODBC
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
@@ -133,9 +135,9 @@ Friend Class DatabaseODBC
             If lReadOpen Then
                 dbRead.Close()
             End If
-            ' Same case-sensitive test as in Query2: only a leading lowercase select, after
-            ' whitespace, opens a reader.
-            If Regex.IsMatch(sqlQuery, "^[ \t\r\n]*select") Then
+            ' Same test as in Query2: only a leading select or with, after whitespace and in any
+            ' case, opens a reader.
+            If Regex.IsMatch(sqlQuery, "^[ \t\r\n]*(select|with)\b", RegexOptions.IgnoreCase) Then
                 dbRead = cmd.ExecuteReader()
                 lReadOpen = True
             Else
@@ -172,7 +174,7 @@ Friend Class DatabaseODBC
             If lReadOpen2 Then
                 dbRead2.Close()
             End If
-            If Regex.IsMatch(sqlQuery, "^[ \t\r\n]*select") Then
+            If Regex.IsMatch(sqlQuery, "^[ \t\r\n]*(select|with)\b", RegexOptions.IgnoreCase) Then
                 dbRead2 = cmd.ExecuteReader()
                 lReadOpen2 = True
             Else
