@@ -91,6 +91,19 @@ Public Class CommandTests
         Assert.DoesNotContain("same", report)
     End Sub
 
+    ' Lines that only the second text has are differences too.
+    <Fact>
+    Public Sub CompareFiles_ReportsLinesOnlyTheSecondFileHas()
+        Dim b As New Writer.PdfDocumentBuilder
+        Dim font = b.AddStandard14Font(Fonts.Standard14Fonts.Standard14Font.Helvetica)
+        Dim page = b.AddPage(Content.PageSize.A4)
+        page.AddText("same", 12, New Core.PdfPoint(50, 700), font)
+        page.AddText("extra", 12, New Core.PdfPoint(50, 600), font)
+        File.WriteAllBytes(dir & "/b.pdf", b.Build())
+        SetupAndRun("PDFCompareFiles", Fill("txtSourcefile1", Pdf("a.pdf", "same"), "txtSourcefile2", dir & "/b.pdf", "txtOutput", dir & "/diff.txt", "txtToPage", "0"))
+        Assert.Contains("extra", File.ReadAllText(dir & "/diff.txt"))
+    End Sub
+
     <Fact>
     Public Sub Compress_EndsInAnErrorWithoutTheCompressor()
         Run(p, "PDFCompress", Setup(p, "PDFCompress", "", Fill("txtSourcefile", Pdf("in.pdf", "one"), "txtOutput", dir & "/out.pdf")))
