@@ -103,6 +103,23 @@ Public Class CommandTests
         Assert.Equal({"new.txt"}, Names(remote))
     End Sub
 
+    ' A client certificate chosen in the dialog (slot 32 "location:store", slot 33 its name) that has
+    ' since left the user's personal store: the rename goes on without it.
+    <Fact>
+    Public Sub FTPSrename_WithAChosenClientCertificateNoLongerInTheStore()
+        Dim remote As String = lServers.NewFolder("rencert")
+        File.WriteAllText(Path.Combine(remote, "old.txt"), "x")
+        Using store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
+            store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadWrite)
+        End Using
+        Dim data() As String = Split(FtpSetup("FTPSrename", "Explicit", Servers.Password,
+            Sub(f) Fill(f, "txtRenameSource", remote & "/old.txt", "txtRenameDestination", remote & "/new.txt")), "]|[")
+        data(32) = "CurrentUser:My"
+        data(33) = "gone"
+        Execute("FTPSrename", Join(data, "]|["))
+        Assert.Equal({"new.txt"}, Names(remote))
+    End Sub
+
     <Fact>
     Public Sub FTPSupload_UploadsThroughATemporaryNameRenamedToTheDestinationName()
         Dim remote As String = lServers.NewFolder("sup")
@@ -281,6 +298,40 @@ Public Class CommandTests
         lPlugin.PropertiesTrial("FTPSrename", "")
         cancel.Dispose()
         Assert.True(CBool(lPlugin.SetupCanceled))
+    End Sub
+
+    ' All locations on, then All Names off and on again: the certificate list shows each location once.
+    <Fact>
+    Public Sub CertificateList_ShowsEachLocationOnce()
+        Dim locations() As String = Nothing
+        Dim cert As New Security.Cryptography.X509Certificates.X509Certificate2(lServers.CertFile)
+        Dim store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
+        store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadWrite)
+        store.Add(cert)
+        Try
+            FtpSetup("FTPSrename", "Explicit", Servers.Password, Sub(f)
+                Fill(f, "txtRenameSource", "/old.txt", "txtRenameDestination", "/new.txt")
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       Dim d As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) TypeOf x Is quanoVan.CertificateListForm)
+                                       If d Is Nothing Then Return
+                                       t.Stop()
+                                       For Each item As String In {"menuOptionsAllLocations", "menuOptionsAllNames", "menuOptionsAllNames"}
+                                           CType(d.GetType().GetProperty(item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d), MenuItem).PerformClick()
+                                       Next
+                                       locations = Inside(d).OfType(Of TreeView).First().Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
+                                       d.Close()
+                                   End Sub
+                t.Start()
+                Press(Ctl(f, "cmdSelectCertificate"))
+                t.Dispose()
+            End Sub)
+        Finally
+            store.Remove(cert)
+            store.Close()
+        End Try
+        Assert.Contains("CurrentUserGroupPolicy", locations)
+        Assert.Equal(locations.Distinct().ToArray(), locations)
     End Sub
 
     <Fact>
