@@ -103,7 +103,7 @@ Friend Class DatabaseODBC
             lReadOpen2 = False
 
             'Now define the database connection string with variables
-            dbConstring = "Data Source=" & lDataSource & ";"
+            dbConstring = "DSN=" & lDataSource & ";"
 
             ' An unset string equals "" in Visual Basic, so values never assigned are left out of
             ' the connection string.
