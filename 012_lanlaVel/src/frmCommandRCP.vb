@@ -130,10 +130,10 @@ Public Class frmCommandRCP
         If optGet.Checked = True Then
             With SaveFileDialog1
                 .Filter = My.Resources.ResCommon.filterAllFiles
-                ' The old path is pre-filled only when it has no colon. For example,
-                ' "logs\out.txt" starts in "logs" with "out.txt". A path such as "C:\x.txt" starts
-                ' with an empty name.
-                If txtLocalFile.Text <> "" And txtLocalFile.Text.Contains(":") = False Then
+                ' The old path is pre-filled only when it has a drive colon. For example,
+                ' "C:\logs\out.txt" starts in "C:\logs" with "out.txt". A relative path such as
+                ' "x.txt" starts with an empty name.
+                If txtLocalFile.Text <> "" And txtLocalFile.Text.Contains(":") Then
                     .InitialDirectory = GetDirectoryName(txtLocalFile.Text)
                     .FileName = GetFileName(txtLocalFile.Text)
                 Else
@@ -145,7 +145,7 @@ Public Class frmCommandRCP
             End With
         Else
             With OpenFileDialog1
-                If txtLocalFile.Text <> "" And txtLocalFile.Text.Contains(":") = False Then
+                If txtLocalFile.Text <> "" And txtLocalFile.Text.Contains(":") Then
                     .InitialDirectory = GetDirectoryName(txtLocalFile.Text)
                     .FileName = GetFileName(txtLocalFile.Text)
                 Else
