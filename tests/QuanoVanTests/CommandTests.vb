@@ -74,6 +74,22 @@ Public Class CommandTests
         Assert.Equal(security = "Explicit", File.ReadAllText(trace).Contains("> AUTH TLS"))
     End Sub
 
+    ' Without overwrite a file already in the local folder is kept, and the files after it still come.
+    <Fact>
+    Public Sub SecureFTPdownload_KeepsAFileAlreadyThereAndFetchesTheRest()
+        Dim remote As String = lServers.NewFolder("dlkeep")
+        For Each n As String In {"a1.txt", "a2.txt", "a3.txt"}
+            File.WriteAllText(Path.Combine(remote, n), n)
+        Next
+        Dim local As String = Path.Combine(NewDir(), "in")
+        Directory.CreateDirectory(local)
+        File.WriteAllText(Path.Combine(local, "a1.txt"), "old")
+        Execute("SecureFTPdownload", FtpSetup("SecureFTPdownload", "None", Servers.Password,
+            Sub(f) Fill(f, "txtRootPath", remote, "txtSearchPattern", "^a.*\.txt$", "txtDestinationFolder", local)))
+        Assert.Equal({"a1.txt", "a2.txt", "a3.txt"}, Names(local))
+        Assert.Equal("old", File.ReadAllText(Path.Combine(local, "a1.txt")))
+    End Sub
+
     <Theory>
     <InlineData("None")>
     <InlineData("Explicit")>
