@@ -87,6 +87,7 @@ Imports System.Data.OleDb
 
 			lReadOpen = False
 
+			If Not dbCon Is Nothing Then dbCon.Close()
 			' The timeout goes inside the connection string here. Values are concatenated as
 			' given, so none of them may contain a semicolon.
 			dbCon = New OleDbConnection("Provider=MSDAORA.1;Persist Security Info=True;Data Source=" & lDataSource & ";User ID=" & lUsername & ";Password=" & lPassword & ";Connect Timeout=" & dbConnectTimeout.ToString & ";OLE DB Services=-4")
@@ -94,6 +95,7 @@ Imports System.Data.OleDb
 
 		Catch excep As Exception
 			lErrorMessage = excep.Message
+			lOpen = False
 			Return False
 		End Try
 
