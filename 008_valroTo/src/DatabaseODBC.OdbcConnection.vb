@@ -92,7 +92,7 @@ Friend Class DatabaseODBC
 
     ''' <summary>
     ''' Returns False instead of throwing, and keeps the exception text in ErrorMessage. lOpen is
-    ''' set only after a successful Open and is never cleared here.
+    ''' set only after a successful Open, and a failed Open sets it back to False.
     ''' </summary>
     Public Function Open() As Boolean
 
@@ -117,6 +117,7 @@ Friend Class DatabaseODBC
                 dbConstring = dbConstring & "Database=" & lDatabase & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             'make the connection
             dbCon = New OdbcConnection(dbConstring)
             ' The value is in seconds and must be set before Open. If ConnectionTimeout was never
@@ -125,6 +126,7 @@ Friend Class DatabaseODBC
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
 
