@@ -144,15 +144,17 @@ Friend Class DatabaseACCESS
     Public Function Open() As Boolean
         Try
             lReadOpen = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New System.Data.Odbc.OdbcConnection("driver={Microsoft Access Driver (*.mdb)};dbq=" & lMDB & ";")
             ' This is set before Open because the timeout covers the connect attempt itself.
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
-        ' lOpen is only set on success, so a failed Open leaves it as it was.
+        ' lOpen is only set on success, and a failed Open sets it back to False.
         lOpen = True
         Return True
     End Function
