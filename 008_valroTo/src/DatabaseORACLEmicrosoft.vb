@@ -102,15 +102,17 @@ Imports System.Text.RegularExpressions
 		Try
 			lReadOpen = False
 			
+			If Not dbCon Is Nothing Then dbCon.Close()
 			' Each Open builds a new connection string from the current property values.
 			dbCon = New OleDbConnection("Provider=OraOLEDB.Oracle.1;" & "Data Source=" & lDataSource & ";User ID=" & lUsername & ";Password=" & lPassword & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
 			dbCon.Open()
 		Catch ex As Exception
 			lErrorMessage = ex.Message
+			lOpen = False
 			Return False
 		End Try
 		
-		' Reached only when the connection opened; a failure leaves lOpen unchanged.
+		' Reached only when the connection opened; a failure sets lOpen to False.
 		lOpen = True
 		
 		Return True
