@@ -310,8 +310,9 @@ Friend Class DatabaseXML
             Return True
         Catch ex As Exception
             ' Any failure, from a missing file to malformed XML or a rejected namespace, ends
-            ' here. When that happens, isOpen is not set by this call.
+            ' here. When that happens, isOpen is set to False.
             lErrorMessage = "Error while connecting to the selected database > " & ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
