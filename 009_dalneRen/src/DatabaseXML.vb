@@ -127,7 +127,8 @@ Friend Class DatabaseXML
         Catch ex As Exception
             lErrorMessage = "[XML::Open] " & ex.Message
 
-            ' lOpen keeps its earlier value on failure, and ErrorMessage holds the reason.
+            ' lOpen turns False on failure, and ErrorMessage holds the reason.
+            lOpen = False
             Return False
         End Try
     End Function
