@@ -113,6 +113,7 @@ Friend Class DatabaseORACLEmicrosoft
             '------------------------------------------------------------------------------------------
             ' OPEN DEFAULT STANDARD SECURITY ADO CONNECTION
             '------------------------------------------------------------------------------------------
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection("Provider=MSDAORA.1; Data Source=" & lDataSource & "; User ID=" & lUsername & "; Password=" & lPassword & "; Connect Timeout=" & dbConnectTimeout.ToString & ";")
 
             ' dbCon is declared WithEvents, so assigning the new connection attaches
@@ -121,6 +122,7 @@ Friend Class DatabaseORACLEmicrosoft
 
         Catch e As Exception
             lErrorMessage = e.Message
+            lOpen = False
             Return False
 
         End Try
