@@ -175,9 +175,10 @@ Friend Class DatabaseXML
             lLastTimeDuration = tsTimeSpan.Minutes * 60000 + tsTimeSpan.Seconds * 1000 + tsTimeSpan.Milliseconds
             '
         Catch ex As Exception
-            ' On failure lOpen keeps its previous value, and namespaces registered before the
+            ' On failure lOpen turns False, and namespaces registered before the
             ' error stay in xMAN.
             lErrorMessage = "There was an error opening the database connection: " & ex.Message
+            lOpen = False
             Return False
         End Try
         '
