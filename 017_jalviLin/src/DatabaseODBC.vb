@@ -120,6 +120,7 @@ Friend Class DatabaseODBC
                 sConnect = sConnect & "Database=" & lDatabase & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Odbc.OdbcConnection(sConnect)
             ' The timeout is set on the connection object rather than in the string, so it must
             ' come before Open. A value of 0 means wait without limit.
@@ -128,6 +129,7 @@ Friend Class DatabaseODBC
 
         Catch e As Exception
             lErrorMessage = e.Message
+            lOpen = False
             Return False
         End Try
 
