@@ -106,6 +106,7 @@ Public Function Open() As Boolean
 
         ' Connect Timeout is in seconds. This class has no constructor, so it is 0 unless
         ' ConnectionTimeout was set.
+        If Not dbCon Is Nothing Then dbCon.Close()
         dbCon = New OleDbConnection("Provider=msdaora;" _
                     & "Data Source=" & lDataSource & ";" _
                     & "User ID=" & lUsername & ";" _
@@ -117,6 +118,7 @@ Public Function Open() As Boolean
 
     Catch excError As Exception
         lErrorMessage = excError.Message
+        lOpen = False
         Return False
     End Try
 
