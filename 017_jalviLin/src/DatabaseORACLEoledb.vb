@@ -106,11 +106,13 @@ Friend Class DatabaseORACLEoledb
             Else
                 sConnect = sConnect & "Provider=OraOLEDB.Oracle;User ID=" & lUsername & ";Password=" & lPassword & ";"
             End If
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDb.OleDbConnection(sConnect)
             dbCon.Open()
 
         Catch e As Exception
             lErrorMessage = e.Message
+            lOpen = False
             Return False
         End Try
 
