@@ -202,11 +202,12 @@ Imports System.Runtime.InteropServices
 
         Catch ex As Exception
             lErrorMessage = "ERROR opening XML file: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
-        ' Reached only after a successful parse and scan. On failure, isOpen keeps its previous
-        ' value and ErrorMessage holds the cause.
+        ' Reached only after a successful parse and scan. On failure, isOpen is False and
+        ' ErrorMessage holds the cause.
         lOpen = True
         Return True
     End Function
