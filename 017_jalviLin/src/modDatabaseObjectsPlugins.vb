@@ -266,12 +266,13 @@ End Class
     End Property
     ''' <summary>
     ''' On failure Exit Function leaves the result False and the message in lErrorMessage, and lOpen
-    ''' is left unchanged.
+    ''' False.
     ''' </summary>
     Public Function Open() As Boolean
         Dim oErr As System.Exception
         Try
             lReadOpen = False
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Odbc.OdbcConnection("Provider=Microsoft.ACE.oleDB.12.0;Data Source=" & lMDB & ";")
             ' A value of 0 means wait without limit, which follows ADO.NET timeout rules. The same
             ' applies to CommandTimeout below.
@@ -279,6 +280,7 @@ End Class
             dbCon.Open()
         Catch oErr
             lErrorMessage = oErr.Message
+            lOpen = False
             Exit Function
         End Try
         lOpen = True
