@@ -126,6 +126,7 @@ Friend Class DatabaseORACLEmicrosoft
            sConnection = "Provider=msdaora;"
            sConnection = sConnection & "Data Source=" & lDataSource & ";" & "User ID=" & lUsername & ";" & "Password=" & lPassword & ";"
            'make a connection to the database
+           If Not dbCon Is Nothing Then dbCon.Close()
            dbCon = New OleDbConnection(sConnection)
            dbCon.Open()
            dbSpan = Now.Subtract(dbStartTime)
@@ -134,6 +135,7 @@ Friend Class DatabaseORACLEmicrosoft
            lLastTimeDuration = (dbSpan.Minutes * 60000) + (dbSpan.Seconds * 1000) + dbSpan.Milliseconds
        Catch ex As Exception
            lErrorMessage = ex.Message
+           lOpen = False
            Return False
        End Try
        ' isOpen becomes True only after the connection opened without error.
@@ -148,6 +150,7 @@ Friend Class DatabaseORACLEmicrosoft
        dbRead.Close()
        dbCon.Close()
        dbCon.Dispose()
+       lOpen = False
    End Sub
    'Database query to run any SQL query.
    'Select queries return an OLEDBDataReader
