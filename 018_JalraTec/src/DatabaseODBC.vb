@@ -216,6 +216,7 @@ Imports System.Text.RegularExpressions
             If lPassword <> "" Then connString &= "PWD=" & lPassword & ";"
             If lDatabase <> "" Then connString &= "DATABASE=" & lDatabase & ";"
             ' connect to the database
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(connString)
             lConnString = connString
             dbCon.ConnectionTimeout = dbConnectTimeout
@@ -225,9 +226,9 @@ Imports System.Text.RegularExpressions
             ' finally save the connection time (milliseconds)
             lLastTimeDuration= duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
         Catch ex As Exception
-            ' A failed open leaves lOpen as it was. ErrorMessage keeps the last failure text and
-            ' is never cleared on success.
+            ' ErrorMessage keeps the last failure text and is never cleared on success.
             lErrorMessage = ex.Message
+            lOpen = False
             Return False
         End Try
 
@@ -244,6 +245,7 @@ Imports System.Text.RegularExpressions
         dbRead.Close()
         dbCon.Close()
         dbCon.Dispose()
+        lOpen = False
     End Sub
 	
 	Public Function Query(ByVal sqlQuery As String) As Boolean
