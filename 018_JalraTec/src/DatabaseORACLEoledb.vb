@@ -177,6 +177,7 @@ Imports System.Text.RegularExpressions
 				sConn = sConn & "User ID=" & lUsername & ";Password=" & lPassword & ";"
 			End If
 			
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New OleDbConnection(sConn)
 			dbCon.Open()
 			
@@ -189,6 +190,7 @@ Imports System.Text.RegularExpressions
 			
 		Catch ex As Exception
 			lErrorMessage = ex.Message
+			lOpen = False
 			Return False
 		End Try
 		' isOpen becomes True only after the connection has opened.
@@ -206,6 +208,7 @@ Imports System.Text.RegularExpressions
 		dbRead.Close()
 		dbCon.Close()
 		dbCon.Dispose()
+		lOpen = False
 	End Sub
 	
 	'-
