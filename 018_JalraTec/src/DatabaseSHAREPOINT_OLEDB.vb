@@ -136,6 +136,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             lSchemaColumns.Columns.Add("ListColumnSize")
             lLastTimeDuration = 0
             Dim startTime As Date = Now
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection("Provider=" & lMode & ";Data Source=" & lServer & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
             Dim lTime As TimeSpan = Now.Subtract(startTime)
@@ -143,6 +144,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             lLastTimeDuration = (lTime.Minutes * 60000) + (lTime.Seconds * 1000) + lTime.Milliseconds
         Catch ex As Exception
             lErrorMessage = "Open Error: " + ex.Message
+            lOpen = False
             Return False
         End Try
         ' lOpen is set only after the connection has opened.
