@@ -202,6 +202,7 @@ Imports System.Text.RegularExpressions
 			End If
 
 			' ** create connection
+			If Not dbCon Is Nothing Then dbCon.Close()
 			dbCon = New OleDbConnection(lString)
 			dbCon.Open()
 
@@ -212,6 +213,7 @@ Imports System.Text.RegularExpressions
 
 			' ** error
 			lErrorMessage = ex.Message
+			lOpen = False
 			Return False
 
 		End Try
@@ -231,6 +233,7 @@ Imports System.Text.RegularExpressions
 		dbRead.Close()
 		dbCon.Close()
 		dbCon.Dispose()
+		lOpen = False
 
 	End Sub
 
