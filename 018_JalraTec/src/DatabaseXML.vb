@@ -207,6 +207,7 @@ Friend Class DatabaseXML
 
         Catch e As Exception
             lErrorMessage = "XML open failed: " & e.Message
+            lOpen = False
             Return (False)
         End Try
 
