@@ -148,6 +148,7 @@ Friend Class DatabaseODBC
             ' connection below.
             LogMessage("Database[ODBC]::Open#" & Regex.Replace(tConstring, "Pwd=[^;]*;", "Pwd=*****;"), LogMessageEnum.eNormal, True)
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(tConstring)
             ' Must be set before Open, since the timeout only governs the attempt to connect.
             dbCon.ConnectionTimeout = dbConnectTimeout
@@ -159,10 +160,11 @@ Friend Class DatabaseODBC
 
         Catch e As Exception
             lErrorMessage = "Database[ODBC]::Open#Unable to open database connection:" & e.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
-        ' lOpen is only set after a successful Open; a failed attempt leaves the previous value.
+        ' lOpen is only set after a successful Open.
         lOpen = True
         Open = True
     End Function
