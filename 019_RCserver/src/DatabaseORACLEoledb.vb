@@ -238,6 +238,7 @@ Friend Class DatabaseORACLEoledb
 
             ' Assigning the WithEvents field moves the InfoMessage handler to the new connection,
             ' so server messages from the new connection are logged.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New System.Data.OleDb.OleDbConnection(strConnection)
             dbCon.Open()
 
@@ -248,6 +249,7 @@ Friend Class DatabaseORACLEoledb
             lLastTimeDuration = difTime.Minutes * 60000 + difTime.Seconds * 1000 + difTime.Milliseconds
         Catch ex As Exception
             lErrorMessage = "Connection couldn't be opened: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
