@@ -167,6 +167,7 @@ Class DatabaseSHAREPOINT_OLEDB
 
             lLastTimeDuration = 0
             Dim before As DateTime = Now
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New System.Data.OleDb.OleDbConnection("Provider=MSDASQL.1;Persist Security Info=True;Extended Mode=ReadOnly;Extended Properties=""" + lMode + ":http://" + lServer + ";Connection Timeout=" + dbConnectTimeout.ToString + ";DSN=sharepoint_odbc;""")
             dbCon.Open()
             Dim ts As TimeSpan = Now.Subtract(before)
@@ -175,6 +176,7 @@ Class DatabaseSHAREPOINT_OLEDB
             lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
         Catch ex As Exception
             lErrorMessage = "ERROR:" + ex.Message
+            lOpen = False
             Return False
         End Try
         ' This is reached only after dbCon.Open succeeds, so isOpen stays False on any failure.
