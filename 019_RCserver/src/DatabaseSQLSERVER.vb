@@ -223,6 +223,7 @@ Friend Class DatabaseSQLSERVER
                 providerString = String.Concat(v)
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(providerString)
             dbCon.Open()
 
@@ -234,6 +235,7 @@ Friend Class DatabaseSQLSERVER
 
         Catch ex As Exception
             lErrorMessage = "Open Exception: " + ex.Message
+            lOpen = False
             Return False
         End Try
 
