@@ -201,6 +201,7 @@ Friend Class DatabaseXML
             Return True
         Catch ex As Exception
             lErrorMessage = "Unable to connect " & ex.Message
+            lOpen = False
 
         End Try
         Return False
