@@ -196,6 +196,7 @@ Friend Class DatabaseODBC
             ' The password is masked before logging, so the log never holds it as typed.
             LogMessage("Open " & sStr.Replace("pwd=" & lPassword & ";", "pwd=****;"), modCommon.LogMessageEnum.eNormal, True)
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(sStr)
             ' Must be set before Open; a later change has no effect on this connection.
             dbCon.ConnectionTimeout = dbConnectTimeout
@@ -207,9 +208,10 @@ Friend Class DatabaseODBC
             lLastTimeDuration = ((lTimeDiff.Minutes * 60000) + (lTimeDiff.Seconds * 1000) + (lTimeDiff.Milliseconds))
         Catch Exp As Exception
             lErrorMessage = "OPEN " & Exp.Message
+            lOpen = False
             Return (False)
         End Try
-        ' Reached only on success, so a failed Open leaves isOpen as it was before.
+        ' Reached only on success.
         lOpen = True
         Return (True)
     End Function
