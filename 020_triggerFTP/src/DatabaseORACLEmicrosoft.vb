@@ -169,6 +169,7 @@ Imports System.Runtime.InteropServices
             connectString = connectString & "Data Source=" & lDataSource & ";" & "user id=" & lUsername & ";" & "password=" & lPassword & ";"
 
             ' Create connection
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDb.OleDbConnection(connectString)
             ' Open connection
             dbCon.Open()
@@ -180,14 +181,14 @@ Imports System.Runtime.InteropServices
             ' 3*1000 + 456 = 123456.
             lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
         Catch ex As Exception
-            ' A failed Open returns False and leaves lOpen and lLastTimeDuration as they were
-            ' before this call, except that the duration was reset to 0.
+            ' A failed Open returns False with lOpen False and lLastTimeDuration reset to 0.
             lErrorMessage = "Error opening Oracle microsoft database: " & ex.Message
+            lOpen = False
             ' Connection Problem
             Return False
         End Try
 
-        ' lOpen is set only here; nothing in this class sets it back to False.
+        ' lOpen is set True only here.
         lOpen = True
         Open = True
     End Function
