@@ -167,6 +167,7 @@ Class DatabaseSHAREPOINT_OLEDB
 
             lLastTimeDuration = 0
             lStart = Now
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.14.0;WSS;" & _
                     "DATABASE=" & lMode & ";" & _
                     "Jet OLEDB:System database=" & lServer & ";" & _
@@ -184,6 +185,7 @@ Class DatabaseSHAREPOINT_OLEDB
 
         Catch ex As Exception
             lErrorMessage = "ERROR ON OPENING: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
