@@ -215,6 +215,7 @@ Class DatabaseSQLSERVER
 
             ' Assigning to a WithEvents field rewires dbCon_InfoMessage to the new connection
             ' automatically.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(sqlstr)
             dbCon.Open()
 
@@ -225,10 +226,11 @@ Class DatabaseSQLSERVER
 
         Catch ex As Exception
             lErrorMessage = "Unable open database. " & ex.Message
+            lOpen = False
             Return False
         End Try
 
-        ' Set only after a successful Open. A failed Open leaves the previous value.
+        ' Set only after a successful Open. A failed Open clears it.
         lOpen = True
 
         Return True
