@@ -118,7 +118,7 @@ Imports System.Xml.XPath
 
     ''' <summary>
     ''' Must succeed before Query, which needs the navigator and namespace manager built here. On
-    ''' failure only ErrorMessage is set and isOpen keeps its old value.
+    ''' failure ErrorMessage is set and isOpen turns False.
     ''' </summary>
     Public Function Open() As Boolean
         Dim lStartTime As DateTime
@@ -185,6 +185,7 @@ Imports System.Xml.XPath
             Return True
         Catch ex As Exception
             lErrorMessage = "doh '" & ex.Message
+            lOpen = False
             Return False
         End Try
 
