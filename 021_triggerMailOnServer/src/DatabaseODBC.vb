@@ -235,6 +235,7 @@ Imports System.Data.Odbc
             End If
 
             'The next line connects to the database.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(db_conn_string)
 
             'Now we set the connection timeout.
@@ -253,6 +254,7 @@ Imports System.Data.Odbc
 
         Catch ex As Exception
             lErrorMessage = "Connect Error: " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
