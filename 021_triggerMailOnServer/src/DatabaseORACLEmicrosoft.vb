@@ -152,6 +152,7 @@ Friend Class DatabaseORACLEmicrosoft
             startTime = Now
             sqlConnect = "DataSource=" & dbConnectTimeout.ToString & ";Connect Timeout="
             sqlConnect = sqlConnect & ";Data Source=" & lDataSource & ";User ID=" & lUsername & ";Password=" & lPassword & ";"
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(sqlConnect)
             dbCon.Open()
             timerSpan = Now.Subtract(startTime)
@@ -160,6 +161,7 @@ Friend Class DatabaseORACLEmicrosoft
             lLastTimeDuration = timerSpan.Minutes * 60000 + timerSpan.Seconds * 1000 + timerSpan.Milliseconds
         Catch ex As Exception
             lErrorMessage = "Failed to open database connection: " & ex.Message
+            lOpen = False
             Return False
         End Try
 
