@@ -166,6 +166,7 @@ Imports System.Text.RegularExpressions
                 dbConnect = dbConnect & "User ID=" & lUsername & ";Password=" & lPassword & ";"
             End If
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Data.OleDb.OleDbConnection(dbConnect)
             dbCon.Open()
 
@@ -177,6 +178,7 @@ Imports System.Text.RegularExpressions
 
         Catch ex As Exception
             lErrorMessage = "Error while opening connection. [" & ex.Message
+            lOpen = False
             Return False
         End Try
 
