@@ -124,7 +124,7 @@ Friend Class DatabaseXML
     End Sub
     ''' <summary>
     ''' Returns False and keeps the exception text in ErrorMessage if the file cannot be read or
-    ''' parsed. isOpen is left as it was.
+    ''' parsed. isOpen is then False.
     ''' </summary>
     Public Function Open() As Boolean
         Dim tStart As DateTime
@@ -176,6 +176,7 @@ Friend Class DatabaseXML
 
         Catch ex As Exception
             lErrorMessage = "nsxmlXMLread - exception: " & ex.Message
+            lOpen = False
             Return False
         End Try
         lOpen = True
