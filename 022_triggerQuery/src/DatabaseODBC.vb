@@ -165,6 +165,7 @@ Friend Class DatabaseODBC
             ' Masks the password by replacing the exact Pwd fragment built above. Without a
             ' password there is no fragment to mask.
             LogMessage("ODBC-connection string: " & lDbConnection.Replace("Pwd=" & lPassword & ";", "Pwd=*****;"), LogMessageEnum.eNormal, True)
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OdbcConnection(lDbConnection)
 
             ' Must be set before Open to apply to this connection attempt.
@@ -175,6 +176,7 @@ Friend Class DatabaseODBC
             lLastTimeDuration = timeCost.Minutes * 60000 + timeCost.Seconds * 1000 + timeCost.Milliseconds
         Catch ex As Exception
             lErrorMessage = "Exception: " & ex.Message
+            lOpen = False
             Return False
         End Try
         ' Only reached after Open succeeded.
