@@ -158,6 +158,7 @@ Friend Class DatabaseORACLEmicrosoft
 
             strConnection = strConnection & "Data Source=" & lDataSource & ";User ID=" & lUsername & ";Password=" & lPassword & ";"
 
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(strConnection)
 
             ' open connection
@@ -174,10 +175,10 @@ Friend Class DatabaseORACLEmicrosoft
 
         Catch ex As Exception
             lErrorMessage = "Database unavaible: " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' Only a successful open sets this flag. A failed open returns False and leaves the flag
-        ' unchanged.
+        ' Only a successful open sets this flag. A failed open returns False and clears it.
         lOpen = True
         Return True
     End Function
