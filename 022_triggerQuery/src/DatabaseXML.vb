@@ -162,6 +162,7 @@ Friend Class DatabaseXML
             Return True
         Catch ex As Exception
             lErrorMessage = "Error while opening xml file: " & ex.Message
+            lOpen = False
             Return False
         End Try
     End Function
