@@ -241,6 +241,7 @@ Friend Class DatabaseODBC
             LogMessage("Connection begin (" & logString, LogMessageEnum.eNormal, True)
 
             ' Create our new database connection.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New Odbc.OdbcConnection(connectionString)
             ' The timeout must be set before Open to take effect for this connection.
             dbCon.ConnectionTimeout = dbConnectTimeout
@@ -259,7 +260,8 @@ Friend Class DatabaseODBC
         Catch ex As Exception
             ' Uh oh, a problem occured... dang users and their connection strings!
             lErrorMessage = "Connection failed (" & ex.Message
-            ' Failure does not change lOpen; the reason is available through ErrorMessage.
+            lOpen = False
+            ' The reason is available through ErrorMessage.
             Open = False
 
         End Try
