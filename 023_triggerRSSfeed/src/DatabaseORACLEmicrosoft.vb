@@ -153,6 +153,7 @@ Imports System.Text.RegularExpressions
             startTime = Now
             ' DataSource, Username, Password and ConnectionTimeout must be set before this, since
             ' each call builds a new connection from them.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection("Connection Timeout=" & dbConnectTimeout.ToString & ";" & "Data Source=" & lDataSource &
                                        ";User ID=" & lUsername & ";Password=" & lPassword & ";")
             dbCon.Open() 'open the database connection
@@ -163,9 +164,10 @@ Imports System.Text.RegularExpressions
             lLastTimeDuration = elapsedTime.Minutes * 60000 + elapsedTime.Seconds * 1000 + elapsedTime.Milliseconds
         Catch ex As Exception
             lErrorMessage = "Test: Database failed to open: " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' Only set after a successful open. A failed Open leaves the earlier value.
+        ' Only set after a successful open. A failed Open clears it.
         lOpen = True
         Return True
     End Function
