@@ -160,6 +160,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             Dim dS_start As DateTime = Now
 
             ' This connection targets only the server root; Query replaces it with one per list.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection("Provider=SharepointOLEDB.1;Mode=" & lMode & ";Data Source=http://" & lServer & "/;Connect Timeout=" & dbConnectTimeout.ToString & ";")
 
             dbCon.Open()
@@ -170,9 +171,10 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             lLastTimeDuration = (dS_end.Minutes * 60000) + (dS_end.Seconds * 1000) + dS_end.Milliseconds
         Catch ex As Exception
             lErrorMessage = "Open: " & ex.Message
+            lOpen = False
             Return False
         End Try
-        ' isOpen is set only after a successful open and is never cleared by this class.
+        ' isOpen is set only after a successful open. A failed Open clears it.
         lOpen = True
         Return True
     End Function
