@@ -154,7 +154,7 @@ Friend Class DatabaseSQLSERVER
         lTransaction = False
     End Sub
     ''' <summary>
-    ''' lOpen is set only after a successful Open, and nothing here sets it back to False.
+    ''' lOpen is set only after a successful Open, and set back to False when an Open fails.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -181,6 +181,7 @@ Friend Class DatabaseSQLSERVER
 
             ' dbCon is declared WithEvents, so assigning a new connection moves the InfoMessage
             ' handler onto it.
+            If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New SqlConnection(sCon)
             dbCon.Open()
 
@@ -189,6 +190,7 @@ Friend Class DatabaseSQLSERVER
 
         Catch e As Exception
             lErrorMessage = "Unable to open connection. " & e.Message
+            lOpen = False
             Return False
         End Try
 
