@@ -166,6 +166,7 @@ Class DatabaseXML
             ' ErrorMessage is never cleared on success, so it is only meaningful after a call
             ' returns False.
             lErrorMessage = "Connection problem. " & ex.Message
+            lOpen = False
             Open = False
             Exit Function
         End Try
