@@ -499,28 +499,36 @@ Public Class comClass
         'Choose command to execute
         Select Case PluginName.ToUpper()
             Case "COPYFILE"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandCopyFile
                 ' Any result other than OK, including closing the window, counts as canceled.
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "DELETEFILE"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandDeleteFile
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "LOGMESSAGE"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandLogMessage
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "SLEEP"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandSleep
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "REBOOT"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandReboot
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "OPENURL"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandOpenURL
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "CLEAREVENTLOG"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandClearEventLog
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
             Case "BACKUPEVENTLOG"
+                frmSetup.Dispose()
                 frmSetup = New frmCommandBackupEventLog
                 If Not frmSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then lSetupCanceled = True
         End Select
