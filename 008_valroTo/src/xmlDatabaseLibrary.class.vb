@@ -302,9 +302,8 @@ Friend Class DatabaseXML
 
             Next
             lElapsed = Now.Subtract(lTimeDuration)
-            ' Elapsed time is given in milliseconds. For example, 1 min 2.5 s gives 60000 + 2000 +
-            ' 500 = 62500.
-            lLastTimeDuration = lElapsed.Minutes * 60000 + lElapsed.Seconds * 1000 + lElapsed.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(lElapsed.TotalMilliseconds)
 
             lOpen = True
             Return True
@@ -456,7 +455,7 @@ Friend Class DatabaseXML
                 End If
 
                 lElapsed = Now.Subtract(lTimerEnd)
-                lLastTimeDuration = lElapsed.Minutes * 60000 + lElapsed.Seconds * 1000 + lElapsed.Milliseconds
+                lLastTimeDuration = CInt(lElapsed.TotalMilliseconds)
             End If
         Catch ex As Exception
             lErrorMessage = "Error while running your command > " & ex.Message
