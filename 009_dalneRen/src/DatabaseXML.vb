@@ -117,8 +117,8 @@ Friend Class DatabaseXML
             Next
 
             Dim tmpDuration As TimeSpan = Now.Subtract(tmpStart)
-            ' Hours are not counted: 1 min 2.5 s gives 62500 ms, but 1 h 0 min 3 s gives 3000.
-            lLastTimeDuration = tmpDuration.Minutes * 60000 + tmpDuration.Seconds * 1000 + tmpDuration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(tmpDuration.TotalMilliseconds)
 
             Open = True
 
@@ -242,7 +242,7 @@ Friend Class DatabaseXML
 
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             Dim tmpDuration As TimeSpan = Now.Subtract(tmpStart)
-            lLastTimeDuration = tmpDuration.Minutes * 60000 + tmpDuration.Seconds * 1000 + tmpDuration.Milliseconds
+            lLastTimeDuration = CInt(tmpDuration.TotalMilliseconds)
 
             Return True
 
