@@ -485,26 +485,31 @@ Imports System.Data.Odbc
             ' Command names match case-insensitively.
             Select Case PluginName.ToUpper
                 Case "FTP DOWNLOAD"
+                    frmTemp.Dispose()
                     frmTemp = New frmCommandFTP
                     frmTemp.Text = "Command FTP Download"
                     'load command form
                     If frmTemp.ShowDialog <> Windows.Forms.DialogResult.OK Then lSetupCanceled = True
                 Case "FTP UPLOAD"
+                    frmTemp.Dispose()
                     frmTemp = New frmCommandFTP
                     frmTemp.Text = "Command FTP Upload"
                     'load command form
                     If frmTemp.ShowDialog <> Windows.Forms.DialogResult.OK Then lSetupCanceled = True
                 Case "FTP RENAME"
+                    frmTemp.Dispose()
                     frmTemp = New frmCommandFTP
                     frmTemp.Text = "Command FTP Rename"
                     'load command form
                     If frmTemp.ShowDialog <> Windows.Forms.DialogResult.OK Then lSetupCanceled = True
                 Case "FTP DELETE"
                     ' The delete dialog gets no title from here.
+                    frmTemp.Dispose()
                     frmTemp = New frmCommandFTPdelete
                     'load command form
                     If frmTemp.ShowDialog <> Windows.Forms.DialogResult.OK Then lSetupCanceled = True
                 Case "FTP COMMAND"
+                    frmTemp.Dispose()
                     frmTemp = New frmCommandFTP
                     frmTemp.Text = "Command FTP Command"
                     'load command form
