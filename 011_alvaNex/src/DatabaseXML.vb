@@ -170,9 +170,8 @@ Friend Class DatabaseXML
             Next I
             '
             tsTimeSpan = Now.Subtract(dtmStartTime)
-            ' The duration is counted from minutes, seconds and milliseconds. For example, 1 min
-            ' 2.345 s gives 62345.
-            lLastTimeDuration = tsTimeSpan.Minutes * 60000 + tsTimeSpan.Seconds * 1000 + tsTimeSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(tsTimeSpan.TotalMilliseconds)
             '
         Catch ex As Exception
             ' On failure lOpen turns False, and namespaces registered before the
@@ -291,7 +290,7 @@ Friend Class DatabaseXML
             lAffectedRecords = MyTable.Rows.Count
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             tsTimeSpan = Now.Subtract(dtmStartTime)
-            lLastTimeDuration = tsTimeSpan.Minutes * 60000 + tsTimeSpan.Seconds * 1000 + tsTimeSpan.Milliseconds
+            lLastTimeDuration = CInt(tsTimeSpan.TotalMilliseconds)
             '
         Catch ex As Exception
             lErrorMessage = "There was an error reading the database: " & ex.Message
