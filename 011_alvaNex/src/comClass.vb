@@ -515,11 +515,13 @@ skipARG:
             ' The match ignores case because the name is upper-cased first.
             Select Case PluginName.ToUpper
                 Case "CMYK2COMPOSITE"
+                    frm.Dispose()
                     frm = New frmCommandCMYK2Composite
                     If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True 'to avoid errors
                     End If
                 Case "SIMPLEIMAGECONVERT"
+                    frm.Dispose()
                     frm = New frmCommandSimpleImageConvert
                     If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
                         lSetupCanceled = True 'to avoid errors
