@@ -525,6 +525,7 @@ Imports ComponentFactory.Krypton.Toolkit
 			Select Case PluginName.ToUpper
 				Case "SMTPMAIL"
 					
+					frm.Dispose()
 					frm = New frmCommandSMTPmail
 					If frm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 					Else
@@ -532,6 +533,7 @@ Imports ComponentFactory.Krypton.Toolkit
 					End If
 				Case "OUTLOOK RECEIVE MAIL"
 					
+					frm.Dispose()
 					frm = New frmCommandOutlookReceiveMail
 					If frm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 					Else
@@ -539,6 +541,7 @@ Imports ComponentFactory.Krypton.Toolkit
 					End If
 				Case "OUTLOOK SEND MAIL"
 					
+					frm.Dispose()
 					frm = New frmCommandOutlookSendMail
 					If frm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 					Else
