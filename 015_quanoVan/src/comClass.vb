@@ -665,6 +665,7 @@ Public Class comClass
                 Case "SECUREFTPDOWNLOAD"
 
                     ' Initiate SETUP FORM
+                    objForm.Dispose()
                     objForm = New frmCommandFTP
                     objForm.Text = "SECUREFTPDOWNLOAD"
 
@@ -679,6 +680,7 @@ Public Class comClass
                 Case "SECUREFTPUPLOAD"
 
                     ' Initiate SETUP FORM
+                    objForm.Dispose()
                     objForm = New frmCommandFTP
                     objForm.Text = "SECUREFTPUPLOAD"
 
@@ -693,6 +695,7 @@ Public Class comClass
                 Case "FTPSRENAME"
 
                     ' Initiate SETUP FORM
+                    objForm.Dispose()
                     objForm = New frmCommandFTP
                     objForm.Text = "FTPSRENAME"
 
@@ -707,6 +710,7 @@ Public Class comClass
                 Case "FTPSUPLOAD"
 
                     ' Initiate SETUP FORM
+                    objForm.Dispose()
                     objForm = New frmCommandsFTP
                     objForm.Text = "FTPSUPLOAD"
 
@@ -721,6 +725,7 @@ Public Class comClass
                 Case "FTPSDOWNLOAD"
 
                     ' Initiate SETUP FORM
+                    objForm.Dispose()
                     objForm = New frmCommandsFTP
                     objForm.Text = "FTPSDOWNLOAD"
 
@@ -735,6 +740,7 @@ Public Class comClass
                 Case "FTPSSDOWNLOAD"
 
                     ' Initiate SETUP FORM
+                    objForm.Dispose()
                     objForm = New frmCommandsFTP
                     objForm.Text = "FTPSSDOWNLOAD"
 
