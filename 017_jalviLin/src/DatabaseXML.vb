@@ -196,9 +196,8 @@ Imports System.Runtime.InteropServices
             ' computing duration
             Dim rDate As TimeSpan
             rDate = Now.Subtract(dTime)
-            ' Hours and days are not counted, so the value stays below 3,600,000. For example, 1
-            ' min 2.5 s gives 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (rDate.Minutes * 60 * 1000) + (rDate.Seconds * 1000) + rDate.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(rDate.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "ERROR opening XML file: " & ex.Message
@@ -312,7 +311,7 @@ Imports System.Runtime.InteropServices
 
                 Dim rData2 As TimeSpan
                 rData2 = Now.Subtract(dTime)
-                lLastTimeDuration = (rData2.Minutes * 60 * 1000) + (rData2.Seconds * 1000) + rData2.Milliseconds
+                lLastTimeDuration = CInt(rData2.TotalMilliseconds)
 
             Else
                 ' output mode command
