@@ -483,11 +483,13 @@ Public Class comClass
             ' any step to match.
             Select Case PluginName.ToUpper
                 Case MTLstr(23)
+                    frm.Dispose()
                     frm = New frmCommandServicesControl
                     If frm.ShowDialog <> DialogResult.OK Then
                         lSetupCanceled = True
                     End If
                 Case MTLstr(24)
+                    frm.Dispose()
                     frm = New frmCommandRegEdit
                     If frm.ShowDialog <> DialogResult.OK Then
                         lSetupCanceled = True
