@@ -130,9 +130,8 @@ Friend Class DatabaseORACLEmicrosoft
            dbCon = New OleDbConnection(sConnection)
            dbCon.Open()
            dbSpan = Now.Subtract(dbStartTime)
-           ' Hours are dropped from the span, so 1 min 2.5 s gives 62500 ms, while 1 h 0 min 5 s
-           ' gives only 5000 ms.
-           lLastTimeDuration = (dbSpan.Minutes * 60000) + (dbSpan.Seconds * 1000) + dbSpan.Milliseconds
+           ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+           lLastTimeDuration = CInt(dbSpan.TotalMilliseconds)
        Catch ex As Exception
            lErrorMessage = ex.Message
            lOpen = False
@@ -186,7 +185,7 @@ Friend Class DatabaseORACLEmicrosoft
                lReadOpen = True
            End If
            dbSpan = Now.Subtract(dbStartTime)
-           lLastTimeDuration = (dbSpan.Minutes * 60000) + (dbSpan.Seconds * 1000) + dbSpan.Milliseconds
+           lLastTimeDuration = CInt(dbSpan.TotalMilliseconds)
        Catch ex As Exception
            lErrorMessage = ex.Message
            Return False
@@ -257,7 +256,7 @@ Friend Class DatabaseORACLEmicrosoft
            lIsNonquery = True
            lAffectedRecords = dbComm.ExecuteNonQuery
            lSpan = Now.Subtract(lStartTime)
-           lLastTimeDuration = (lSpan.Minutes * 60000) + (lSpan.Seconds * 1000) + lSpan.Milliseconds
+           lLastTimeDuration = CInt(lSpan.TotalMilliseconds)
 
            'Set user variables from Output variables
            For idxOut = 0 To colDirection.Length - 1
