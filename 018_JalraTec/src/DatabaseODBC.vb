@@ -224,7 +224,7 @@ Imports System.Text.RegularExpressions
             ' calculate the duration
             Dim duration As TimeSpan = Now.Subtract(startTime)
             ' finally save the connection time (milliseconds)
-            lLastTimeDuration= duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration= CInt(duration.TotalMilliseconds)
         Catch ex As Exception
             ' ErrorMessage keeps the last failure text and is never cleared on success.
             lErrorMessage = ex.Message
@@ -285,7 +285,7 @@ Imports System.Text.RegularExpressions
             ' calculate the duration
             Dim duration As TimeSpan = Now.Subtract(startTime)
             ' finally save the execution time (milliseconds)
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = ex.Message
             Return False
@@ -358,7 +358,7 @@ Imports System.Text.RegularExpressions
             ' calculate the duration
             Dim duration As TimeSpan = Now.Subtract(startTime)
             ' finally save the execution time (milliseconds)
-            lLastTimeDuration = duration.Minutes * 60000 + duration.Seconds * 1000 + duration.Milliseconds
+            lLastTimeDuration = CInt(duration.TotalMilliseconds)
 
             ' read all output parameters and store them into UserVar
             For i = 0 To colDirection.Length - 1
