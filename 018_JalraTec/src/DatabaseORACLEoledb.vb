@@ -183,9 +183,8 @@ Imports System.Text.RegularExpressions
 			
 			Dim timeEnd As System.TimeSpan
 			timeEnd = Now.Subtract(timeBegin)
-			' Elapsed time in milliseconds built from its parts, e.g. 1 min 2 s 345 ms gives 60000
-			' + 2000 + 345 = 62345.
-			lLastTimeDuration = (timeEnd.Minutes * 60000) + (timeEnd.Seconds * 1000) + timeEnd.Milliseconds
+			' Elapsed time in whole milliseconds, hours included, e.g. 1 min 2 s 345 ms gives 62345.
+			lLastTimeDuration = CInt(timeEnd.TotalMilliseconds)
 			
 			
 		Catch ex As Exception
@@ -254,7 +253,7 @@ Imports System.Text.RegularExpressions
 			
 			Dim timeEnd As System.TimeSpan
 			timeEnd = Now.Subtract(timeBegin)
-			lLastTimeDuration = (timeEnd.Minutes * 60000) + (timeEnd.Seconds * 1000) + timeEnd.Milliseconds
+			lLastTimeDuration = CInt(timeEnd.TotalMilliseconds)
 			
 		Catch ex As Exception
 			lErrorMessage = ex.Message
@@ -338,7 +337,7 @@ Imports System.Text.RegularExpressions
 			
 			Dim timeEnd As System.TimeSpan
 			timeEnd = Now.Subtract(timeBegin)
-			lLastTimeDuration = (timeEnd.Minutes * 60000) + (timeEnd.Seconds * 1000) + timeEnd.Milliseconds
+			lLastTimeDuration = CInt(timeEnd.TotalMilliseconds)
 			
 			'   check for return parameters of stored procedure
 			For i = 0 To colDirection.Length - 1
