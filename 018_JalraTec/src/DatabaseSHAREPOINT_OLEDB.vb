@@ -140,8 +140,8 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             dbCon = New OleDbConnection("Provider=" & lMode & ";Data Source=" & lServer & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
             dbCon.Open()
             Dim lTime As TimeSpan = Now.Subtract(startTime)
-            ' Hours are dropped, so 1 min 2.5 s gives 62500 ms, and a span over an hour wraps.
-            lLastTimeDuration = (lTime.Minutes * 60000) + (lTime.Seconds * 1000) + lTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(lTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open Error: " + ex.Message
             lOpen = False
@@ -195,7 +195,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                 ' ExecuteNonQuery returns -1 when the provider reports no row count.
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
                 Dim lTime As TimeSpan = Now.Subtract(startTime)
-                lLastTimeDuration = (lTime.Minutes * 60000) + (lTime.Seconds * 1000) + lTime.Milliseconds
+                lLastTimeDuration = CInt(lTime.TotalMilliseconds)
             Else
                 Return False
             End If
