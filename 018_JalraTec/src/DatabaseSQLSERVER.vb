@@ -207,7 +207,7 @@ Imports System.Text.RegularExpressions
 			dbCon.Open()
 
 			Dim lDuration As TimeSpan = Now.Subtract(lStartTime)
-			lLastTimeDuration = (lDuration.Minutes * 1000 * 60) + (lDuration.Seconds * 1000) + lDuration.Milliseconds
+			lLastTimeDuration = CInt(lDuration.TotalMilliseconds)
 
 		Catch ex As Exception
 
@@ -278,7 +278,7 @@ Imports System.Text.RegularExpressions
 			End If
 
 			Dim lDuration As TimeSpan = Now.Subtract(lStartTime)
-			lLastTimeDuration = (lDuration.Minutes * 1000 * 60) + (lDuration.Seconds * 1000) + lDuration.Milliseconds
+			lLastTimeDuration = CInt(lDuration.TotalMilliseconds)
 
 		Catch ex As Exception
 
@@ -354,7 +354,7 @@ Imports System.Text.RegularExpressions
 			lAffectedRecords = CommandStoredProcedure.ExecuteNonQuery()
 
 			Dim lDuration As TimeSpan = Now.Subtract(lStartTime)
-			lLastTimeDuration = (lDuration.Minutes * 1000 * 60) + (lDuration.Seconds * 1000) + lDuration.Milliseconds
+			lLastTimeDuration = CInt(lDuration.TotalMilliseconds)
 
 			' ** set output variables
 			For lIndex = 0 To colDirection.Length - 1
