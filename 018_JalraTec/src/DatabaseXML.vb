@@ -202,8 +202,8 @@ Friend Class DatabaseXML
             '############################### End Database calls ################################################
 
             Dim lsDuration As TimeSpan = lPostTime.Subtract(lPreTime)
-            ' Example: 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = (lsDuration.Minutes * 60000) + (lsDuration.Seconds * 1000) + lsDuration.Milliseconds
+            ' Example: 1 min 2.5 s gives 62500 ms; hours are included.
+            lLastTimeDuration = CInt(lsDuration.TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "XML open failed: " & e.Message
@@ -330,7 +330,7 @@ Friend Class DatabaseXML
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             Dim lsDuration As TimeSpan = Now.Subtract(lPreTime)
-            lLastTimeDuration = (lsDuration.Minutes * 60000) + (lsDuration.Seconds * 1000) + lsDuration.Milliseconds
+            lLastTimeDuration = CInt(lsDuration.TotalMilliseconds)
 
             Return (True)
         Catch e As Exception
