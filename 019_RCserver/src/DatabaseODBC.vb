@@ -155,8 +155,8 @@ Friend Class DatabaseODBC
             dbCon.Open()
 
             tSpan = Now.Subtract(tStart)
-            ' Hours are not counted, so a span of 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = tSpan.Minutes * 60000 + tSpan.Seconds * 1000 + tSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(tSpan.TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "Database[ODBC]::Open#Unable to open database connection:" & e.Message
@@ -205,7 +205,7 @@ Friend Class DatabaseODBC
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             tSpan = Now.Subtract(tStart)
-            lLastTimeDuration = tSpan.Minutes * 60000 + tSpan.Seconds * 1000 + tSpan.Milliseconds
+            lLastTimeDuration = CInt(tSpan.TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "Database[ODBC]::Query#" & e.Message
@@ -271,7 +271,7 @@ Friend Class DatabaseODBC
             lAffectedRecords = sCommand.ExecuteNonQuery()
 
             tSpan = Now.Subtract(tStart)
-            lLastTimeDuration = tSpan.Minutes * 60000 + tSpan.Seconds * 1000 + tSpan.Milliseconds
+            lLastTimeDuration = CInt(tSpan.TotalMilliseconds)
 
             ' Output values are only available after ExecuteNonQuery, and each one is stored in
             ' the user variable named at the same index of colVariable.
