@@ -244,9 +244,8 @@ Friend Class DatabaseORACLEoledb
 
             'Calculate the time difference
             difTime = Now.Subtract(preMs)
-            ' Only minutes, seconds and milliseconds are summed. For example, 1 min 2.345 s gives
-            ' 60000 + 2000 + 345 = 62345 ms.
-            lLastTimeDuration = difTime.Minutes * 60000 + difTime.Seconds * 1000 + difTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(difTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Connection couldn't be opened: " & ex.Message
             lOpen = False
@@ -324,7 +323,7 @@ Friend Class DatabaseORACLEoledb
 
             'Calculate the time difference
             difTime = Now.Subtract(preMS)
-            lLastTimeDuration = difTime.Minutes * 60000 + difTime.Seconds * 1000 + difTime.Milliseconds
+            lLastTimeDuration = CInt(difTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Error while querying data: " & ex.Message
             Return False
@@ -445,7 +444,7 @@ Friend Class DatabaseORACLEoledb
             difTime = Now.Subtract(preMS)
             ' preMS is taken before the parameters are built, so this figure also includes the
             ' parameter setup.
-            lLastTimeDuration = difTime.Minutes * 60000 + difTime.Seconds * 1000 + difTime.Milliseconds
+            lLastTimeDuration = CInt(difTime.TotalMilliseconds)
 
             'Populate variables
             For j = 0 To colDirection.Length - 1
