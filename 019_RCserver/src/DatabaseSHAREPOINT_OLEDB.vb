@@ -171,9 +171,8 @@ Class DatabaseSHAREPOINT_OLEDB
             dbCon = New System.Data.OleDb.OleDbConnection("Provider=MSDASQL.1;Persist Security Info=True;Extended Mode=ReadOnly;Extended Properties=""" + lMode + ":http://" + lServer + ";Connection Timeout=" + dbConnectTimeout.ToString + ";DSN=sharepoint_odbc;""")
             dbCon.Open()
             Dim ts As TimeSpan = Now.Subtract(before)
-            ' Only minutes, seconds and milliseconds are summed; for example, 1 min 2.5 s gives
-            ' 62500 ms.
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "ERROR:" + ex.Message
             lOpen = False
@@ -226,7 +225,7 @@ Class DatabaseSHAREPOINT_OLEDB
                 ' 0.
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
                 Dim ts As TimeSpan = Now.Subtract(before)
-                lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+                lLastTimeDuration = CInt(ts.TotalMilliseconds)
             Else
                 Return False
             End If
