@@ -228,9 +228,9 @@ Friend Class DatabaseSQLSERVER
             dbCon.Open()
 
             tDelta = Now.Subtract(tStart)
-            ' Only the minutes, seconds and milliseconds parts are summed. An open taking 1 min
-            ' 2.5 s gives 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (tDelta.Minutes * 60000) + (tDelta.Seconds * 1000) + tDelta.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; an open taking 1 min 2.5 s gives
+            ' 62500.
+            lLastTimeDuration = CInt(tDelta.TotalMilliseconds)
 
 
         Catch ex As Exception
@@ -288,7 +288,7 @@ Friend Class DatabaseSQLSERVER
 
             'calculate time duration
             tDelta = Now.Subtract(tStart)
-            lLastTimeDuration = (tDelta.Minutes * 60000) + (tDelta.Seconds * 1000) + tDelta.Milliseconds
+            lLastTimeDuration = CInt(tDelta.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Query Exception: " + ex.Message
@@ -412,7 +412,7 @@ Friend Class DatabaseSQLSERVER
             lAffectedRecords = CommandSQL.ExecuteNonQuery()
 
             tDelta = Now.Subtract(tStart)
-            lLastTimeDuration = (tDelta.Minutes * 60000) + (tDelta.Seconds * 1000) + tDelta.Milliseconds
+            lLastTimeDuration = CInt(tDelta.TotalMilliseconds)
 
             'process output variables
 
