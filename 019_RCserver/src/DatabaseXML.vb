@@ -193,9 +193,8 @@ Friend Class DatabaseXML
 
             ' Last time duration
             diffTime = Now.Subtract(tempTime)
-            ' Elapsed time in milliseconds. For example, 1 min 2.5 s gives 60000 + 2000 + 500 =
-            ' 62500.
-            lLastTimeDuration = diffTime.Minutes * 60000 + diffTime.Seconds * 1000 + diffTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(diffTime.TotalMilliseconds)
 
             lOpen = True
             Return True
@@ -327,7 +326,7 @@ Friend Class DatabaseXML
 
             ' Last time duration
             diffTime = Now.Subtract(tempTime)
-            lLastTimeDuration = diffTime.Minutes * 60000 + diffTime.Seconds * 1000 + diffTime.Milliseconds
+            lLastTimeDuration = CInt(diffTime.TotalMilliseconds)
 
             Return True
         Catch ex As Exception
