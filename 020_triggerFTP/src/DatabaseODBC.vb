@@ -203,9 +203,8 @@ Friend Class DatabaseODBC
             dbCon.Open()
 
             lTimeDiff = Now.Subtract(lTimeNow)
-            ' Only minutes, seconds and milliseconds are counted. For example, 2 min 3.5 s gives
-            ' 123500, and whole hours are not added.
-            lLastTimeDuration = ((lTimeDiff.Minutes * 60000) + (lTimeDiff.Seconds * 1000) + (lTimeDiff.Milliseconds))
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3.5 s gives 123500.
+            lLastTimeDuration = CInt(lTimeDiff.TotalMilliseconds)
         Catch Exp As Exception
             lErrorMessage = "OPEN " & Exp.Message
             lOpen = False
@@ -252,7 +251,7 @@ FinishQuery:
             ' AffectedRecords at 0 or more.
             If lAffectedRecords < 0 Then lAffectedRecords = 0
             lTimeDiff = Now.Subtract(lTimeNow)
-            lLastTimeDuration = ((lTimeDiff.Minutes * 60000) + (lTimeDiff.Seconds * 1000) + (lTimeDiff.Milliseconds))
+            lLastTimeDuration = CInt(lTimeDiff.TotalMilliseconds)
 
         Catch Exp As Exception
             lErrorMessage = "Query: " & Exp.Message
@@ -334,7 +333,7 @@ FinishQuery:
             ' Stop the Timer 
             lTimeDiff = Now.Subtract(lTimeNow)
             ' The timer stops before the output loop, so LastDuration covers only the execution.
-            lLastTimeDuration = ((lTimeDiff.Minutes * 60000) + (lTimeDiff.Seconds * 1000) + (lTimeDiff.Milliseconds))
+            lLastTimeDuration = CInt(lTimeDiff.TotalMilliseconds)
 
             ' Loops over colDirection, so colVariable and colName must be at least that long.
             For i = 0 To colDirection.Length - 1
