@@ -177,9 +177,8 @@ Imports System.Runtime.InteropServices
             t2 = Now
             ' Calculate total time to open the connection
             ts = t2.Subtract(t1)
-            ' Milliseconds from the TimeSpan parts; for example, 2 min 3.456 s gives 2*60000 +
-            ' 3*1000 + 456 = 123456.
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 2 min 3.456 s gives 123456.
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As Exception
             ' A failed Open returns False with lOpen False and lLastTimeDuration reset to 0.
             lErrorMessage = "Error opening Oracle microsoft database: " & ex.Message
@@ -252,7 +251,7 @@ Imports System.Runtime.InteropServices
             ' Calculate total execution time of the query
             ts = t2.Subtract(t1)
             ' Same millisecond formula as Open; on an exception LastDuration stays 0.
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As Exception
             ' Query error with the database.
             lErrorMessage = "Error with Oracle microsoft database query: " & ex.Message
@@ -360,7 +359,7 @@ Imports System.Runtime.InteropServices
             t2 = Now
             ' Calculate total execution time of the execute sp task
             ts = t2.Subtract(t1)
-            lLastTimeDuration = ts.Minutes * 60000 + ts.Seconds * 1000 + ts.Milliseconds
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
 
             ' Read back the output parameters after execution
             For j = 0 To colDirection.Length - 1
