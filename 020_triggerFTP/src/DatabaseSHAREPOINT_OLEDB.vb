@@ -180,8 +180,8 @@ Class DatabaseSHAREPOINT_OLEDB
             dbCon.Open()
 
             lTimeDuration = Now.Subtract(lStart)
-            ' Hours are not counted: 1 h 0 min 2.5 s yields 2500 ms.
-            lLastTimeDuration = lTimeDuration.Minutes * 60000 + lTimeDuration.Seconds * 1000 + lTimeDuration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(lTimeDuration.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "ERROR ON OPENING: " & ex.Message
@@ -259,8 +259,8 @@ Class DatabaseSHAREPOINT_OLEDB
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             lTimeDuration = Now.Subtract(lStart)
-            ' Hours are dropped here as well.
-            lLastTimeDuration = lTimeDuration.Minutes * 60000 + lTimeDuration.Seconds * 1000 + lTimeDuration.Milliseconds
+            ' Hours are included here as well.
+            lLastTimeDuration = CInt(lTimeDuration.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "ERROR ON QUERY: " & ex.Message
