@@ -220,9 +220,8 @@ Class DatabaseSQLSERVER
             dbCon.Open()
 
             myTime = Now.Subtract(myBegin)
-            ' Sums the minute, second and millisecond parts of the span. For example, 1 min 2.345
-            ' s gives 60000 + 2000 + 345 = 62345 ms.
-            lLastTimeDuration = (myTime.Minutes * 60000) + (myTime.Seconds * 1000) + myTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(myTime.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Unable open database. " & ex.Message
@@ -280,7 +279,7 @@ Class DatabaseSQLSERVER
             End If
 
             myTime = Now.Subtract(myBegin)
-            lLastTimeDuration = (myTime.Minutes * 60000) + (myTime.Seconds * 1000) + myTime.Milliseconds
+            lLastTimeDuration = CInt(myTime.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Error during Query. [" & ex.Message
@@ -392,7 +391,7 @@ Class DatabaseSQLSERVER
             lIsNonquery = True
             lAffectedRecords = myCommand.ExecuteNonQuery
             myTime = Now.Subtract(myBegin)
-            lLastTimeDuration = (myTime.Minutes * 60000) + (myTime.Seconds * 1000) + myTime.Milliseconds
+            lLastTimeDuration = CInt(myTime.TotalMilliseconds)
 
             Dim i2 As Integer
             ' Runs after execution because output parameter values are filled only once the
