@@ -178,7 +178,7 @@ Imports System.Xml.XPath
             'calculate the LastTimeDuration
             lSpan = Now.Subtract(lStartTime)
             ' Worked example: 2 min 3 s 500 ms gives 123500 ms.
-            lLastTimeDuration = (lSpan.Minutes * 60000) + (lSpan.Seconds * 1000) + lSpan.Milliseconds
+            lLastTimeDuration = CInt(lSpan.TotalMilliseconds)
 
             'file opened succesfully
             lOpen = True
@@ -305,7 +305,7 @@ Imports System.Xml.XPath
 
                 'calculate the LastTimeDuration
                 Dim lSpan As TimeSpan = Now.Subtract(lStartTime)
-                lLastTimeDuration = (lSpan.Minutes * 60000) + (lSpan.Seconds * 1000) + lSpan.Milliseconds
+                lLastTimeDuration = CInt(lSpan.TotalMilliseconds)
             End If
             'thank you come again!
             Return (True)
