@@ -248,9 +248,8 @@ Imports System.Data.Odbc
             'substract the startime from the current time.
             timeTaken = Now.Subtract(starttime)
 
-            ' Valid for calls under one hour, since only the minute, second and millisecond parts
-            ' are added: 1 min 2.345 s gives 60000 + 2000 + 345 = 62345 ms.
-            lLastTimeDuration = timeTaken.Minutes * 60000 + timeTaken.Seconds * 1000 + timeTaken.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(timeTaken.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Connect Error: " & ex.Message
@@ -322,7 +321,7 @@ Imports System.Data.Odbc
             'To calculate the time needed to execute the database command 
             'we substract the startime from the current time.
             timeTaken = Now.Subtract(starttime)
-            lLastTimeDuration = timeTaken.Minutes * 60000 + timeTaken.Seconds * 1000 + timeTaken.Milliseconds
+            lLastTimeDuration = CInt(timeTaken.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Query Error: " & ex.Message
             Query = False
@@ -434,7 +433,7 @@ Imports System.Data.Odbc
 
             timeTaken = endtime.Subtract(starttime)
 
-            lLastTimeDuration = timeTaken.Minutes * 60000 + timeTaken.Seconds * 1000 + timeTaken.Milliseconds
+            lLastTimeDuration = CInt(timeTaken.TotalMilliseconds)
 
             ' Get the output variables of the stored procedure and put them into the user variables.
             For i = 0 To colDirection.Length - 1
