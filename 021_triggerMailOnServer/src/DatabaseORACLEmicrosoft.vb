@@ -156,9 +156,8 @@ Friend Class DatabaseORACLEmicrosoft
             dbCon = New OleDbConnection(sqlConnect)
             dbCon.Open()
             timerSpan = Now.Subtract(startTime)
-            ' Only the minutes, seconds and milliseconds parts are summed. Example: 1 min 2.345 s
-            ' gives 60000 + 2000 + 345 = 62345 ms.
-            lLastTimeDuration = timerSpan.Minutes * 60000 + timerSpan.Seconds * 1000 + timerSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(timerSpan.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Failed to open database connection: " & ex.Message
             lOpen = False
@@ -213,7 +212,7 @@ Friend Class DatabaseORACLEmicrosoft
             End If
             stopTime = Now
             timerSpan = stopTime.Subtract(startTime)
-            lLastTimeDuration = timerSpan.Minutes * 60000 + timerSpan.Seconds * 1000 + timerSpan.Milliseconds
+            lLastTimeDuration = CInt(timerSpan.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Failed to open database connection: " & ex.Message
             Return False
@@ -303,7 +302,7 @@ Friend Class DatabaseORACLEmicrosoft
             timeEnd = Now
             ' Compute the time used
             timeSpanTotalTimeUsed = timeEnd.Subtract(timeStart)
-            lLastTimeDuration = timeSpanTotalTimeUsed.Minutes * 60000 + timeSpanTotalTimeUsed.Seconds * 1000 + timeSpanTotalTimeUsed.Milliseconds
+            lLastTimeDuration = CInt(timeSpanTotalTimeUsed.TotalMilliseconds)
             loopMaxOutput = colDirection.Length - 1
             For loopOutputNr = 0 To loopMaxOutput
                 ' Output values can only be read after ExecuteNonQuery has returned. InputOutput
