@@ -172,9 +172,8 @@ Imports System.Text.RegularExpressions
 
             endTime = Now
             ts = endTime.Subtract(startTime)
-            ' Hours are dropped from the sum. For example, 1 min 2.345 s gives 62345 ms, and a
-            ' call over an hour wraps.
-            lLastTimeDuration = (ts.Minutes * 60000) + (ts.Seconds * 1000) + (ts.Milliseconds)
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Error while opening connection. [" & ex.Message
@@ -228,7 +227,7 @@ Imports System.Text.RegularExpressions
             End If
 
             ts = Now.Subtract(startTime)
-            lLastTimeDuration = (ts.Minutes * 60000) + (ts.Seconds * 1000) + (ts.Milliseconds)
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Error while executing query. [" & ex.Message
             Return False
@@ -308,7 +307,7 @@ Imports System.Text.RegularExpressions
             startTime2 = Now
 
             ts = startTime2.Subtract(startTime)
-            lLastTimeDuration = (ts.Minutes * 60000) + (ts.Seconds * 1000) + (ts.Milliseconds)
+            lLastTimeDuration = CInt(ts.TotalMilliseconds)
             ' ==== Return output
             For ctr = 0 To colDirection.Length - 1
                 If colDirection(ctr) = "Output" Then
