@@ -171,8 +171,8 @@ Friend Class DatabaseXML
             Loop
 
             tSpan = Now.Subtract(tStart)
-            ' Elapsed milliseconds, e.g. 1 min 2.5 s gives 60000 + 2000 + 500 = 62500.
-            lLastTimeDuration = (tSpan.Minutes * 60000) + (tSpan.Seconds * 1000) + tSpan.Milliseconds
+            ' Elapsed milliseconds, hours included, e.g. 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(tSpan.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "nsxmlXMLread - exception: " & ex.Message
@@ -293,7 +293,7 @@ Friend Class DatabaseXML
                 lAffectedRecords = xDT.Rows.Count
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
                 tSpan = Now.Subtract(tStart)
-                lLastTimeDuration = (tSpan.Minutes * 60000) + (tSpan.Seconds * 1000) + tSpan.Milliseconds
+                lLastTimeDuration = CInt(tSpan.TotalMilliseconds)
             End If
             Return True
 
