@@ -172,8 +172,8 @@ Friend Class DatabaseODBC
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
             Dim timeCost As TimeSpan = Now.Subtract(StartTime)
-            ' Minutes, seconds and milliseconds are summed, so 1 min 2.5 s gives 62500.
-            lLastTimeDuration = timeCost.Minutes * 60000 + timeCost.Seconds * 1000 + timeCost.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(timeCost.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Exception: " & ex.Message
             lOpen = False
@@ -219,7 +219,7 @@ Friend Class DatabaseODBC
 
             EndTime = Now()
             Dim timeCost As TimeSpan = EndTime.Subtract(StartTime)
-            lLastTimeDuration = timeCost.Minutes * 60000 + timeCost.Seconds * 1000 + timeCost.Milliseconds
+            lLastTimeDuration = CInt(timeCost.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Exception: " & ex.Message
@@ -299,7 +299,7 @@ Friend Class DatabaseODBC
             ' loop below.
             lAffectedRecords = sprocCommand.ExecuteNonQuery()
             Dim timeCost As TimeSpan = Now.Subtract(StartTime)
-            lLastTimeDuration = timeCost.Minutes * 60000 + timeCost.Seconds * 1000 + timeCost.Milliseconds
+            lLastTimeDuration = CInt(timeCost.TotalMilliseconds)
 
             ' colName and colVariable must be at least as long as colDirection.
             For i = 0 To colDirection.Length - 1
