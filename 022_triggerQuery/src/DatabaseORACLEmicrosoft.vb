@@ -165,13 +165,12 @@ Friend Class DatabaseORACLEmicrosoft
             dbCon.Open()
 
 
-            ' Only the minutes, seconds and milliseconds parts are summed, so hours are dropped.
-            ' For example, 1 min 2.5 s gives 62500, and 1 h 0 min 3 s gives 3000.
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
             dbDuration = (Now().Subtract(toOpen))
 
 
             ' calculate time duration in milliseconds
-            lLastTimeDuration = dbDuration.Minutes * 60000 + dbDuration.Seconds * 1000 + dbDuration.Milliseconds
+            lLastTimeDuration = CInt(dbDuration.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Database unavaible: " & ex.Message
@@ -240,7 +239,7 @@ Friend Class DatabaseORACLEmicrosoft
 
 
             ' calculate time duration in milliseconds
-            lLastTimeDuration = dbDuration.Minutes * 60000 + dbDuration.Seconds * 1000 + dbDuration.Milliseconds
+            lLastTimeDuration = CInt(dbDuration.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "Could not execute query: " & ex.Message
@@ -328,7 +327,7 @@ Friend Class DatabaseORACLEmicrosoft
             dbDuration = tNowRun.Subtract(tNow)
 
             ' calculate time duration in milliseconds
-            lLastTimeDuration = dbDuration.Minutes * 60000 + dbDuration.Seconds * 1000 + dbDuration.Milliseconds
+            lLastTimeDuration = CInt(dbDuration.TotalMilliseconds)
 
             ' put the results to the Variable
             For nParDir As Integer = 0 To colDirection.Length - 1
