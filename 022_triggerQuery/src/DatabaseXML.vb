@@ -155,8 +155,8 @@ Friend Class DatabaseXML
             Loop
 
             TSduration = Now.Subtract(lStartTime)
-            ' Hours are not counted. For example, a run of 1 min 2.345 s gives 62345 ms.
-            lLastTimeDuration = (TSduration.Minutes * 60000) + (TSduration.Seconds * 1000) + TSduration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; a run of 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(TSduration.TotalMilliseconds)
 
             lOpen = True
             Return True
@@ -266,8 +266,8 @@ Friend Class DatabaseXML
                 lAffectedRecords = lDatableResult.Rows.Count
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
                 Dim TSduration As TimeSpan = Now.Subtract(lStartTime)
-                ' Same millisecond sum as in Open, with hours not counted.
-                lLastTimeDuration = (TSduration.Minutes * 60000) + (TSduration.Seconds * 1000) + TSduration.Milliseconds
+                ' Same millisecond formula as in Open.
+                lLastTimeDuration = CInt(TSduration.TotalMilliseconds)
             End If
             Return True
         Catch ex As Exception
