@@ -251,7 +251,7 @@ Friend Class DatabaseODBC
 
             ' Get the last time for connection
             tempTimeSpan = Now.Subtract(tempDateTime)
-            lLastTimeDuration = tempTimeSpan.Minutes * 60000 + tempTimeSpan.Seconds * 1000 + tempTimeSpan.Milliseconds
+            lLastTimeDuration = CInt(tempTimeSpan.TotalMilliseconds)
 
             ' We're open and ready to use.
             lOpen = True
@@ -323,9 +323,8 @@ Friend Class DatabaseODBC
 
             ' Get the last time for connection
             tempTimeSpan = Now.Subtract(tempDateTime)
-            ' Only minutes, seconds and milliseconds of the span are added, e.g. 1 min 2.5 s gives
-            ' 60000 + 2000 + 500 = 62500 ms.
-            lLastTimeDuration = tempTimeSpan.Minutes * 60000 + tempTimeSpan.Seconds * 1000 + tempTimeSpan.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(tempTimeSpan.TotalMilliseconds)
 
             Return True
 
@@ -436,7 +435,7 @@ Friend Class DatabaseODBC
 
             tempVarTime = Now.Subtract(tempDateTime)
             ' The duration covers only the execution, not the output-parameter handling below.
-            lLastTimeDuration = tempVarTime.Minutes * 60000 + tempVarTime.Seconds * 1000 + tempVarTime.Milliseconds
+            lLastTimeDuration = CInt(tempVarTime.TotalMilliseconds)
 
             ' Hand the output parameters back to their variables
             For i = 0 To colDirection.Length - 1
