@@ -159,9 +159,8 @@ Imports System.Text.RegularExpressions
             dbCon.Open() 'open the database connection
 
             elapsedTime = Now.Subtract(startTime)   'check connection time
-            ' Only the minutes, seconds and milliseconds parts are summed, e.g. 1 min 2.345 s
-            ' gives 62345. Whole hours and days are not included.
-            lLastTimeDuration = elapsedTime.Minutes * 60000 + elapsedTime.Seconds * 1000 + elapsedTime.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.345 s gives 62345.
+            lLastTimeDuration = CInt(elapsedTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Test: Database failed to open: " & ex.Message
             lOpen = False
@@ -220,7 +219,7 @@ Imports System.Text.RegularExpressions
             End If
             finishTime = Now
             elapsedTime = finishTime.Subtract(startTime)
-            lLastTimeDuration = elapsedTime.Minutes * 60000 + elapsedTime.Seconds * 1000 + elapsedTime.Milliseconds
+            lLastTimeDuration = CInt(elapsedTime.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Query: " & ex.Message
             Return False
@@ -304,7 +303,7 @@ Imports System.Text.RegularExpressions
 
             lAffectedRecords = SPcommand.ExecuteNonQuery()
             elapsedTime = Now.Subtract(startTime)
-            lLastTimeDuration = elapsedTime.Minutes * 60000 + elapsedTime.Seconds * 1000 + elapsedTime.Milliseconds
+            lLastTimeDuration = CInt(elapsedTime.TotalMilliseconds)
 
             ' Outputs can only be read after execution. A DBNull output makes CStr throw, so the
             ' call returns False even though the procedure has already run.
