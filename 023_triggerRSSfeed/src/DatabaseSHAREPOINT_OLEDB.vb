@@ -166,9 +166,8 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             dbCon.Open()
 
             Dim dS_end As System.TimeSpan = Now.Subtract(dS_start)
-            ' Hours are not counted, e.g. 1 min 2.5 s gives 60000 + 2000 + 500 = 62500 ms, but 1 h
-            ' 0 min 5 s gives 5000.
-            lLastTimeDuration = (dS_end.Minutes * 60000) + (dS_end.Seconds * 1000) + dS_end.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
+            lLastTimeDuration = CInt(dS_end.TotalMilliseconds)
         Catch ex As Exception
             lErrorMessage = "Open: " & ex.Message
             lOpen = False
@@ -238,7 +237,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                 End If
 
                 Dim dS_end As System.TimeSpan = Now.Subtract(dS_start)
-                lLastTimeDuration = (dS_end.Minutes * 60000) + (dS_end.Seconds * 1000) + dS_end.Milliseconds
+                lLastTimeDuration = CInt(dS_end.TotalMilliseconds)
             Else
                 Return False
             End If
