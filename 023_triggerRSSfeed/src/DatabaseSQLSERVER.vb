@@ -186,7 +186,7 @@ Friend Class DatabaseSQLSERVER
             dbCon.Open()
 
             ' Save connection time
-            lLastTimeDuration = Now.Subtract(timeMark).Minutes * 60000 + Now.Subtract(timeMark).Seconds * 1000 + Now.Subtract(timeMark).Milliseconds
+            lLastTimeDuration = CInt(Now.Subtract(timeMark).TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "Unable to open connection. " & e.Message
@@ -241,7 +241,7 @@ Friend Class DatabaseSQLSERVER
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             ' Save time duration
-            lLastTimeDuration = Now.Subtract(timeMark).Minutes * 60000 + Now.Subtract(timeMark).Seconds * 1000 + Now.Subtract(timeMark).Milliseconds
+            lLastTimeDuration = CInt(Now.Subtract(timeMark).TotalMilliseconds)
 
         Catch e As Exception
             lErrorMessage = "Unable to execute SQL Query. " & e.Message
@@ -345,7 +345,7 @@ Friend Class DatabaseSQLSERVER
             lAffectedRecords = dbComm.ExecuteNonQuery()
 
             ' Save time duration
-            lLastTimeDuration = Now.Subtract(timeMark).Minutes * 60000 + Now.Subtract(timeMark).Seconds * 1000 + Now.Subtract(timeMark).Milliseconds
+            lLastTimeDuration = CInt(Now.Subtract(timeMark).TotalMilliseconds)
 
             Dim ii As Integer
             ' Only parameters marked "Output" are copied into user variables. The output values
