@@ -156,9 +156,8 @@ Class DatabaseXML
             Next
 
             mDuration = Now.Subtract(mStartTime)
-            ' Minutes, seconds and milliseconds are summed into milliseconds. For example, 1 min 2
-            ' s 500 ms gives 62500.
-            lLastTimeDuration = mDuration.Minutes * 60 * 1000 + mDuration.Seconds * 1000 + mDuration.Milliseconds
+            ' Elapsed time in whole milliseconds, hours included; 1 min 2 s 500 ms gives 62500.
+            lLastTimeDuration = CInt(mDuration.TotalMilliseconds)
             lOpen = True
             Open = True
             Exit Function
@@ -277,7 +276,7 @@ Class DatabaseXML
                     lAffectedRecords = 0
                 End If
                 mDuration = Now.Subtract(mStartTime)
-                lLastTimeDuration = mDuration.Minutes * 60 * 1000 + mDuration.Seconds * 1000 + mDuration.Milliseconds
+                lLastTimeDuration = CInt(mDuration.TotalMilliseconds)
                 Return True
             End If
         Catch ex As Exception
