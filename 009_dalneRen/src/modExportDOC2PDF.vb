@@ -84,25 +84,20 @@ Module modExportDOC2PDF
                     , True, False)
             End If
 
-            ' Same condition as the switch above, so the old default is written back only when it
-            ' was replaced.
-            If Data(12) <> "" And Data(12) <> ("%FLODfltPrinter%") Then
-                If sDefaultPrinter.ToUpper <> Data(12).ToUpper Then
-                    SetDefaultPrinter(sDefaultPrinter, "", "")
-                End If
-            End If
             Exit Sub
 
         Catch ex As Exception
             LogMessage("Error occurs in: " & gCommandName & ". " & ex.Message _
                        , modCommon.LogMessageEnum.eError _
                        , True, False)
+            Exit Sub
+        Finally
+            ' Same condition as the switch above, so the old default is written back only when it
+            ' was replaced, after a failure too.
             If sDefaultPrinter IsNot Nothing AndAlso Data(12) <> "" AndAlso Data(12) <> ("%FLODfltPrinter%") _
                        AndAlso sDefaultPrinter.ToUpper <> Data(12).ToUpper Then
                 SetDefaultPrinter(sDefaultPrinter, "", "")
             End If
-            Exit Sub
-        Finally
             ' Runs on every exit, including the early Exit Sub returns, so Word is always
             ' released.
             oWord.FinalizeDocument()

@@ -77,24 +77,19 @@ Module modExportXLS2PDF
                     , True, False)
             End If
 
-            ' Same condition as the switch above, so the old default is written back only when it
-            ' was replaced.
-            If Data(16) <> "" And Data(16) <> ("%FLODfltPrinter%") Then
-                If sDefaultPrinter.ToUpper <> Data(16).ToUpper Then
-                    SetDefaultPrinter(sDefaultPrinter, "", "")
-                End If
-            End If
             Exit Sub
         Catch ex As Exception
             LogMessage("Error occurs in: " & gCommandName & ". " & ex.Message _
                        , modCommon.LogMessageEnum.eError _
                        , True, False)
+            Exit Sub
+        Finally
+            ' Same condition as the switch above, so the old default is written back only when it
+            ' was replaced, after a failure too.
             If sDefaultPrinter IsNot Nothing AndAlso Data(16) <> "" AndAlso Data(16) <> ("%FLODfltPrinter%") _
                        AndAlso sDefaultPrinter.ToUpper <> Data(16).ToUpper Then
                 SetDefaultPrinter(sDefaultPrinter, "", "")
             End If
-            Exit Sub
-        Finally
             ' Runs on every exit, including the early Exit Sub returns, so Excel is always
             ' released.
             oExcel.FinalizeDocument()
