@@ -137,9 +137,9 @@ Partial Public Class frmCommandInDesignAutomation
 
 	Private Sub cmdBrowseJobticket_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseJobticket.Click
 		With OpenFileDialog1
-			' Path.GetDirectoryName throws on '<' in .NET Framework, so text containing it is not
-			' used to prefill the dialog.
-			If txtDocument.Text <> "" And Not txtDocument.Text.Contains("<") Then
+			' Path.GetDirectoryName throws on invalid path characters in .NET Framework, so text
+			' containing any of them is not used to prefill the dialog.
+			If txtDocument.Text <> "" AndAlso txtDocument.Text.IndexOfAny(IO.Path.GetInvalidPathChars()) < 0 Then
 				.InitialDirectory = IO.Path.GetDirectoryName(txtDocument.Text)
 				.FileName = IO.Path.GetFileName(txtDocument.Text)
 			End If
@@ -154,7 +154,7 @@ Partial Public Class frmCommandInDesignAutomation
     Private Sub cmdBrowsePDFoutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowsePDFoutput.Click
         With SaveFileDialog1
             .Filter = "PDF files (*.pdf)|*.pdf|All files (*.*)|*.*"
-            If txtPDFoutput.Text <> "" And Not txtPDFoutput.Text.Contains("<") Then
+            If txtPDFoutput.Text <> "" AndAlso txtPDFoutput.Text.IndexOfAny(IO.Path.GetInvalidPathChars()) < 0 Then
                 .InitialDirectory = IO.Path.GetDirectoryName(txtPDFoutput.Text)
                 .FileName = IO.Path.GetFileName(txtPDFoutput.Text)
             End If
@@ -173,7 +173,7 @@ Partial Public Class frmCommandInDesignAutomation
     Private Sub cmdBrowseEPSoutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseEPSoutput.Click
         With SaveFileDialog1
             .Filter = "EPS files (*.eps)|*.eps|All files (*.*)|*.*"
-            If txtEPSoutput.Text <> "" And Not txtEPSoutput.Text.Contains("<") Then
+            If txtEPSoutput.Text <> "" AndAlso txtEPSoutput.Text.IndexOfAny(IO.Path.GetInvalidPathChars()) < 0 Then
                 .InitialDirectory = IO.Path.GetDirectoryName(txtEPSoutput.Text)
                 .FileName = IO.Path.GetFileName(txtEPSoutput.Text)
             End If
@@ -184,7 +184,7 @@ Partial Public Class frmCommandInDesignAutomation
 	Private Sub cmdBrowseDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseDir.Click
 		With FolderBrowserDialog1
 			If txtOutputDirectory.Text <> "" And Not txtOutputDirectory.Text.Contains("<") Then
-				.SelectedPath = IO.Path.GetDirectoryName(txtOutputDirectory.Text)
+				.SelectedPath = txtOutputDirectory.Text
 			End If
 			If .ShowDialog() = Windows.Forms.DialogResult.OK Then txtOutputDirectory.Text = .SelectedPath
 		End With
