@@ -99,7 +99,7 @@ Public Class frmCommandPhotoshopAutomation
   Private Sub cmdBrowseDocumentIn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseDocumentIn.Click
 
     With OpenFileDialog1
-      If Me.txtDocumentIn.Text <> "" And Not Me.txtDocumentIn.Text.Contains("\") Then
+      If Me.txtDocumentIn.Text <> "" And Me.txtDocumentIn.Text.Contains("\") Then
         .InitialDirectory = System.IO.Path.GetDirectoryName(Me.txtDocumentIn.Text)
         .FileName = System.IO.Path.GetFileName(Me.txtDocumentIn.Text)
       Else
@@ -115,7 +115,7 @@ Public Class frmCommandPhotoshopAutomation
   Private Sub cmdBrowseDocumentOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseDocumentOut.Click
     With SaveFileDialog1
       .Filter = "GEM File Type (*.gem)|*.gem|All Files (*.*)|*.*"
-      If Me.txtDocumentOut.Text <> "" And Not Me.txtDocumentOut.Text.Contains("\") Then
+      If Me.txtDocumentOut.Text <> "" And Me.txtDocumentOut.Text.Contains("\") Then
         .InitialDirectory = System.IO.Path.GetDirectoryName(Me.txtDocumentOut.Text)
         .FileName = System.IO.Path.GetFileName(Me.txtDocumentOut.Text)
       Else
