@@ -11,7 +11,7 @@ Public Class frmCommandRunJscript
         ' gData holds script, allow-UI flag, timeout and show-script flag at 0 to 3; an empty slot
         ' keeps the form default. CBool throws on text other than True, False or a number.
         If gData(0) <> "" Then
-            Me.rtScript.Text = Replace(gData(0), vbCrLf, "")
+            Me.rtScript.Text = gData(0)
         End If
         If gData(1) <> "" Then
             Me.chkAllowUI.Checked = CBool(gData(1))
@@ -31,7 +31,7 @@ Public Class frmCommandRunJscript
 
         ' ReDim gives a fresh four-slot array, so values beyond index 3 are dropped.
         ReDim gData(3)
-        ' Every colon is stored as a line break, and Load removes line breaks before display.
+        ' Every colon is stored as a line break, and Load shows the stored line breaks as they are.
         gData(0) = Replace(Me.rtScript.Text, ":", vbCrLf)
         If Me.chkAllowUI.Checked = True Then
             gData(1) = "True"
