@@ -18,8 +18,8 @@ Public Class frmCommandRunVBscript
 
     Private Sub frmCommandRunVBscript_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Create the RunVBscript Lexer Language from the XML file
-        If System.IO.File.Exists(Application.StartupPath & "..\Lexer.VBScript.xml") Then
-            rtScript.Document.LoadLanguageFromXml(System.Windows.Forms.Application.StartupPath & "..\Lexer.VBScript.xml", 0)
+        If System.IO.File.Exists(Application.StartupPath & "\..\Lexer.VBScript.xml") Then
+            rtScript.Document.LoadLanguageFromXml(System.Windows.Forms.Application.StartupPath & "\..\Lexer.VBScript.xml", 0)
         End If
 
         With Me
