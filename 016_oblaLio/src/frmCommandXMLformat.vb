@@ -84,7 +84,7 @@ Public Class frmCommandXMLformat
     Private Sub cmdBrowseXML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBrowseXML.Click
         With SaveFileDialog1
             .Filter = "XML files (*.xml)|*.xml"
-            If txtXMLoutput.Text <> "" And Not txtXMLoutput.Text.Contains("\") Then
+            If txtXMLoutput.Text <> "" And txtXMLoutput.Text.Contains("\") Then
                 .InitialDirectory = Path.GetDirectoryName(txtXMLoutput.Text)
                 .FileName = Path.GetFileName(txtXMLoutput.Text)
             Else
