@@ -8,7 +8,7 @@ Public Class frmSaveOptions
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         Dim imageFormat As String
         ' saved "gSaveOption" format:
-        ' "JPG:3" , "TIF:LZW:6" , "BMP:true"
+        ' "JPG:3" , "TIF:LZW;6;" , "BMP:true"
         imageFormat = gSaveOptions.Split(":")(0)
         ' An unknown prefix leaves gSaveOptions unchanged but still returns OK.
         Select Case imageFormat
@@ -24,7 +24,7 @@ Public Class frmSaveOptions
             Case "TIF"
                 ' Shown reads the part after the first colon and splits it on ";", taking the
                 ' compression from the first piece and the quality from the second.
-                gSaveOptions = "TIF:" & cmbTIFFcompression.Text & ":" & udTIFFquality.Value.ToString & ";"
+                gSaveOptions = "TIF:" & cmbTIFFcompression.Text & ";" & udTIFFquality.Value.ToString & ";"
         End Select
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Exit Sub
