@@ -7,8 +7,8 @@ Module modBase64Decode
     Friend Sub RunBase64Decode(ByVal Data() As String, ByVal orgData() As String)
         Try
             Try
-                ' Any exception from this inner block, or a Data(1) that names no existing file,
-                ' falls through to decoding Data(1) itself as Base64 text.
+                ' A Data(1) that names no existing file falls through to decoding Data(1) itself
+                ' as Base64 text; an exception from this inner block is logged and ends the command.
                 If IO.File.Exists(Data(1)) Then
                     LogMessage("Start converting file " & Data(1) & " from base64...", LogMessageEnum.eNormal, gAutoLog, False)
                     If IO.File.Exists(Data(2)) Then
@@ -27,7 +27,8 @@ Module modBase64Decode
                     Exit Sub
                 End If
             Catch ex As Exception
-
+                LogMessage("Error in command " & gCommandName & ": " & ex.Message, LogMessageEnum.eError, True, False)
+                Exit Sub
             End Try
             LogMessage("Start converting data from base64...", LogMessageEnum.eNormal, gAutoLog, False)
             If Base64DecodeData(Data(1), Data(2), Data) Then LogMessage("Conversion done.", LogMessageEnum.eNormal, gAutoLog, False)
@@ -72,7 +73,11 @@ Module modBase64Decode
                     LogMessage("The directory " & FilePath & " has been created.", LogMessageEnum.eNormal, gAutoLog, False)
                 End If
             End If
-			' FileMode.Create replaces an existing file, and this path does not consult Data(3).
+			' Only the exact value "no" in Data(3) keeps an existing file; otherwise FileMode.Create replaces it.
+			If IO.File.Exists(destFile) AndAlso Data(3) = "no" Then
+				LogMessage("File " & destFile & " already exists with Overwrite = no.", LogMessageEnum.eError, True, False)
+				Return False
+			End If
 			Dim DecodedArray() As Byte = Convert.FromBase64String(srcData)
 			Using fs = New IO.FileStream(destFile, IO.FileMode.Create)
 				fs.Write(DecodedArray, 0, DecodedArray.Length)
