@@ -60,6 +60,7 @@ Module modDecodeXML
         Catch ex As Exception
             LogMessage("Error in command " & gCommandName & ": " & ex.Message, LogMessageEnum.eError, True, False)
         Finally
+            RemoveHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
             If dtDBInfo IsNot Nothing Then dtDBInfo.Dispose()
             If dtFiles IsNot Nothing Then dtFiles.Dispose()
             If dtDBData IsNot Nothing Then dtDBData.Dispose()
