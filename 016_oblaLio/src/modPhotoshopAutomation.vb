@@ -29,11 +29,11 @@ Module modPhotoshopAutomation
           appRef.Preferences.TypeUnits = PsTypeUnits.psTypePixels
           appRef.Preferences.RulerUnits = PsUnits.psPixels
       End Select
+      LogMessage("Opening image: " & Data(1) & "...", LogMessageEnum.eNormal, gAutoLog)
+      docRef = appRef.Open(Data(1))
       If Data(6) <> "" Then
         'setting resize parameters
         strParam = Split(Data(6), ";", -1, CompareMethod.Text)
-        LogMessage("Opening image: " & Data(1) & "...", LogMessageEnum.eNormal, gAutoLog)
-        docRef = appRef.Open(Data(1))
         If strParam(0) = CCM154 Then 'do resize if necessary
           iSize = CCM153
           resUnit = CCM153
@@ -120,6 +120,7 @@ Module modPhotoshopAutomation
                 saveOpt.SaveImageCompression = PsTiffEncodingType.psNoTIFFCompression
             End Select
           Case "image/png"
+            saveOpt = New Photoshop.PNGSaveOptions
         End Select
         If IO.File.Exists(Data(2)) = True Then
           'file exists, check if overwrite

@@ -70,4 +70,7 @@ Namespace Photoshop
         Public Property JPEGQuality As Integer
     End Class
 
+    Public Class PNGSaveOptions
+    End Class
+
 End Namespace
