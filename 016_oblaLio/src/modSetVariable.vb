@@ -457,14 +457,14 @@ errHandler:
         ' The first and last characters of the name are dropped, then a 3-, 2- or 1-character
         ' numeric tail becomes the start counter. For example, "<Var12>" gives core "Var" and
         ' counter 12. Leading zeros are lost, so "<V007>" goes on as "<V7>", "<V8>". The inner
-        ' name must be at least 3 characters long, or Substring raises and the handler runs
+        ' name must not be empty, or Substring raises and the handler runs
         ' with nothing saved.
         varCore = varName.Substring(1, varName.Length - 2) ' store original variable name without { }
         'we don't know how many digits contains variablename. 1,2 or 3. For ex. from 1 to 999
-        If IsNumeric(varCore.Substring(varCore.Length - 3, 3)) Then
+        If varCore.Length >= 3 AndAlso IsNumeric(varCore.Substring(varCore.Length - 3, 3)) Then
             groupCntr = CInt(varCore.Substring(varCore.Length - 3, 3))
             varCore = varCore.Substring(0, varCore.Length - 3)
-        ElseIf IsNumeric(varCore.Substring(varCore.Length - 2, 2)) Then
+        ElseIf varCore.Length >= 2 AndAlso IsNumeric(varCore.Substring(varCore.Length - 2, 2)) Then
             groupCntr = CInt(varCore.Substring(varCore.Length - 2, 2))
             varCore = varCore.Substring(0, varCore.Length - 2)
         ElseIf IsNumeric(varCore.Substring(varCore.Length - 1, 1)) Then
@@ -564,6 +564,8 @@ errHandler:
         GetUserName = ""
     End Function
 
+    Private Declare Function GetTickCount64 Lib "kernel32" () As ULong
+
     Private Function GetUptimeMinutes() As String
         'return Uptime minutes 
         On Error GoTo errHandler
@@ -575,7 +577,8 @@ errHandler:
 
         ' TickCount is in milliseconds, and the days, hours and minutes add back up to whole
         ' minutes. 90,061,000 ms is 1 d 1 h 1 min 1 s, which gives 1440 + 60 + 1 = 1501.
-        mlSecs = Environment.TickCount
+        mlSecs = Environment.TickCount And &HFFFFFFFFL
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then mlSecs = GetTickCount64()
         mlSecs /= 1000
         lngDays = Int(mlSecs / 86400)
         mlSecs = mlSecs - Int(mlSecs / 86400) * 86400
@@ -730,7 +733,7 @@ errHandler:
         On Error GoTo errHandler
 
         Dim strTmp As String = ""
-        Dim fileReader As StreamReader
+        Dim fileReader As StreamReader = Nothing
         Dim strLine As String = ""
         Dim intTmp As Integer
 
@@ -752,6 +755,7 @@ errHandler:
 
 errHandler:
         LogMessage(">>> ERROR in GetFileLine: " & Err.Description, eError, True)
+        If fileReader IsNot Nothing Then fileReader.Close()
         GetFileLine = ""
     End Function
 
@@ -766,7 +770,7 @@ errHandler:
 
         Dim strFinal As String = ""
         Dim strTmp As String = ""
-        Dim fileReader As StreamReader
+        Dim fileReader As StreamReader = Nothing
         Dim strLine As String = ""
         Dim intTmp As Integer
 
@@ -804,9 +808,11 @@ errHandler:
 
                 intTmp = intTmp + 1
             Loop
+            strFinal = strTmp
         ElseIf strData3 = "END" Then
             'Search actual end
-            Do While Not (fileReader.EndOfStream)
+            If IsNumeric(strData2) AndAlso CInt(strData2) = 1 Then intTmp = 0
+            Do While intTmp > 0 And Not (fileReader.EndOfStream)
 
                 strLine = fileReader.ReadLine()
                 If IsNumeric(strData2) Then
@@ -833,7 +839,8 @@ errHandler:
             strFinal = strTmp
         Else
             'search for start
-            Do While Not (fileReader.EndOfStream)
+            If IsNumeric(strData2) AndAlso CInt(strData2) = 1 Then intTmp = 0
+            Do While intTmp > 0 And Not (fileReader.EndOfStream)
 
                 strLine = fileReader.ReadLine()
                 If IsNumeric(strData2) Then
@@ -869,12 +876,14 @@ errHandler:
 
                 intTmp = intTmp + 1
             Loop
+            strFinal = strTmp
         End If
         fileReader.Close()
         Return strFinal
 
 errHandler:
         LogMessage(">>> ERROR in GetFileContent: " & Err.Description, eError, True)
+        If fileReader IsNot Nothing Then fileReader.Close()
         GetFileContent = ""
     End Function
 
@@ -900,7 +909,7 @@ errHandler:
 
         On Error GoTo errHandler
 
-        Dim fileReader As StreamReader
+        Dim fileReader As StreamReader = Nothing
         Dim strLine As String = ""
         Dim Options As RegexOptions
 
@@ -928,6 +937,7 @@ errHandler:
 
 errHandler:
         LogMessage(">>> ERROR in ExtractStringFromFile: " & Err.Description, eError, True)
+        If fileReader IsNot Nothing Then fileReader.Close()
         lExtractStringFromFile = ""
 
     End Function
