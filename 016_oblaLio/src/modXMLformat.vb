@@ -27,17 +27,19 @@ Module modXMLformat
                     LogMessage(gResources.GetString("m_AppendFile"), LogMessageEnum.eNormal, gAutoLog, False)
                     ' use a temp file since file is likely already open
                     sFilename = System.IO.Path.GetTempFileName
-                    oXMLdoc.Save(sFilename)
+                    Try
+                        oXMLdoc.Save(sFilename)
 
-                    Using sw As New System.IO.StreamWriter(Data(2), True, System.Text.Encoding.Default)
-                        Using sr As New System.IO.StreamReader(sFilename, System.Text.Encoding.Default)
-                            ' The leading line break starts the appended XML on its own line.
-                            sw.Write(vbCrLf & sr.ReadToEnd())
+                        Using sw As New System.IO.StreamWriter(Data(2), True, System.Text.Encoding.Default)
+                            Using sr As New System.IO.StreamReader(sFilename, System.Text.Encoding.Default)
+                                ' The leading line break starts the appended XML on its own line.
+                                sw.Write(vbCrLf & sr.ReadToEnd())
+                            End Using
                         End Using
-                    End Using
-
-                    ' toss temp file
-                    System.IO.File.Delete(sFilename)
+                    Finally
+                        ' toss temp file
+                        System.IO.File.Delete(sFilename)
+                    End Try
                 Else
                     oXMLdoc.Save(Data(2))
                 End If
