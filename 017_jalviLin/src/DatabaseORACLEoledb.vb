@@ -97,8 +97,8 @@ Friend Class DatabaseORACLEoledb
             lReadOpen = False
             Dim sConnect As String
 
-            sConnect = "Connection Timeout=" & dbConnectTimeout.ToString & vbCrLf
-            sConnect = sConnect & "Data Source=" & lDataSource & vbCrLf
+            sConnect = "Connection Timeout=" & dbConnectTimeout.ToString & ";"
+            sConnect = sConnect & "Data Source=" & lDataSource & ";"
 
             ' With TrustedConnection set, Username and Password are not sent.
             If lTrusted = True Then
