@@ -140,6 +140,7 @@ Imports System.Runtime.InteropServices
             Dim lLines() As String
             Dim sPrefix As String
             Dim sNamespace As String
+            Dim bRootFound As Boolean = False
 
 
             lLastTimeDuration = 0
@@ -161,12 +162,13 @@ Imports System.Runtime.InteropServices
             For lnum = 0 To lLines.Length - 1
                 lLINE = lLines(lnum)
                 ' get namespaces
-                If Regex.IsMatch(lLINE, "<w(p|[a-z]*):[a-z].*", RegexOptions.IgnoreCase) Then
+                If Not bRootFound AndAlso Regex.IsMatch(lLINE, "<w(p|[a-z]*):[a-z].*", RegexOptions.IgnoreCase) Then
                     ' The first line that looks like a prefixed root element registers its
                     ' namespace under the prefix cString.sToken. The URI is that line with the
                     ' attribute name, quotes and ">" removed, so it is read correctly only when
                     ' the declaration sits on that one line.
                     xMAN.AddNamespace(cString.sToken, Regex.Replace(lLINE, cString.sToken & "(p|[a-z]*)=|""|>", ""))
+                    bRootFound = True
                     If bSilent = False Then
                         modCommon.LogMessage("XML root element: " & Regex.Replace(lLINE, "<|>", ""), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog, False)
                     End If
