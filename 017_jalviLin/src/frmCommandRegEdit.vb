@@ -1,7 +1,7 @@
 Public Class frmCommandRegEdit
 
     ''' <summary>
-    ''' Restores the step from gData, reading indices 0 through 9, so gData must hold at least ten
+    ''' Restores the step from gData, reading indices 0 through 9 (and 10 when present), so gData must hold at least ten
     ''' elements when the form loads.
     ''' </summary>
     Private Sub frmCommandRegEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -68,6 +68,7 @@ Public Class frmCommandRegEdit
 
         w.txtDeleteKeyname.Text = gData(8)
         w.txtSubkeyName.Text = gData(9)
+        If gData.Length > 10 Then w.chkDeleteTree.Checked = (gData(10) = "YES")
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
