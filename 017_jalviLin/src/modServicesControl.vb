@@ -9,6 +9,7 @@ Module modServicesControl
     Private Sub InitTimer()
         'initialize timer
         gServiceTimeout = 0
+        RemoveHandler gTimer.Elapsed, AddressOf TimerTick
         AddHandler gTimer.Elapsed, AddressOf TimerTick
         gTimer.Start()
     End Sub
@@ -19,10 +20,10 @@ Module modServicesControl
     ''' run, Data(4) picks the action and Data(5) = "status" saves the status.
     ''' </summary>
     Friend Sub RunServicesControl(ByVal Data() As String, ByVal orgData() As String)
+        Dim myService As New ServiceController()
         Try
             Dim msg() As String
             Dim action As String
-            Dim myService As New ServiceController()
             myService.MachineName = Data(1)
             myService.ServiceName = Data(2)
 
@@ -110,8 +111,8 @@ Module modServicesControl
                             myService.Refresh()
                         End While 'if not stopped by now timeout
                         gTimer.Stop()
-                        ' The start is issued only if the stop finished in under 30 ticks.
-                        If gServiceTimeout < 30 Then
+                        ' The start is issued only if the stop finished within the wait.
+                        If myService.Status = ServiceControllerStatus.Stopped Then
                             myService.Start()
                         Else
                             LogMessage("TimeOut Exceeded for Service ", LogMessageEnum.eError, True, False)
@@ -120,11 +121,13 @@ Module modServicesControl
                 End Select
             End If
 
-            myService = Nothing
         Catch ex As Exception
             ' Any failure is logged as an error and not rethrown, so the workflow goes on. This
             ' covers an unreachable computer, an unknown service or too few Data entries.
             LogMessage("Could not execute Windows Service Control: " + gCommandName + " " + ex.Message, LogMessageEnum.eError, True, False)
+        Finally
+            myService.Dispose()
+            myService = Nothing
         End Try
     End Sub
 
