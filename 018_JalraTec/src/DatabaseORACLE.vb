@@ -194,10 +194,9 @@ Friend Class DatabaseORACLE
 
             dbAdapter = New OracleDataAdapter
 
-            ' The match is case-sensitive and anchored at the start, so only text beginning with
-            ' lowercase "select" is filled into the DataSet; anything else, including "SELECT" or
-            ' text with leading spaces, runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "^select") Then
+            ' The match ignores case and leading whitespace, so only text beginning with
+            ' "select" is filled into the DataSet; anything else runs through ExecuteNonQuery.
+            If Regex.IsMatch(sqlQuery, "^\s*select", RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
 
                 dbAdapter.SelectCommand = New OracleCommand(sqlQuery, dbCon)
@@ -274,11 +273,15 @@ Friend Class DatabaseORACLE
             mySP.CommandType = CommandType.StoredProcedure
 
             For k = 0 To colName.Length - 1
-                ' Every type name other than "String" must match an OracleDbType member name
-                ' exactly, or Enum.Parse throws.
+                ' Every type name other than "String", "Integer" and "Numeric" must match an
+                ' OracleDbType member name exactly, or Enum.Parse throws.
                 Select Case colType(k)
                     Case "String"
+                        TypeParam = OracleDbType.Varchar2
+                    Case "Integer"
                         TypeParam = OracleDbType.Int32
+                    Case "Numeric"
+                        TypeParam = OracleDbType.Decimal
                     Case Else
                         TypeParam = DirectCast([Enum].Parse(GetType(OracleDbType), colType(k)), OracleDbType)
                 End Select
@@ -307,7 +310,7 @@ Friend Class DatabaseORACLE
                         Case "Integer"
                             mySP.Parameters(colName(k)).Value = Convert.ToInt32(colValue(k))
                         Case "Long"
-                            mySP.Parameters(colName(k)).Value = Convert.ToInt32(colValue(k))
+                            mySP.Parameters(colName(k)).Value = Convert.ToInt64(colValue(k))
                         Case "String"
                             mySP.Parameters(colName(k)).Value = colValue(k)
                     End Select
