@@ -173,10 +173,10 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                 ' connection string.
                 dbCon = New OleDbConnection("Provider=" & lMode & ";Data Source=" & lServer & ";" & "List=" & lCurrentListID & ";Connect Timeout=" & dbConnectTimeout.ToString & ";")
                 dbCon.Open()
-                ' A query that does not start with one of these keywords, after optional brackets
-                ' or spaces, runs through ExecuteNonQuery. A query that does match is filled into
+                ' A query that starts with one of these keywords, after optional brackets
+                ' or spaces, runs through ExecuteNonQuery. Any other query is filled into
                 ' dbDataset.
-                If System.Text.RegularExpressions.Regex.IsMatch(lInternalQuery, "^([(\s+])*(insert|delete|update|create|alter|drop|truncate|rename)([(\s+])+") = False Then
+                If System.Text.RegularExpressions.Regex.IsMatch(lInternalQuery, "^([(\s+])*(insert|delete|update|create|alter|drop|truncate|rename)([(\s+])+", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = True Then
                     lIsNonquery = True
                     dbAdapter.UpdateCommand = New OleDb.OleDbCommand(lInternalQuery, dbCon)
                     dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -210,8 +210,8 @@ Friend Class DatabaseSHAREPOINT_OLEDB
         Dim newString As String = ""
         Try
 
-            ' Splits on commas, then on single spaces. A token whose upper-case form equals a
-            ' ListName becomes "//" and sets the list ID; the last match wins. Each token gets a
+            ' Splits on commas, then on single spaces. A token that equals a ListName, ignoring
+            ' case, becomes "//" and sets the list ID; the last match wins. Each token gets a
             ' trailing space and each segment a trailing comma, so "SELECT * FROM TASKS" with a
             ' TASKS row becomes "SELECT * FROM // ,".
             For Each doc As String In Split(strQuery, ",", -1, CompareMethod.Text)
@@ -219,7 +219,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                     Dim fFound As Boolean = False
                     For Each fRow As DataRow In lSchemaTable.Rows
                         If fRow("ListPath") = "/" Then
-                            If el.ToUpper = fRow("ListName") Then
+                            If el.ToUpper = CStr(fRow("ListName")).ToUpper Then
                                 ' When no token matches, lCurrentListID keeps the ID from an
                                 ' earlier query.
                                 lCurrentListID = CStr(fRow("ListID"))
