@@ -150,7 +150,7 @@ Imports System.Text.RegularExpressions
 		On Error Resume Next
 
 		dbTrans = dbCon.BeginTransaction()
-		lTransaction = True
+		lTransaction = (Err.Number = 0)
 
 	End Sub
 
@@ -312,6 +312,9 @@ Imports System.Text.RegularExpressions
 			' ** create command
 			Dim CommandStoredProcedure As New OleDbCommand(colSPname, dbCon)
 			CommandStoredProcedure.CommandType = CommandType.StoredProcedure
+			If lTransaction Then
+				CommandStoredProcedure.Transaction = dbTrans
+			End If
 
 			' ** add inputs and outputs
 			For innerloop = 0 To colName.Length - 1
@@ -341,7 +344,7 @@ Imports System.Text.RegularExpressions
 						Case "Int"
 							CommandStoredProcedure.Parameters(colName(innerloop)).Value = Convert.ToInt32(colValue(innerloop))
 						Case "Numeric"
-							CommandStoredProcedure.Parameters(colName(innerloop)).Value = Convert.ToInt32(colValue(innerloop))
+							CommandStoredProcedure.Parameters(colName(innerloop)).Value = Convert.ToDecimal(colValue(innerloop))
 						Case "VarChar"
 							CommandStoredProcedure.Parameters(colName(innerloop)).Value = colValue(innerloop)
 					End Select
@@ -350,6 +353,10 @@ Imports System.Text.RegularExpressions
 			Next
 
 			' ** run stored procedure
+			If lReadOpen Then
+				dbRead.Close()
+				lReadOpen = False
+			End If
 			lIsNonquery = True
 			lAffectedRecords = CommandStoredProcedure.ExecuteNonQuery()
 
@@ -360,7 +367,7 @@ Imports System.Text.RegularExpressions
 			For lIndex = 0 To colDirection.Length - 1
 				If colDirection(lIndex) = "Output" Then
 					LogMessage("output parameter " & colName(lIndex) & "=" & CommandStoredProcedure.Parameters(colName(lIndex)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-					SetUserVar(colVariable(lIndex), CStr(CommandStoredProcedure.Parameters(colName(lIndex)).Value))
+					SetUserVar(colVariable(lIndex), If(IsDBNull(CommandStoredProcedure.Parameters(colName(lIndex)).Value), "", CStr(CommandStoredProcedure.Parameters(colName(lIndex)).Value)))
 				End If
 			Next
 
@@ -397,6 +404,7 @@ Imports System.Text.RegularExpressions
 				Exit For
 			End If
 		Next
+		Dim blnTable As Boolean = blnServeR
 		If blnServeR Then
 			For Each ls In lstrSplit
 				blnServeR = False
@@ -413,7 +421,7 @@ Imports System.Text.RegularExpressions
 		End If
 
 		If Not blnServeR Then
-			If Query("DROP TABLE " & strTable) Then
+			If Not blnTable OrElse Query("DROP TABLE " & strTable) Then
 				If Query("CREATE TABLE " & strTable & " (strServer VarChar(50), strInstance VarChar(2))") Then
 					LogMessage(">>> Created Pairing Partner table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
 					Return True
@@ -455,6 +463,7 @@ CreatePartnerTable_Error:
 				Exit For
 			End If
 		Next
+		Dim blnTable As Boolean = blnServeR
 		If blnServeR Then
 			For Each ls In lstrSplit
 				blnServeR = False
@@ -471,7 +480,7 @@ CreatePartnerTable_Error:
 		End If
 
 		If Not blnServeR Then
-			If Query("DROP TABLE " & strTable) Then
+			If Not blnTable OrElse Query("DROP TABLE " & strTable) Then
 				If Query("CREATE TABLE " & strTable & " (strHash VarChar(50), strServer VarChar(50), strInstance VarChar(2))") Then
 					LogMessage(">>> Created Pairing Hashing table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
 					Return True
