@@ -168,12 +168,14 @@ Friend Class DatabaseXML
 
             For i = 0 To xlines.Length - 1
                 xlinestr = xlines(i)
-                ' A line that begins with an xmlns: declaration is bound to the fixed prefix "sp",
-                ' not to its own prefix. The declaration is then cut from the line so the loop
+                ' A line that begins with an xmlns: declaration is bound to its own prefix and also
+                ' to the fixed prefix "sp". The declaration is then cut from the line so the loop
                 ' below does not register it a second time.
                 If Regex.IsMatch(xlinestr, "^xmlns:.+=.*$", RegexOptions.IgnoreCase) Then
                     ' This takes the quoted value after the "=" as the namespace URI.
-                    xMAN.AddNamespace("sp", Regex.Replace(xlinestr, "(.*)=(\s*|^)""(.+)""(\s*|$)", "$3"))
+                    Dim lLineNamespace As String = Regex.Replace(xlinestr, "^xmlns:[^\s=]+\s*=\s*""([^""]*)"".*$", "$1", RegexOptions.IgnoreCase)
+                    xMAN.AddNamespace("sp", lLineNamespace)
+                    xMAN.AddNamespace(Regex.Replace(xlinestr, "^xmlns:([^\s=]+)\s*=.*$", "$1", RegexOptions.IgnoreCase), lLineNamespace)
                     LogMessage("XML namespace added: " & Regex.Replace(xlinestr, ":(.+)=(.*)", ":$1"), modCommonAll.LogMessageEnum.eNormal, gAutoLog)
                     xlinestr = Regex.Replace(xlinestr, "^xmlns:[^=]+=\s*""[^""]*""", "")
                 End If
