@@ -92,8 +92,9 @@ Public Class IconNodeRoot
     ''' The size the user drags is replaced by the content size, keeping only the start point.
     ''' </summary>
     Protected Overrides Sub UpdateCreate(ByVal current As System.Drawing.PointF)
+        Dim start As PointF = MyBase.Bounds.Location
         MyBase.UpdateCreate(current)
-        MyBase.Bounds = New RectangleF(current, CalculateSize)
+        MyBase.Bounds = New RectangleF(start, CalculateSize)
     End Sub
 
 
