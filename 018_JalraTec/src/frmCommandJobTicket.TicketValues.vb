@@ -52,10 +52,12 @@ Partial Public Class frmCommandJobTicket
 
                 End If
             Catch ex As Exception
-                ' Errors are not shown in interactive mode. Otherwise they always go to the log,
+                ' Errors are shown to the user in interactive mode. Otherwise they always go to the log,
                 ' even when gAutoLog is off.
                 If bInteractive = False Then
                     LogMessage(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(111970) & ex.Message, LogMessageEnum.eError, True)
+                Else
+                    System.Windows.Forms.MessageBox.Show(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(111970) & ex.Message)
                 End If
             End Try
         End If
@@ -97,6 +99,8 @@ Partial Public Class frmCommandJobTicket
             Catch ex As Exception
                 If bInteractive = False Then
                     LogMessage(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(112200) & ex.Message, LogMessageEnum.eError, True)
+                Else
+                    System.Windows.Forms.MessageBox.Show(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(112200) & ex.Message)
                 End If
             End Try
         End If
@@ -143,6 +147,8 @@ Partial Public Class frmCommandJobTicket
         Catch ex As Exception
             If bInteractive = False Then
                 LogMessage(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(112310) & ex.Message, LogMessageEnum.eError, True)
+            Else
+                System.Windows.Forms.MessageBox.Show(esmiSECghiXXOHjvrI.eNQ3Jf6G6vENo1KFlF.eacsfnmlb(112310) & ex.Message)
             End If
         End Try
     End Sub
