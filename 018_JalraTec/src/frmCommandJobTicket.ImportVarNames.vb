@@ -126,6 +126,7 @@ Partial Public Class frmCommandJobTicket
             Else
                 ' The handle is closed below only when this open succeeds.
                 If OpenWEBDatabase(gDatabasePresets.Item(dataPresetSharepoint), True, False) = True Then
+                    Try
 
 
                     If gDatabase("File").Exists(txtJobTicket.Text, cDBTypeSamePath) Then
@@ -166,9 +167,9 @@ Partial Public Class frmCommandJobTicket
 
 
                             Dim strLine As String
-                            ' Split without a delimiter splits on single spaces. Runs of spaces
+                            ' The text is split on line breaks, one line per entry. Blank lines
                             ' give empty tokens, which the next check skips.
-                            For Each strLine In Split(CStr(gDatabase("File").LoadTXTFile(0, 0, txtJobTicket.Text, Nothing, Nothing).Values.Item(0).Item(0) & ""))
+                            For Each strLine In Regex.Split(CStr(gDatabase("File").LoadTXTFile(0, 0, txtJobTicket.Text, Nothing, Nothing).Values.Item(0).Item(0) & ""), "\r?\n")
                                 If strLine <> "" Then
 
 
@@ -192,7 +193,9 @@ Partial Public Class frmCommandJobTicket
 
                         End If
                     End If
+                    Finally
                     dbCloseHandle(dataPresetSharepoint)
+                    End Try
 
                 End If
             End If
