@@ -20,7 +20,7 @@ Partial Public Class frmCommandJobTicket
                     .cmbReadVar1.Items.Add("<" & varVariable.varName & ">")
                     .cmbReadVar2.Items.Add("<" & varVariable.varName & ">")
                     .cmbReadVar3.Items.Add("<" & varVariable.varName & ">")
-                    .cmbWriteJobTicketVar2.Items.Add("<" & varVariable.varName & ">")
+                    .cmbReadVar4.Items.Add("<" & varVariable.varName & ">")
                     .cmbReadVar5.Items.Add("<" & varVariable.varName & ">")
                 Next
             End If
@@ -212,7 +212,7 @@ Partial Public Class frmCommandJobTicket
                         ' part of the regex pattern.
                         If Regex.IsMatch(line, "<\s*IN" & VarName & "\s*=\s*.") Then
                             sr.Close()
-                            Return Regex.Replace(line, "(.+<\s*IN" & VarName & ")(\s*=\s*)(.*?)(?=.\s*\>)", "$3")
+                            Return Regex.Replace(line, "(.*<\s*IN" & VarName & ")(\s*=\s*)(.*?)(?=.\s*\>)", "$3")
                         End If
                     Loop
                 End Using
