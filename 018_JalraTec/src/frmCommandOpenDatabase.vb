@@ -1,12 +1,13 @@
 Public Class frmCommandOpenDatabase
     Dim myPopup As New ContextMenuStrip
 
-    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
+    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
 
     Const SQL_SUCCESS As Integer = 0
     Const SQL_FETCH_NEXT As Integer = 1
 
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
+    Private Declare Function SQLFreeEnv Lib "ODBC32.DLL" (ByVal env As IntPtr) As Short
 
     Private Sub LoadDSN()
         ' Loads ODBC datasources into combo as DSN
@@ -14,7 +15,7 @@ Public Class frmCommandOpenDatabase
         Dim sDSN As String, sDesc As String
         Dim nDSNLen As Short, nDescLen As Short
         Dim nReturn As Short
-        Dim henv As Integer
+        Dim henv As IntPtr
         ' A return of -1 means no ODBC environment could be allocated, and the combo then stays
         ' empty.
         If Not (SQLAllocEnv(henv) = -1) Then
@@ -31,6 +32,7 @@ Public Class frmCommandOpenDatabase
                 ' A blank or empty name is skipped.
                 If sDSN <> Space(nDSNLen) Then cmbDSN.Items.Add(sDSN)
             Loop
+            SQLFreeEnv(henv)
         End If
     End Sub
 
