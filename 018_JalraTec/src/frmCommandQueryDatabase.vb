@@ -286,7 +286,7 @@ lOpenDatabase_cleanup:
         ' empty string, so this also guards against no selection.
         If listStatements.SelectedItem <> "" Then
             txtQuery.Focus()
-            SendKeys.Send(listStatements.SelectedItem)
+            SendKeys.Send(SendReplace(listStatements.SelectedItem))
             navMain.SelectedPage = pageQuery
         End If
     End Sub
@@ -448,6 +448,7 @@ listTables_SelectedIndexChanged_err:
                     If Not gDatabase("LOGGING").dbCON.Query("INSERT INTO " & gConfiguration.LogQueryTable & " (LogEntry, fldTimestamp, fldQuery) VALUES ('" & iCount.ToString & "','" & Format(Now, "dd-MMM-yyyy HH:mm:ss") & "','" & Replace(lQuery, "'", "''") & "')") Then
                         gLogQueries = False
                         MessageBox.Show("ERROR in Log2Database: " & gDatabase("LOGGING").dbCON.ErrorMessage, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        dbCloseHandle("LOGGING")
                     End If
                 End If
             End If
@@ -458,6 +459,10 @@ listTables_SelectedIndexChanged_err:
         Exit Sub
 ExecutePreview_err:
         MessageBox.Show(Err.Description(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If Me.localDatabase IsNot Nothing Then Me.localDatabase.dbCON.Close()
+        Me.localDatabase = Nothing
+        Me.Cursor = Cursors.Default
+        Me.sbInfo.Text = ""
     End Sub
     Private Sub listStatements_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listStatements.MouseDown
         If e.Button = MouseButtons.Right Then
@@ -503,7 +508,7 @@ ExecutePreview_err:
 
     Private Sub mnuAddToQueryFunctions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddToQueryFunctions.Click
         txtQuery.Focus()
-        SendKeys.Send(listFunctions.SelectedItem & " ")
+        SendKeys.Send(SendReplace(listFunctions.SelectedItem) & " ")
         navMain.SelectedPage = pageQuery
     End Sub
 
@@ -572,9 +577,9 @@ ExecutePreview_err:
                             Me.listFunctions.Items.Add(db.dbCON.Read("strFunction"))
                             FunctionDescription.Add(db.dbCON.Read("strDescription").ToString)
                         Loop
-                        db.dbCON.Close()
-                        db = Nothing
                     End If
+                    db.dbCON.Close()
+                    db = Nothing
                 End If
             End If
         End If
@@ -631,7 +636,7 @@ ExecutePreview_err:
 
     Private Sub mnuFunctionsAdd2Interactive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFunctionsAdd2Interactive.Click
         txtInteractive.Focus()
-        SendKeys.Send(listFunctions.SelectedItem & " ")
+        SendKeys.Send(SendReplace(listFunctions.SelectedItem) & " ")
     End Sub
 
     Private Sub tsPreviewAutosizeColumns_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsPreviewAutosizeColumns.Click
