@@ -38,7 +38,7 @@ Partial Public Class frmCommandTracking
 
         If OpenWEBDatabase(gDatabasePresets(DB_CASETRACKING), True, False) Then
 
-            If gDatabase(DB_CASETRACKING).Connection.GetDataSet("select * from wflow_steps where p_ID=" & Quote + cmbUpdateStepFlowName.Text.Replace(Quote, Quote & Quote) + Quote + " and wflow_group=" & Quote + cmbUpdateStepGroup.Text.Replace(Quote, Quote & Quote) + Quote) Then
+            If gDatabase(DB_CASETRACKING).Connection.GetDataSet("select * from wflow_steps where wflow_name=" & Quote + cmbUpdateStepFlowName.Text.Replace(Quote, Quote & Quote) + Quote + " and wflow_group=" & Quote + cmbUpdateStepGroup.Text.Replace(Quote, Quote & Quote) + Quote) Then
 
                 ' The list is cleared only after the query succeeds, so a failed query keeps the
                 ' previous steps.
