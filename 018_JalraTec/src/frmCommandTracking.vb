@@ -154,7 +154,7 @@ Partial Public Class frmCommandTracking
         ' section reads "1|Sales-Monthly-0|".
         gData = gData & Me.txtAddGroupName.Text & "-"
         gData = gData & Me.txtAddGroupDescription.Text & "-"
-        If pbCreateGroup.Checked = True Then
+        If chkEnableDeleteGroup.Checked = True Then
             gData = gData & "1|"
         Else
             gData = gData & "0|"
@@ -184,7 +184,7 @@ Partial Public Class frmCommandTracking
                 If gridrow.Index < gridTrackingGroupStepsAddFlow.Rows.Count Then
                     ' Each row adds "first;second-". For example, two rows give "1;Load-2;Check-"
                     ' before the closing "|".
-                    gData = gData & gridrow.Cells(0).Value.ToString() & ";" & gridrow.Cells(1).Value.ToString() & "-"
+                    gData = gData & Convert.ToString(gridrow.Cells(0).Value) & ";" & gridrow.Cells(1).Value.ToString() & "-"
                 End If
             Else
                 Exit For
