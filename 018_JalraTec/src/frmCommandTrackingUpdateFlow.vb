@@ -92,7 +92,7 @@ Partial Public Class frmCommandTrackingUpdateFlow
         If OpenWEBDatabase(gDatabasePresets("Data"), True, False) Then
             ' Apostrophes are doubled so the group name stays inside its quoted literal, e.g.
             ' O'Neil becomes O''Neil.
-            If gDatabase("Data").GetTableSchema("ZALDEVO_MANGER_FLOW_NAME <> '' AND ZALDEVO_MANGER_FLOW_GROUP = '" & cmbFlowGroup.Text.Replace("'", "''") & "'") Then
+            If gDatabase("Data").GetTableSchema("JALRATEC_WORK_DETAILED", "ZALDEVO_MANGER_FLOW_NAME <> '' AND ZALDEVO_MANGER_FLOW_GROUP = '" & cmbFlowGroup.Text.Replace("'", "''") & "'") Then
                 For Each row As DataRow In gDatabase("Data").Tables("JALRATEC_WORK_DETAILED").Rows
                     cmbFlowName.Items.Add(row!ZALDEVO_MANGER_FLOW_NAME & "")
                 Next row
