@@ -124,6 +124,8 @@ Public Class frmCommandTrackingUpdateStep
                 If gSelectedWorkflow.TrackingStep <> 0 AndAlso gSelectedWorkflow.TrackingStep <= listSteps.Items.Count Then
                     listSteps.SelectedIndex = gSelectedWorkflow.TrackingStep - 1
                 End If
+            Else
+                InitSteps()
             End If
 
             dbCloseHandle("WEB")
