@@ -143,10 +143,10 @@ Public Class frmCommandrsExport2File
 
     Private Sub CheckUpdateExtension(strExt As String)
 
-        If Not txtOutputfile.Text = "" Then
+        If Not txtOutputfile.Text = "" And Not txtOutputfile.Text.Contains(Chr(34)) Then
             ' Only the extension is replaced. For example, "C:\out\res.csv" with "pdf" gives
-            ' "C:\out\res.pdf". Empty text is left empty.
-            Me.txtOutputfile.Text = IO.Path.GetDirectoryName(txtOutputfile.Text) & "\" & IO.Path.GetFileNameWithoutExtension(txtOutputfile.Text) & "." & strExt
+            ' "C:\out\res.pdf". Empty text, or text with a double quote, is left as it is.
+            Me.txtOutputfile.Text = IO.Path.Combine(IO.Path.GetDirectoryName(txtOutputfile.Text), IO.Path.GetFileNameWithoutExtension(txtOutputfile.Text) & "." & strExt)
         End If
 
     End Sub
