@@ -62,6 +62,15 @@ Public Class frmCommandrsFunction
             ErrorProvider1.SetError(cmbFunction, "")
         End If
 
+        For Each optBox As TextBox In New TextBox() {txtOption1, txtOption2, txtOption3}
+            If optBox.Text.Contains("]|[") Then
+                ErrorProvider1.SetError(optBox, "Option may not contain ""]|[""!")
+                Exit Sub
+            Else
+                ErrorProvider1.SetError(optBox, "")
+            End If
+        Next
+
         ' Fields are joined with "]|[" in the same order Load reads them from garrData (0 to 5),
         ' e.g. "DB1]|[DB2]|[Cumul]|[a]|[b]|[c". A value containing "]|[" would shift every later
         ' field.
