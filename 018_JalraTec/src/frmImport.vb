@@ -21,8 +21,8 @@ Public Class frmImport
             Case "FST-Pro v6"
                 panelQuestionLite.Visible = False
                 panelQuestion1.Visible = True
-                ' On switching to v6, the directory panel follows optSpecifyDir.
-                If optSpecifyDir.Checked = True Then
+                ' On switching to v6, the directory panel follows optAll.
+                If optAll.Checked = True Then
                     panelQuestion2.Visible = True
                 Else
                     panelQuestion2.Visible = False
@@ -37,6 +37,7 @@ Public Class frmImport
 
         ' The directory question only applies when importing all files.
         panelQuestion2.Visible = True
+        If optAll.Checked AndAlso optDefaultDir.Checked Then cmdImport.Enabled = True
     End Sub
 
     Private Sub optJustOne_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optJustOne.CheckedChanged
@@ -62,7 +63,7 @@ Public Class frmImport
 
     Private Sub txtSelectedFile_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSelectedFile.TextChanged
         ' cmdImport starts disabled. Each of the three path boxes enables or disables it from its
-        ' own text alone, so the box changed last decides.
+        ' own text alone, and choosing the default directory enables it, so the last change decides.
         If txtSelectedFile.Text <> "" Then
             cmdImport.Enabled = True
         Else
@@ -112,6 +113,7 @@ Public Class frmImport
         lblSelectDir.Visible = False
         txtDirectory.Visible = False
         cmdBrowseDir.Visible = False
+        If optDefaultDir.Checked Then cmdImport.Enabled = True
     End Sub
 
     Private Sub optSpecifyDir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optSpecifyDir.CheckedChanged
@@ -263,13 +265,13 @@ Public Class frmImport
             End Select
 
 ' Reached on every path past the confirmation, including not-found errors and abort. It restores
-' the controls and sets DialogResult OK.
+' the controls and sets DialogResult OK unless a not-found error is shown.
 thisExit:
             cmdCancel.Enabled = True
             cmdImport.Text = "Start &Import"
             stMain.Text = ""
             Cursor = Cursors.Default
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If Not lblError.Visible Then Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
 
     End Sub
