@@ -127,7 +127,12 @@ Public Class frmLogin
             End If
 
             If Username.ToUpper = "ADMIN" Then
-                Dim oValue As Object = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Settings", True).GetValue("AdminPassword")
+                Dim oValue As Object = Nothing
+                Using oKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Settings", False)
+                    If oKey IsNot Nothing Then
+                        oValue = oKey.GetValue("AdminPassword")
+                    End If
+                End Using
                 sStoredPassword = ""
                 If oValue IsNot Nothing Then
                     sStoredPassword = oValue.ToString
@@ -267,7 +272,7 @@ SkipNext:
         '' Draw "old" version of picture, unfaded
         '' 
 
-        If Me._fadeOpacity < 100 Then
+        If Me._fadeOpacity < 1.0F Then
             If Me.oldImage IsNot Nothing Then
                 e.Graphics.DrawImageUnscaled(Me.oldImage, Point.Empty)
             End If
