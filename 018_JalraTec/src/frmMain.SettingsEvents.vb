@@ -128,12 +128,12 @@ Partial Public Class frmMain
         If gStartup Then
             If orgOrigin IsNot Nothing And orgDestination IsNot Nothing Then
                 tmpLink = diaWorkflow.Factory.CreateDiagramLink(orgOrigin, orgDestination)
-                ' HyperLink carries the branch of an OnCondition link. With no outgoing link
+                ' HyperLink carries the branch of an OnCondition link. With no other outgoing link
                 ' listed, the new one is True; otherwise it takes the opposite of the first listed
                 ' link. If that link is neither "T" nor "F", the new link keeps its default colour
                 ' and labels.
                 If orgOrigin.Command = "OnCondition" Then
-                    If orgOrigin.OutgoingLinks.Count = 0 Then
+                    If orgOrigin.OutgoingLinks.Count <= 1 Then
                         tmpLink.Pen.Color = Color.Green
                         tmpLink.HyperLink = "T"
                         tmpLink.ToolTip = "True"
