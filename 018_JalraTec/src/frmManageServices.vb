@@ -223,6 +223,7 @@ ErrorHandler:
     Private Sub listServices_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles listServices.KeyDown
         Select Case e.KeyCode
             Case Keys.F2    'F2 - Change Description
+                If listServices.SelectedItem Is Nothing Then Exit Sub
                 ServiceChangeDescription(listServices.SelectedItem.TagString.Substring(listServices.SelectedItem.TagString.IndexOf(":") + 1, listServices.SelectedItem.TagString.Length - listServices.SelectedItem.TagString.IndexOf(":") - 1), listServices.SelectedItem)
         End Select
     End Sub
@@ -324,6 +325,7 @@ ErrorHandler:
             cmdClose.Enabled = False
 
             bAbort = False
+            tmrTimeout.Enabled = False
             tmrTimeout.Enabled = True
 
             sc.Start()
@@ -349,6 +351,7 @@ ErrorHandler:
 
                 ' ServiceController caches Status after the first read. A new controller is
                 ' created on each pass so the next check reads the current state.
+                sc.Dispose()
                 sc = New ServiceController
                 sc.MachineName = "."
                 sc.ServiceName = strServiceName
@@ -370,8 +373,10 @@ ErrorHandler:
             cmdClose.Enabled = True
             stLabel.Text = ""
 
-            ' A disabled timer means the wait timed out. On an abort the timer is still enabled,
-            ' so the code takes the other branch.
+            If bAbort = True Then Return False
+
+            ' A disabled timer means the wait timed out. An abort has already returned False
+            ' above.
             If tmrTimeout.Enabled = False Then
                 If bQuiet = False Then
                     MessageBox.Show("Timeout starting service " & sc.ServiceName, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -394,6 +399,9 @@ ErrorHandler:
 ' Once the message has been shown, the function falls through and returns False.
 ErrorHandler:
         MessageBox.Show(Err.Description, "ServiceStart", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        listServices.Enabled = True
+        cmdRefresh.Text = "&Refresh"
+        cmdClose.Enabled = True
     End Function
 
 
@@ -417,6 +425,7 @@ ErrorHandler:
             cmdClose.Enabled = False
 
             bAbort = False
+            tmrTimeout.Enabled = False
             tmrTimeout.Enabled = True
             sc.Stop()
 
@@ -434,6 +443,7 @@ ErrorHandler:
                 lItem.EnsureVisible()
                 listServices.Refresh()
 
+                sc.Dispose()
                 sc = New ServiceController
                 sc.MachineName = "."
                 sc.ServiceName = strServiceName
@@ -452,6 +462,8 @@ ErrorHandler:
             cmdRefresh.Text = "&Refresh"
             cmdClose.Enabled = True
             stLabel.Text = ""
+
+            If bAbort = True Then Return False
 
             If tmrTimeout.Enabled = False Then
                 If bQuiet = False Then
@@ -474,6 +486,9 @@ ErrorHandler:
 
 ErrorHandler:
         MessageBox.Show(Err.Description, "ServiceStop", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        listServices.Enabled = True
+        cmdRefresh.Text = "&Refresh"
+        cmdClose.Enabled = True
     End Function
 
     Private Sub ServiceRestart(ByVal strServiceName As String, ByVal lItem As LidorSystems.IntegralUI.Lists.ListBoxItem)
@@ -544,6 +559,7 @@ ErrorHandler:
             ' Suppresses the timeout box for each service so one slow service does not stop the
             ' batch with a dialog.
             bQuiet = True
+            bAbort = False
 
             For i = 1 To gInfo.NumDaemons
                 If ServiceInstalled(gInfo.ServiceName & i.ToString) = True And ServiceDisabled(gInfo.ServiceName & i.ToString) = False Then
@@ -590,6 +606,7 @@ ErrorHandler:
         If MessageBox.Show("Are you sure you want to stop all services?", "Stop Services", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
             bQuiet = True
+            bAbort = False
 
             For i = 1 To gInfo.NumDaemons
                 If ServiceInstalled(gInfo.ServiceName & i.ToString) = True And ServiceDisabled(gInfo.ServiceName & i.ToString) = False Then
@@ -619,6 +636,7 @@ ErrorHandler:
         If MessageBox.Show("Are you sure you want to restart all services?", "Restart Services", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
             bQuiet = True
+            bAbort = False
 
             For i = 1 To gInfo.NumDaemons
                 If ServiceInstalled(gInfo.ServiceName & i.ToString) = True And ServiceDisabled(gInfo.ServiceName & i.ToString) = False Then
