@@ -354,7 +354,7 @@ Partial Public Class frmProperties
             gSelectedWorkflow.TriggerType = enumTriggerType.eStartup
         ElseIf gSelectedWorkflow.Interval = "*ON-SHUTDOWN*" Then
             gSelectedWorkflow.TriggerType = enumTriggerType.eShutdown
-        ElseIf gSelectedWorkflow.Interval.Contains(":FIXED") Then
+        ElseIf gSelectedWorkflow.Interval = "*FIXED*" OrElse gSelectedWorkflow.Interval.Contains(":FIXED") Then
             gSelectedWorkflow.TriggerType = enumTriggerType.eFixed
         Else
             gSelectedWorkflow.TriggerType = enumTriggerType.eNormal
