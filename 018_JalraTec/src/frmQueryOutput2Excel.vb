@@ -57,12 +57,12 @@ Public Class frmQueryOutput2Excel
 
                     If txtClearCellsStart.Text.Length = 1 Then
                         iStartColumn = Asc(txtClearCellsStart.Text.ToUpper) - 64
-                    Else
+                    ElseIf txtClearCellsStart.Text.Length > 1 Then
                         iStartColumn = (Asc(txtClearCellsStart.Text.Substring(0, 1).ToUpper) - 64) * 26 + (Asc(txtClearCellsStart.Text.Substring(1, 1).ToUpper) - 64)
                     End If
                     If txtClearCellsEnd.Text.Length = 1 Then
                         iEndColumn = Asc(txtClearCellsEnd.Text.ToUpper) - 64
-                    Else
+                    ElseIf txtClearCellsEnd.Text.Length > 1 Then
                         iEndColumn = (Asc(txtClearCellsEnd.Text.Substring(0, 1).ToUpper) - 64) * 26 + (Asc(txtClearCellsEnd.Text.Substring(1, 1).ToUpper) - 64)
                     End If
 
@@ -139,15 +139,14 @@ Public Class frmQueryOutput2Excel
                                 Else
                                     iColumn = (Asc(Me.txtStartCell.Text.Substring(0, 1).ToUpper) - 64) * 26 + (Asc(txtStartCell.Text.Substring(1, 1).ToUpper) - 64) + iCount
                                 End If
-                                ' The sequence number comes from the sheet row, not a counter.
-                                ' With headers it is iRow - 1, so start row 1 gives 1, 2, 3; start
-                                ' row 5 gives 5, 6, 7. Without headers it is iRow itself.
+                                ' The sequence number is the sheet row counted from the first data
+                                ' row, so it starts at 1 whatever the start row is.
                                 If chkAddColumnNames.Checked Then
-                                    If objExcel.UpdateCell(iRow, iColumn, (iRow - 1).ToString) = False Then
+                                    If objExcel.UpdateCell(iRow, iColumn, (iRow - CInt(Me.txtStartRow.Text)).ToString) = False Then
                                         Exit Sub
                                     End If
                                 Else
-                                    If objExcel.UpdateCell(iRow, iColumn, iRow.ToString) = False Then
+                                    If objExcel.UpdateCell(iRow, iColumn, (iRow - CInt(Me.txtStartRow.Text) + 1).ToString) = False Then
                                         Exit Sub
                                     End If
                                 End If
