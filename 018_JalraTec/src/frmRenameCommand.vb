@@ -84,7 +84,7 @@ Public Class frmRenameCommand
 		End If
 
 		If cLabel.Contains("#" & lNode.ID & ": ") Then
-			cLabel = cLabel.Substring(("#" & lNode.ID & ": ").Length + 2, cLabel.Length - ("#" & lNode.ID & ": ").Length - 2)
+			cLabel = cLabel.Substring(cLabel.IndexOf("#" & lNode.ID & ": ") + ("#" & lNode.ID & ": ").Length)
 		End If
 		orgLabel = cLabel
 
