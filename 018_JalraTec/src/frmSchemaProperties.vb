@@ -10,7 +10,7 @@ Public Class frmSchemaProperties
         Public strFormat As String
         Public strSeparator As String
         Public strEncoding As String
-        Public cColumns As Collection
+        Public cColumns As New Collection
     End Class
 
     ''' <summary>
@@ -89,9 +89,9 @@ Public Class frmSchemaProperties
                                 ' fewer delimiters than the index raises, and the entries already
                                 ' added are kept.
                                 clSchemaEntries.strName = Split(Split(strCurrentEntry, "<defs>", -1, CompareMethod.Text)(0), "<name>", -1, CompareMethod.Text)(0)
-                                clSchemaEntries.strFormat = Split(Split(strCurrentEntry, "<format>", -1, CompareMethod.Text)(0), "<generalinfo>", -1, CompareMethod.Text)(1)
-                                clSchemaEntries.strEncoding = Split(Split(strCurrentEntry, "<defs>", -1, CompareMethod.Text)(0), "<encoding>", -1, CompareMethod.Text)(2)
-                                clSchemaEntries.strSeparator = Split(Split(strCurrentEntry, "<defs>", -1, CompareMethod.Text)(0), "<separator>", -1, CompareMethod.Text)(3)
+                                clSchemaEntries.strFormat = Split(Split(strCurrentEntry, "<format>", -1, CompareMethod.Text)(0), "<name>", -1, CompareMethod.Text)(1)
+                                clSchemaEntries.strEncoding = Split(Split(strCurrentEntry, "<encoding>", -1, CompareMethod.Text)(0), "<format>", -1, CompareMethod.Text)(1)
+                                clSchemaEntries.strSeparator = Split(Split(strCurrentEntry, "<separator>", -1, CompareMethod.Text)(0), "<encoding>", -1, CompareMethod.Text)(1)
 
                                 Dim strTempList3() = Split(Split(strCurrentEntry, "<format>", -1, CompareMethod.Text)(1), "<def>", -1, CompareMethod.Text)
                                 Dim strCurrentColumn As String
@@ -101,10 +101,10 @@ Public Class frmSchemaProperties
                                         Dim clsColumn As New clsColumn
 
                                         clsColumn.colName = Split(strCurrentColumn, "<datatype>", -1, CompareMethod.Text)(0)
-                                        clsColumn.colDataType = Split(strCurrentColumn, "<datasize>", -1, CompareMethod.Text)(1)
+                                        clsColumn.colDataType = Split(Split(strCurrentColumn, "<datasize>", -1, CompareMethod.Text)(0), "<datatype>", -1, CompareMethod.Text)(1)
                                         ' CInt raises on a non-numeric width, which ends the whole
                                         ' load in the Catch.
-                                        clsColumn.colDataSize = CInt(Split(strCurrentColumn, "<fieldname>", -1, CompareMethod.Text)(2))
+                                        clsColumn.colDataSize = CInt(Split(Split(strCurrentColumn, "<fieldname>", -1, CompareMethod.Text)(0), "<datasize>", -1, CompareMethod.Text)(1))
 
                                         clSchemaEntries.cColumns.Add(clsColumn)
 
@@ -174,7 +174,7 @@ Public Class frmSchemaProperties
                                             ' combo item so that setting cmbFormat.Text later
                                             ' selects it.
                                             If (Strings.Left(clSchemaEntries.strFormat, 9).ToUpper = "DELIMITED") Then
-                                                clSchemaEntries.strSeparator = System.Text.RegularExpressions.Regex.Replace(strRemainder, "[\s]*(delimted[\s]*)[:][\s]*", "")
+                                                clSchemaEntries.strSeparator = System.Text.RegularExpressions.Regex.Replace(strRemainder, "[\s]*(delimited[\s]*)[:][\s]*", "", RegexOptions.IgnoreCase)
                                                 clSchemaEntries.strFormat = "Delimited Text"
                                             End If
 
@@ -308,17 +308,17 @@ Public Class frmSchemaProperties
 
                         Dim count As Integer = 1
 
-                        dataWriter.WriteLine(".name:" & lEntry.strName & " <br>")
-                        ' A delimited entry writes its separator in place of the format text.
+                        dataWriter.WriteLine("schema: " & lEntry.strName)
+                        ' A delimited entry writes "delimited:" followed by its separator as the format text.
                         If (lEntry.strFormat = "Delimited Text") Then
-                            dataWriter.WriteLine(".format: " & lEntry.strSeparator & "; <br>")
+                            dataWriter.WriteLine(".format: delimited: " & lEntry.strSeparator)
                         Else
                             dataWriter.WriteLine(".format: " & lEntry.strFormat)
                         End If
                         dataWriter.WriteLine(".encoding:" & lEntry.strEncoding)
 
                         For Each column In lEntry.cColumns
-                            dataWriter.WriteLine("#.def " & count.ToString & ":" & column.colName & " " & column.colDataType & " " & column.colDataSize.ToString)
+                            dataWriter.WriteLine(".def" & count.ToString & ": " & column.colName & " " & column.colDataType & " " & column.colDataSize.ToString)
                             count += 1
                         Next
 
