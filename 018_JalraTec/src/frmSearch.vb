@@ -10,6 +10,13 @@ Public Class frmSearch
     End Sub
 
     Private Sub DoFind(ByVal strRE As String)
+        Try
+            Dim reTest As New Regex(strRE)
+        Catch ex As ArgumentException
+            MessageBox.Show(ex.Message, Me.Text)
+            Return
+        End Try
+
         Me.cmdFind.Text = "...abort"
         stLabel.Text = "Searching....."
         ' The search runs on the UI thread, so the status strip is repainted by hand before the
@@ -48,7 +55,9 @@ Public Class frmSearch
 
         ' The whole file is tested as one string with Multiline on, so ^ and $ match at each line
         ' and a file is listed at most once however often it matches.
-        If Regex.IsMatch(sr.ReadToEnd, strRE, opt) = True Then
+        Dim strText As String = sr.ReadToEnd
+        sr.Close()
+        If Regex.IsMatch(strText, strRE, opt) = True Then
             Dim lsi As New LidorSystems.IntegralUI.Lists.ListBoxItem
             lsi.Content = CreateContent(GetDescription(strFilename), IO.Path.GetFileName(strFilename))
             ' The full path is kept on the item; double-click and the context menu load it into
@@ -63,7 +72,7 @@ Public Class frmSearch
     End Sub
 
     Private Function GetDescription(ByVal strFilename As String) As String
-        Dim sr As New StreamReader(strFilename, Encoding.Default)
+        Using sr As New StreamReader(strFilename, Encoding.Default)
 
         Do While sr.EndOfStream = False
             Dim str As String = sr.ReadLine()
@@ -74,6 +83,7 @@ Public Class frmSearch
                 Return Regex.Replace(str, "FileScanTitle=(.*)", "$1")
             End If
         Loop
+        End Using
 
         Return ""
     End Function
@@ -135,6 +145,7 @@ Public Class frmSearch
     End Sub
 
     Private Sub cmOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmOpenFile.Click
+        If Me.listResult.SelectedItems.Count = 0 Then Return
         gInifile = Me.listResult.SelectedItem.TagString
         Reload()
         dInstance = "0"
