@@ -1,7 +1,7 @@
 Public Class frmSeparatorProperties
 
     ''' <summary>
-    ''' These are only filled on OK or Enter; closing from the title bar leaves iCanceled False.
+    ''' These are only filled on OK or Enter; closing from the title bar leaves iCanceled True.
     ''' </summary>
     Friend strName As String
     Friend strDescription As String
@@ -40,6 +40,7 @@ Public Class frmSeparatorProperties
 
     Private Sub frmInput_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Focus is set in Shown, since the box cannot take focus before the form is visible.
+        iCanceled = True
         txtData.Focus()
     End Sub
 
