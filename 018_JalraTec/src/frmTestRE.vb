@@ -28,9 +28,13 @@ Public Class frmTestRE
 
         ' Shows "True" or "False" from Boolean.ToString. An empty pattern matches any text, so it
         ' reports True. A pattern that fails to parse makes IsMatch throw ArgumentException.
-        Me.txtResult.Text = Regex.IsMatch( _
-                        Me.txtTestString.Text, _
-                        Me.txtRE.Text).ToString
+        Try
+            Me.txtResult.Text = Regex.IsMatch( _
+                            Me.txtTestString.Text, _
+                            Me.txtRE.Text).ToString
+        Catch ex As ArgumentException
+            Me.txtResult.Text = ex.Message
+        End Try
 
     End Sub
 
@@ -46,10 +50,14 @@ Public Class frmTestRE
         ' In the replacement text, $1 or ${name} inserts a captured group and $$ gives a literal
         ' $. If nothing matches, the text comes back unchanged. An empty pattern matches at every
         ' position, so "ab" with replacement "-" gives "-a-b-".
-        Me.txtResult.Text = Regex.Replace( _
-            Me.txtTestString.Text, _
-            Me.txtRE.Text, _
-            Me.txtReplaceString.Text)
+        Try
+            Me.txtResult.Text = Regex.Replace( _
+                Me.txtTestString.Text, _
+                Me.txtRE.Text, _
+                Me.txtReplaceString.Text)
+        Catch ex As ArgumentException
+            Me.txtResult.Text = ex.Message
+        End Try
 
     End Sub
 
