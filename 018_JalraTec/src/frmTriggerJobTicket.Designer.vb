@@ -314,6 +314,7 @@ Partial Class frmTriggerJobTicket
         'sbStatus
         '
         Me.sbStatus.Font = New System.Drawing.Font("", 9.0!)
+        Me.sbStatus.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.txtStatusInfo})
         Me.sbStatus.Location = New System.Drawing.Point(0, 403)
         Me.sbStatus.Name = "sbStatus"
         Me.sbStatus.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
