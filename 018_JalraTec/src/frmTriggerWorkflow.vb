@@ -3,7 +3,7 @@ Imports JalraTec.Localization
 Public Class frmTriggerWorkflow
     Public setupData As String
 
-    Private Sub frmTriggerWorkflow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmTriggerWorkflow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim wf As clsWorkflow
         Dim sp() As String
 
