@@ -18,7 +18,9 @@ Public Class frmWebUpdate
         lblVersion.Text = Application.ProductVersion
         lblNewVersion.Text = gInfo.WebUpdateVersion
         WebBrowser.Navigate(gInfo.WebUpdatePath)
-        Dim blnCheck As Object = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Manager", True).GetValue("WebUpdate")
+        Dim keyManager As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Manager", True)
+        Dim blnCheck As Object = keyManager.GetValue("WebUpdate")
+        If Not IsNothing(keyManager) Then keyManager.Close()
         ' With no stored value, the box keeps its designer state, unchecked.
         If Not IsNothing(blnCheck) Then
             chkDisable.Checked = Not (CBool(blnCheck))
