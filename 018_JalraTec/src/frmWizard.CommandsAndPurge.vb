@@ -275,7 +275,7 @@ Partial Public Class frmWizard
             'Browse Folder
             With Me.FolderBrowserDialog1
                 If txtSourcePurge.Text <> "" And Not txtSourcePurge.Text.Contains("<") Then
-                    .SelectedPath = IO.Path.GetDirectoryName(txtSourcePurge.Text)
+                    .SelectedPath = txtSourcePurge.Text
                 End If
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     txtSourcePurge.Text = .SelectedPath
