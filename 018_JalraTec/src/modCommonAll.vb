@@ -118,7 +118,7 @@ Module modCommonAll
         On Error GoTo L1
 
         Dim TextLine As String
-        Dim objReader As IO.StreamReader
+        Dim objReader As IO.StreamReader = Nothing
         Dim ID As String
         Dim values As String
         Dim currentblock As String
@@ -347,13 +347,13 @@ Module modCommonAll
                                     _newClsDB.dbUID = strDB(4)
                                     _newClsDB.dbPWD = strDB(5)
                                     _newClsDB.dbDB = strDB(6)
-                                    _newClsDB.dbConnectionTimeout = strDB(7)
-                                    _newClsDB.dbQueryTimeout = strDB(8)
-                                    _newClsDB.dbDescription = strDB(9)
-                                    _newClsDB.dbServer = strDB(10)
-                                    _newClsDB.dbUseLogonIdentity = strDB(11)
-                                    _newClsDB.dbPersistSecurityInfo = strDB(12)
-                                    _newClsDB.dbTrustedConnection = strDB(13)
+                                    If strDB.Length > 7 Then _newClsDB.dbConnectionTimeout = strDB(7)
+                                    If strDB.Length > 8 Then _newClsDB.dbQueryTimeout = strDB(8)
+                                    If strDB.Length > 9 Then _newClsDB.dbDescription = strDB(9)
+                                    If strDB.Length > 10 Then _newClsDB.dbServer = strDB(10)
+                                    If strDB.Length > 11 Then _newClsDB.dbUseLogonIdentity = strDB(11)
+                                    If strDB.Length > 12 Then _newClsDB.dbPersistSecurityInfo = strDB(12)
+                                    If strDB.Length > 13 Then _newClsDB.dbTrustedConnection = strDB(13)
                                     ' Presets are keyed by name, so a second preset with the same
                                     ' name raises an error and ends the load.
                                     gDatabasePresets.Add(_newClsDB, _newClsDB.dbName)
@@ -564,6 +564,7 @@ Module modCommonAll
         Exit Sub
 
 L1:
+        If objReader IsNot Nothing Then objReader.Close()
         MessageBox.Show(Err.Description, "ConfigurationLoad", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
@@ -656,10 +657,10 @@ L1:
                 ' trimming. An indented remark is handled by the regex below instead.
                 If Left(aLine, 2) <> "--" Then 'ignore "remarks"
                     aLine = aLine.Trim(" "c) 'ignore leading and traling spaces
-                    ' The greedy first group makes the regex drop only the text from the last "--"
-                    ' on the line. For example, "a -- b -- c" keeps "a -- b ". Each kept line is
+                    ' The lazy first group makes the regex drop the text from the first "--"
+                    ' on the line. For example, "a -- b -- c" keeps "a ". Each kept line is
                     ' followed by a space so that the joined lines stay separate words.
-                    query = query & System.Text.RegularExpressions.Regex.Replace(aLine, "(.*)(--.*)", "$1") & " "
+                    query = query & System.Text.RegularExpressions.Regex.Replace(aLine, "(.*?)(--.*)", "$1") & " "
                 End If
             End If
         Next
