@@ -510,7 +510,7 @@ Partial Module modImport
                             .SetValue(strCommandData(18), 33) 'Start at column
                             .SetValue(strCommandData(19), 34) 'Start at row
                             .SetValue(strCommandData(20), 35) 'Start at cell
-                            .SetValue(strCommandData(22), 36) 'End at cell
+                            .SetValue(strCommandData(21), 36) 'End at cell
                             .SetValue(strCommandData(22), 37) 'Copy to Excel 2000
                     End Select
                 End With
@@ -1173,9 +1173,9 @@ Partial Module modImport
                 With strNewString
                     .SetValue(strCommandData(0), 0) 'Command Name
                     .SetValue(strCommandData(5), 1) 'Drive Letter
-                    ' VB string literals have no escape sequences, so "\\" inserts two
-                    ' backslashes. Example: "srv" and "share" become "srv\\share".
-                    .SetValue(String.Concat(strCommandData(3), "\\", strCommandData(4)), 2) 'Path
+                    ' Joins server and share with one backslash. Example: "srv" and "share"
+                    ' become "srv\share".
+                    .SetValue(String.Concat(strCommandData(3), "\", strCommandData(4)), 2) 'Path
                     .SetValue(strCommandData(6), 3) 'User
                     .SetValue(strCommandData(7), 4) 'Password
                 End With
