@@ -11,7 +11,7 @@ Partial Module modImport
     ''' <param name="strInifile">file to be imported</param>
     ''' <remarks>The configuration is only imported and needs to be saved in order to use it</remarks>
     Friend Sub ImportLiteV1(ByVal strInifile As String)
-        Dim fstImport As StreamReader
+        Dim fstImport As StreamReader = Nothing
         Dim clsFlow As New clsWorkflow
         Dim clsVariables As New clsVariable
         Dim clsVariablesG As New clsGroups
@@ -108,10 +108,9 @@ Partial Module modImport
                 If strTemp = "[CONFIGURATION]" Then
                     blnGetCommands = True
 
-                    ' The blank line that ends the section is parsed too but matches no key. If
-                    ' end of file comes first, ReadLine returns Nothing and Regex.Replace raises,
-                    ' so the section must be followed by a blank line.
-                    Do Until strTemp = ""
+                    ' The blank line that ends the section is parsed too but matches no key. The
+                    ' section also ends at end of file.
+                    Do Until strTemp = "" OrElse fstImport.EndOfStream
 
                         strTemp = fstImport.ReadLine
                         ' The key is the text before the first "=" and the value is the rest, e.g.
@@ -196,7 +195,7 @@ Partial Module modImport
                                 Case "SCANDIRECTORY" : clsFlow.ScanDirectory = strValue
                                 Case "RUNDAYS" : clsFlow.RunDays = strValue
                                 Case "INCLUDESUBDIR" : clsFlow.IncludeSubdir = CBool(strValue)
-                                Case "OLDESTFIRST" : clsFlow.FileSortOrder = enumFileOrder.OldestFirst
+                                Case "OLDESTFIRST" : clsFlow.FileSortOrder = If(CBool(strValue), enumFileOrder.OldestFirst, enumFileOrder.NewestFirst)
                                 Case "INPUTFILTER" : clsFlow.InputFilter = strValue
                                 Case "REJECTFILTER" : clsFlow.RejectFilter = strValue
                                 ' These three are compared case-sensitively with "True". When
@@ -234,6 +233,7 @@ Partial Module modImport
                                             Select Case arrCommands(0).ToUpper
                                                 Case "ERRORACTION"
                                                     clsFlow.Commands(clsFlow.CommandsCounter).Command = "ErrorAction"
+                                                    SetVarOptionsTHEN = ""
                                                     ' abort, stop, plugin
                                                     If arrCommands(6) = "True" Then
                                                         clsFlow.Commands(clsFlow.CommandsCounter).Data &= "ABORT]|["
@@ -429,6 +429,7 @@ Partial Module modImport
 
 ErrorHandler:
         MessageBox.Show(Err.Description, "ImportLiteV1", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If fstImport IsNot Nothing Then fstImport.Close()
         LogImport("")
     End Sub
 
