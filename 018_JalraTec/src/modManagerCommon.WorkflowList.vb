@@ -236,21 +236,21 @@ LoadWorkflowsError:
             End If
         End If
 
-        ' Name and Description are joined in as they are, so any markup characters in them become
-        ' part of the item markup.
+        ' Name and Description are encoded before they are joined in, so markup characters in them
+        ' show as plain text.
         mContent = "<div><table width=""100%"" style=""align:middleleft"">"
         'comment
         If state = "separator" Then
             mContent += "<tr>" + _
                        "<td width=""100%"" style=""align:middlecenter"">" + _
                        "<font face=""Arial"" size=""9"" color=" + """" + stateColor + """>" + _
-                       "<b>--[" + lWorkflow.Name + "]--</b>" + "</font></td>"
+                       "<b>--[" + EncodeItemText(lWorkflow.Name) + "]--</b>" + "</font></td>"
 
             mContent += "</tr>"
             mContent += "<tr>" + _
             "<td style=""align:middleright"">" + _
             "<font face=""Arial"" size=""8"" color=" + """" + descColor + """>" + _
-            lWorkflow.Description + "</font>" + _
+            EncodeItemText(lWorkflow.Description) + "</font>" + _
             "</td>"
             mContent += "</tr>"
 
@@ -271,7 +271,7 @@ LoadWorkflowsError:
                 "</td>"
 
                 mContent += "<td width=""100%""><font face=""Arial"" size=""10""><b>" + _
-                         lWorkflow.Name + _
+                         EncodeItemText(lWorkflow.Name) + _
                          "</b></font></td>"
                 mContent += "<td style=""align:topright"">" + _
                             "<font face=""Arial"" size=""8"" color=" + """" + stateColor + """>" + _
@@ -283,7 +283,7 @@ LoadWorkflowsError:
                 mContent += "<tr>"
 
                 mContent += "<td><font face=""Arial"" size=""8"" color=" + """" + descColor + """>" + _
-                            lWorkflow.Description + _
+                            EncodeItemText(lWorkflow.Description) + _
                             "</font></td>"
                 mContent += "<td style=""align=bottomright"">" + _
                             "<font face=""Arial"" size=""8"" color=" + """" + intervalColor + """>" + _
@@ -301,7 +301,7 @@ LoadWorkflowsError:
                 "</td>"
 
                 mContent += "<td width=""100%""><font face=""Arial"" size=""10""><b>" + _
-                         lWorkflow.Name + _
+                         EncodeItemText(lWorkflow.Name) + _
                          "</b></font></td>"
                 mContent += "<td style=""align:topright"">" + _
                             "<font face=""Arial"" size=""8"" color=" + """" + descColor + """>" + _
@@ -313,7 +313,7 @@ LoadWorkflowsError:
                 mContent += "<tr>"
 
                 mContent += "<td><font face=""Arial"" size=""8"" color=" + """" + descColor + """>" + _
-                            lWorkflow.Description + _
+                            EncodeItemText(lWorkflow.Description) + _
                             "</font></td>"
                 mContent += "<td style=""align=bottomright"">" + _
                             "<font face=""Arial"" size=""8"" color=" + """" + intervalColor + """>" + _
@@ -386,6 +386,11 @@ ReorderWorkflowsError:
 
         GetUpperIndex = iIndex
 
+    End Function
+
+    Friend Function EncodeItemText(ByVal sText As String) As String
+        If sText Is Nothing Then Return String.Empty
+        Return sText.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;").Replace("""", "&quot;")
     End Function
 #End Region
 
