@@ -324,9 +324,9 @@ errorHandler:
                 For i = 0 To aLoadWorkflow.Length - 2
                     aTempArray = aLoadWorkflow(i).Split("#"c)
                     For j = 0 To .Nodes.Count - 1
-                        cNewRootNode = DirectCast(.Nodes(j), IconNode)
+                        cNewRootNode = TryCast(.Nodes(j), IconNode)
 
-                        If cNewRootNode.CommandIndex = CInt(aTempArray(0)) Then
+                        If cNewRootNode IsNot Nothing AndAlso cNewRootNode.CommandIndex = CInt(aTempArray(0)) Then
                             FromObjekt = .Nodes.Item(j)
                             Exit For
                         End If
@@ -349,8 +349,8 @@ errorHandler:
                     End If
 
                     For j = 0 To .Nodes.Count - 1
-                        cNewRootNode = DirectCast(.Nodes(j), IconNode)
-                        If cNewRootNode.CommandIndex = ToCommandIndex Then
+                        cNewRootNode = TryCast(.Nodes(j), IconNode)
+                        If cNewRootNode IsNot Nothing AndAlso cNewRootNode.CommandIndex = ToCommandIndex Then
                             ToObjekt = .Nodes.Item(j)
                             Exit For
                         End If
