@@ -349,8 +349,8 @@ ErrorHandler:
                     ' a string.
                     vSortKey = CallByName(lMinItem, psKeyPropertyName, VbGet).ToString
                     ' The item is re-added with a key so lookups by key still work after the move.
-                    ' A duplicate or failing key raises, and the handler ends the sort silently
-                    ' with that item already removed.
+                    ' A duplicate or failing key raises, and the handler puts the item back
+                    ' without a key and ends the sort silently.
                     col.Add(lMinItem, vSortKey, i)
                 Else
                     ' Add the item with the value of its MyKey property as key
@@ -365,6 +365,8 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
+
+        If Not lMinItem Is Nothing Then col.Add(lMinItem, , , iMinIndex - 1)
 
     End Sub
 
