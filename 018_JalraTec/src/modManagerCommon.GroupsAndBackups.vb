@@ -316,11 +316,11 @@ PROC_ERR:
         ' the backup.
         For iLoop = 1 To gInfo.NumDaemons
             If File.Exists(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & iLoop.ToString & ".ini") Then
-                File.Copy(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & iLoop.ToString & ".ini", strDirectory & "\" & strNewDir & "\" & gInfo.ConfigIni & iLoop.ToString & ".ini")
+                File.Copy(gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & iLoop.ToString & ".ini", strDirectory & "\" & strNewDir & "\" & gInfo.ConfigIni & iLoop.ToString & ".ini", True)
             End If
         Next iLoop
 
-        If File.Exists(gInfo.StartupDir & "\Config\" & gInfo.SharedIni) Then File.Copy(gInfo.StartupDir & "\Config\" & gInfo.SharedIni, strDirectory & "\" & strNewDir & "\" & gInfo.SharedIni)
+        If File.Exists(gInfo.StartupDir & "\Config\" & gInfo.SharedIni) Then File.Copy(gInfo.StartupDir & "\Config\" & gInfo.SharedIni, strDirectory & "\" & strNewDir & "\" & gInfo.SharedIni, True)
         ' The info file holds two lines: the optional description, then the backup time in the
         ' current culture's format.
         outFile = New System.IO.StreamWriter(strDirectory & "\" & strNewDir & "\info", False, Encoding.Default)
@@ -333,6 +333,7 @@ PROC_ERR:
         Return
 
 PROC_ERR:
+        frmMessage.Close()
         MessageBox.Show(Err.Description, "DoAutoBackup", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
     End Sub
