@@ -113,7 +113,7 @@ Partial Module modManagerCommon
                                 ' non-empty value at 4k+1 whose target at 4k+2 does not start with
                                 ' "PLUGIN" sends control to the workflow named at 4k+3, for k = 0
                                 ' to 6.
-                                If strCommands(1) <> "" And strCommands(2).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(1) <> "" And Left(strCommands(2), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -121,7 +121,7 @@ Partial Module modManagerCommon
                             If strCommands.Length > 6 Then
                                 strID = strCommands(7)
 
-                                If strCommands(5) <> "" And strCommands(6).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(5) <> "" And Left(strCommands(6), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -129,7 +129,7 @@ Partial Module modManagerCommon
                             If strCommands.Length > 10 Then
                                 strID = strCommands(11)
 
-                                If strCommands(9) <> "" And strCommands(10).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(9) <> "" And Left(strCommands(10), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -137,7 +137,7 @@ Partial Module modManagerCommon
                             If strCommands.Length > 14 Then
                                 strID = strCommands(15)
 
-                                If strCommands(13) <> "" And strCommands(14).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(13) <> "" And Left(strCommands(14), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -145,7 +145,7 @@ Partial Module modManagerCommon
                             If strCommands.Length > 18 Then
                                 strID = strCommands(19)
 
-                                If strCommands(17) <> "" And strCommands(18).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(17) <> "" And Left(strCommands(18), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -153,7 +153,7 @@ Partial Module modManagerCommon
                             If strCommands.Length > 22 Then
                                 strID = strCommands(23)
 
-                                If strCommands(21) <> "" And strCommands(22).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(21) <> "" And Left(strCommands(22), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -161,7 +161,7 @@ Partial Module modManagerCommon
                             If strCommands.Length > 26 Then
                                 strID = strCommands(27)
 
-                                If strCommands(25) <> "" And strCommands(26).Substring(0, 6) <> "PLUGIN" Then
+                                If strCommands(25) <> "" And Left(strCommands(26), 6) <> "PLUGIN" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -171,7 +171,7 @@ Partial Module modManagerCommon
 
                                 ' The final group is tested differently: its target is at 30 and
                                 ' its workflow name at 31, and "DISABLED" also skips the check.
-                                If strCommands(30).Substring(0, 6) <> "PLUGIN" And strCommands(30) <> "DISABLED" Then
+                                If Left(strCommands(30), 6) <> "PLUGIN" And strCommands(30) <> "DISABLED" Then
                                     If CheckScanner(strID) = False Then GoTo MISSING_SCANNER
                                 End If
                             End If
@@ -276,10 +276,10 @@ PROC_ERR:
                 End If
             End If
 
-            ' The variable text is used as a regex pattern and every occurrence is removed, so a
+            ' The escaped variable text is used as a regex pattern and every occurrence is removed, so a
             ' variable used twice is checked once. A Nothing strData throws and ends in the error
             ' box, returning False.
-            strData = Regex.Replace(strData, strVar, "")
+            strData = Regex.Replace(strData, Regex.Escape(strVar), "")
         End While
 
         Return True
