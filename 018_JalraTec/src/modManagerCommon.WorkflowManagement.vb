@@ -209,7 +209,7 @@ L0:
             Exit Sub
         End If
 
-        If WorkflowCheckName(gUserInput) Then
+        If gUserInput.ToUpper = gSelectedWorkflow.Name.ToUpper OrElse WorkflowCheckName(gUserInput) Then
             Dim iCount As Integer
             Dim cData() As String
             Dim oWorkflow As clsWorkflow
@@ -268,17 +268,21 @@ L0:
                                     cData(10) = gUserInput
                                     Call UpdateIconNode(MyIcn, cData)
                                 End If
+                            Case "SetWorkflow"
+                                If cData(1) = strOldName Then
+                                    cData(1) = gUserInput
+                                    Call UpdateIconNode(MyIcn, cData)
+                                End If
                             ' SelectCase carries eight cases, four fields apart. A type field at
                             ' 2, 6, 10 ... 30 that names a workflow is followed by the workflow
                             ' name at 3, 7, 11 ... 31.
                             Case "SelectCase"
                                 If cData(2) <> "" Then
-                                    ' Substring(0, 8) needs a type field of at least 8 characters.
-                                    ' A shorter non-empty field raises an error that jumps to L0
-                                    ' after the earlier updates have already been applied. Here
+                                    ' A type field shorter than 8 characters simply does not
+                                    ' match. Here
                                     ' the field must start with WORKFLOW, while the
                                     ' stored-workflow loop below accepts it anywhere in the field.
-                                    If cData(2).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(2).StartsWith("WORKFLOW") Then
                                         If cData(3) = strOldName Then
                                             cData(3) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -286,7 +290,7 @@ L0:
                                     End If
                                 End If
                                 If cData(6) <> "" Then
-                                    If cData(6).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(6).StartsWith("WORKFLOW") Then
                                         If cData(7) = strOldName Then
                                             cData(7) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -294,7 +298,7 @@ L0:
                                     End If
                                 End If
                                 If cData(10) <> "" Then
-                                    If cData(10).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(10).StartsWith("WORKFLOW") Then
                                         If cData(11) = strOldName Then
                                             cData(11) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -302,7 +306,7 @@ L0:
                                     End If
                                 End If
                                 If cData(14) <> "" Then
-                                    If cData(14).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(14).StartsWith("WORKFLOW") Then
                                         If cData(15) = strOldName Then
                                             cData(15) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -310,7 +314,7 @@ L0:
                                     End If
                                 End If
                                 If cData(18) <> "" Then
-                                    If cData(18).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(18).StartsWith("WORKFLOW") Then
                                         If cData(19) = strOldName Then
                                             cData(19) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -318,7 +322,7 @@ L0:
                                     End If
                                 End If
                                 If cData(22) <> "" Then
-                                    If cData(22).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(22).StartsWith("WORKFLOW") Then
                                         If cData(23) = strOldName Then
                                             cData(23) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -326,7 +330,7 @@ L0:
                                     End If
                                 End If
                                 If cData(26) <> "" Then
-                                    If cData(26).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(26).StartsWith("WORKFLOW") Then
                                         If cData(27) = strOldName Then
                                             cData(27) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -334,7 +338,7 @@ L0:
                                     End If
                                 End If
                                 If cData(30) <> "" Then
-                                    If cData(30).Substring(0, 8) = "WORKFLOW" Then
+                                    If cData(30).StartsWith("WORKFLOW") Then
                                         If cData(31) = strOldName Then
                                             cData(31) = gUserInput
                                             Call UpdateIconNode(MyIcn, cData)
@@ -394,8 +398,8 @@ L0:
                                 cData(10) = gUserInput
                                 Call UpdateWorkflowName(oWorkflow, iCount, cData)
                             End If
-                        ' Only the stored workflows are searched for SetWorkflow; the diagram loop
-                        ' above has no such case.
+                        ' SetWorkflow holds the workflow name in field 1, as in the diagram loop
+                        ' above.
                         Case "SetWorkflow"
                             If cData(1) = strOldName Then
                                 cData(1) = gUserInput
@@ -487,19 +491,21 @@ L0:
     Private Sub UpdateWorkflowName(ByVal lWorkflow As clsWorkflow, ByVal cIndex As Integer, ByVal cData() As String)
         lWorkflow.Commands(cIndex).Data = ""
         Dim xData As String
-        ' Every field is followed by "]|[", including the last, so {"A","B"} becomes "A]|[B]|[".
+        ' Fields are joined with "]|[", so {"A","B",""} becomes "A]|[B]|[" again.
         For Each xData In cData
             lWorkflow.Commands(cIndex).Data = lWorkflow.Commands(cIndex).Data & xData & "]|["
         Next
+        lWorkflow.Commands(cIndex).Data = lWorkflow.Commands(cIndex).Data.Substring(0, lWorkflow.Commands(cIndex).Data.Length - 3)
     End Sub
 
     Private Sub UpdateIconNode(ByVal lNode As IconNode, ByVal cData() As String)
         lNode.CommandData = ""
         Dim xData As String
-        ' Same rebuild as UpdateWorkflowName: {"A","B"} becomes "A]|[B]|[".
+        ' Same rebuild as UpdateWorkflowName: {"A","B",""} becomes "A]|[B]|[" again.
         For Each xData In cData
             lNode.CommandData = lNode.CommandData & xData & "]|["
         Next
+        lNode.CommandData = lNode.CommandData.Substring(0, lNode.CommandData.Length - 3)
     End Sub
 
     Friend Function WorkflowCheckName(ByVal strName As String) As Boolean
