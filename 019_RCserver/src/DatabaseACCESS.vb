@@ -233,7 +233,7 @@ Class DatabaseACCESS
 	End Function
 
 	Public Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
-		Dim tSQLcommand As OdbcCommand
+		Dim tSQLcommand As OdbcCommand = Nothing
 		Dim lStartDate As Date = Nothing
 		Dim ii As Integer
 		Dim lEndDate As Date = Nothing
@@ -272,11 +272,13 @@ Class DatabaseACCESS
 							tSQLcommand.Parameters(colName(ii)).Value = CDec(colValue(ii))
 						Case "Double"
 							tSQLcommand.Parameters(colName(ii)).Value = CDbl(colValue(ii))
-						Case "Integer"
+						Case "Integer", "Int"
 							tSQLcommand.Parameters(colName(ii)).Value = Convert.ToInt32(colValue(ii))
 						Case "Long"
 							tSQLcommand.Parameters(colName(ii)).Value = Convert.ToInt32(colValue(ii))
-						Case "String"
+						Case "BigInt"
+							tSQLcommand.Parameters(colName(ii)).Value = Convert.ToInt64(colValue(ii))
+						Case "String", "VarChar", "NVarChar", "Text", "NText"
 							tSQLcommand.Parameters(colName(ii)).Value = colValue(ii)
 					End Select
 				End If
@@ -291,12 +293,14 @@ Class DatabaseACCESS
 			lLastTimeDuration = CInt(tTimeDuration.TotalMilliseconds)
 			' ... Retrieve the return values and set the corresponding variables
 			For ii = 0 To colDirection.Length - 1
-				If colDirection(ii) = "Output" Then LogMessage("  " & colName(ii) & " = " & tSQLcommand.Parameters(colName(ii)).Value.ToString, LogMessageEnum.eNormal, gAutoLog) : SetUserVar(colVariable(ii), CStr(tSQLcommand.Parameters(colName(ii)).Value)) ' Write out the output returned
+				If colDirection(ii) = "Output" Then LogMessage("  " & colName(ii) & " = " & Convert.ToString(tSQLcommand.Parameters(colName(ii)).Value), LogMessageEnum.eNormal, gAutoLog) : SetUserVar(colVariable(ii), Convert.ToString(tSQLcommand.Parameters(colName(ii)).Value)) ' Write out the output returned
 			Next
 
 		Catch ex As Exception
 			lErrorMessage = "RunStoredProcedure: " & ex.Message
 			Return False
+		Finally
+			If tSQLcommand IsNot Nothing Then tSQLcommand.Dispose()
 		End Try
 
 		Return True
