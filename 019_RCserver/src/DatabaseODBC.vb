@@ -180,7 +180,7 @@ Friend Class DatabaseODBC
 
             ' The pattern is not anchored, so any statement containing SELECT, including an INSERT
             ' ... SELECT, is run through Fill instead of ExecuteNonQuery.
-            If Not Regex.IsMatch(sqlQuery, "\s*(SELECT)") Then
+            If Not Regex.IsMatch(sqlQuery, "\s*(SELECT)", RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OdbcCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -258,11 +258,11 @@ Friend Class DatabaseODBC
                             sCommand.Parameters(colName(cntr)).Value = CType(colValue(cntr), Decimal)
                         Case "Double"
                             sCommand.Parameters(colName(cntr)).Value = CType(colValue(cntr), Double)
-                        Case "Integer"
+                        Case "Int"
                             sCommand.Parameters(colName(cntr)).Value = Convert.ToInt32(colValue(cntr))
                         Case "VarChar"
-                            CType(sCommand.Parameters(colName(cntr)), OdbcParameter).Value = Convert.ToInt32(colValue(cntr))
-                        Case "String"
+                            CType(sCommand.Parameters(colName(cntr)), OdbcParameter).Value = colValue(cntr)
+                        Case "NVarChar"
                             sCommand.Parameters(colName(cntr)).Value = colValue(cntr)
                     End Select
                 End If
@@ -278,7 +278,7 @@ Friend Class DatabaseODBC
             For cntr = 0 To colDirection.Length - 1
                 If colDirection(cntr) = "Output" Then
                     LogMessage("Database[ODBC]::RunStoredProcedure::SP returned OUTPUT variable #" & colName(cntr) & "#=>" & sCommand.Parameters(colName(cntr)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(cntr), CStr(sCommand.Parameters(colName(cntr)).Value))
+                    SetUserVar(colVariable(cntr), Convert.ToString(sCommand.Parameters(colName(cntr)).Value))
                 End If
             Next
         Catch e As Exception
@@ -299,7 +299,7 @@ Friend Class DatabaseODBC
         Try
             Dim strSubstitute As String = "_Partner"
             ' Each piece of the split substitute is an expected column name.
-            Dim strName() As String = strSubstitute.Split("_"c)
+            Dim strName() As String = strSubstitute.Split(New Char() {"_"c}, StringSplitOptions.RemoveEmptyEntries)
             Dim odbcTable As DataTable = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
             Dim found As Boolean = False
             Dim name As String
@@ -362,7 +362,7 @@ Friend Class DatabaseODBC
         Dim newRow As DataRow
         Try
             Dim strSubstitute As String = "_Hash"
-            Dim strName() As String = strSubstitute.Split("_"c)
+            Dim strName() As String = strSubstitute.Split(New Char() {"_"c}, StringSplitOptions.RemoveEmptyEntries)
             Dim odbcTable As DataTable = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
             Dim found As Boolean = False
             Dim name As String
