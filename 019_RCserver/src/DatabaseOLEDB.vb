@@ -210,7 +210,7 @@ Imports System.Data.OleDb
 				dbAdapter = New OleDbDataAdapter
 				
 				' Chek if it's a nonquery
-				If Not Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^SELECT") Then
+				If Not Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*SELECT", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
 					lIsNonquery = True
 
 					' Opera a nonquery
@@ -304,15 +304,23 @@ Imports System.Data.OleDb
 					'convert numeric variable types
 					If (colType(i) = "integer") Then
 						type = OleDbType.Integer
+					ElseIf (colType(i) = "datetime") Then
+						type = OleDbType.DBTimeStamp
 					Else
-						type = CType(System.Enum.Parse(GetType(OleDbType), colType(i)), OleDbType)
+						type = CType(System.Enum.Parse(GetType(OleDbType), colType(i), True), OleDbType)
 					End If
 					
 					'Add the parameter
 					dbSP.Parameters.Add(colName(i), type, Convert.ToInt32(colSize(i)))
 					
 					'Establish the direction
-					dbSP.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
+					If colDirection(i) = "in" Then
+						dbSP.Parameters(colName(i)).Direction = ParameterDirection.Input
+					ElseIf colDirection(i) = "out" Then
+						dbSP.Parameters(colName(i)).Direction = ParameterDirection.Output
+					Else
+						dbSP.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
+					End If
 					
 					If colDirection(i) = "in" Then
 						' Input variable
@@ -320,10 +328,10 @@ Imports System.Data.OleDb
 						Select Case colType(i)
 							Case "char" : dbSP.Parameters(colName(i)).Value = CChar(colValue(i))
 							Case "datetime" : dbSP.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
-							Case "integer" : dbSP.Parameters(colName(i)).Value = CDec(colValue(i))
+							Case "integer" : dbSP.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
 							Case "double" : dbSP.Parameters(colName(i)).Value = CDbl(colValue(i))
-							Case "numeric" : dbSP.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-							Case "single" : dbSP.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
+							Case "numeric" : dbSP.Parameters(colName(i)).Value = CDec(colValue(i))
+							Case "single" : dbSP.Parameters(colName(i)).Value = CSng(colValue(i))
 							Case "varchar" : dbSP.Parameters(colName(i)).Value = colValue(i)
 						End Select
 					End If
