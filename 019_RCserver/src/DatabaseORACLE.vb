@@ -163,8 +163,9 @@ Imports Oracle.DataAccess.Client
 
             dbAdapter = New OracleDataAdapter
             ' A statement that starts with letters followed by a space, tab, CR, LF or '|' goes
-            ' through Fill as a query; anything else runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "^[a-zA-Z]+[ |\t|\n|\r]") = False Then
+            ' through Fill as a query unless it starts with insert, update or delete; anything
+            ' else runs through ExecuteNonQuery.
+            If Regex.IsMatch(sqlQuery, "^[a-zA-Z]+[ |\t|\n|\r]") = False OrElse Regex.IsMatch(sqlQuery, "^(insert|update|delete)[ \t\n\r]", RegexOptions.IgnoreCase) Then
                 'Nonquery statement. Use DataAdapter.Update method.
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OracleCommand(sqlQuery, dbCon)
@@ -239,20 +240,22 @@ Imports Oracle.DataAccess.Client
 
                 'Set data type
                 If colType(pIndex) = "xmltype" Then
+                    dbValueType = OracleDbType.XmlType
+                ElseIf colType(pIndex) = "int" OrElse colType(pIndex) = "integer" Then
                     dbValueType = OracleDbType.Int32
                 Else
-                    ' Enum.Parse is case-sensitive, so the type string must match an OracleDbType
-                    ' member name exactly.
-                    dbValueType = [Enum].Parse(GetType(OracleDbType), colType(pIndex))
+                    ' Enum.Parse ignores case here, so the type string must match an OracleDbType
+                    ' member name apart from case.
+                    dbValueType = [Enum].Parse(GetType(OracleDbType), colType(pIndex), True)
                 End If
                 oraCmd.Parameters.Add(colName(pIndex), dbValueType, Convert.ToInt32(colSize(pIndex)))
                 ' The direction string must name a ParameterDirection member, such as Input,
                 ' Output or InputOutput.
                 oraCmd.Parameters(colName(pIndex)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(pIndex))
 
-                ' Values are assigned only for "Output" parameters, and only for the type names
-                ' listed below; any other type leaves the value unset.
-                If colDirection(pIndex) = "Output" Then
+                ' Values are assigned only for parameters other than "Output", and only for the type
+                ' names listed below; any other type leaves the value unset.
+                If colDirection(pIndex) <> "Output" Then
                     LogMessage("Set parameter " & colName(pIndex) & " = " & colValue(pIndex), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(pIndex)
                         Case "char"
