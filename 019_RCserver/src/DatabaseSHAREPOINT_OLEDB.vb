@@ -46,9 +46,9 @@ Class DatabaseSHAREPOINT_OLEDB
 
     Public WriteOnly Property List() As String
         Set(ByVal value As String)
-            ' Keeps only letters, digits, underscore, slash, whitespace and hyphen; every other
+            ' Keeps only letters, digits, underscore, slash, backslash, whitespace and hyphen; every other
             ' character is removed.
-            lList = System.Text.RegularExpressions.Regex.Replace(value, "[^0-9a-zA-Z_/\s\-]", "")
+            lList = System.Text.RegularExpressions.Regex.Replace(value, "[^0-9a-zA-Z_/\\\s\-]", "")
         End Set
     End Property
 
@@ -140,6 +140,7 @@ Class DatabaseSHAREPOINT_OLEDB
             lSchemaTable.Columns.Add("ListID")
             lSchemaTable.Columns.Add("ListName")
             lSchemaTable.Columns.Add("QuickName")
+            lSchemaTable.Columns.Add("isList")
             If lList <> "" Then
                 Try
                     Dim row As DataRow
@@ -149,14 +150,15 @@ Class DatabaseSHAREPOINT_OLEDB
                         row = lSchemaTable.NewRow()
                         row("isList") = "False"
                         ' Each entry has the form "ID/Name". An entry without "/" throws at the
-                        ' (1) index; the inner Catch swallows it, so later entries are not
-                        ' registered, but Open continues.
+                        ' (1) index; the inner Catch records the error and Open returns False.
                         row("ListID") = tokenList.Split("/")(0)
                         row("ListName") = tokenList.Split("/")(1)
+                        row("QuickName") = tokenList.Split("/")(1).ToUpper
                         lSchemaTable.Rows.Add(row)
                     Next
                 Catch ex As Exception
-
+                    lErrorMessage = "ERROR:" + ex.Message
+                    Return False
                 End Try
             End If
 
@@ -205,9 +207,9 @@ Class DatabaseSHAREPOINT_OLEDB
                 dbCon.Open()
 
 
-                ' The check is case-sensitive and allows only leading whitespace, so any statement
-                ' not starting with upper-case SELECT goes through ExecuteNonQuery.
-                If Not Regex.IsMatch(lInternalQuery, "^\s*SELECT") Then
+                ' The check is case-insensitive and allows only leading whitespace, so any statement
+                ' not starting with SELECT goes through ExecuteNonQuery.
+                If Not Regex.IsMatch(lInternalQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
                     lIsNonquery = True
                     dbAdapter.UpdateCommand = New System.Data.OleDb.OleDbCommand(lInternalQuery, dbCon)
                     dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
