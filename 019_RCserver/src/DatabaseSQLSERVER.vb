@@ -301,18 +301,21 @@ Friend Class DatabaseSQLSERVER
 
 
     Public Function XMLoutput(ByVal XMLfile As String) As Boolean
+        Dim tempfile As String = Nothing
         Try
 
             LogMessage("XML Conversion started", LogMessageEnum.eNormal, gAutoLog)
 
             ' GetTempFileName creates an empty file, which XmlWriter.Create then overwrites.
-            Dim tempfile As String = IO.Path.GetTempFileName()
+            tempfile = IO.Path.GetTempFileName()
 
             Using xmlWriter As XmlWriter = XmlWriter.Create(tempfile)
                 ' Reruns the SelectCommand of the last SELECT given to Query, so the statement
                 ' must return XML (FOR XML). After a non-SELECT call SelectCommand is Nothing and
                 ' this returns False.
-                xmlWriter.WriteNode(dbAdapter.SelectCommand.ExecuteXmlReader(), False)
+                Using xmlRdr As XmlReader = dbAdapter.SelectCommand.ExecuteXmlReader()
+                    xmlWriter.WriteNode(xmlRdr, False)
+                End Using
             End Using
             LogMessage("XMLReader obtained", LogMessageEnum.eNormal, gAutoLog)
 
@@ -326,13 +329,15 @@ Friend Class DatabaseSQLSERVER
             LogMessage("XMLdocument loaded", LogMessageEnum.eNormal, gAutoLog)
 
             doc.Save(XMLfile)
-            ' The temp file is removed only once the target file has been written.
+            ' The temp file is removed here, or in Finally when an earlier step fails.
             IO.File.Delete(tempfile)
 
             Return True
         Catch ex As Exception
             lErrorMessage = "XMLoutput Exception: " + ex.Message
             Return False
+        Finally
+            If tempfile IsNot Nothing AndAlso IO.File.Exists(tempfile) Then IO.File.Delete(tempfile)
         End Try
     End Function
 
@@ -368,21 +373,21 @@ Friend Class DatabaseSQLSERVER
                 'find for the dbtype
                 Select Case colType(i)
                     ' "integer" is mapped by hand. Every other type text must match a SqlDbType
-                    ' member name exactly, or Enum.Parse throws and the call returns False.
+                    ' member name, in any case, or Enum.Parse throws and the call returns False.
                     Case "integer"
                         dbType = SqlDbType.Int
                     Case Else
-                        dbType = CType([Enum].Parse(GetType(SqlDbType), colType(i)), SqlDbType)
+                        dbType = CType([Enum].Parse(GetType(SqlDbType), colType(i), True), SqlDbType)
                 End Select
                 CommandSQL.Parameters.Add(colName(i), dbType, Convert.ToInt32(colSize(i)))
                 ' Direction text must be a ParameterDirection member name such as Input, Output,
                 ' InputOutput or ReturnValue.
                 CommandSQL.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
 
-                ' Only parameters whose direction is exactly "ReturnValue" are given a value from
-                ' colValue.
-                If colDirection(i) = "ReturnValue" Then
-                    LogMessage("Found output parameter (" + colName(i) + "), assigning value to " + colValue(i), LogMessageEnum.eNormal, gAutoLog)
+                ' Only parameters whose direction is exactly "Input" or "InputOutput" are given a
+                ' value from colValue.
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
+                    LogMessage("Found input parameter (" + colName(i) + "), assigning value to " + colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
                     'assign for every param
                     Select Case colType(i)
@@ -417,7 +422,7 @@ Friend Class DatabaseSQLSERVER
             'process output variables
 
             For i As Integer = 0 To colDirection.Length - 1
-                If colDirection(i) = "ReturnValue" Then
+                If colDirection(i) <> "Input" Then
                     LogMessage("Found output parameter  (" + colName(i) + "), assigning value to " + CommandSQL.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' The returned value is stored as text in the user variable named by
                     ' colVariable.
@@ -435,14 +440,14 @@ Friend Class DatabaseSQLSERVER
     Public Function CheckCreatePartnerTable(ByVal strTable As String) As Boolean
         Try
             Dim found As Boolean
-            Dim strFlds As String = "DATA_##FIELD_DATE_##FIELD_TIME_##FIELD_TRANSACTION_ID"
+            Dim strFlds As String = "DATA_ID##FIELD_DATE##FIELD_TIME##FIELD_TRANSACTION_ID"
             Dim fArr As String()
             Dim dtSchema As DataTable
             Dim aRow As DataRow
             Dim strFld As String
 
             found = False
-            fArr = strFlds.Split("_"c)
+            fArr = strFlds.Split(New String() {"##"}, StringSplitOptions.None)
 
             dtSchema = dbCon.GetSchema(SqlClientMetaDataCollectionNames.Columns)
 
@@ -452,6 +457,7 @@ Friend Class DatabaseSQLSERVER
                 ' with case.
                 If aRow(2).ToString = strTable Then found = True : Exit For
             Next
+            Dim blnTable As Boolean = found
 
             If found Then
                 ' check if fields are defined here
@@ -471,9 +477,9 @@ Friend Class DatabaseSQLSERVER
             ' if not ok, recreate the entire table including indexes 
             If Not found Then
                 ' recreate everything
-                If Query("DROP TABLE [" + Replace(strTable, "]", "]]") + "]") Then
-                    ' CREATE runs only after DROP succeeded. A failed step returns False and
-                    ' leaves its reason in ErrorMessage. Recreating discards all rows, and "]" is
+                If Not blnTable OrElse Query("DROP TABLE [" + Replace(strTable, "]", "]]") + "]") Then
+                    ' CREATE runs only after DROP succeeded, or with no table to drop. A failed step returns
+                    ' False and leaves its reason in ErrorMessage. Recreating discards all rows, and "]" is
                     ' doubled so the name stays inside the brackets.
                     If Query("CREATE TABLE [" + Replace(strTable, "]", "]]") + "](" + _
                     "DATA_ID int IDENTITY NOT NULL, " + _
@@ -507,20 +513,21 @@ Friend Class DatabaseSQLSERVER
         Try
 
             Dim found As Boolean
-            Dim strFlds As String = "DATA_##FIELD_DATE_##FIELD_TIME_##COUNT_##FIELD_MD5_##FIELD_SHA1"
+            Dim strFlds As String = "DATA_ID##FIELD_DATE##FIELD_TIME##COUNT##FIELD_MD5##FIELD_SHA1"
             Dim fArr As String()
             Dim dtSchema As DataTable
             Dim aRow As DataRow
             Dim strFld As String
 
             found = False
-            fArr = strFlds.Split("_"c)
+            fArr = strFlds.Split(New String() {"##"}, StringSplitOptions.None)
 
             dtSchema = CType(dbCon.GetSchema(SqlClientMetaDataCollectionNames.Columns), DataTable)
 
             For Each aRow In dtSchema.Rows
                 If aRow(2).ToString = strTable Then found = True : Exit For
             Next
+            Dim blnTable As Boolean = found
 
             If found Then
                 ' check if fields are defined here
@@ -538,7 +545,7 @@ Friend Class DatabaseSQLSERVER
             ' if not ok, recreate the entire table including indexes 
             If Not found Then
                 ' recreate everything 
-                If Query("DROP TABLE [" + Replace(strTable, "]", "]]") + "]") Then
+                If Not blnTable OrElse Query("DROP TABLE [" + Replace(strTable, "]", "]]") + "]") Then
                     ' Same drop-then-create rule as the partner table, with the hash columns.
                     If Query("CREATE TABLE [" + Replace(strTable, "]", "]]") + "](" + _
                     "DATA_ID int IDENTITY NOT NULL, " + _
