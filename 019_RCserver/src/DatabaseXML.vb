@@ -216,7 +216,7 @@ Friend Class DatabaseXML
             Dim tempRow As DataRow
 
             'if is an output command
-            If Regex.IsMatch(sqlQuery, "[\n ]*select[\. \{\\\*\:\/\r\n\t a-zA-Z0-9_;,\$\@\(\)]*") Then
+            If Regex.IsMatch(sqlQuery, "^\s*(horizontal|vertical)(_output)?\s*;?\s*$", RegexOptions.IgnoreCase) Then
                 command = Regex.Replace(sqlQuery, "[^\w]", "").ToLower
                 If command = "horizontal" OrElse command = "horizontal_output" Then
                     lHorizontal = True
