@@ -209,7 +209,7 @@ Public Class RCserver
                 Return ServiceStart(strSessionID, poPI.ServiceName & iInstance.ToString)
             End If
         Catch ex As Exception
-
+            LogMessage("Error starting service " & ex.Message, LogMessageEnum.eError, False)
         End Try
     End Function
 
@@ -229,7 +229,7 @@ Public Class RCserver
                 Return ServiceStop(strSessionID, poPI.ServiceName & iInstance.ToString)
             End If
         Catch ex As Exception
-
+            LogMessage("Error stopping service " & ex.Message, LogMessageEnum.eError, False)
         End Try
     End Function
 
@@ -249,7 +249,7 @@ Public Class RCserver
                 Return ServiceRestart(strSessionID, String.Concat(poPI.ServiceName, iInstance.ToString))
             End If
         Catch ex As Exception
-
+            LogMessage("Error restarting service " & ex.Message, LogMessageEnum.eError, False)
         End Try
     End Function
 
@@ -350,6 +350,7 @@ Public Class RCserver
                         Return ""
                     End If
                 Else
+                    If bOption.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 OrElse bOption.Contains("\") Then Return ""
                     sLogData = New String(4) {}
                     sLogData(0) = Application.StartupPath
                     sLogData(1) = "XA--"
@@ -387,6 +388,7 @@ Public Class RCserver
                     LogMessage("Setting modified remote.ini for client " & strSessionID, LogMessageEnum.eNormal, False)
                     Return PutFile(Application.StartupPath & "XFJlbW90ZS5pbmk-", strData)
                 Else
+                    If Not CBool(gClients.Item(strSessionID).Account.SaveConfiguration) OrElse bOption.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 OrElse bOption.Contains("\") Then Return False
                     sLogData = New String(4) {}
                     sLogData(0) = "XA--"
                     sLogData(1) = poPI.ConfigIni
@@ -439,13 +441,15 @@ Public Class RCserver
             If modmain.ValidClient(strSessionID) Then
                 If File.Exists(strBackupfile) Then
                     LogMessage("Updating Backup description to " & strBackupfile & " for client " & strSessionID, LogMessageEnum.eNormal, False)
+                    Dim sParts() As String = Split(strData, "Xw--", -1, CompareMethod.Text)
+                    Dim sSecond As String = sParts(1)
                     Dim sw As New StreamWriter(strBackupfile, False, System.Text.Encoding.Default)
-                    sw.WriteLine(Split(strData, "Xw--", -1, CompareMethod.Text)(0))
-                    sw.WriteLine(Split(strData, "Xw--", -1, CompareMethod.Text)(1))
+                    sw.WriteLine(sParts(0))
+                    sw.WriteLine(sSecond)
                     sw.Close()
                     sw = Nothing
+                    Return True
                 End If
-                Return True
             End If
         Catch ex As Exception
             LogMessage("Error while updating Backup description: " & ex.Message, LogMessageEnum.eError, False)
@@ -482,7 +486,7 @@ Public Class RCserver
 
     Function BackupDelete(ByVal strSessionID As String, ByVal strBackupdir As String) As Boolean Implements IRCinterface.IRCinterface.BackupDelete
         Try
-            If modmain.ValidClient(strSessionID) Then
+            If modmain.ValidClient(strSessionID) AndAlso CBool(gClients.Item(strSessionID).Account.ManageBackups) Then
                 LogMessage("Deleting backup folder " & strBackupdir & ". Client: " & strSessionID, LogMessageEnum.eNormal, False)
                 BackupDelete = True
                 Directory.Delete(strBackupdir, True)
