@@ -257,7 +257,7 @@ Class DatabaseMYSQL
             dbAdapter = New MySqlDataAdapter
 
             ' effettua un controllo se lancia una storedprocedure CALL XXXX
-            If Not Regex.IsMatch(sqlQuery, "^.*CALL.*$") Then
+            If Not (Regex.IsMatch(sqlQuery, "^.*CALL.*$") OrElse Regex.IsMatch(sqlQuery, "^\s*SELECT\b", RegexOptions.IgnoreCase)) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New MySqlCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -346,7 +346,7 @@ Class DatabaseMYSQL
 
                 'valorizza il tipo
                 If lTipoStringa = "STRING" Then
-                    lType = MySql.Data.MySqlClient.MySqlDbType.Int32
+                    lType = MySql.Data.MySqlClient.MySqlDbType.VarChar
                 Else
                     lType = CType(MySqlDbType.Parse(GetType(MySqlDbType), colType(paramCount), True), MySqlDbType)
                 End If
@@ -358,10 +358,10 @@ Class DatabaseMYSQL
                 ' Output or InputOutput, or the parse throws and the method returns False.
                 dbAdoCmd.Parameters.Item(colName(paramCount)).Direction = CType(ParameterDirection.Parse(GetType(ParameterDirection), colDirection(paramCount)), ParameterDirection)
 
-                ' Only parameters whose direction is exactly "Output" receive a value from
-                ' colValue; a type outside the listed cases gets none.
-                If colDirection(paramCount) = "Output" Then
-                    LogMessage("Settaggio valore di uscita parametro <" & colName(paramCount) & ">=<" & colValue(paramCount), LogMessageEnum.eNormal, gAutoLog)
+                ' Only parameters whose direction is exactly "Input" or "InputOutput" receive a
+                ' value from colValue; a type outside the listed cases gets none.
+                If colDirection(paramCount) = "Input" OrElse colDirection(paramCount) = "InputOutput" Then
+                    LogMessage("Settaggio valore di ingresso parametro <" & colName(paramCount) & ">=<" & colValue(paramCount), LogMessageEnum.eNormal, gAutoLog)
 
                     Select Case colType(paramCount)
                         Case "CHAR"
