@@ -70,7 +70,11 @@ Partial Module modMain
             End With
         Catch ex As Exception
         End Try
-        Return hServiceController.Status
+        Try
+            Return hServiceController.Status
+        Finally
+            hServiceController.Dispose()
+        End Try
     End Function
 
     Private Function ServiceInstalled(ByVal strServiceName As String) As Boolean
@@ -114,9 +118,7 @@ Partial Module modMain
             While (Not (hServiceController.Status = ServiceControllerStatus.Running)) And (lTimerValue < 30)
                 System.Threading.Thread.Sleep(250)
                 System.Windows.Forms.Application.DoEvents()
-                hServiceController = New ServiceController
-                hServiceController.MachineName = "."
-                hServiceController.ServiceName = strServiceName
+                hServiceController.Refresh()
             End While
             lTimer.Stop()
             If (lTimerValue = 30) Then
@@ -145,9 +147,7 @@ Partial Module modMain
             While (Not (hServiceController.Status = ServiceControllerStatus.Stopped)) And (lTimerValue < 30)
                 System.Threading.Thread.Sleep(250)
                 System.Windows.Forms.Application.DoEvents()
-                hServiceController = New ServiceController
-                hServiceController.MachineName = "."
-                hServiceController.ServiceName = strServiceName
+                hServiceController.Refresh()
             End While
             lTimer.Stop()
             If (lTimerValue = 30) Then
