@@ -101,7 +101,9 @@ Partial Module modMain
             Dim obj As Object
             ' A missing instance key throws here, is logged, and gives "". A missing Statistics
             ' value gives "" without logging.
-            obj = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & pi.Company & "\" & pi.ProductNameShort & "\" & iInstance.ToString, True).GetValue("Statistics")
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & pi.Company & "\" & pi.ProductNameShort & "\" & iInstance.ToString, False)
+                obj = key.GetValue("Statistics")
+            End Using
             If obj Is Nothing Then
             Else
                 strStatistics = CStr(obj)
