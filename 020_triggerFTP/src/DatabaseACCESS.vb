@@ -159,9 +159,9 @@ Friend Class DatabaseACCESS
             StartDate = Now
             dbAdapter = New OdbcDataAdapter
 
-            ' Only text containing uppercase "SELECT " followed by a space is filled into a
-            ' DataSet. Anything else, lowercase selects included, runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "SELECT ") Then
+            ' Only text containing "SELECT " in any letter case, followed by a space, is filled
+            ' into a DataSet. Anything else runs through ExecuteNonQuery.
+            If Regex.IsMatch(sqlQuery, "SELECT ", RegexOptions.IgnoreCase) Then
 
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OdbcCommand(sqlQuery, dbCon)
@@ -247,8 +247,8 @@ Friend Class DatabaseACCESS
 
                     Select Case colType(rParameter)
                         Case "Bit"
-                            ' CChar keeps just the first character, so "1" becomes '1'.
-                            dbParameters.Parameters(colName(rParameter)).Value = CChar(colValue(rParameter))
+                            ' CBool reads "1" or "True" as True and "0" or "False" as False.
+                            dbParameters.Parameters(colName(rParameter)).Value = CBool(colValue(rParameter))
                         Case "DateTime"
                             dbParameters.Parameters(colName(rParameter)).Value = Convert.ToDateTime(colValue(rParameter))
                         Case "Decimal"
@@ -256,7 +256,7 @@ Friend Class DatabaseACCESS
                         Case "Double"
                             dbParameters.Parameters(colName(rParameter)).Value = CDbl(colValue(rParameter))
                         Case "BigInt"
-                            dbParameters.Parameters(colName(rParameter)).Value = Convert.ToInt32(colValue(rParameter))
+                            dbParameters.Parameters(colName(rParameter)).Value = Convert.ToInt64(colValue(rParameter))
                         Case "Int"
                             dbParameters.Parameters(colName(rParameter)).Value = Convert.ToInt32(colValue(rParameter))
                         Case "Char"
