@@ -177,7 +177,7 @@ Imports System.Text.RegularExpressions
             startTime = Now
             dbAdapter = New OleDbDataAdapter()
             '/* Check if SQL Query is a SELECT statement */
-            If Regex.IsMatch(sqlQuery, "^\s*SELECT") = False Then
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT", RegexOptions.IgnoreCase) = False Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OleDbCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -257,7 +257,7 @@ Imports System.Text.RegularExpressions
                 dbCommand.Parameters(colName(counter)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(counter)), ParameterDirection)
 
                 '/* Add stored procedure input values */
-                If colDirection(counter) = "oraDBtypeInput" Then
+                If dbCommand.Parameters(colName(counter)).Direction = ParameterDirection.Input Then
                     LogMessage("Running proc: " & colName(counter) & " : Value -> " & colValue(counter), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(counter)
                         Case "oraDBtypeChar"
@@ -274,6 +274,8 @@ Imports System.Text.RegularExpressions
                         Case "oraDBtypeVarchar2"
                             dbCommand.Parameters(colName(counter)).Value = Convert.ToInt32(colValue(counter))
                         Case "oraDBtypeVarchar"
+                            dbCommand.Parameters(colName(counter)).Value = colValue(counter)
+                        Case Else
                             dbCommand.Parameters(colName(counter)).Value = colValue(counter)
                     End Select
                 End If
@@ -297,7 +299,7 @@ Imports System.Text.RegularExpressions
 
             '/* Loop through array of parameters and display the values */
             For i = 0 To colDirection.Length - 1
-                If colDirection(i) = "oraDBtypeOutput" Then
+                If dbCommand.Parameters(colName(i)).Direction = ParameterDirection.Output Then
                     LogMessage("Returned param: " & colName(i) & " : Value -> " & dbCommand.Parameters(colName(i)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
                     ' CStr of a DBNull output throws after the procedure has already run. The
                     ' call then returns False with its changes made.
