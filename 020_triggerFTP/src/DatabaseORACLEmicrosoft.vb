@@ -205,9 +205,9 @@ Imports System.Runtime.InteropServices
             ' Initialize the data adapter
             dbAdapter = New OleDb.OleDbDataAdapter
             ' Gets if the query is update type (no results) or not
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "\bSELECT\b") Then
-                ' Reached when the text has no uppercase whole-word SELECT; the match is
-                ' case-sensitive, so a lowercase select also runs through ExecuteNonQuery.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "\bSELECT\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                ' Reached when the text has no whole-word SELECT in any letter case; such text
+                ' runs through ExecuteNonQuery.
                 lIsNonquery = True
 
                 ' Every new query needs a new Command initialization
@@ -317,7 +317,11 @@ Imports System.Runtime.InteropServices
                 ' Add parameter name, type
                 dbCmd.Parameters.Add(colName(i), dType, Convert.ToInt32(colSize(i)))
                 ' Add direction
-                dbCmd.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
+                If colDirection(i) = "IO" Then
+                    dbCmd.Parameters(colName(i)).Direction = ParameterDirection.InputOutput
+                Else
+                    dbCmd.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i), True), ParameterDirection)
+                End If
                 ' Add input value
                 If colDirection(i) = "INPUT" Then
                     ' Only INPUT rows receive a value; a type not listed below adds the parameter
@@ -328,7 +332,7 @@ Imports System.Runtime.InteropServices
                     ' to reduce the set of characters
                     If colType(i) = "char" Then
                         ' Add string value
-                        dbCmd.Parameters(colName(i)).Value = CType(colValue(i), Char)
+                        dbCmd.Parameters(colName(i)).Value = colValue(i)
                     ElseIf colType(i) = "datetime" Then
                         ' Add date value
                         dbCmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
