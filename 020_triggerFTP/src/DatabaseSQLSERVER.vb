@@ -248,7 +248,7 @@ Class DatabaseSQLSERVER
             ' This choice decides the command kind. Only the DataSet branch sets SelectCommand,
             ' which XMLoutput re-executes. Matching is case-sensitive for the two spellings listed
             ' and also hits the words inside names or literals.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "INSERT|insert|UPDATE|update|DELETE|delete") Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "INSERT|insert|UPDATE|update|DELETE|delete") Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New SqlCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -291,7 +291,7 @@ Class DatabaseSQLSERVER
 
     Public Function XMLoutput(ByVal XMLfile As String) As Boolean
 
-        Dim tempFile As String
+        Dim tempFile As String = Nothing
 
 
         Try
@@ -305,7 +305,9 @@ Class DatabaseSQLSERVER
                 ' ExecuteXmlReader runs the last Query's SelectCommand again, so that query must
                 ' return XML (FOR XML). If the last Query took the ExecuteNonQuery branch,
                 ' SelectCommand is Nothing and this fails into the Catch.
-                writer.WriteNode(dbAdapter.SelectCommand.ExecuteXmlReader, False)
+                Using reader As Xml.XmlReader = dbAdapter.SelectCommand.ExecuteXmlReader
+                    writer.WriteNode(reader, False)
+                End Using
             End Using
 
             LogMessage("Commiting changes to XML", LogMessageEnum.eNormal, gAutoLog)
@@ -318,13 +320,14 @@ Class DatabaseSQLSERVER
 
             LogMessage("Saving to XML", LogMessageEnum.eNormal, gAutoLog)
             xs.Save(XMLfile)
-            System.IO.File.Delete(tempFile)
 
             Return True
 
         Catch ex As Exception
             lErrorMessage = "Error during making XML. [" & ex.Message
             Return False
+        Finally
+            If tempFile IsNot Nothing Then System.IO.File.Delete(tempFile)
         End Try
 
     End Function
@@ -377,10 +380,10 @@ Class DatabaseSQLSERVER
                         Case ""
                             myCommand.Parameters(colName(i)).Value = CDec(colValue(i))
                         Case "UniqueIdentifier"
-                            DirectCast(myCommand.Parameters(colName(i)), SqlParameter).Value = CDbl(colValue(i))
+                            DirectCast(myCommand.Parameters(colName(i)), SqlParameter).Value = New Guid(colValue(i))
                         Case "GUID"
                             myCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-                        Case "int"
+                        Case "Int"
                             myCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
                         Case "VarChar"
                             DirectCast(myCommand.Parameters(colName(i)), SqlParameter).Value = colValue(i)
@@ -400,7 +403,7 @@ Class DatabaseSQLSERVER
             For i2 = 0 To colDirection.Length - 1
                 If colDirection(i2) = "Output" Then
                     LogMessage("Output[" & colName(i2) & "], Value[" & myCommand.Parameters(colName(i2)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(i2), CStr(myCommand.Parameters(colName(i2)).Value))
+                    SetUserVar(colVariable(i2), Convert.ToString(myCommand.Parameters(colName(i2)).Value))
                 End If
             Next
         Catch ex As Exception
@@ -429,7 +432,7 @@ Class DatabaseSQLSERVER
 
             mystr = "alias,pkey"
             Dim columnList As String = mystr
-            strColumnData = columnList.Split(New Char() {"_"c})
+            strColumnData = columnList.Split(New Char() {","c})
 
             ' In the Columns schema collection, index 2 is TABLE_NAME and index 3 is COLUMN_NAME.
             ' Table names are compared exactly and column names without regard to case.
@@ -440,6 +443,7 @@ Class DatabaseSQLSERVER
                     Exit For
                 End If
             Next
+            Dim blnTable As Boolean = bRef
 
             If bRef = True Then
                 For Each x As String In strColumnData
@@ -458,7 +462,7 @@ Class DatabaseSQLSERVER
 
             If bRef = False Then
 
-                If Query("DROP TABLE " & strTable) Then
+                If Not blnTable OrElse Query("DROP TABLE " & strTable) Then
                     If Query("CREATE TABLE " & strTable & _
                         "(" & _
                         "alias varchar(50) PRIMARY KEY," & _
@@ -495,7 +499,7 @@ Class DatabaseSQLSERVER
 
             mystr = "Filename,Hashing,EDINo,ErrMessage,RunDate"
             Dim columnList As String = mystr
-            strColumnData = columnList.Split(New Char() {"_"c})
+            strColumnData = columnList.Split(New Char() {","c})
 
             myDT = dbCon.GetSchema(SqlClientMetaDataCollectionNames.Columns)
             For Each mydrv In myDT.Rows
@@ -504,6 +508,7 @@ Class DatabaseSQLSERVER
                     Exit For
                 End If
             Next
+            Dim blnTable As Boolean = bRef
 
             If bRef = True Then
                 For Each x As String In strColumnData
@@ -524,7 +529,7 @@ Class DatabaseSQLSERVER
 
             If bRef = False Then
 
-                If Query("DROP TABLE " & strTable) Then
+                If Not blnTable OrElse Query("DROP TABLE " & strTable) Then
                     If Query("CREATE TABLE " & strTable & _
                         "(" & _
                         "filename varchar(200) PRIMARY KEY, " & _
