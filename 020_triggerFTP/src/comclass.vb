@@ -459,8 +459,8 @@ Public Class comClass
     End Sub
 
     Public Sub Properties(ByVal CommandData As String)
+        Dim f As KryptonForm = Nothing
         Try
-            Dim f As New KryptonForm
             If CommandData <> "" Then
                 ' ReDim Preserve sizes gData to MAXDATA + 1 elements. Extra fields are dropped,
                 ' and missing ones are added as Nothing, so the dialog can index any slot up to
@@ -482,10 +482,11 @@ Public Class comClass
             Else
                 lSetupCanceled = True
             End If
-            f.Dispose()
         Catch ex As Exception
             ' Errors during setup are shown to the user instead of being logged.
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If f IsNot Nothing Then f.Dispose()
         End Try
     End Sub
 
