@@ -289,9 +289,9 @@ Partial Public Class frmTriggerSetup
         Select Case cmbSecurity.Text
             ' Changing the security mode overwrites any port the user typed with that mode's
             ' default. A mode not listed here leaves the port as it is.
-            Case (Briderix.PowerTCP.Ftp.Security.None).ToString, (Briderix.PowerTCP.Ftp.Security.FTPSControlAndData).ToString, (Briderix.PowerTCP.Ftp.Security.SSHWithSFTP).ToString, (Briderix.PowerTCP.Ftp.Security.FTPSData).ToString
+            Case (Briderix.PowerTCP.Ftp.Security.None).ToString, (Briderix.PowerTCP.Ftp.Security.FTPSControlAndData).ToString, (Briderix.PowerTCP.Ftp.Security.FTPSData).ToString
                 txtPort.Text = "21"
-            Case (Briderix.PowerTCP.Ftp.Security.SecureFTPClient).ToString, (Briderix.PowerTCP.Ftp.Security.SSHSubsystem).ToString, (Briderix.PowerTCP.Ftp.Security.SSHCommand).ToString
+            Case (Briderix.PowerTCP.Ftp.Security.SecureFTPClient).ToString, (Briderix.PowerTCP.Ftp.Security.SSHSubsystem).ToString, (Briderix.PowerTCP.Ftp.Security.SSHCommand).ToString, (Briderix.PowerTCP.Ftp.Security.SSHWithSFTP).ToString
                 txtPort.Text = "22"
 
         End Select
