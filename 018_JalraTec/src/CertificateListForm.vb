@@ -8,7 +8,7 @@ Public Class CertificateListForm
     Private allLocations, allNames As Boolean
     Private startLocation, startName As String
 
-    Private Sub CertificateListForm_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CertificateListForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.lvwTreeView.Columns.Add("", Me.lvwTreeView.Width - 4, HorizontalAlignment.Left)
 
         Me.treeView.BringToFront()
@@ -30,10 +30,10 @@ Public Class CertificateListForm
 
         ' When a start location is set, the default first-store selection below is skipped, even
         ' if no node matches.
-        If startLocation IsNot String.Empty Then
+        If Not String.IsNullOrEmpty(startLocation) Then
             For Each locationNode As TreeNode In Me.treeView.Nodes
                 If locationNode.Text = startLocation Then
-                    If startName IsNot String.Empty Then
+                    If Not String.IsNullOrEmpty(startName) Then
                         For Each nameNode As TreeNode In locationNode.Nodes
                             If nameNode.Text = startName Then
                                 Me.treeView.SelectedNode = nameNode
