@@ -45,14 +45,14 @@ Public Class CertificateListForm
         treeView.BringToFront()
         lblStatus.BringToFront()
 
+        listView.Columns.Add("Issued To", 150, HorizontalAlignment.Left)
         listView.Columns.Add("Issuer's Name", 150, HorizontalAlignment.Left)
         listView.Columns.Add("Email", 150, HorizontalAlignment.Left)
         listView.Columns.Add("Expiration Date", 150, HorizontalAlignment.Left)
+        listView.Columns.Add("Name", 200, HorizontalAlignment.Left)
         listView.Columns.Add("Serial", 75, HorizontalAlignment.Left)
         Me.listView.Columns.Add("Key usage", 150, HorizontalAlignment.Left)
         listView.Columns.Add("Location", 150, HorizontalAlignment.Left)
-        listView.Columns.Add("Name", 200, HorizontalAlignment.Left)
-        listView.Columns.Add("Issued To", 150, HorizontalAlignment.Left)
 
         listView.Columns.Add("", 150, HorizontalAlignment.Left)
 
