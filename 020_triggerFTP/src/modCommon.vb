@@ -108,6 +108,8 @@ Module modCommon
                     gErrorMessage = strMessage
                     gErrorCounter = gErrorCounter + 1
                     bDoLog = True
+                Case Else
+                    strLogMessage = "WF" & gWorkflowID.PadLeft(4, "0") & "_" & gWorkflowName & ".log"
             End Select
 
             strTimestamp = Date.Now.ToString("yyyy-MM-dd HH.mm.ss.fff")
