@@ -35,7 +35,10 @@ Partial Module modMain
 
             ' OpenSubKey gives Nothing when the key is missing, so GetValue then throws; the catch
             ' logs it and returns "".
-            Dim objData As Object = My.Computer.Registry.LocalMachine.OpenSubKey(gstrREGISTRY_HEAD & "\" & objProductInfo.Company & "\" & objProductInfo.ProductNameShort & gstrREGISTRY_ROOT, True).GetValue(gstrREGISTRY_CONTROLLER_PASSWORD)
+            Dim objData As Object
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(gstrREGISTRY_HEAD & "\" & objProductInfo.Company & "\" & objProductInfo.ProductNameShort & gstrREGISTRY_ROOT, False)
+                objData = key.GetValue(gstrREGISTRY_CONTROLLER_PASSWORD)
+            End Using
 
             If Not objData Is Nothing Then
                 ' This is the stored value as SetAdminPassword wrote it, still encrypted.
@@ -95,7 +98,9 @@ Partial Module modMain
 
             ' A missing key or value is swallowed here and gives "" with nothing logged.
             Try
-                objData = My.Computer.Registry.LocalMachine.OpenSubKey(strKeyName, True).GetValue(strVarName)
+                Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(strKeyName, False)
+                    objData = key.GetValue(strVarName)
+                End Using
             Catch excep As Exception
             End Try
 
