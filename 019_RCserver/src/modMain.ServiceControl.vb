@@ -35,7 +35,9 @@ Partial Module modMain
                             Case ServiceControllerStatus.Running
                                 Dim strAppPath As Object = Nothing
                                 Try
-                                    strAppPath = My.Computer.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\" & hService.Company & "\" & hService.ProductNameShort & "\" & i.ToString(), True).GetValue("AppPath")
+                                    Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\" & hService.Company & "\" & hService.ProductNameShort & "\" & i.ToString(), False)
+                                        strAppPath = key.GetValue("AppPath")
+                                    End Using
                                 Catch ex As Exception
                                 End Try
 
