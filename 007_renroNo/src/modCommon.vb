@@ -81,9 +81,9 @@ Module modCommon
             Select Case mStatus
                 Case LogMessageEnum.eNormal
                     strText = "NORMAL"
-                    ' Only the three non-system statuses set a label and a file name here; system
-                    ' and debug statuses keep empty strings. Example: workflow ID "7" named
-                    ' "Import" gives "Info0007WFImport.txt".
+                    ' Only the three non-system statuses set a label here; system and debug
+                    ' statuses keep an empty one and write to the Info file. Example: workflow ID
+                    ' "7" named "Import" gives "Info0007WFImport.txt".
                     strLogEntry2ACR = "Info" & gWorkflowID.PadLeft(4, "0"c) & "WF" & gWorkflowName & ".txt"
                 Case LogMessageEnum.eWarning
                     strText = "WARNING"
@@ -96,6 +96,8 @@ Module modCommon
                     gErrorMessage = strMessage
                     gErrorCounter += 1
                     bDoLog = True
+                Case Else
+                    strLogEntry2ACR = "Info" & gWorkflowID.PadLeft(4, "0"c) & "WF" & gWorkflowName & ".txt"
             End Select
 
             ' Time of day to the millisecond, such as "143015,007".
