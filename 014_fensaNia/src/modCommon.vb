@@ -97,12 +97,15 @@ Partial Module modCommon
                     gErrorMessage = strMessage
                     gErrorCounter = gErrorCounter + 1
                     bDoLog = True
+                Case Else
+                    MessageString = "  -  SUCCESS: WID=" & gWorkflowID.PadLeft(4, "0"c) & gWorkflowName
             End Select
             ' Timestamps have millisecond resolution. gLogTime tells apart lines written within
             ' the same millisecond: the first call gets suffix _00, and a three-part message then
             ' uses _00, _01 and _02, leaving gLogTime at 3, so a second call in the same
             ' millisecond starts at _04.
-            cTimeStamp = Date.Now.ToString("yyyyMMdd_HHmmss") & "_" & DateTime.Now.Millisecond.ToString.PadLeft(3, "0"c)
+            Dim dtNow As Date = Date.Now
+            cTimeStamp = dtNow.ToString("yyyyMMdd_HHmmss") & "_" & dtNow.Millisecond.ToString.PadLeft(3, "0"c)
             If gLastLogString = cTimeStamp Then
                 gLogTime += 1
             Else
