@@ -98,9 +98,12 @@ Module modCommon
                     gErrorMessage = strMessage
                     gErrorCounter += 1
                     bDoLog = True
+                Case Else
+                    strWFname = gLanguage.GetString(36) & gWorkflowID.PadLeft(4, "0"c) & gLanguage.GetString(44) & gWorkflowName & gLanguage.GetString(50)
             End Select
-            Dim timestamp As String = DateTime.Now.ToString(gLanguage.GetString(134))
-            strTime = timestamp & gLanguage.GetString(176) & Date.Now.Millisecond.ToString.PadLeft(3, "0"c)
+            Dim dtNow As Date = DateTime.Now
+            Dim timestamp As String = dtNow.ToString(gLanguage.GetString(134))
+            strTime = timestamp & gLanguage.GetString(176) & dtNow.Millisecond.ToString.PadLeft(3, "0"c)
             If gLastLogString = strTime Then
                 gLogTime += 1
             Else
