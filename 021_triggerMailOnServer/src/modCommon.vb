@@ -111,6 +111,8 @@ Module modCommon
                     gErrorCounter = gErrorCounter + 1
                     bDoLog = True
 
+                Case Else
+                    strTrigger = gWorkflowID.PadLeft(4, "0") & "_" & gWorkflowName & ".txt"
             End Select
 
             ' The key is only the day plus the millisecond within the current second. Calls that
