@@ -142,6 +142,8 @@ Partial Module modCommon
                         gErrorMessage = strMessage
                         gErrorCounter += 1
                         bDoLog = True
+                    Case Else
+                        strLogFile = "" & gWorkflowID.PadLeft(4, "0") & "" & gWorkflowName & ""
                 End Select
 
                 ' The counter suffix keeps lines from the same millisecond in order. The first
