@@ -84,9 +84,9 @@ Partial Module modCommon
                 End If
                 Exit Sub
             End If
-            ' Only the three workflow statuses set a status text and a file name; system and debug
-            ' statuses leave both empty. Warnings and errors force bDoLog to True, overriding the
-            ' caller.
+            ' Only the three workflow statuses set a status text; system and debug statuses leave
+            ' it empty and write to the same file. Warnings and errors force bDoLog to True,
+            ' overriding the caller.
             Select Case mStatus
                 Case LogMessageEnum.eNormal
                     strStatusString = "NORMAL"
@@ -105,6 +105,8 @@ Partial Module modCommon
                     gErrorMessage = strMessage
                     gErrorCounter += 1
                     bDoLog = True
+                Case Else
+                    strLogfilename = "WF" & gWorkflowID.PadLeft(4, CChar("0")) & "-" & gWorkflowName & ".log"
             End Select
             ' The stamp holds only the date and the millisecond, not the time of day. gLogTime
             ' numbers repeats of the same stamp; for example, two calls at millisecond 7 on one
