@@ -26,7 +26,7 @@ Partial Module modManagerCommon
                 Else
                     ' ":FIXED" also contains ":", so this test must stay ahead of the ":" and "-"
                     ' tests below, or fixed workflows would be classed as eTime.
-                    If cWorkflow.Interval.Contains(":FIXED") Then 'fixed
+                    If cWorkflow.Interval = "*FIXED*" OrElse cWorkflow.Interval.Contains(":FIXED") Then 'fixed
                         cWorkflow.TriggerType = enumTriggerType.eFixed
                         GoTo NextWorkflow
                     Else
