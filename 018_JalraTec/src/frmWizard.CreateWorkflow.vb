@@ -334,7 +334,7 @@ Partial Public Class frmWizard
 
         ' Text containing "<" is a placeholder such as "<ScanPathFileName>", not a path, so it is
         ' not used to seed the dialog.
-        If txtHotfolder.Text <> "" And txtHotfolder.Text.Contains("<") = False Then lBrowse.SelectedPath = IO.Path.GetDirectoryName(txtHotfolder.Text)
+        If txtHotfolder.Text <> "" And txtHotfolder.Text.Contains("<") = False Then lBrowse.SelectedPath = txtHotfolder.Text
 
         If lBrowse.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtHotfolder.Text = lBrowse.SelectedPath
