@@ -24,7 +24,9 @@ Partial Module modManagerCommon
             On Error Resume Next
             ' If the key or value is absent, the error is skipped under Resume Next and
             ' objLastTime stays Nothing.
-            Dim objLastTime As Object = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Manager", True).GetValue("LastCheck")
+            Dim keyManager As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Manager", True)
+            Dim objLastTime As Object = keyManager.GetValue("LastCheck")
+            If Not IsNothing(keyManager) Then keyManager.Close()
             If Not objLastTime Is Nothing Then
                 sLastCheck = CDate(objLastTime)
             Else
