@@ -1,7 +1,8 @@
-' Renaming a workflow that other commands name (WorkflowRename, then ConfigurationSave) and reading an
-' older database preset (ConfigurationLoad), as the main window runs them. Dialogs are answered by a
-' timer. Needs a display (xvfb-run).
+' Renaming a workflow that other commands name (WorkflowRename, then ConfigurationSave), reading an
+' older database preset (ConfigurationLoad) and the link the diagram draws when a step is deleted
+' (tmrDiagram), as the main window runs them. Dialogs are answered by a timer. Needs a display (xvfb-run).
 Imports System.Windows.Forms
+Imports MindFusion.Diagramming
 Imports JalraTec
 Imports Program = JalraTec.My.MyProject
 
@@ -104,6 +105,32 @@ Public Class ManagerCoreWorkflowTests
         Assert.Empty(lMessages)
         Assert.Equal({"archive", "fstarch"}, {CType(gDatabasePresets("ARCHIVE"), clsDBpreset).dbDSN, CType(gDatabasePresets("ARCHIVE"), clsDBpreset).dbDB})
         Assert.Equal("log db", CType(gDatabasePresets("LOGGING"), clsDBpreset).dbDescription)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTheOnlyStepOfAnOnConditionBranch_TheNewLinkKeepsTheBranch()
+        ' Start -> OnCondition 1, True -> Reschedule 2 -> StopDaemon 3; the False branch is not drawn yet.
+        LoadConfig({"[CONFIGURATION]"},
+                   {"[CONFIGURATION]", "MAJOR=1", "MINOR=0", "REVISION=1",
+                    "[Checks]", "DESCRIPTION=checks a value", "TRIGGER=FILE", "SCANDIRECTORY=/tmp/in",
+                    "COMMAND=OnCondition]~[1]~[]~[<a>]~[=]~[1]~[", "COMMAND=Reschedule]~[2]~[]~[H,3", "COMMAND=StopDaemon]~[3]~[]~[",
+                    "DIAGRAM=1#40#40:2#40#80:3#40#120:", "CONNECTIONS=0#1:1#2T:2#3:", "ENABLED=1"})
+        SetWorkflow(1)
+        With Program.Forms.frmMain.diaWorkflow
+            Dim nodes As List(Of IconNode) = .Nodes.OfType(Of IconNode)().ToList()
+            .Selection.Clear()
+            nodes.Single(Function(n) n.CommandIndex = 2).Selected = True
+            WithDialogs(AddressOf .DeleteSelectionByUser)
+            ' The main window's timer links the OnCondition to the step after the deleted one.
+            Dim condition As IconNode = nodes.Single(Function(n) n.CommandIndex = 1)
+            Dim until As Date = Now.AddSeconds(5)
+            Do While condition.OutgoingLinks.Count = 0 AndAlso Now < until
+                Application.DoEvents()
+            Loop
+            Assert.Equal(3, CType(condition.OutgoingLinks(0).Destination, IconNode).CommandIndex)
+            Assert.Equal("T", condition.OutgoingLinks(0).HyperLink)
+        End With
+        Assert.Empty(lMessages)
     End Sub
 
 End Class
