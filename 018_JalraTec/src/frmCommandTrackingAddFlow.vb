@@ -73,7 +73,7 @@ Public Class frmCommandTrackingAddFlow
                 If dgrrow.Cells(1).Value <> "" Then
                     'normal group and column.....
                     If dgrrow.Index < Me.gridTrackingGroupSteps.Rows.Count Then
-                        gData = gData & dgrrow.Cells(0).Value.ToString & vbVerticalTab & dgrrow.Cells(1).Value.ToString & vbTab
+                        gData = gData & Convert.ToString(dgrrow.Cells(0).Value) & vbVerticalTab & dgrrow.Cells(1).Value.ToString & vbTab
                     End If
                 Else
                     Exit For
