@@ -82,21 +82,23 @@ Class DatabaseACCESS
         End Set
     End Property
     ''' <summary>
-    ''' Errors are ignored, so lTransaction becomes True even if no transaction was begun. While it
-    ''' is True, Query enlists dbTrans, which ADO.NET requires for commands on a connection with a
-    ''' pending local transaction.
+    ''' A failure leaves lTransaction False and its text in ErrorMessage. While it is True, Query
+    ''' and RunStoredProcedure enlist dbTrans, which ADO.NET requires for commands on a connection
+    ''' with a pending local transaction.
     ''' </summary>
     Public Sub BeginTransaction()
         On Error Resume Next
         dbTrans = dbCon.BeginTransaction()
-        lTransaction = True
+        lTransaction = (Err.Number = 0)
+        If Not lTransaction Then lErrorMessage = Err.Description
     End Sub
     ''' <summary>
-    ''' The flag is cleared even when Commit fails.
+    ''' The flag is cleared even when Commit fails; the failure's text is kept in ErrorMessage.
     ''' </summary>
     Public Sub CommitTransaction()
         On Error Resume Next
         dbTrans.Commit()
+        If Err.Number <> 0 Then lErrorMessage = Err.Description
         lTransaction = False
     End Sub
     Public Sub RollbackTransaction()
@@ -182,23 +184,24 @@ Class DatabaseACCESS
             Dim lBeginTime As Date : lLastTimeDuration = 0 : lBeginTime = Now
             Dim lQuery As New OdbcCommand(colSPname, dbCon)
             lQuery.CommandType = CommandType.StoredProcedure
+            If lTransaction Then lQuery.Transaction = dbTrans
+            If lReadOpen Then dbRead.Close() : lReadOpen = False
 
             For lIndex As Integer = 0 To colName.Length - 1
                 Dim lType As System.Data.Odbc.OdbcType = System.Enum.Parse(GetType(System.Data.Odbc.OdbcType), colType(lIndex))
                 lQuery.Parameters.Add(colName(lIndex), lType, Convert.ToInt32(colSize(lIndex)))
                 lQuery.Parameters(colName(lIndex)).Direction = System.Enum.Parse(GetType(System.Data.ParameterDirection), colDirection(lIndex))
                 ' Only Input parameters get a value, and only for the seven type names below; any
-                ' other type is sent without one. "Numeric" is converted to Int32 like "Int", so
-                ' text such as "1.5" fails.
+                ' other type is sent without one. "Numeric" is converted to Decimal like "Decimal".
                 If colDirection(lIndex) = "Input" Then
                     LogMessage("add parameter " + colName(lIndex) + "=" + colValue(lIndex), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(lIndex)
-                        Case "Char" : lQuery.Parameters(colName(lIndex)).Value = CChar(colValue(lIndex))
+                        Case "Char" : lQuery.Parameters(colName(lIndex)).Value = colValue(lIndex)
                         Case "Date" : lQuery.Parameters(colName(lIndex)).Value = Convert.ToDateTime(colValue(lIndex))
                         Case "Decimal" : lQuery.Parameters(colName(lIndex)).Value = CDec(colValue(lIndex))
                         Case "Double" : lQuery.Parameters(colName(lIndex)).Value = CDbl(colValue(lIndex))
                         Case "Int" : lQuery.Parameters(colName(lIndex)).Value = Convert.ToInt32(colValue(lIndex))
-                        Case "Numeric" : lQuery.Parameters(colName(lIndex)).Value = Convert.ToInt32(colValue(lIndex))
+                        Case "Numeric" : lQuery.Parameters(colName(lIndex)).Value = CDec(colValue(lIndex))
                         Case "VarChar" : lQuery.Parameters(colName(lIndex)).Value = colValue(lIndex)
                     End Select
                 End If
@@ -215,7 +218,7 @@ Class DatabaseACCESS
                 ' colVariable at the same index.
                 If colDirection(lIndex) = "Output" Then
                     LogMessage("output parameter " + colName(lIndex) + "=" + lQuery.Parameters(colName(lIndex)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(lIndex), CStr(lQuery.Parameters(colName(lIndex)).Value))
+                    SetUserVar(colVariable(lIndex), Convert.ToString(lQuery.Parameters(colName(lIndex)).Value))
                 End If
             Next
 
@@ -227,8 +230,8 @@ Class DatabaseACCESS
     End Function
     ''' <summary>
     ''' Rebuilds the table unless it exists with both STRSERVER and STRINSTANCE columns; extra
-    ''' columns are tolerated. A rebuild drops the table first, so existing rows are lost, and
-    ''' CREATE runs only if the DROP succeeds.
+    ''' columns are tolerated. A rebuild drops an existing table first, so its rows are lost, and
+    ''' CREATE runs only if that DROP succeeds or the table was absent.
     ''' </summary>
     Public Function CheckCreatePartnerTable(ByVal strTable As String) As Boolean
         On Error GoTo ErrHandler
@@ -236,11 +239,12 @@ Class DatabaseACCESS
         Dim lFound As Boolean = False
         Dim lArray() As String = "STRSERVER_STRINSTANCE".Split("_"c)
         ' In the ODBC Columns collection, item 2 is the table name and item 3 the column name. The
-        ' table name match is case-sensitive; the column match is not.
+        ' table and column names are matched without regard to case.
         Dim tSchema As DataTable = dbCon.GetSchema(Odbc.OdbcMetaDataCollectionNames.Columns)
         For Each lEntry As DataRow In tSchema.Rows
-            If lEntry(2).ToString = strTable Then lFound = True : Exit For
+            If lEntry(2).ToString.ToUpper = strTable.ToUpper Then lFound = True : Exit For
         Next
+        Dim lTableExists As Boolean = lFound
         If lFound Then
             'check for instance related columns
             For Each lColumn As String In lArray
@@ -248,13 +252,13 @@ Class DatabaseACCESS
                 ' triggers the rebuild.
                 lFound = False
                 For Each lEntry As DataRow In tSchema.Rows
-                    If lEntry(2).ToString = strTable AndAlso lEntry(3).ToString.ToUpper = lColumn.ToUpper Then lFound = True : Exit For
+                    If lEntry(2).ToString.ToUpper = strTable.ToUpper AndAlso lEntry(3).ToString.ToUpper = lColumn.ToUpper Then lFound = True : Exit For
                 Next
                 If Not lFound Then Exit For
             Next
         End If
         If Not lFound Then
-            If Query("DROP TABLE " + strTable) Then
+            If Not lTableExists OrElse Query("DROP TABLE " + strTable) Then
                 ' strInstance holds at most 2 characters.
                 If Query("CREATE TABLE " + strTable + " (strServer VarChar(50), strInstance VarChar(2))") Then
                     LogMessage(">>> Created Pairing Partner table [" + strTable + "]", LogMessageEnum.eSystemNormal, True)
@@ -282,20 +286,21 @@ ErrHandler:
         Dim lArray() As String = "STRHASH_STRSERVER_STRINSTANCE".Split("_"c)
         Dim tSchema As DataTable = dbCon.GetSchema(Odbc.OdbcMetaDataCollectionNames.Columns)
         For Each lEntry As DataRow In tSchema.Rows
-            If lEntry(2).ToString = strTable Then lFound = True : Exit For
+            If lEntry(2).ToString.ToUpper = strTable.ToUpper Then lFound = True : Exit For
         Next
+        Dim lTableExists As Boolean = lFound
         If lFound Then
             'check for instance related columns
             For Each lColumn As String In lArray
                 lFound = False
                 For Each lEntry As DataRow In tSchema.Rows
-                    If lEntry(2).ToString = strTable AndAlso lEntry(3).ToString.ToUpper = lColumn.ToUpper Then lFound = True : Exit For
+                    If lEntry(2).ToString.ToUpper = strTable.ToUpper AndAlso lEntry(3).ToString.ToUpper = lColumn.ToUpper Then lFound = True : Exit For
                 Next
                 If Not lFound Then Exit For
             Next
         End If
         If Not lFound Then
-            If Query("DROP TABLE " + strTable) Then
+            If Not lTableExists OrElse Query("DROP TABLE " + strTable) Then
                 If Query("CREATE TABLE " + strTable + " (strHash VarChar(50), strServer VarChar(50), strInstance VarChar(2))") Then
                     LogMessage(">>> Created Pairing Hashing table [" + strTable + "]", LogMessageEnum.eSystemNormal, True)
                     Return True
