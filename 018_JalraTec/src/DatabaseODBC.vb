@@ -177,19 +177,21 @@ Imports System.Text.RegularExpressions
 	End Property
 	
 	''' <summary>
-	''' Errors are swallowed here. Callers learn nothing if the connection is not open.
+	''' Errors are not raised: a failure leaves lTransaction False and its text in ErrorMessage.
 	''' </summary>
 	Public Sub BeginTransaction()
 		On Error Resume Next
 		
 		dbTrans = dbCon.BeginTransaction()
-		lTransaction = True
+		lTransaction = (Err.Number = 0)
+		If Not lTransaction Then lErrorMessage = Err.Description
 	End Sub
 	
 	Public Sub CommitTransaction()
 		On Error Resume Next
 		
 		dbTrans.Commit()
+		If Err.Number <> 0 Then lErrorMessage = Err.Description
 		lTransaction = False
 	End Sub
 	
@@ -316,6 +318,8 @@ Imports System.Text.RegularExpressions
             Dim dbComm As New OdbcCommand(colSPname, dbCon)
             ' set the command type
             dbComm.CommandType = CommandType.StoredProcedure
+            If lTransaction Then dbComm.Transaction = dbTrans
+            If lReadOpen Then dbRead.Close() : lReadOpen = False
             ' --- define all parameter (INPUT and OUTPUT) ---
             Dim i As Integer
             Dim OdbcParameterType As OdbcType
@@ -328,11 +332,10 @@ Imports System.Text.RegularExpressions
                     ' log the parameter
                     modManagerCommon.LogMessage("add parameter " & colName(i) & "=" & colValue(i), LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
                     ' Types not listed here leave the parameter without a value. "Numeric" goes
-                    ' through Int32, so fractional text such as "1.5" is rounded by
-                    ' Convert.ToInt32.
+                    ' through Decimal, so fractional text such as "1.5" is kept.
                     Select Case colType(i)
                         Case "Char"
-                            dbComm.Parameters.Item(colName(i)).Value = CChar(colValue(i))
+                            dbComm.Parameters.Item(colName(i)).Value = colValue(i)
                         Case "Date"
                             dbComm.Parameters.Item(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "Decimal"
@@ -342,7 +345,7 @@ Imports System.Text.RegularExpressions
                         Case "Int"
                             dbComm.Parameters.Item(colName(i)).Value = Convert.ToInt32(colValue(i))
                         Case "Numeric"
-                            dbComm.Parameters.Item(colName(i)).Value = Convert.ToInt32(colValue(i))
+                            dbComm.Parameters.Item(colName(i)).Value = CDec(colValue(i))
                         Case "VarChar"
                             dbComm.Parameters.Item(colName(i)).Value = colValue(i)
                     End Select
@@ -367,7 +370,7 @@ Imports System.Text.RegularExpressions
                     ' log the output parameter
                     modManagerCommon.LogMessage("output parameter " & colName(i) & "=" & dbComm.Parameters.Item(colName(i)).Value.ToString, LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
                     ' refresh the user var with output variables values
-                    modManagerCommon.SetUserVar(colVariable(i), CStr(dbComm.Parameters.Item(colName(i)).Value))
+                    modManagerCommon.SetUserVar(colVariable(i), Convert.ToString(dbComm.Parameters.Item(colName(i)).Value))
                 End If
             Next
         Catch ex As Exception
@@ -396,7 +399,7 @@ Imports System.Text.RegularExpressions
         ' check if the table is in there
         For Each row As DataRow In dtColumns.Rows
             ' check 3rd column got table name
-            If row.Item(2).ToString = strTable Then
+            If row.Item(2).ToString.ToUpper = strTable.ToUpper Then
                 bFound = True
                 Exit For
             End If
@@ -410,7 +413,7 @@ Imports System.Text.RegularExpressions
                 bFound = False
                 For Each row As DataRow In dtColumns.Rows
                     ' check 3rd column got table name and 4th column got field name
-                    If row.Item(2).ToString = strTable AndAlso row.Item(3).ToString.ToUpper = tmpName.ToUpper Then
+                    If row.Item(2).ToString.ToUpper = strTable.ToUpper AndAlso row.Item(3).ToString.ToUpper = tmpName.ToUpper Then
                         bFound = True
                         Exit For
                     End If
@@ -456,7 +459,7 @@ L0:
         ' check if the table is in there
         For Each row As DataRow In dtColumns.Rows
             ' check 3rd column got table name
-            If row.Item(2).ToString = strTable Then
+            If row.Item(2).ToString.ToUpper = strTable.ToUpper Then
                 bFound = True
                 Exit For
             End If
@@ -468,7 +471,7 @@ L0:
                 bFound = False
                 For Each row As DataRow In dtColumns.Rows
                     ' check 3rd column got table name and 4th column got field name
-                    If row.Item(2).ToString = strTable AndAlso row.Item(3).ToString.ToUpper = tmpName.ToUpper Then
+                    If row.Item(2).ToString.ToUpper = strTable.ToUpper AndAlso row.Item(3).ToString.ToUpper = tmpName.ToUpper Then
                         bFound = True
                         Exit For
                     End If
