@@ -163,10 +163,10 @@ Friend Class DatabaseOLEDB
 
             dbAdapter = New OleDbDataAdapter
 
-            ' Routing is case-sensitive: exactly "SELECT", or text starting with "SELECT" followed
-            ' by whitespace, or either named routine goes through Fill. Everything else, including
-            ' lowercase "select" and "INSERT ... SELECT x", runs as a non-query.
-            If Regex.IsMatch(sqlQuery, "\ASELECT\Z|\A\s*SELECT\s|calceEvolDoc|getTaskDependencies") Then
+            ' Routing: exactly "SELECT", or text starting with "SELECT" in any case followed by
+            ' whitespace, or either named routine goes through Fill. Everything else, including
+            ' "INSERT ... SELECT x", runs as a non-query.
+            If Regex.IsMatch(sqlQuery, "\ASELECT\Z|\A\s*(?i:SELECT)\s|calceEvolDoc|getTaskDependencies") Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
                 ' An unset query timeout stays 0, which lets the command wait without limit.
@@ -242,23 +242,23 @@ Friend Class DatabaseOLEDB
             ' All parameter arrays are indexed by position, so each must be at least as long as
             ' colName.
             For i = 0 To colName.Length - 1
-                ' This prefixed name is mapped directly; any other type must be a bare OleDbType
-                ' member name that Enum.Parse accepts.
+                ' The "OleDbType." prefix is optional; the name must be an OleDbType member that
+                ' Enum.Parse accepts.
                 If colType(i) = "OleDbType.Integer" Then
                     tipo = OleDbType.Integer
                 Else
-                    tipo = CType([Enum].Parse(GetType(OleDbType), colType(i)), OleDbType)
+                    tipo = CType([Enum].Parse(GetType(OleDbType), Replace(colType(i), "OleDbType.", "")), OleDbType)
                 End If
                 sdtcmd.Parameters.Add(colName(i), tipo, Convert.ToInt32(colSize(i)))
-                ' Direction must be a ParameterDirection member name; only an exact "Input" gets a
-                ' value below.
+                ' Direction must be a ParameterDirection member name; only "Input" and "InputOutput"
+                ' get a value below.
                 sdtcmd.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-                If colDirection(i) = "Input" Then
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("RunStoredProc PARAM Input  " + colName(i) + " - Value: " + colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
-                    sqlDBtype = colType(i)
+                    sqlDBtype = "OleDbType." & Replace(colType(i), "OleDbType.", "")
                     If sqlDBtype = "OleDbType.Char" Then
-                        sdtcmd.Parameters(colName(i)).Value = CChar(colValue(i))
+                        sdtcmd.Parameters(colName(i)).Value = colValue(i)
                     ElseIf sqlDBtype = "OleDbType.DateTime" Then
                         sdtcmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                     ElseIf sqlDBtype = "OleDbType.Decimal" Then
@@ -284,11 +284,10 @@ Friend Class DatabaseOLEDB
             lLastTimeDuration = CInt(endTime.TotalMilliseconds)
 
             For j = 0 To colDirection.Length - 1
-                If colDirection(j) = "Output" Then
+                If colDirection(j) = "Output" OrElse colDirection(j) = "InputOutput" Then
                     LogMessage("RunStoredProc Param    Output " + colName(j) + " - Value: " + sdtcmd.Parameters(colName(j)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    ' A null output arrives as DBNull.Value; converting it to String throws, so
-                    ' the method returns False after earlier outputs are already stored.
-                    SetUserVar(colVariable(j), CType(sdtcmd.Parameters(colName(j)).Value, String))
+                    ' A null output arrives as DBNull.Value and is stored as an empty string.
+                    SetUserVar(colVariable(j), Convert.ToString(sdtcmd.Parameters(colName(j)).Value))
                 End If
             Next
 
