@@ -165,8 +165,13 @@ Friend Class DatabaseTEXT
 			End With
 
 			' A schema read failure does not throw here. GetSchemaInfo records lErrorMessage and
-			' returns Nothing, and Open still reports success.
+			' returns Nothing, and Open then reports failure.
 			cSchemaInfo = GetSchemaInfo()
+			If cSchemaInfo Is Nothing Then
+				lOpen = False
+				Open = False
+				Exit Function
+			End If
 
 			lOpen = True
 			Open = True
@@ -221,6 +226,7 @@ Friend Class DatabaseTEXT
 					If Regex.IsMatch(sLine, "tbl..") Then
 
                         lSchemaInfo = New clsSchemaEntry
+                        lSchemaInfo.Columns = New Collection
 
                         If Regex.IsMatch(sLine, "tbl.\[*(.+?)-----", RegexOptions.IgnoreCase) = True Then
                             lSchemaInfo.TableName = Regex.Replace(sLine, "tbl.\[*(.+?)\]*-----", "$1", RegexOptions.IgnoreCase)
@@ -604,6 +610,8 @@ Friend Class DatabaseTEXT
 							For Each lColumn In lSchemaInfo.Columns
 								Select Case lSchemaInfo.Format
 									Case Is = "SINGLEQUOTE"
+										lText = lText & rowRow.Item(lColumn.colName).ToString & "'',''"
+									Case Is = "DELIMITED"
 										lText = lText & rowRow.Item(lColumn.colName).ToString & lSchemaInfo.Separator
 									Case Is = "DOUBLEQUOTE"
 										lText = lText & rowRow.Item(lColumn.colName).ToString & ""","""
@@ -626,6 +634,8 @@ Friend Class DatabaseTEXT
 								Case Is = "SINGLEQUOTE"
 									' Removes the separator appended after the last column. For
 									' DOUBLEQUOTE, values a and b build a","b"," and end as a","b.
+									lText = Left(lText, lText.Length - "'',''".Length)
+								Case Is = "DELIMITED"
 									lText = Left(lText, lText.Length - lSchemaInfo.Separator.Length)
 								Case Is = "DOUBLEQUOTE"
 									lText = Left(lText, lText.Length - """,""".Length)
@@ -691,14 +701,14 @@ Friend Class DatabaseTEXT
 
 				If Regex.IsMatch(sqlQuery & ";", "\s*select.+;", RegexOptions.IgnoreCase) Then
 					' ";" is appended so the lazy pattern finds an end for the last statement.
-					' Each match's text becomes a table-list entry, and entries matching no schema
-					' table name are skipped below.
+					' The table name after FROM in each match becomes a table-list entry, and
+					' entries matching no schema table name are skipped below.
 					For Each objMatch In Regex.Matches(sqlQuery & ";", "\s*select.+?(\s+|;)*(from|where|order\s+by|group\s+by)*(.*?)\s*;", RegexOptions.IgnoreCase)
-						objTableList.Add(objMatch.Value)
+						objTableList.Add(Regex.Match(objMatch.Value, "\bfrom\s+\[?([^\s\];,]+)", RegexOptions.IgnoreCase).Groups(1).Value)
 						LogMessage("SELECT : " & objMatch.Value & " found", LogMessageEnum.eNormal, True)
 					Next
-				ElseIf Regex.IsMatch(sqlQuery & " ", "\s*(update|insert|delete|create|alter|drop|replace)\s.+$", RegexOptions.IgnoreCase) Then
-					For Each objMatchSelect In Regex.Matches(sqlQuery & " ", "\s*(update|insert|delete|create|alter|drop|replace)\s+.+?\s+(table\s+.*?|into\s+.*?)?\s+(from|where|on|when|values|set)\s+.*?\s*;", RegexOptions.IgnoreCase)
+				ElseIf Regex.IsMatch(sqlQuery & ";", "\s*(update|insert|delete|create|alter|drop|replace)\s.+$", RegexOptions.IgnoreCase) Then
+					For Each objMatchSelect In Regex.Matches(sqlQuery & ";", "\s*(update|insert|delete|create|alter|drop|replace)\s+.+?\s+(table\s+.*?|into\s+.*?)?\s+(from|where|on|when|values|set)\s+.*?\s*;", RegexOptions.IgnoreCase)
 						objTableList.Add(objMatchSelect.Value)
 						LogMessage("ACTION : " & objMatchSelect.Value & " found", LogMessageEnum.eNormal, True)
 					Next
