@@ -43,7 +43,7 @@ Imports System.Text.RegularExpressions
         Public FileEncoding As String
         Public Separator As String
         Public Format As String
-        Public Columns As Collection
+        Public Columns As New Collection
     End Class
 
     Public ReadOnly Property LastDuration() As Integer
@@ -155,8 +155,8 @@ Imports System.Text.RegularExpressions
     End Sub
 
     ''' <summary>
-    ''' Open still returns True when GetSchemaInfo failed and returned Nothing. In that case
-    ''' lErrorMessage holds the reason, and a later Query fails when it enumerates cSchemaInfo.
+    ''' Open returns False when GetSchemaInfo failed and returned Nothing. In that case
+    ''' lErrorMessage holds the reason, and the instance stays closed.
     ''' </summary>
     Public Function Open() As Boolean
         Try
@@ -167,6 +167,7 @@ Imports System.Text.RegularExpressions
             lSchemaTable.Columns.Add(eMSDASQL.eConstants.csSCHEMASIZE)
 
             cSchemaInfo = GetSchemaInfo()
+            If cSchemaInfo Is Nothing Then Return False
 
             lOpen = True
             Return True
@@ -209,6 +210,7 @@ Imports System.Text.RegularExpressions
             Dim lCols As New Collection
 
             Dim lBuf As String
+            Dim lPending As String = Nothing
 
             Dim lName As String
             Dim lValue As String
@@ -216,9 +218,10 @@ Imports System.Text.RegularExpressions
 
             Dim lSchema As clsSchemaEntry
 
-            Using lReader As StreamReader = New StreamReader(lSchemaFolder & "*.ini")
-                Do While Not lReader.EndOfStream
-                    lBuf = lReader.ReadLine
+            Using lReader As StreamReader = New StreamReader(Directory.GetFiles(lSchemaFolder, "*.ini")(0))
+                Do While lPending IsNot Nothing OrElse Not lReader.EndOfStream
+                    If lPending Is Nothing Then lBuf = lReader.ReadLine Else lBuf = lPending
+                    lPending = Nothing
                     If Regex.IsMatch(lBuf, csFILEIGNOREPATTERN) Then
                         'New schema entry.
                         lSchema = New clsSchemaEntry()
@@ -230,12 +233,16 @@ Imports System.Text.RegularExpressions
                         End If
                         lSchema.TableName = CheckFixSchemaName(lSchema.TableName)
 
-                        ' Settings run until a blank or comment line. The outer loop never sees
-                        ' the line that ended an entry, so a header placed directly after settings
-                        ' is read as a setting of the previous table.
+                        ' Settings run until a blank, comment or header line. A header that ends
+                        ' an entry is kept in lPending and read by the outer loop as the next
+                        ' entry.
                         Do While Not lReader.EndOfStream
                             lBuf = lReader.ReadLine
                             If (lBuf = "") Or Regex.IsMatch(lBuf, csCOMMENTIGNOREPATTERN) Then
+                                Exit Do
+                            End If
+                            If Regex.IsMatch(lBuf, csFILEIGNOREPATTERN) Then
+                                lPending = lBuf
                                 Exit Do
                             End If
 
@@ -249,7 +256,7 @@ Imports System.Text.RegularExpressions
                             Select Case lName.ToUpper
                                 Case "SEPARATOR"
                                     lSchema.Format = lValue.ToUpper
-                                    If Left(lSchema.Format, 9) = "FIX" Then
+                                    If Left(lSchema.Format, 3) = "FIX" Then
                                         lSchema.Separator = Regex.Replace(lValue, "[ \d]", "")
                                         lSchema.Format = "FIX"
                                     End If
