@@ -138,8 +138,7 @@ Class DatabaseSHAREPOINT_OLEDB
             lSchemaTable.Columns.Add("LISTID")
 
             ' List holds backslash-separated "NAME/ID" entries. An entry without "/" throws on the
-            ' index 1 lookup; the inner catch then keeps the rows already added and skips the
-            ' rest.
+            ' index 1 lookup; the inner catch passes the error on, so Open fails.
             If lList <> "" Then
                 Try
                     Dim lSPList() As String
@@ -157,6 +156,7 @@ Class DatabaseSHAREPOINT_OLEDB
                         End If
                     Next
                 Catch ex As Exception
+                    Throw
                 End Try
             End If
 
@@ -233,7 +233,7 @@ Class DatabaseSHAREPOINT_OLEDB
 
             dbCon.Open()
 
-            If Regex.IsMatch(lInternalQuery, "^[ ]*(insert|update|delete)[ .*]+") = False Then
+            If Regex.IsMatch(lInternalQuery, "^[ ]*(insert|update|delete)[ .*]+", RegexOptions.IgnoreCase) = True Then
 
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OleDbCommand(lInternalQuery, dbCon)
@@ -283,9 +283,9 @@ Class DatabaseSHAREPOINT_OLEDB
                 For Each strVariable In strKeyword.Split(" ")
                     Dim varAddFlag As Boolean = False
                     For Each r As DataRow In lSchemaTable.Rows
-                        ' Only the word is upper-cased, so a stored LISTNAME matches only if it is
-                        ' already upper case.
-                        If r("URL") = "" AndAlso strVariable.ToUpper = r("LISTNAME") Then
+                        ' Both the word and the stored LISTNAME are upper-cased, so case does not
+                        ' matter.
+                        If r("URL") = "" AndAlso strVariable.ToUpper = CStr(r("LISTNAME")).ToUpper Then
                             ' When several list names appear, the last match sets the list ID.
                             lCurrentListID = r("LISTID")
                             ' The matched name is replaced by the marker text, not by the ID; the
