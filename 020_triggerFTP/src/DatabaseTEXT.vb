@@ -45,7 +45,7 @@ Class DatabaseTEXT
         ''' Columns in file order. Fixed-width slicing and delimited splitting both rely on this
         ''' order matching the text.
         ''' </summary>
-        Public Columns As Collection
+        Public Columns As New Collection
     End Class
 
     ReadOnly Property LastDuration() As Integer
@@ -235,7 +235,7 @@ Class DatabaseTEXT
 
                                             ' Without a size token the width is 1.
                                             If tFormat.Split(" ").Length >= 3 Then
-                                                tColumn.colDataSize = tFormat.Split(" ")(3)
+                                                tColumn.colDataSize = tFormat.Split(" ")(Math.Min(3, tFormat.Split(" ").Length - 1))
                                             Else
                                                 tColumn.colDataSize = 1
                                             End If
