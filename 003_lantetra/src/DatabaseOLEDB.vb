@@ -382,7 +382,7 @@ Friend Class DatabaseOLEDB
                 ' each goes to the user variable named at the same position in colVariable.
                 If colDirection(index) = "Output" Then
                     LogMessage("Lettura parametro sp: """ + colName(index) + """ Valore: " + SpCommand.Parameters.Item(colName(index)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(index), CStr(SpCommand.Parameters.Item(colName(index)).Value))
+                    SetUserVar(colVariable(index), Convert.ToString(SpCommand.Parameters.Item(colName(index)).Value))
                 End If
             Next
 
