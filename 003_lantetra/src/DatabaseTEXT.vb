@@ -138,8 +138,9 @@ Imports System.Text.RegularExpressions
             lSchemaTable.Columns.Add("Table")
             lSchemaTable.Columns.Add("Column")
             ' SchemaFolder must be set before Open, because the schema is read from
-            ' <SchemaFolder>\Schema.txt right here.
+            ' <SchemaFolder>\Schema.txt right here. If it cannot be read, Open fails.
             cSchemaInfo = GetSchemaInfo()
+            If cSchemaInfo Is Nothing Then lOpen = False : Return False
             lOpen = True
             Return True
         Catch ex As Exception
