@@ -151,10 +151,10 @@ Friend Class DatabaseODBC
                 dbRead.Close()
             End If
 
-            ' Only text that starts with an upper-case "SELECT" and a space gets a reader.
-            ' Lower-case "select", leading whitespace or any other statement runs through
-            ' ExecuteNonQuery, and Read then returns the closed reader from the previous query.
-            If (Regex.IsMatch(sqlQuery, "^SELECT ")) Then
+            ' Only text that starts with "SELECT", in any case after optional whitespace, and a
+            ' space gets a reader. Any other statement runs through ExecuteNonQuery, and Read then
+            ' returns the closed reader from the previous query.
+            If (Regex.IsMatch(sqlQuery, "^\s*SELECT ", RegexOptions.IgnoreCase)) Then
                 dbRead = sqlCom.ExecuteReader
                 lReadOpen = True
             Else
@@ -196,7 +196,7 @@ Friend Class DatabaseODBC
                 dbRead2.Close()
             End If
 
-            If (Regex.IsMatch(sqlQuery, "^SELECT ")) Then
+            If (Regex.IsMatch(sqlQuery, "^\s*SELECT ", RegexOptions.IgnoreCase)) Then
                 dbRead2 = sqlCom.ExecuteReader()
                 lReadOpen2 = True
             Else
