@@ -128,10 +128,9 @@ Friend Class DatabaseACCESS
 
     End Function
     ''' <summary>
-    ''' Only a statement that starts with uppercase SELECT, after optional whitespace, runs as a
-    ''' reader. Anything else runs through ExecuteNonQuery, including "select" in lowercase or a
-    ''' statement that begins with WITH. Any exception becomes a False return, with the message in
-    ''' ErrorMessage.
+    ''' Only a statement that starts with SELECT in any case, after optional whitespace, runs as a
+    ''' reader. Anything else runs through ExecuteNonQuery, including a statement that begins with
+    ''' WITH. Any exception becomes a False return, with the message in ErrorMessage.
     ''' </summary>
     Public Function Query(ByVal sqlQuery As String) As Boolean
         '------------------------------------------------------------------------------------------
@@ -164,7 +163,7 @@ Friend Class DatabaseACCESS
             If lReadOpen Then dbRead.Close()
 
             ' CHECK EXPRESSION
-            If Regex.IsMatch(sqlQuery, "^\s*SELECT") Then
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
                 ' SELECT QUERY - RETURN DATAREADER
                 dbRead = dbCmd.ExecuteReader()
                 ' The reader stays open until the next Query call, and the caller reaches it
