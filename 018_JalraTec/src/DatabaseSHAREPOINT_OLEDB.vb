@@ -114,8 +114,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
             If lList <> "" Then
                 Try
                     ' lList holds entries of the form Name/ID separated by backslashes. An entry
-                    ' without "/" throws, and the empty catch stops reading at that point but
-                    ' keeps the rows already added.
+                    ' without "/" throws, and the catch passes the error on, so Open fails.
                     For Each newstring In lList.Split("\")
                         If newstring <> "" Then
                             dRow = lSchemaTable.NewRow()
@@ -127,7 +126,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                         End If
                     Next
                 Catch e As Exception
-
+                    Throw
                 End Try
             End If
             lSchemaColumns = New Data.DataTable
