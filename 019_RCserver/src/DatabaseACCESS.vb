@@ -175,10 +175,9 @@ Class DatabaseACCESS
 			StartTimeDuration = Now
 			dbAdapter = New OdbcDataAdapter
 
-			' Only text starting with optional spaces and then upper-case SELECT is filled into a
-			' DataSet. Lower-case select, a leading tab or any other statement runs as a non-query
-			' instead.
-			If Not Regex.IsMatch(sqlQuery, "^[ ]*SELECT") Then
+			' Only text starting with optional whitespace and then SELECT, in any case, is filled
+			' into a DataSet. Any other statement runs as a non-query instead.
+			If Not Regex.IsMatch(sqlQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
 
 				lIsNonquery = True
 
@@ -244,6 +243,7 @@ Class DatabaseACCESS
 			lStartDate = Now
 			tSQLcommand = New OdbcCommand(colSPname, dbCon)
 			tSQLcommand.CommandType = CommandType.StoredProcedure
+			If lTransaction Then tSQLcommand.Transaction = dbTrans
 
 			' ... Add the paramters to the stored procedure
 			Dim odbcParamType As Odbc.OdbcType
@@ -264,8 +264,7 @@ Class DatabaseACCESS
 					LogMessage("STORED PROCEDURE: Binding Variable " & colName(ii) & " with value " & colValue(ii), LogMessageEnum.eNormal, gAutoLog)
 					Select Case colType(ii)
 						Case "Char"
-							' CChar keeps only the first character of the text.
-							tSQLcommand.Parameters(colName(ii)).Value = CChar(colValue(ii))
+							tSQLcommand.Parameters(colName(ii)).Value = colValue(ii)
 						Case "Date"
 							tSQLcommand.Parameters(colName(ii)).Value = Convert.ToDateTime(colValue(ii))
 						Case "Decimal"
