@@ -241,20 +241,21 @@ Friend Class DatabaseODBC
 
             sCommand = New OdbcCommand(colSPname, dbCon)
             sCommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then sCommand.Transaction = dbTrans
             For cntr = 0 To colName.Length - 1
                 ' The size string must parse as an integer, or the call fails.
                 sType = CType([Enum].Parse(GetType(OdbcType), colType(cntr)), OdbcType)
                 sCommand.Parameters.Add(colName(cntr), sType, Convert.ToInt32(colSize(cntr)))
                 sCommand.Parameters(colName(cntr)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(cntr)), ParameterDirection)
-                ' Only InputOutput parameters are given a value from colValue and logged.
-                If colDirection(cntr) = "InputOutput" Then
+                ' Input and InputOutput parameters are given a value from colValue and logged.
+                If colDirection(cntr) = "Input" OrElse colDirection(cntr) = "InputOutput" Then
                     LogMessage("Database[ODBC]::RunStoredProcedure::" & colName(cntr) & "=" & colValue(cntr), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(cntr)
                         Case "Char"
-                            sCommand.Parameters(colName(cntr)).Value = CType(colValue(cntr), Char)
-                        Case "DateTime"
+                            sCommand.Parameters(colName(cntr)).Value = colValue(cntr)
+                        Case "DateTime", "Date"
                             sCommand.Parameters(colName(cntr)).Value = Convert.ToDateTime(colValue(cntr))
-                        Case "Decimal"
+                        Case "Decimal", "Numeric"
                             sCommand.Parameters(colName(cntr)).Value = CType(colValue(cntr), Decimal)
                         Case "Double"
                             sCommand.Parameters(colName(cntr)).Value = CType(colValue(cntr), Double)
