@@ -322,11 +322,11 @@ Imports System.Data.OleDb
 						dbSP.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
 					End If
 					
-					If colDirection(i) = "in" Then
+					If dbSP.Parameters(colName(i)).Direction = ParameterDirection.Input Then
 						' Input variable
 						LogMessage("Setting param " & colName(i) & " value to " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 						Select Case colType(i)
-							Case "char" : dbSP.Parameters(colName(i)).Value = CChar(colValue(i))
+							Case "char" : dbSP.Parameters(colName(i)).Value = colValue(i)
 							Case "datetime" : dbSP.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
 							Case "integer" : dbSP.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
 							Case "double" : dbSP.Parameters(colName(i)).Value = CDbl(colValue(i))
@@ -357,10 +357,10 @@ Imports System.Data.OleDb
 			' This loop runs over colDirection, so colName and colVariable must be at least that
 			' long.
 			For iParam = 0 To colDirection.Length - 1 'Read the output parameters
-				If colDirection(iParam) = "out" Then
+				If dbSP.Parameters(colName(iParam)).Direction = ParameterDirection.Output Then
 					' Export parameters to variable
 					LogMessage("Getting param " & colName(iParam) & " value to " & dbSP.Parameters(colName(iParam)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-					SetUserVar(colVariable(iParam), CStr(dbSP.Parameters(colName(iParam)).Value))
+					SetUserVar(colVariable(iParam), Convert.ToString(dbSP.Parameters(colName(iParam)).Value))
 				End If
 			Next 
 			
