@@ -229,6 +229,7 @@ Friend Class DatabaseACCESS
             StartDate = Now
             dbParameters = New OdbcCommand(colSPname, dbCon)
             dbParameters.CommandType = CommandType.StoredProcedure
+            If lTransaction Then dbParameters.Transaction = dbTrans
 
             ' The arrays are parallel, matched by position, so each must be at least as long as
             ' colName.
@@ -278,7 +279,7 @@ Friend Class DatabaseACCESS
                 If colDirection(sParameter) = "Output" Then
 
                     LogMessage("Database got output parameter [ " & colName(sParameter) & " ] = " & dbParameters.Parameters(colName(sParameter)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(sParameter), CStr(dbParameters.Parameters(colName(sParameter)).Value))
+                    SetUserVar(colVariable(sParameter), Convert.ToString(dbParameters.Parameters(colName(sParameter)).Value))
 
                 End If
             Next
