@@ -292,6 +292,7 @@ FinishQuery:
 
             cmdMyCommand = New OdbcCommand(colSPname, dbCon)
             cmdMyCommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then cmdMyCommand.Transaction = dbTrans
 
             Dim i As Integer
             Dim tmpOdbcType As OdbcType
@@ -310,7 +311,7 @@ FinishQuery:
                     LogMessage("RunStoredProcedure colVariable " & colName(i) & " " & colValue(i), modCommon.LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(i)
                         Case Is = "isChar"
-                            cmdMyCommand.Parameters(colName(i)).Value = CChar(colValue(i))
+                            cmdMyCommand.Parameters(colName(i)).Value = colValue(i)
                         Case Is = "isNumeric"
                             cmdMyCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
                         Case Is = "isDecimal"
@@ -341,7 +342,7 @@ FinishQuery:
                     LogMessage("Execute " & colName(i) & " " & cmdMyCommand.Parameters(colName(i)).Value.ToString, modCommon.LogMessageEnum.eNormal, gAutoLog)
                     ' Each returned value is stored as a string in the user variable named by
                     ' colVariable(i).
-                    SetUserVar(colVariable(i), CStr(cmdMyCommand.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), Convert.ToString(cmdMyCommand.Parameters(colName(i)).Value))
                 End If
             Next
 
