@@ -261,8 +261,7 @@ Imports System.Text.RegularExpressions
                     LogMessage("Running proc: " & colName(counter) & " : Value -> " & colValue(counter), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(counter)
                         Case "oraDBtypeChar"
-                            ' CChar keeps only the first character of the value.
-                            dbCommand.Parameters(colName(counter)).Value = CChar(colValue(counter))
+                            dbCommand.Parameters(colName(counter)).Value = colValue(counter)
                         Case "oraDBtypeDate"
                             dbCommand.Parameters(colName(counter)).Value = Convert.ToDateTime(colValue(counter))
                         Case "oraDBtypeDecimal"
@@ -301,9 +300,8 @@ Imports System.Text.RegularExpressions
             For i = 0 To colDirection.Length - 1
                 If dbCommand.Parameters(colName(i)).Direction = ParameterDirection.Output Then
                     LogMessage("Returned param: " & colName(i) & " : Value -> " & dbCommand.Parameters(colName(i)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    ' CStr of a DBNull output throws after the procedure has already run. The
-                    ' call then returns False with its changes made.
-                    modFTP.SetUserVar(colVariable(i), CStr(dbCommand.Parameters(colName(i)).Value))
+                    ' A DBNull output is stored as an empty string.
+                    modFTP.SetUserVar(colVariable(i), Convert.ToString(dbCommand.Parameters(colName(i)).Value))
                 End If
             Next i
         Catch ex As Exception
