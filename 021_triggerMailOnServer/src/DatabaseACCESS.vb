@@ -168,9 +168,9 @@ Class DatabaseACCESS
             time_start = Now
             ' Test if a SELECT or an action
             dbAdapter = New OdbcDataAdapter
-            ' Only text starting with uppercase "SELECT " and a space is filled into a DataSet;
-            ' anything else, including lowercase or leading blanks, runs as a non-query.
-            If Regex.IsMatch(sqlQuery, "^SELECT ") Then
+            ' Only text starting with "SELECT " in any case, after optional blanks, is filled into
+            ' a DataSet; anything else runs as a non-query.
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT ", RegexOptions.IgnoreCase) Then
                 ' Test if a SELECT
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OdbcCommand(sqlQuery, dbCon)
@@ -237,6 +237,7 @@ Class DatabaseACCESS
 
 			msSQL = New OdbcCommand(colSPname, dbCon)
 			msSQL.CommandType = CommandType.StoredProcedure
+			If lTransaction Then msSQL.Transaction = dbTrans
 
 			' First prepare commands
 			For iParam1 = 0 To colName.Length - 1
@@ -257,11 +258,10 @@ Class DatabaseACCESS
 					GoTo nextParam
 				End If
 
-                ' Type names not listed here leave the parameter value unset. CChar keeps only the
-                ' first character.
+                ' Type names not listed here leave the parameter value unset.
                 Select Case colType(iParam1)
                     Case "Char"
-                        msSQL.Parameters(colName(iParam1)).Value = CChar(colValue(iParam1))
+                        msSQL.Parameters(colName(iParam1)).Value = colValue(iParam1)
                     Case "Date" 'DateTime
                         msSQL.Parameters(colName(iParam1)).Value = Convert.ToDateTime(colValue(iParam1))
                     Case "Decimal" 'Decimal
@@ -290,7 +290,7 @@ nextParam:
 				' Verify direction type (possible values: Input | InputOutput | Output | ReturnValue)
 				If (colDirection(iParam2) = "Output") Then
 					LogMessage("Parameter(" & colName(iParam2) & ").Value:=" & msSQL.Parameters(colName(iParam2)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-					SetUserVar(colVariable(iParam2), CStr(msSQL.Parameters(colName(iParam2)).Value))
+					SetUserVar(colVariable(iParam2), Convert.ToString(msSQL.Parameters(colName(iParam2)).Value))
 				End If
 			Next
 
