@@ -382,6 +382,7 @@ Imports System.Data.Odbc
 
             command = New OdbcCommand(colSPname, dbCon)
             command.CommandType = CommandType.StoredProcedure
+            If lTransaction Then command.Transaction = dbTrans
             ' The parameter arrays are parallel and indexed by colName; each must have at least as
             ' many entries, colType must name an OdbcType member, colDirection a
             ' ParameterDirection member and colSize an integer, or the error is caught and False
@@ -399,8 +400,7 @@ Imports System.Data.Odbc
 
                     Select Case colType(i)
                         Case "Char"
-                            ' CChar keeps only the first character of the string.
-                            DirectCast(command.Parameters(colName(i)), OdbcParameter).Value = CChar(colValue(i))
+                            DirectCast(command.Parameters(colName(i)), OdbcParameter).Value = colValue(i)
 
                         Case "DateTime"
                             ' DateTime, Decimal and Double text is parsed with the current culture
@@ -439,9 +439,8 @@ Imports System.Data.Odbc
             For i = 0 To colDirection.Length - 1
                 If colDirection(i) = "Output" Then
                     LogMessage("Output parameter " & colName(i) & " = " & DirectCast(command.Parameters(colName(i)), OdbcParameter).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
-                    ' CStr on a DBNull output value throws, so the method then returns False even
-                    ' though the procedure has already run.
-                    SetUserVar(colVariable(i), CStr(command.Parameters(colName(i)).Value))
+                    ' A DBNull output value is stored as an empty string.
+                    SetUserVar(colVariable(i), Convert.ToString(command.Parameters(colName(i)).Value))
                 End If
             Next
 
