@@ -237,6 +237,7 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
             lStartTime = Now
             lCommand = New OdbcCommand(colSPname, dbCon)
             lCommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then lCommand.Transaction = dbTrans
 
             For i = 0 To colName.Length - 1
 
@@ -256,7 +257,7 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
                     Select Case colType(i)
 
                         Case "OdbcParameter"
-                            lCommand.Parameters(colName(i)).Value = CType(colValue(i), Char)
+                            lCommand.Parameters(colName(i)).Value = colValue(i)
                         Case "OdbcParameterCollection"
                             lCommand.Parameters.Item(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "OdbcProperty"
@@ -284,7 +285,7 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
             For j = 0 To colDirection.Length - 1
                 If colDirection(j) = "Output" Then
                     modCommon.LogMessage("DatabaseACCESS.RunStoredProcedure output parameter " & colName(j) & " = " & lCommand.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    modQuery.SetUserVar(colVariable(j), CStr(lCommand.Parameters(colName(j)).Value))
+                    modQuery.SetUserVar(colVariable(j), Convert.ToString(lCommand.Parameters(colName(j)).Value))
                 End If
             Next
 
