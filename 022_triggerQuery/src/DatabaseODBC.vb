@@ -192,9 +192,9 @@ Friend Class DatabaseODBC
             lLastTimeDuration = 0
             StartTime = Now()
             dbAdapter = New OdbcDataAdapter
-            ' Leading whitespace is allowed, and select must be followed by whitespace. Everything
-            ' else runs through ExecuteNonQuery and produces no DataSet.
-            If Not Regex.IsMatch(sqlQuery, "^\s*select\s+") Then
+            ' Leading whitespace is allowed, select in any case must be followed by whitespace.
+            ' Everything else runs through ExecuteNonQuery and produces no DataSet.
+            If Not Regex.IsMatch(sqlQuery, "^\s*select\s+", RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OdbcCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -255,6 +255,7 @@ Friend Class DatabaseODBC
             sprocCommand = New OdbcCommand(colSPname, dbCon)
 
             sprocCommand.CommandType = System.Data.CommandType.StoredProcedure
+            If lTransaction Then sprocCommand.Transaction = dbTrans
             ' colName, colType, colSize and colDirection are read by the same index and must be at
             ' least as long as colName. A shorter array throws, and the call returns False.
             For i = 0 To colName.Length - 1
@@ -275,8 +276,7 @@ Friend Class DatabaseODBC
                     LogMessage("Sproc: variable: " & colName(i) & ", value: " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(i)
                         Case "char"
-                            ' CChar keeps only the first character of the text.
-                            sprocCommand.Parameters(colName(i)).Value = CChar(colValue(i))
+                            sprocCommand.Parameters(colName(i)).Value = colValue(i)
                         Case "datetime"
                             sprocCommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "numeric"
@@ -307,7 +307,7 @@ Friend Class DatabaseODBC
                     LogMessage("Output variable " & colName(i) & ": " & sprocCommand.Parameters(colName(i)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
 
                     ' Copies the output value into the user variable named by colVariable(i).
-                    SetUserVar(colVariable(i), sprocCommand.Parameters(colName(i)).Value)
+                    SetUserVar(colVariable(i), Convert.ToString(sprocCommand.Parameters(colName(i)).Value))
 
                 End If
             Next
