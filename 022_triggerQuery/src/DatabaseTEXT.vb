@@ -30,7 +30,7 @@ Imports System.Text.RegularExpressions
             Public FileEncoding As String
             Public Separator As String
             Public Format As String
-            Public Columns As Collection
+            Public Columns As New Collection
         End Class
 
         Private dbConnectTimeout As Integer
@@ -163,9 +163,9 @@ Imports System.Text.RegularExpressions
                 'and finally, open all schema entries
                 cSchemaInfo = GetSchemaInfo()
 
-                ' GetSchemaInfo traps its own errors and returns Nothing rather than throwing.
-                ' Reaching this line therefore does not prove the schema was read; ErrorMessage
-                ' then holds the reason.
+                ' GetSchemaInfo traps its own errors and returns Nothing rather than throwing;
+                ' Open then fails and ErrorMessage holds the reason.
+                If cSchemaInfo Is Nothing Then lOpen = False : Return False
                 lOpen = True
                 Open = True
             Catch ex As Exception
@@ -274,7 +274,7 @@ Imports System.Text.RegularExpressions
                                                 lColumn.colName = lValue.Split(" ")(0)
                                                 lColumn.colDataType = lValue.Split(" ")(1)
                                                 If lValue.Split(" ").Length >= 3 Then
-                                                    lColumn.colDataSize = lValue.Split(" ")(3)
+                                                    lColumn.colDataSize = lValue.Split(" ")(Math.Min(3, lValue.Split(" ").Length - 1))
                                                 Else
                                                     ' Without a width, a column is one character wide in
                                                     ' FIXED files.
