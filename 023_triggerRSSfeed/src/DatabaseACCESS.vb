@@ -151,9 +151,9 @@ Friend Class DatabaseACCESS
             lLastTimeDuration = Nothing
             Dim t As Date = Now
             dbAdapter = New OdbcDataAdapter()
-            ' The match is case-sensitive and may occur anywhere in the text; only a lowercase
-            ' "select " sends the query to Fill, and everything else runs through ExecuteNonQuery.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select ") Then
+            ' The match ignores case and may occur anywhere in the text; only "select " sends the
+            ' query to Fill, and everything else runs through ExecuteNonQuery.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select ", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OdbcCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -200,6 +200,7 @@ Friend Class DatabaseACCESS
             Dim t As Date = Now
             Dim dbComm As New OdbcCommand(colSPname, dbCon)
             dbComm.CommandType = CommandType.StoredProcedure
+            If lTransaction Then dbComm.Transaction = dbTrans
             ' All column arrays are parallel and indexed by colName; a shorter array raises an
             ' index error that is caught below.
             For i As Integer = 0 To colName.Length - 1
@@ -215,7 +216,7 @@ Friend Class DatabaseACCESS
                         ' A type name not listed here leaves the parameter value unset.
                         Select Case colType(i)
                             Case "System.Char"
-                                .Value = CType(colValue(i), Char)
+                                .Value = colValue(i)
                             Case "System.DateTime"
                                 .Value = Convert.ToDateTime(colValue(i))
                             Case "System.Decimal"
@@ -243,7 +244,7 @@ Friend Class DatabaseACCESS
                     LogMessage("Updating return variable '" & colName(i) & "'=" & dbComm.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' Each output value is stored under the user variable name given at the same
                     ' index.
-                    SetUserVar(colVariable(i), CStr(dbComm.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), Convert.ToString(dbComm.Parameters(colName(i)).Value))
                 End If
             Next
         Catch ex As Exception
