@@ -370,6 +370,7 @@ Friend Class DatabaseODBC
 
             sqlCom = New Odbc.OdbcCommand(colSPname, dbCon)
             sqlCom.CommandType = CommandType.StoredProcedure
+            If lTransaction Then sqlCom.Transaction = dbTrans
 
             ' colType, colSize, colValue, colDirection and colVariable are indexed in parallel
             ' with colName; a shorter array throws, and the call returns False.
@@ -404,7 +405,7 @@ Friend Class DatabaseODBC
                         Case "ODBCCHAR"
 
                             ' Get the parameter value from SQL type for column and convert
-                            sqlCom.Parameters(colName(i)).Value = CChar(colValue(i))
+                            sqlCom.Parameters(colName(i)).Value = colValue(i)
 
                         Case "ODBCDECIMAL"
 
@@ -442,7 +443,7 @@ Friend Class DatabaseODBC
                 If colDirection(i) = "ODBCOUTPUT" Then
                     LogMessage("Output " & colName(i) & " = " & sqlCom.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' Set the passed in variable to the SP value
-                    SetUserVar(colVariable(i), CStr(sqlCom.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), Convert.ToString(sqlCom.Parameters(colName(i)).Value))
                 End If
             Next
 
