@@ -227,8 +227,7 @@
                     LogMessage("Setting parameter name " & colName(i) & " to value " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(i)
                         Case "CHAR"
-                            ' CChar keeps only the first character of the value.
-                            spCommand.Parameters(colName(i)).Value = CChar(colValue(i))
+                            spCommand.Parameters(colName(i)).Value = colValue(i)
                         Case "DATE"
                             spCommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "DECIMAL"
@@ -253,7 +252,7 @@
             For i = 0 To colDirection.Length - 1
                 If StrComp(colDirection(i), "OUT") = 0 Then
                     LogMessage("Reading out parameter name " & colName(i) & " of value " & spCommand.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(i), CStr(spCommand.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), Convert.ToString(spCommand.Parameters(colName(i)).Value))
                 End If
             Next
         Catch ex As Exception
