@@ -139,8 +139,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                             ' value.
                             SchemaRow("ListID") = "ListID"
                             ' Each entry must be "TableName/DisplayName". An entry without "/"
-                            ' throws at index 1, which ends the loop; rows added before it are
-                            ' kept and Open still connects.
+                            ' throws at index 1, and Open fails with that error.
                             SchemaRow("TableName") = tmpTable.Split("/"c)(0)
                             SchemaRow("DisplayName") = tmpTable.Split("/"c)(1)
                             lSchemaTable.Rows.Add(SchemaRow)
@@ -148,6 +147,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                     Next
                 Catch ex As Exception
                     'there is an error
+                    Throw
                 End Try
             End If
 
@@ -202,9 +202,9 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                 dbCon = New OleDbConnection("Provider=SharepointOLEDB.1;Mode=" & lMode & ";Data Source=http://" & lServer & "/PORTALHR/" & lCurrentListID & "/;Connect Timeout=" & dbConnectTimeout.ToString & ";")
                 dbCon.Open()
 
-                ' The check is case-sensitive and allows leading spaces. Any text not starting
-                ' with upper-case SELECT, including "select", runs through ExecuteNonQuery.
-                If Not Regex.IsMatch(lInternalQuery, "^\s*SELECT") Then
+                ' The check ignores case and allows leading spaces. Any text not starting with
+                ' SELECT runs through ExecuteNonQuery.
+                If Not Regex.IsMatch(lInternalQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
                     '--NON QUERY ---
                     lIsNonquery = True
                     dbAdapter.UpdateCommand = New OleDbCommand(lInternalQuery, dbCon)
@@ -268,10 +268,10 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                     substituted = False
                     For Each SchemaRow In lSchemaTable.Rows
                         If SchemaRow("ListID") = "ListID" Then
-                            ' The word is upper-cased before comparing, so only TableName values
-                            ' written in upper case can ever match. When several words match, the
-                            ' last one decides lCurrentListID.
-                            If splittedWord.ToUpper = SchemaRow("TableName") Then
+                            ' Both the word and the TableName are upper-cased before comparing,
+                            ' so case does not matter. When several words match, the last one
+                            ' decides lCurrentListID.
+                            If splittedWord.ToUpper = CStr(SchemaRow("TableName")).ToUpper Then
                                 lCurrentListID = SchemaRow("TableName")
                                 resQuery &= "["
                                 substituted = True
