@@ -167,8 +167,9 @@ Friend Class DatabaseTEXT
             lSchemaTable.Columns.Add("Field")
 
             ' Read errors are caught inside GetSchemaInfo. It returns Nothing and sets
-            ' lErrorMessage instead of reaching the Catch below.
+            ' lErrorMessage instead of reaching the Catch below; Open then fails.
             cSchemaInfo = GetSchemaInfo()
+            If cSchemaInfo Is Nothing Then lOpen = False : Return False
 
             lOpen = True
             Return True
