@@ -97,7 +97,7 @@ Friend Class DatabaseORACLEmicrosoft
        On Error Resume Next
 
        dbTrans = dbCon.BeginTransaction
-       lTransaction = True
+       If Err.Number = 0 Then lTransaction = True
    End Sub
    'Commit changes during the current transaction
    Public Sub CommitTransaction()
@@ -211,6 +211,7 @@ Friend Class DatabaseORACLEmicrosoft
            Dim dbComm As OleDbCommand
            dbComm = New OleDbCommand(colSPname, dbCon)
            dbComm.CommandType = CommandType.StoredProcedure
+           If lTransaction Then dbComm.Transaction = dbTrans
            'Add parameters
            For idxName = 0 To colName.Length - 1
                Select Case colType(idxName)
@@ -234,7 +235,7 @@ Friend Class DatabaseORACLEmicrosoft
                    LogMessage("add parameter " & colName(idxName) & "=" & colValue(idxName), LogMessageEnum.eNormal, gAutoLog)
                    Select Case colType(idxName)
                        Case "Char"
-                           dbComm.Parameters.Item(colName(idxName)).Value = CType(colValue(idxName), Char)
+                           dbComm.Parameters.Item(colName(idxName)).Value = colValue(idxName)
                        Case "Date"
                            dbComm.Parameters.Item(colName(idxName)).Value = Convert.ToDateTime(colValue(idxName))
                        Case "Decimal"
@@ -244,15 +245,15 @@ Friend Class DatabaseORACLEmicrosoft
                        Case "Int"
                            dbComm.Parameters.Item(colName(idxName)).Value = Convert.ToInt32(colValue(idxName))
                        Case "Numeric"
-                           ' Numeric values go through Convert.ToInt32, so a string with a
-                           ' fractional part such as "1.5" throws.
-                           dbComm.Parameters.Item(colName(idxName)).Value = Convert.ToInt32(colValue(idxName))
+                           dbComm.Parameters.Item(colName(idxName)).Value = Convert.ToDecimal(colValue(idxName))
                        Case "VarChar"
                            dbComm.Parameters.Item(colName(idxName)).Value = colValue(idxName)
                    End Select
                End If
            Next
            'Execute the stored procedure
+           If lReadOpen Then dbRead.Close()
+           lReadOpen = False
            lIsNonquery = True
            lAffectedRecords = dbComm.ExecuteNonQuery
            lSpan = Now.Subtract(lStartTime)
@@ -263,7 +264,7 @@ Friend Class DatabaseORACLEmicrosoft
                If colDirection(idxOut) = "Output" Then
                    LogMessage("output parameter " & colName(idxOut) & "=" & CStr(dbComm.Parameters.Item(colName(idxOut)).Value.ToString), LogMessageEnum.eNormal, gAutoLog)
                    ' colName and colVariable must be at least as long as colDirection.
-                   Call SetUserVar(colVariable(idxOut), CStr(dbComm.Parameters.Item(colName(idxOut)).Value))
+                   Call SetUserVar(colVariable(idxOut), CStr(If(IsDBNull(dbComm.Parameters.Item(colName(idxOut)).Value), "", dbComm.Parameters.Item(colName(idxOut)).Value)))
                End If
            Next
        Catch ex As Exception
@@ -314,15 +315,12 @@ Friend Class DatabaseORACLEmicrosoft
        End If
 
        ' A table that is missing or lacks a required column is dropped and created again, so any
-       ' rows in it are lost. CREATE runs only if the DROP succeeded.
+       ' rows in it are lost. CREATE runs even if the DROP fails, for example on a missing table.
        If Not lExists Then
-           If Query("DROP TABLE " & strTable) Then
-               If Query("CREATE TABLE " & strTable & " (strServer VarChar(50), strInstance VarChar(2))") Then
-                   LogMessage(">>> Created Pairing Partner table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
-                   Return True
-               Else
-                   Return False
-               End If
+           Query("DROP TABLE " & strTable)
+           If Query("CREATE TABLE " & strTable & " (strServer VarChar(50), strInstance VarChar(2))") Then
+               LogMessage(">>> Created Pairing Partner table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
+               Return True
            Else
                Return False
            End If
@@ -372,13 +370,10 @@ L0:
        ' Same drop-and-recreate rule as the partner table, so existing rows are lost when a
        ' column is missing.
        If Not lExists Then
-           If Query("DROP TABLE " & strTable) Then
-               If Query("CREATE TABLE " & strTable & " (strHash VarChar(50), strServer VarChar(50), strInstance VarChar(2))") Then
-                   LogMessage(">>> Created Pairing Hashing table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
-                   Return True
-               Else
-                   Return False
-               End If
+           Query("DROP TABLE " & strTable)
+           If Query("CREATE TABLE " & strTable & " (strHash VarChar(50), strServer VarChar(50), strInstance VarChar(2))") Then
+               LogMessage(">>> Created Pairing Hashing table [" & strTable & "]", LogMessageEnum.eSystemNormal, True)
+               Return True
            Else
                Return False
            End If
