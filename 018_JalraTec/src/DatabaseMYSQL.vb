@@ -135,10 +135,12 @@ Imports MySql.Data.MySqlClient
 			dbTrans.Commit()
 		Catch e As Exception
 			lErrorMessage = e.Message
+			Throw
+		Finally
+			' The transaction flag is cleared even when the commit fails.
+			lTransaction = False
+			dbTrans = Nothing
 		End Try
-		' The transaction flag is cleared even when the commit fails.
-		lTransaction = False
-		dbTrans = Nothing
 	End Sub
 
 	Public Sub RollbackTransaction()
@@ -311,7 +313,7 @@ Imports MySql.Data.MySqlClient
 					tSQLtype = colType(i)
 					Select Case tSQLtype
 						Case "CHAR"
-							tCommand.Parameters(colName(i)).Value = CChar(colValue(i))
+							tCommand.Parameters(colName(i)).Value = colValue(i)
 						Case "DATETIME"
 							tCommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
 						Case "DECIMAL"
