@@ -135,18 +135,19 @@ Imports System.Text.RegularExpressions
 	End Property
 	
 	''' <summary>
-	''' Query attaches dbTrans to its commands while lTransaction is True. RunStoredProcedure does
-	''' not attach it.
+	''' Query and RunStoredProcedure attach dbTrans to their commands while lTransaction is True.
 	''' </summary>
 	Public Sub BeginTransaction()
 		On Error Resume Next
 		dbTrans = dbCon.BeginTransaction
-		lTransaction = True
+		lTransaction = (Err.Number = 0)
+		If Not lTransaction Then lErrorMessage = Err.Description
 	End Sub
 	
 	Public Sub CommitTransaction()
 		On Error Resume Next
 		dbTrans.Commit()
+		If Err.Number <> 0 Then lErrorMessage = Err.Description
 		lTransaction = False
 	End Sub
 	
@@ -290,6 +291,11 @@ Imports System.Text.RegularExpressions
 			Dim dbComm As OleDbCommand
 			dbComm = New OleDbCommand(colSPname, dbCon)
 			dbComm.CommandType = CommandType.StoredProcedure
+			If lTransaction Then dbComm.Transaction = dbTrans
+			If lReadOpen Then
+				dbRead.Close()
+				lReadOpen = False
+			End If
 			
 			Dim dbtData As OleDbType
 			' Every array is indexed by colName's positions, so each one needs at least as many
@@ -312,8 +318,7 @@ Imports System.Text.RegularExpressions
 					modManagerCommon.LogMessage("add parameter " & colName(i) & "=" & colValue(i), modCommonAll.LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
 					Select Case colType(i)
 						Case "Char"
-							' CChar keeps only the first character of the string.
-							dbComm.Parameters(colName(i)).Value = CChar(colValue(i))
+							dbComm.Parameters(colName(i)).Value = colValue(i)
 						Case "Date"
 							dbComm.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
 						Case "Decimal"
@@ -323,9 +328,7 @@ Imports System.Text.RegularExpressions
 						Case "Int"
 							dbComm.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
 						Case "Numeric"
-							' Numeric values go in as Int32, so the text must be a whole number
-							' within Int32 range.
-							dbComm.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
+							dbComm.Parameters(colName(i)).Value = Convert.ToDecimal(colValue(i))
 						Case "VarChar"
 							dbComm.Parameters(colName(i)).Value = colValue(i)
 					End Select
@@ -343,7 +346,7 @@ Imports System.Text.RegularExpressions
 			For i = 0 To colDirection.Length - 1
 				If colDirection(i) = "Output" Then
 					modManagerCommon.LogMessage("output parameter " & colName(i) & "=" & dbComm.Parameters(colName(i)).Value.ToString, modCommonAll.LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
-					modManagerCommon.SetUserVar(colVariable(i), CStr(dbComm.Parameters(colName(i)).Value))
+					modManagerCommon.SetUserVar(colVariable(i), Convert.ToString(dbComm.Parameters(colName(i)).Value))
 				End If
 			Next
 		Catch ex As Exception
@@ -383,6 +386,7 @@ Imports System.Text.RegularExpressions
 		'   we have a problem if we have table and one of this column: 'strHash', 'strServer', 'strInstance'
 		'   ok lets complete our list
 		Dim strOurTable As String
+		Dim blnTable As Boolean = blnFound
 		' Extra columns are ignored. blnFound ends True only if every required column exists.
 		If blnFound Then
 			For Each strOurTable In strParts
@@ -402,7 +406,7 @@ Imports System.Text.RegularExpressions
 		' The table is dropped and recreated whenever a required column is missing, so any rows in
 		' it are lost.
 		If Not blnFound Then
-			If Query("DROP TABLE " & strTable) Then
+			If Not blnTable OrElse Query("DROP TABLE " & strTable) Then
 				If Query("CREATE TABLE " & strTable & " (strServer VarChar(50), strInstance VarChar(2))") Then
 					CheckCreatePartnerTable = True
 					' log message
@@ -451,6 +455,7 @@ CheckCreatePartnerTable_Error:
 		'   we have a problem if we have table and one of this column: 'strHash', 'strServer', 'strInstance'
 		'   ok lets complete our list
 		Dim strOurTable As String
+		Dim blnTable As Boolean = blnFound
 		If blnFound Then
 			For Each strOurTable In strParts
 				blnFound = False
@@ -468,7 +473,7 @@ CheckCreatePartnerTable_Error:
 		End If
 		
 		If Not blnFound Then
-			If Query("DROP TABLE " & strTable) Then 
+			If Not blnTable OrElse Query("DROP TABLE " & strTable) Then 
 				If Query("CREATE TABLE " & strTable & " (strHash VarChar(50), strServer VarChar(50), strInstance VarChar(2))") Then 
 					CheckCreateHashingTable = True
 					' log message
