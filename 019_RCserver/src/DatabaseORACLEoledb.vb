@@ -278,7 +278,7 @@ Friend Class DatabaseORACLEoledb
             dbAdapter = New System.Data.OleDb.OleDbDataAdapter
 
             'Determine if the query is a non query (update/insert)
-            If Regex.IsMatch(sqlQuery, "^(?:\s)*(SELECT|DESCRIBE)") = False Then
+            If Regex.IsMatch(sqlQuery, "^(?:\s)*(SELECT|DESCRIBE)", RegexOptions.IgnoreCase) = False Then
                 'Update/insert query
                 lIsNonquery = True
 
@@ -390,7 +390,7 @@ Friend Class DatabaseORACLEoledb
                 'Add parameters
                 Select Case colType(i)
                     Case "String"
-                        paramType = System.Data.OleDb.OleDbType.Integer
+                        paramType = System.Data.OleDb.OleDbType.VarChar
                     Case Else
                         ' Enum.Parse is case-sensitive and needs an exact OleDbType member name.
                         ' An unknown name throws, and the procedure returns False with the message
@@ -407,7 +407,7 @@ Friend Class DatabaseORACLEoledb
                         System.Data.ParameterDirection)
 
                 'Add value if input
-                If colDirection(i) = "Input" Then
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     modMain.LogMessage("SQL Log: Database parameter - Name: " & colName(i) & " vs Value: " & colValue(i), modMain.LogMessageEnum.eNormal, gAutoLog)
 
                     currentType = colType(i)
@@ -415,8 +415,7 @@ Friend Class DatabaseORACLEoledb
                     ' are converted through Int32.
                     Select Case currentType
                         Case "Char"
-                            ' CChar keeps only the first character of the string.
-                            sqlCmd.Parameters(colName(i)).Value = CChar(colValue(i))
+                            sqlCmd.Parameters(colName(i)).Value = colValue(i)
                         Case "DateTime"
                             ' Parsing uses the current culture's date format.
                             sqlCmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
@@ -428,7 +427,7 @@ Friend Class DatabaseORACLEoledb
                             sqlCmd.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
                         Case "SmallInt"
                             sqlCmd.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-                        Case "VarChar"
+                        Case "VarChar", "String"
                             sqlCmd.Parameters(colName(i)).Value = colValue(i)
                     End Select
                 End If
@@ -448,12 +447,12 @@ Friend Class DatabaseORACLEoledb
 
             'Populate variables
             For j = 0 To colDirection.Length - 1
-                If colDirection(j) = "Output" Then
+                If colDirection(j) = "Output" OrElse colDirection(j) = "InputOutput" Then
                     ' This logs the value of each output parameter after the procedure has run.
                     modMain.LogMessage("SQL Log: Database parameter - Name: " & colName(j) & " vs Value: " & sqlCmd.Parameters(colName(j)).Value.ToString, modMain.LogMessageEnum.eNormal, gAutoLog)
                     'Add value into the user variable name
                     modMain.SetUserVar(colVariable(j),  _
-                       CType(sqlCmd.Parameters(colName(j)).Value, String))
+                       Convert.ToString(sqlCmd.Parameters(colName(j)).Value))
                 End If
             Next
         Catch ex As Exception
