@@ -308,7 +308,7 @@ Friend Class DatabaseMYSQL
             For i = 0 To colName.Length - 1
                 Select Case colType(i)
                     Case "Char"
-                        SQLtype = MySqlDbType.Int32
+                        SQLtype = MySqlDbType.String
                     Case Else
                         ' Type names other than "Char" must match MySqlDbType members, and
                         ' directions must match ParameterDirection names. Otherwise Enum.Parse
@@ -324,7 +324,7 @@ Friend Class DatabaseMYSQL
                     ' A type name not listed here leaves Value unset.
                     Select Case colType(i)
                         Case "Char"
-                            cmdSP.Parameters(colName(i)).Value = CType(colValue(i), Char)
+                            cmdSP.Parameters(colName(i)).Value = colValue(i)
                         Case "DateTime"
                             cmdSP.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "Decimal"
