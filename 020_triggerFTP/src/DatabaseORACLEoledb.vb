@@ -193,7 +193,7 @@ Friend Class DatabaseORACLEoledb
             'Start time
             startTime = Now
 
-            dbConnectionstring = "Connection Timeout=" & dbConnectTimeout.ToString & ";"
+            dbConnectionstring = "Provider=OraOLEDB.Oracle;Connection Timeout=" & dbConnectTimeout.ToString & ";"
             dbConnectionstring = dbConnectionstring & " data source = " & lDataSource & ";"
 
             'If trusted connection, then dont add the userid and password
@@ -351,6 +351,7 @@ Friend Class DatabaseORACLEoledb
 
             'Grab connection
             SQLcommand = New OleDbCommand(colSPname, dbCon)
+            If lTransaction Then SQLcommand.Transaction = dbTrans
             SQLcommand.CommandType = CommandType.StoredProcedure
 
             'Run through parameters
@@ -360,7 +361,7 @@ Friend Class DatabaseORACLEoledb
                 If colType(colIndex) = "Number" Then
                     parameterType = OleDbType.Integer
                 Else
-                    parameterType = DirectCast([Enum].Parse(GetType(OleDbType), colType(colIndex)), OleDbType)
+                    parameterType = DirectCast([Enum].Parse(GetType(OleDbType), colType(colIndex), True), OleDbType)
                 End If
 
                 ' colSize must parse as an Int32.
@@ -392,7 +393,7 @@ Friend Class DatabaseORACLEoledb
                         Case "INT"
                             SQLcommand.Parameters(colName(colIndex)).Value = Convert.ToInt32(colValue(colIndex))
 
-                        Case "Integer"
+                        Case "Integer", "Number"
                             SQLcommand.Parameters(colName(colIndex)).Value = Convert.ToInt32(colValue(colIndex))
 
                         Case "VARCHAR"
@@ -419,7 +420,7 @@ Friend Class DatabaseORACLEoledb
                 ' same index of colVariable.
                 If colDirection(colIndex) = "Output" Then
                     LogMessage("Output parameter " & colName(colIndex) & " : " & SQLcommand.Parameters(colName(colIndex)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(colIndex), CStr(SQLcommand.Parameters(colName(colIndex)).Value))
+                    SetUserVar(colVariable(colIndex), Convert.ToString(SQLcommand.Parameters(colName(colIndex)).Value))
                 End If
             Next
 
