@@ -193,9 +193,9 @@ Class DatabaseSQLSERVER
             dbCmd = New SqlCommand(sqlQuery, dbCon)
             dbCmd.CommandTimeout = dbQueryTimeout 'DEFAULT waktu timeout database adalah 30 detik
             If lReadOpen Then dbRead.Close()
-            ' The match is case-sensitive and unanchored. Only text containing upper-case SELECT
+            ' The match ignores case and is unanchored. Only text containing SELECT
             ' anywhere gets a reader; everything else runs as a non-query and returns no rows.
-            If Regex.IsMatch(sqlQuery, "SELECT") Then
+            If Regex.IsMatch(sqlQuery, "SELECT", RegexOptions.IgnoreCase) Then
                 dbRead = dbCmd.ExecuteReader
                 lReadOpen = True
                 lIsNonquery = False
