@@ -132,9 +132,9 @@ Imports System.Text.RegularExpressions
             dbCommand.CommandTimeout = dbQueryTimeout
 			
 			If lReadOpen = True Then Call dbRead.Close()
-			' Only text starting with upper-case SELECT returns a reader; any other text runs as a
+			' Only text starting with SELECT, in any case, returns a reader; any other text runs as a
 			' non-query.
-			If (Regex.IsMatch(sqlQuery, "^SELECT") = True) Then
+			If (Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) = True) Then
                 dbRead = dbCommand.ExecuteReader()
 				lReadOpen = True
 			Else
@@ -173,7 +173,7 @@ Imports System.Text.RegularExpressions
             dbCommand.CommandTimeout = dbQueryTimeout
 
             If lReadOpen2 = True Then Call dbRead2.Close()
-            If (Regex.IsMatch(sqlQuery, "^SELECT") = True) Then
+            If (Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) = True) Then
                 dbRead2 = dbCommand.ExecuteReader()
                 lReadOpen2 = True
             Else
