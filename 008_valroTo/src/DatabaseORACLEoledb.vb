@@ -144,10 +144,10 @@ Friend Class DatabaseORACLEoledb
                 dbRead.Close()
             End If
 
-            ' Only text that starts with an upper-case "SELECT" and a space returns a reader.
+            ' Only text that starts with "SELECT", in any case, and a space returns a reader.
             ' Everything else runs as a non-query, and Read then returns the closed reader from
             ' the previous call.
-            If (Regex.IsMatch(sqlQuery, "^SELECT ")) Then
+            If (Regex.IsMatch(sqlQuery, "^SELECT ", RegexOptions.IgnoreCase)) Then
                 dbRead = sqlCom.ExecuteReader
                 lReadOpen = True
             Else
