@@ -167,7 +167,7 @@ Friend Class DatabaseORACLEmicrosoft
             If lReadOpen Then dbRead.Close()
 
             ' CHECK EXPRESSION
-            If Regex.IsMatch(sqlQuery, "^\s*SELECT") Then
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
                 ' SELECT QUERY - RETURN DATAREADER
                 dbRead = dbCmd.ExecuteReader()
                 lReadOpen = True
