@@ -176,9 +176,9 @@ Imports System.Text.RegularExpressions
             If lReadOpen Then
                 dbRead.Close()
             End If
-            ' Case-sensitive and anchored at the first character. Only text starting with
-            ' uppercase SELECT gets a reader; everything else runs as a non-query.
-            If Regex.IsMatch(sqlQuery, "^SELECT") Then
+            ' Anchored at the first character, in any case. Only text starting with
+            ' SELECT gets a reader; everything else runs as a non-query.
+            If Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) Then
                 ' Return a reader for the query
                 dbRead = sqlCmd.ExecuteReader
                 lReadOpen = True
@@ -222,8 +222,8 @@ Imports System.Text.RegularExpressions
             If lReadOpen2 Then
                 dbRead2.Close()
             End If
-            ' Same rule as Query: only text starting with uppercase SELECT returns a reader.
-            If Regex.IsMatch(sqlQuery, "^SELECT") Then
+            ' Same rule as Query: only text starting with SELECT returns a reader.
+            If Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) Then
                 ' Return a reader for the query
                 dbRead2 = sqlCmd.ExecuteReader
                 lReadOpen2 = True
