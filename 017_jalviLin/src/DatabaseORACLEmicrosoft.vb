@@ -149,9 +149,9 @@ Public Function Query(ByVal sqlQuery As String) As Boolean
         If lReadOpen Then
             dbRead.Close()
         End If
-        ' The match is case-sensitive and anchored at the first character. Only text starting with
-        ' uppercase SELECT gets a reader; anything else runs as a non-query.
-        If Regex.IsMatch(sqlQuery, "^SELECT") Then
+        ' The match ignores case and is anchored at the first character. Only text starting with
+        ' SELECT gets a reader; anything else runs as a non-query.
+        If Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) Then
             ' Return a reader for the query
             dbRead = sqlCmd.ExecuteReader
             lReadOpen = True
