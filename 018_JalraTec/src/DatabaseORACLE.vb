@@ -300,7 +300,7 @@ Friend Class DatabaseORACLE
 
                     Select Case OldParam
                         Case "Char"
-                            mySP.Parameters(colName(k)).Value = CType(colValue(k), Char)
+                            mySP.Parameters(colName(k)).Value = colValue(k)
                         Case "Date"
                             mySP.Parameters(colName(k)).Value = Convert.ToDateTime(colValue(k))
                         Case "Numeric"
