@@ -334,7 +334,7 @@ Imports System.Text.RegularExpressions
 
 					Select Case colType(innerloop)
 						Case "Char"
-							CommandStoredProcedure.Parameters(colName(innerloop)).Value = CChar(colValue(innerloop))
+							CommandStoredProcedure.Parameters(colName(innerloop)).Value = colValue(innerloop)
 						Case "Date"
 							CommandStoredProcedure.Parameters(colName(innerloop)).Value = Convert.ToDateTime(colValue(innerloop))
 						Case "Decimal"
