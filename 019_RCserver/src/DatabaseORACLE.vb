@@ -259,7 +259,7 @@ Imports Oracle.DataAccess.Client
                     LogMessage("Set parameter " & colName(pIndex) & " = " & colValue(pIndex), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(pIndex)
                         Case "char"
-                            oraCmd.Parameters(colName(pIndex)).Value = CChar(colValue(pIndex))
+                            oraCmd.Parameters(colName(pIndex)).Value = colValue(pIndex)
                         Case "date"
                             oraCmd.Parameters(colName(pIndex)).Value = Convert.ToDateTime(colValue(pIndex))
                         Case "decimal"
