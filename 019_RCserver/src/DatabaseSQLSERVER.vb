@@ -368,6 +368,7 @@ Friend Class DatabaseSQLSERVER
 
             CommandSQL = New SqlCommand(colSPname, dbCon)
             CommandSQL.CommandType = CommandType.StoredProcedure
+            If lTransaction Then CommandSQL.Transaction = dbTrans
 
             For i As Integer = 0 To colName.Length - 1
                 'find for the dbtype
@@ -392,8 +393,7 @@ Friend Class DatabaseSQLSERVER
                     'assign for every param
                     Select Case colType(i)
                         Case "char"
-                            ' CChar keeps only the first character of the text.
-                            CommandSQL.Parameters(colName(i)).Value = CChar(colValue(i))
+                            CommandSQL.Parameters(colName(i)).Value = colValue(i)
                         Case "datetime"
                             CommandSQL.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "decimal"
@@ -426,7 +426,7 @@ Friend Class DatabaseSQLSERVER
                     LogMessage("Found output parameter  (" + colName(i) + "), assigning value to " + CommandSQL.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' The returned value is stored as text in the user variable named by
                     ' colVariable.
-                    SetUserVar(colVariable(i), CType(CommandSQL.Parameters(colName(i)).Value, String))
+                    SetUserVar(colVariable(i), Convert.ToString(CommandSQL.Parameters(colName(i)).Value))
                 End If
             Next
         Catch ex As Exception
