@@ -384,6 +384,7 @@ Friend Class DatabaseORACLEoledb
             preMS = Now
             sqlCmd = New System.Data.OleDb.OleDbCommand(colSPname, dbCon)
             sqlCmd.CommandType = CommandType.StoredProcedure
+            If lTransaction Then sqlCmd.Transaction = dbTrans
 
             'Parameters
             For i = 0 To colName.Length - 1
