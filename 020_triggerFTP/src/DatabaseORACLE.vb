@@ -315,8 +315,7 @@ Option Explicit On
                     LogMessage("Param '" & colName(dbCounter) & "' set to '" & colValue(dbCounter), LogMessageEnum.eNormal, gAutoLog)
 
                     Select Case colType(dbCounter)
-                        ' CChar keeps only the first character of the value.
-                        Case "Char" : dbStoredPRoc.Parameters(colName(dbCounter)).Value = CChar(colValue(dbCounter))
+                        Case "Char" : dbStoredPRoc.Parameters(colName(dbCounter)).Value = colValue(dbCounter)
                         Case "Date" : dbStoredPRoc.Parameters(colName(dbCounter)).Value = Convert.ToDateTime(colValue(dbCounter))
                         Case "Decimal" : dbStoredPRoc.Parameters(colName(dbCounter)).Value = CDec(colValue(dbCounter))
                         Case "Double" : dbStoredPRoc.Parameters(colName(dbCounter)).Value = CDbl(colValue(dbCounter))
