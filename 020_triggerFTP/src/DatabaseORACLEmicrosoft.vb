@@ -300,6 +300,7 @@ Imports System.Runtime.InteropServices
             ' Initialize store procedure
             dbCmd = New OleDb.OleDbCommand(colSPname, dbCon)
             dbCmd.CommandType = CommandType.StoredProcedure
+            If lTransaction Then dbCmd.Transaction = dbTrans
 
             ' The seven arrays are read in parallel by index, so each must be at least as long as
             ' colName; colVariable is read only for IO rows.
@@ -307,12 +308,12 @@ Imports System.Runtime.InteropServices
                 ' Determine the OleDbType stored on the log file and translate to command object
                 If colType(i) = "int" Then
                     ' "int" is not an OleDbType member name, so it is mapped by hand; any other
-                    ' type text must match an OleDbType name exactly or Enum.Parse throws and the
+                    ' type text must match an OleDbType name, in any case, or Enum.Parse throws and the
                     ' call returns False.
                     dType = OleDb.OleDbType.Integer
                 Else
                     ' Parse translate the type from the array object to the command object
-                    dType = CType(System.Enum.Parse(GetType(System.Data.OleDb.OleDbType), colType(i)), System.Data.OleDb.OleDbType)
+                    dType = CType(System.Enum.Parse(GetType(System.Data.OleDb.OleDbType), colType(i), True), System.Data.OleDb.OleDbType)
                 End If
                 ' Add parameter name, type
                 dbCmd.Parameters.Add(colName(i), dType, Convert.ToInt32(colSize(i)))
@@ -372,7 +373,7 @@ Imports System.Runtime.InteropServices
                     ' fills them during execution.
                     LogMessage("SP: IO PARAMETER [" & colName(j) & "]=" & dbCmd.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' The output value is stored in the user variable of the parameter
-                    SetUserVar(colVariable(j), CType(dbCmd.Parameters.Item(colName(j)).Value, String))
+                    SetUserVar(colVariable(j), Convert.ToString(dbCmd.Parameters.Item(colName(j)).Value))
                 End If
             Next j
         Catch ex As Exception
