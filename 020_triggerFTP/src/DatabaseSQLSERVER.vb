@@ -354,6 +354,7 @@ Class DatabaseSQLSERVER
 
             myCommand = New SqlCommand(colSPname, dbCon)
             myCommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then myCommand.Transaction = dbTrans
 
             For i = 0 To colName.Length - 1
 
