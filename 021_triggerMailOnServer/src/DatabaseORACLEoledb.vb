@@ -196,10 +196,9 @@ Imports System.Text.RegularExpressions
 
             dbAdapter = New System.Data.OleDb.OleDbDataAdapter()
 
-            ' The match is case-sensitive and looks anywhere in the text, so only lowercase
-            ' keywords send a statement to Fill. An update touching a column named with "sp_" also
-            ' goes to Fill, and "SELECT" in capitals runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "(select|exec|sp_executesql|sp_)") Then
+            ' The match ignores case and looks anywhere in the text. An update touching a column
+            ' named with "sp_" also goes to Fill.
+            If Regex.IsMatch(sqlQuery, "(select|exec|sp_executesql|sp_)", RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OleDb.OleDbCommand(sqlQuery, dbCon)
                 dbAdapter.SelectCommand.CommandTimeout = dbQueryTimeout
@@ -262,6 +261,7 @@ Imports System.Text.RegularExpressions
             startTime = Now
             dbCommand = New OleDb.OleDbCommand(colSPname, dbCon)
             dbCommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then dbCommand.Transaction = dbTrans
             ' All arrays are read in parallel by the position in colName. A shorter array throws
             ' here, and that error is reported through ErrorMessage.
             For ctr = 0 To colName.Length - 1
@@ -269,9 +269,9 @@ Imports System.Text.RegularExpressions
                 If lType = "Int64" Then
                     lSP = System.Data.OleDb.OleDbType.Integer
                 Else
-                    ' Enum.Parse needs an exact OleDbType member name. An unknown name throws
+                    ' Enum.Parse needs an OleDbType member name, in any case. An unknown name throws
                     ' before anything runs on the server.
-                    lSP = DirectCast([Enum].Parse(GetType(System.Data.OleDb.OleDbType), colType(ctr)), System.Data.OleDb.OleDbType)
+                    lSP = DirectCast([Enum].Parse(GetType(System.Data.OleDb.OleDbType), colType(ctr), True), System.Data.OleDb.OleDbType)
                 End If
 
                 ' The size is text parsed to Int32. A non-numeric size throws and the procedure is
@@ -296,7 +296,7 @@ Imports System.Text.RegularExpressions
                     Case "string" : dbCommand.Parameters(colName(ctr)).Value = colValue(ctr)
                     Case "date" : dbCommand.Parameters(colName(ctr)).Value = Convert.ToDateTime(colValue(ctr))
                     Case "decimal" : dbCommand.Parameters(colName(ctr)).Value = CDec(colValue(ctr))
-                    Case "char" : dbCommand.Parameters(colName(ctr)).Value = CChar(colValue(ctr))
+                    Case "char" : dbCommand.Parameters(colName(ctr)).Value = colValue(ctr)
                 End Select
             Next
 
@@ -314,7 +314,7 @@ Imports System.Text.RegularExpressions
                     LogMessage("Output parameter [@" & colName(ctr) &
                                "] set to [" & dbCommand.Parameters(colName(ctr)).Value.ToString,
                                LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(ctr), CStr(dbCommand.Parameters(colName(ctr)).Value))
+                    SetUserVar(colVariable(ctr), Convert.ToString(dbCommand.Parameters(colName(ctr)).Value))
                 End If
             Next
         Catch ex As Exception
