@@ -180,10 +180,10 @@ Friend Class DatabaseORACLEmicrosoft
             startTime = Now
 
             dbAdapter = New OleDbDataAdapter
-            ' The match is case-sensitive and anchored at the start, so only text that begins with
-            ' lowercase "select" after optional whitespace is filled into a DataSet. Everything
+            ' The match ignores case and is anchored at the start, so only text that begins with
+            ' "select" after optional whitespace is filled into a DataSet. Everything
             ' else runs through ExecuteNonQuery.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*select\s+.*") Then
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*select\s+.*", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 ' An update, delete of insert query
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OleDbCommand(sqlQuery, dbCon)
@@ -256,12 +256,13 @@ Friend Class DatabaseORACLEmicrosoft
             ' Define the command and setup the parameters
             cmdSP = New OleDbCommand(colSPname, dbCon)
             cmdSP.CommandType = CommandType.StoredProcedure
+            If lTransaction Then cmdSP.Transaction = dbTrans
             ' Append all attributes to the SP command
             For loopNr = 0 To colName.Length - 1
                 ' Define the type
                 Select Case colType(loopNr)
                     Case "adVarChar"
-                        loopTypes = OleDbType.Integer
+                        loopTypes = OleDbType.VarChar
                     Case Else
                         ' Any other type string must be an OleDbType member name, or Enum.Parse
                         ' throws and the method returns False.
@@ -289,7 +290,7 @@ Friend Class DatabaseORACLEmicrosoft
                         Case "adFloat"
                             cmdSP.Parameters(colName(loopNr)).Value = Convert.ToInt32(colValue(loopNr))
                         Case "adVarChar"
-                            cmdSP.Parameters(colName(loopNr)).Value = Convert.ToInt32(colValue(loopNr))
+                            cmdSP.Parameters(colName(loopNr)).Value = colValue(loopNr)
                         Case "adVarWChar"
                             cmdSP.Parameters(colName(loopNr)).Value = colValue(loopNr)
                     End Select
@@ -309,7 +310,7 @@ Friend Class DatabaseORACLEmicrosoft
                 ' entries are neither given a value nor copied back.
                 If colDirection(loopOutputNr) = "Output" Then
                     LogMessage("LogMode not Debug; " & "output SP: " & colName(loopOutputNr) & " with value: " & cmdSP.Parameters(colName(loopOutputNr)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    SetUserVar(colVariable(loopOutputNr), CType(cmdSP.Parameters(colName(loopOutputNr)).Value, String))
+                    SetUserVar(colVariable(loopOutputNr), Convert.ToString(cmdSP.Parameters(colName(loopOutputNr)).Value))
                 End If
             Next
         Catch ex As Exception
