@@ -176,7 +176,7 @@ Friend Class DatabaseORACLE
             lTimeStart = Now
             ' A new adapter per call, so no command settings carry over between queries.
             dbAdapter = New OracleDataAdapter()
-            If Regex.IsMatch(sqlQuery, "(?:INSERT|UPDATE|DELETE|CREATE|DROP|ALTER|BEGIN *TRANSACTION|COMMIT|ROLLBACK)") Then
+            If Regex.IsMatch(sqlQuery, "(?:INSERT|UPDATE|DELETE|CREATE|DROP|ALTER|BEGIN *TRANSACTION|COMMIT|ROLLBACK)") = False Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OracleCommand(sqlQuery, dbCon)
                 dbAdapter.SelectCommand.CommandTimeout = dbQueryTimeout
@@ -248,11 +248,11 @@ Friend Class DatabaseORACLE
             ' Adding parameters and settings them
             For i = 0 To (colName.Length - 1)
                 If colType(i) = "string" Then
-                    xColumnType = OracleDbType.Int32
+                    xColumnType = OracleDbType.Varchar2
                 Else
-                    ' colType must name an OracleDbType member exactly, otherwise Parse throws and
+                    ' colType must name an OracleDbType member, in any case, otherwise Parse throws and
                     ' the call returns False.
-                    xColumnType = CType([Enum].Parse(GetType(OracleDbType), colType(i)), OracleDbType)
+                    xColumnType = CType([Enum].Parse(GetType(OracleDbType), colType(i), True), OracleDbType)
                 End If
 
                 ' colSize must parse as Int32; a non-numeric size fails the whole call before
@@ -262,13 +262,12 @@ Friend Class DatabaseORACLE
                 ' Direction names must match ParameterDirection members: Input, Output,
                 ' InputOutput or ReturnValue.
                 dbCommand.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-                If colDirection(i) = "ReturnValue" Then
+                If colDirection(i) = "Input" Then
                     LogMessage("Returning value found : " + colName(i) + " = " + colValue(i), LogMessageEnum.eNormal, gAutoLog)
                     sColumnType = colType(i)
 
                     If sColumnType = "char" Then
-                        ' CChar keeps only the first character of the value.
-                        dbCommand.Parameters(colName(i)).Value = CChar(colValue(i))
+                        dbCommand.Parameters(colName(i)).Value = colValue(i)
                     ElseIf sColumnType = "date" Then
                         dbCommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                     ElseIf sColumnType = "decimal" Then
