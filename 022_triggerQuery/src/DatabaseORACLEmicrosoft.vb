@@ -194,10 +194,10 @@ Friend Class DatabaseORACLEmicrosoft
 
             dbAdapter = New OleDbDataAdapter()
 
-            ' The pattern is case-sensitive and anchored at the very start. Only text beginning
-            ' with lowercase "select" fills a dataset; "SELECT" or text with leading spaces runs
+            ' The pattern ignores case and is anchored at the very start. Only text beginning
+            ' with "select" fills a dataset; text with leading spaces runs
             ' through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "^select") Then
+            If Regex.IsMatch(sqlQuery, "^select", RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
 
 
@@ -273,18 +273,19 @@ Friend Class DatabaseORACLEmicrosoft
             tNow = Now()
             SPCommand = New OleDbCommand(colSPname, dbCon)
             SPCommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then SPCommand.Transaction = dbTrans
 
             ' All seven arrays are read in parallel by the index of colName. A shorter array
             ' throws, and the call returns False.
             For nPar As Integer = 0 To colName.Length - 1
                 ' convert type from db type string to oledbtype
                 Select Case colType(nPar)
-                    ' Any other type name must match an OleDbType member exactly, or Enum.Parse
+                    ' Any other type name must match an OleDbType member, in any case, or Enum.Parse
                     ' throws.
                     Case "INTEGER"
                         paramtype = OleDbType.Integer
                     Case Else
-                        paramtype = CType(System.Enum.Parse(GetType(OleDbType), colType(nPar)), OleDbType)
+                        paramtype = CType(System.Enum.Parse(GetType(OleDbType), colType(nPar), True), OleDbType)
                 End Select
 
                 SPCommand.Parameters.Add(colName(nPar), paramtype, System.Convert.ToInt32(colSize(nPar)))
@@ -298,8 +299,7 @@ Friend Class DatabaseORACLEmicrosoft
                     ' A type not listed here leaves the input parameter without a value.
                     Select Case (colType(nPar))
                         Case "CHAR"
-                            ' CChar keeps only the first character of the string.
-                            SPCommand.Parameters.Item(colName(nPar)).Value = CChar(colValue(nPar))
+                            SPCommand.Parameters.Item(colName(nPar)).Value = colValue(nPar)
                         Case "DBTIMESTAMP"
                             SPCommand.Parameters.Item(colName(nPar)).Value = System.Convert.ToDateTime(colValue(nPar))
                         Case "DECIMAL"
@@ -309,9 +309,7 @@ Friend Class DatabaseORACLEmicrosoft
                         Case "INTEGER"
                             SPCommand.Parameters.Item(colName(nPar)).Value = System.Convert.ToInt32(colValue(nPar))
                         Case "NUMERIC"
-                            ' NUMERIC inputs are converted to Int32, so they must be whole numbers
-                            ' within Int32 range.
-                            SPCommand.Parameters(colName(nPar)).Value = System.Convert.ToInt32(colValue(nPar))
+                            SPCommand.Parameters(colName(nPar)).Value = System.Convert.ToDecimal(colValue(nPar))
                         Case "VARCHAR"
                             SPCommand.Parameters(colName(nPar)).Value = colValue(nPar)
                     End Select
@@ -334,7 +332,7 @@ Friend Class DatabaseORACLEmicrosoft
                 If (colDirection(nParDir) = "Output") Then
                     modCommon.LogMessage("SP: '" + colName(nParDir) + "' = '" + SPCommand.Parameters.Item(colName(nParDir)).Value.ToString(), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
                     ' The output value is handed to the user variable named at the same index.
-                    modQuery.SetUserVar(colVariable(nParDir), CStr(SPCommand.Parameters.Item(colName(nParDir)).Value))
+                    modQuery.SetUserVar(colVariable(nParDir), System.Convert.ToString(SPCommand.Parameters.Item(colName(nParDir)).Value))
                 End If
             Next
 
