@@ -295,6 +295,7 @@ Friend Class DatabaseORACLEoledb
 
             'Set the command to a sproc
             cProc.CommandType = CommandType.StoredProcedure
+            If lTransaction Then cProc.Transaction = dbTrans
 
             'add parameters
             For i = 0 To colName.Length - 1
@@ -359,7 +360,7 @@ Friend Class DatabaseORACLEoledb
             For j = 0 To colDirection.Length - 1
                 If colDirection(j) = "Output" Then
                     LogMessage("Output parameter: " & colName(j) & " = " & cProc.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    modQuery.SetUserVar(colVariable(j), CStr(cProc.Parameters(colName(j)).Value))
+                    modQuery.SetUserVar(colVariable(j), Convert.ToString(cProc.Parameters(colName(j)).Value))
                 End If
             Next j
 
