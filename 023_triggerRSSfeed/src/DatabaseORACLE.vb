@@ -225,21 +225,21 @@ Friend Class DatabaseORACLE
                 If (ParamName = "DATETIME") Then
                     ProcParam = Oracle.DataAccess.Client.OracleDbType.Int32
                 Else
-                    ' Enum.Parse needs an exact OracleDbType member name. Only "DATETIME" is
+                    ' Enum.Parse needs an OracleDbType member name, in any case. Only "DATETIME" is
                     ' mapped by hand here.
-                    ProcParam = CType([Enum].Parse(GetType(Oracle.DataAccess.Client.OracleDbType), colType(i)), Oracle.DataAccess.Client.OracleDbType)
+                    ProcParam = CType([Enum].Parse(GetType(Oracle.DataAccess.Client.OracleDbType), colType(i), True), Oracle.DataAccess.Client.OracleDbType)
                 End If
                 ' colSize must parse as an integer, or the whole call fails through the catch.
                 oraCMD.Parameters.Add(colName(i), ProcParam, Convert.ToInt32(colSize(i)))
                 ' colDirection must name a ParameterDirection member. The checks below compare
                 ' against the exact string "Output".
                 oraCMD.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-                ' A value is assigned only to parameters marked Output. Type names other than the
+                ' A value is assigned only to parameters not marked Output. Type names other than the
                 ' listed uppercase ones leave the value unset.
-                If colDirection(i) = "Output" Then
+                If colDirection(i) <> "Output" Then
                     LogMessage("CreateSP: " & colName(i) & " = " + colValue(i), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(i)
-                        Case "CHAR" : oraCMD.Parameters(colName(i)).Value = CType(colValue(i), Char)
+                        Case "CHAR" : oraCMD.Parameters(colName(i)).Value = colValue(i)
                         Case "DATETIME" : oraCMD.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                             ' More numeric stuff
                         Case "DECIMAL" : oraCMD.Parameters(colName(i)).Value = CType(colValue(i), Decimal)
