@@ -256,6 +256,7 @@ Imports System.Text.RegularExpressions
             startTime = Now                             'check execution time
             SPcommand = New OleDbCommand(colSPname, dbCon)
             SPcommand.CommandType = CommandType.StoredProcedure
+            If lTransaction Then SPcommand.Transaction = dbTrans
 
             Dim i As Integer
 
@@ -281,8 +282,7 @@ Imports System.Text.RegularExpressions
                     ' Types not listed here are added with no value set.
                     Select Case colType(i)
                         Case "Char"
-                            ' CChar keeps only the first character of the text.
-                            SPcommand.Parameters(colName(i)).Value = CChar(colValue(i))
+                            SPcommand.Parameters(colName(i)).Value = colValue(i)
                         Case "DateTime"
                             SPcommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "Decimal"
@@ -312,7 +312,7 @@ Imports System.Text.RegularExpressions
                     LogMessage("Test: Output " & colName(i) & " - " & SPcommand.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
 
                     'Translate value
-                    SetUserVar(colVariable(i), CStr(SPcommand.Parameters(colName(i)).Value))
+                    SetUserVar(colVariable(i), Convert.ToString(SPcommand.Parameters(colName(i)).Value))
                 End If
             Next
         Catch ex As Exception
