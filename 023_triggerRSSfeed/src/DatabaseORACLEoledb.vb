@@ -252,6 +252,7 @@ Friend Class DatabaseORACLEoledb
 
             iSPcmd = New OleDbCommand(colSPname, dbCon)
             iSPcmd.CommandType = CommandType.StoredProcedure
+            If lTransaction Then iSPcmd.Transaction = dbTrans
 
             'build the stored procedure parameter objects
             For loopCnt = 0 To colName.Length - 1
@@ -259,9 +260,9 @@ Friend Class DatabaseORACLEoledb
                     Case "INTEGER"
                         sqlType = OleDbType.Integer
                     Case Else
-                        ' Type names other than "INTEGER" must parse as an OleDbType member name.
+                        ' Type names other than "INTEGER" must parse as an OleDbType member name, in any case.
                         ' An unknown name throws, and the call returns False.
-                        sqlType = [Enum].Parse(GetType(OleDbType), colType(loopCnt))
+                        sqlType = [Enum].Parse(GetType(OleDbType), colType(loopCnt), True)
                 End Select
 
                 iSPcmd.Parameters.Add(colName(loopCnt), sqlType, Convert.ToInt32(colSize(loopCnt)))
@@ -277,7 +278,7 @@ Friend Class DatabaseORACLEoledb
                     'assign value to parameters with filled "Input" value
                     Select Case colType(loopCnt)
                         Case "CHAR"
-                            iSPcmd.Parameters(colName(loopCnt)).Value = CChar(colValue(loopCnt))
+                            iSPcmd.Parameters(colName(loopCnt)).Value = colValue(loopCnt)
                         Case "VARCHAR"
                             iSPcmd.Parameters(colName(loopCnt)).Value = Convert.ToDateTime(colValue(loopCnt))
                         Case "NUMBER"
@@ -305,9 +306,7 @@ Friend Class DatabaseORACLEoledb
             For loopCnt = 0 To colDirection.Length - 1
                 If colDirection(loopCnt) = "Output" Then
                     LogMessage("""" & colName(loopCnt) & """ value : " & iSPcmd.Parameters(colName(loopCnt)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
-                    ' A DBNull output value makes CStr throw, so the remaining outputs are not
-                    ' stored and the call returns False even though the procedure has already run.
-                    SetUserVar(colVariable(loopCnt), CStr(iSPcmd.Parameters(colName(loopCnt)).Value))
+                    SetUserVar(colVariable(loopCnt), Convert.ToString(iSPcmd.Parameters(colName(loopCnt)).Value))
                 End If
             Next
 
