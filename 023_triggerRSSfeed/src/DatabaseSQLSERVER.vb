@@ -206,10 +206,9 @@ Friend Class DatabaseSQLSERVER
             timeMark = Now
 
             dbAdapter = New SqlDataAdapter
-            ' The match is case-sensitive and looks anywhere in the text. So "select ..." in lower
-            ' case runs as a non-query, and any statement containing "SELECT" is filled into a
-            ' DataSet.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT") Then
+            ' The match ignores case and looks anywhere in the text. So any statement containing
+            ' "SELECT" is filled into a DataSet.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
 
                 dbAdapter.UpdateCommand = New SqlCommand(sqlQuery, dbCon)
@@ -301,6 +300,7 @@ Friend Class DatabaseSQLSERVER
 
             Dim i As Integer
             dbComm.CommandType = CommandType.StoredProcedure
+            If lTransaction Then dbComm.Transaction = dbTrans
             ' The arrays are parallel and indexed by colName. Every other array needs at least as
             ' many entries, or the index throws and the call returns False.
             For i = 0 To colName.Length - 1
@@ -326,7 +326,7 @@ Friend Class DatabaseSQLSERVER
                     ' its Value left unset.
                     Select Case colType(i)
                         Case "Char"
-                            dbComm.Parameters(colName(i)).Value = CType(colValue(i), Char)
+                            dbComm.Parameters(colName(i)).Value = colValue(i)
                         Case "DateTime"
                             dbComm.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
                         Case "Decimal"
@@ -353,7 +353,7 @@ Friend Class DatabaseSQLSERVER
             For ii = 0 To colDirection.Length - 1
                 If colDirection(ii) = "Output" Then
                     modCommon.LogMessage("Setting output value for return parameter " & colName(ii) & ": " & dbComm.Parameters(colName(ii)).Value.ToString, modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
-                    modRSSfeed.SetUserVar(colVariable(ii), CType(dbComm.Parameters(colName(ii)).Value, String))
+                    modRSSfeed.SetUserVar(colVariable(ii), Convert.ToString(dbComm.Parameters(colName(ii)).Value))
                 End If
             Next
         Catch e As Exception
