@@ -279,10 +279,9 @@ Friend Class DatabaseMYSQL
                 End Select
                 dbCmd.Parameters.Add(colName(i), lType, Convert.ToInt32(colSize(i)))
                 dbCmd.Parameters(colName(i)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(i), True)
-                If colDirection(i) = "OUTPUT" Then
-                    modCommonDaemons.LogMessage("SP OUTPUT: " & colName(i) & " Value = " & colValue(i), modCommonAll.LogMessageEnum.eNormal, gAutoLog)
-                    ' Only the listed type names get a starting value, and other output types are
-                    ' left unset.
+                If colDirection(i) <> "OUTPUT" Then
+                    modCommonDaemons.LogMessage("SP INPUT: " & colName(i) & " Value = " & colValue(i), modCommonAll.LogMessageEnum.eNormal, gAutoLog)
+                    ' Only the listed type names get a value, and other types are left unset.
                     Select Case colType(i)
                         Case "BOOL" : dbCmd.Parameters(colName(i)).Value = CBool(colValue(i))
                         Case "DATE" : dbCmd.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
