@@ -250,14 +250,17 @@ Friend Class DatabaseSQLSERVER
         Return True
     End Function
     Public Function XMLoutput(ByVal XMLfile As String) As Boolean
+        Dim outStream As String = Nothing
         Try
             modCommon.LogMessage("Starting XML creation in temporary file", modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
 
-            Dim outStream As String = Path.GetTempFileName
+            outStream = Path.GetTempFileName
             Using document As XmlWriter = XmlWriter.Create(outStream)
                 ' This runs the SelectCommand of the last Query call again. That call must have
                 ' taken the SELECT branch, and its query must return XML for ExecuteXmlReader.
-                document.WriteNode(dbAdapter.SelectCommand.ExecuteXmlReader, False)
+                Using reader As XmlReader = dbAdapter.SelectCommand.ExecuteXmlReader
+                    document.WriteNode(reader, False)
+                End Using
 
             End Using
             modCommon.LogMessage("XML file created", modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
@@ -271,13 +274,13 @@ Friend Class DatabaseSQLSERVER
             End Using
             modCommon.LogMessage("Removing temporary file", modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
 
-            ' The temporary file is deleted only after the target file is saved.
             doc.Save(XMLfile)
-            File.Delete(outStream)
             Return True
         Catch e As Exception
             lErrorMessage = "Unable to create XML file. " & e.Message
             Return False
+        Finally
+            If outStream IsNot Nothing Then File.Delete(outStream)
         End Try
     End Function
     Public Function ReadDataset() As DataSet
