@@ -264,7 +264,7 @@ Imports Oracle.DataAccess.Client
                         Case "Integer"
                             dbSPcommand.Parameters(colName(loop1)).Value = Convert.ToInt32(colValue(loop1))
                         Case "Long"
-                            dbSPcommand.Parameters(colName(loop1)).Value = Convert.ToInt32(colValue(loop1))
+                            dbSPcommand.Parameters(colName(loop1)).Value = Convert.ToInt64(colValue(loop1))
                         Case "String"
                             dbSPcommand.Parameters(colName(loop1)).Value = colValue(loop1)
                     End Select
