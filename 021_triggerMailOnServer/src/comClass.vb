@@ -367,8 +367,8 @@ Public Class comClass
     End Sub
 
     Public Sub Properties(ByVal CommandData As String)
+        Dim myForm As KryptonForm = Nothing
         Try
-            Dim myForm As New KryptonForm
             If CommandData = "" Then
                 ' With no command data, every slot starts as Nothing, so the dialog sees MAXDATA +
                 ' 1 unset fields.
@@ -389,11 +389,12 @@ Public Class comClass
             If myForm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                 lSetupCanceled = True
             End If
-            ' A form shown with ShowDialog is not disposed on close, so it is disposed here.
-            myForm.Dispose()
         Catch ex As Exception
             ' Setup errors go to a message box instead of the log, because a user is present.
             MessageBox.Show(ex.Message, c_PropertiesMsg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            ' A form shown with ShowDialog is not disposed on close, so it is disposed here.
+            If myForm IsNot Nothing Then myForm.Dispose()
         End Try
     End Sub
 
