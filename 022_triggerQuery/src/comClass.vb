@@ -480,8 +480,8 @@ Public Class comClass
     End Sub
 
     Public Sub Properties(ByVal CommandData As String)
+        Dim lNewForm As KryptonForm = Nothing
         Try
-            Dim lNewForm As KryptonForm = New KryptonForm()
 
 
             If CommandData = "" Then
@@ -508,13 +508,14 @@ Public Class comClass
                 lSetupCanceled = True
             End If
 
-            lNewForm.Dispose()
             Exit Sub
         Catch ex As Exception
             ' Setup errors are shown to the user instead of being logged, since this path is
             ' interactive.
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            If lNewForm IsNot Nothing Then lNewForm.Dispose()
         End Try
     End Sub
 
