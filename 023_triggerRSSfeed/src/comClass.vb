@@ -409,11 +409,9 @@ Public Class comClass
         End Try
     End Sub
     Public Sub Properties(ByVal CommandData As String)
-        Dim setupForm As KryptonForm
+        Dim setupForm As KryptonForm = Nothing
 
         Try
-            setupForm = New KryptonForm
-
             If CommandData <> "" Then
                 gData = Split(CommandData, vN_DELIMITER, , CompareMethod.Binary)
                 ' Pads or truncates gData to MAXDATA+1 entries so the setup form can index up to
@@ -434,13 +432,11 @@ Public Class comClass
             If setupForm.ShowDialog <> DialogResult.OK Then
                 lSetupCanceled = True
             End If
-            setupForm.Dispose()
-
         Catch ex As Exception
             ' In interactive mode errors are shown to the user and are not logged.
             MessageBox.Show(ex.Message, gTriggerName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-
+            If setupForm IsNot Nothing Then setupForm.Dispose()
         End Try
     End Sub
     Public Function Execute(ByVal CommandData As String()) As Boolean
