@@ -255,7 +255,7 @@ errHandler:
         End If
 
         'Bepaal Timestamp voor log
-        strTimestamp = Format(Date.Now, "dd-MM-yyyy HH:mm:ss") & "." & Date.Now.Millisecond.ToString.PadLeft(3, "0"c)
+        strTimestamp = Format(Date.Now, "dd-MM-yyyy HH:mm:ss.fff")
         ' Two messages can fall in the same millisecond. A two-digit counter orders them, e.g.
         ' "...12.345.00" then "...12.345.01". Past 99 the counter grows to three digits.
         If gLastLogString = strTimestamp Then
