@@ -118,8 +118,8 @@ Partial Public Class frmTriggerSetup
 
         With Me.FolderBrowserDialog1
 
-            If Not Me.txtSchemaFolder.Text = "" And (Not Me.txtSchemaFolder.Text.Contains("\")) Then
-                .SelectedPath = System.IO.Path.GetDirectoryName(Me.txtSchemaFolder.Text)
+            If Not Me.txtSchemaFolder.Text = "" And Me.txtSchemaFolder.Text.Contains("\") Then
+                .SelectedPath = Me.txtSchemaFolder.Text
             Else
                 .SelectedPath = ""
             End If
