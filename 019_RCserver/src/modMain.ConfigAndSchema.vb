@@ -143,13 +143,13 @@ Partial Module modMain
                                 newPreset.dbPWD = presetFields(5)
                                 newPreset.dbDB = presetFields(6)
                                 ' Non-numeric timeouts or flags throw and stop the whole load.
-                                newPreset.dbConnectionTimeout = CInt(presetFields(7))
-                                newPreset.dbQueryTimeout = CInt(presetFields(8))
-                                newPreset.dbDescription = presetFields(9)
-                                newPreset.dbServer = presetFields(10)
-                                newPreset.dbUseLogonIdentity = CBool(presetFields(11))
-                                newPreset.dbPersistSecurityInfo = CBool(presetFields(12))
-                                newPreset.dbTrustedConnection = CBool(presetFields(13))
+                                If presetFields.Length > 7 Then newPreset.dbConnectionTimeout = CInt(presetFields(7))
+                                If presetFields.Length > 8 Then newPreset.dbQueryTimeout = CInt(presetFields(8))
+                                If presetFields.Length > 9 Then newPreset.dbDescription = presetFields(9)
+                                If presetFields.Length > 10 Then newPreset.dbServer = presetFields(10)
+                                If presetFields.Length > 11 Then newPreset.dbUseLogonIdentity = CBool(presetFields(11))
+                                If presetFields.Length > 12 Then newPreset.dbPersistSecurityInfo = CBool(presetFields(12))
+                                If presetFields.Length > 13 Then newPreset.dbTrustedConnection = CBool(presetFields(13))
                                 ' Collection keys must be unique, so a repeated preset name throws
                                 ' here and the whole load ends in the Catch with False, keeping
                                 ' the presets added so far.
