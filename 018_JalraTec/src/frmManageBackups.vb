@@ -99,6 +99,7 @@ Public Class frmManageBackups
         Dim strHTML As String = String.Empty
 
         If strDescription = "" Then strDescription = "autobackup"
+        strDescription = EncodeItemText(strDescription)
 
         If bProtected = True Then
             strHTML = "<div><table width=""100%"" style=""align:middleleft"">"
