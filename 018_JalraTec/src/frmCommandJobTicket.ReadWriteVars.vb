@@ -72,7 +72,7 @@ Partial Public Class frmCommandJobTicket
         ' This holds a reference to an existing dialog object, not a new one.
         Dim openfiletemplates As System.Windows.Forms.OpenFileDialog = OpenFileDialog
 
-            If String.IsNullOrEmpty(txtJobTicket.Text) = False And txtJobTicket.Text.Contains("\") = False Then
+            If String.IsNullOrEmpty(txtJobTicket.Text) = False And txtJobTicket.Text.Contains("\") Then
                 openfiletemplates.InitialDirectory = Path.GetDirectoryName(txtJobTicket.Text)
                 openfiletemplates.FileName = Path.GetFileName(txtJobTicket.Text)
             Else
