@@ -11,7 +11,7 @@ Public Class frmManageDatabases
         tmpList = New Collection
 
         For Each lDatabase As clsDBpreset In gDatabasePresets
-            tmpList.Add(CopyPreset(lDatabase))
+            tmpList.Add(lDatabase.Clone())
         Next
 
         RefreshList()
@@ -33,26 +33,6 @@ Public Class frmManageDatabases
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.Close()
     End Sub
-
-    Private Function CopyPreset(ByVal lSource As clsDBpreset) As clsDBpreset
-        Dim lCopy As New clsDBpreset
-        lCopy.dbConnectionTimeout = lSource.dbConnectionTimeout
-        lCopy.dbDB = lSource.dbDB
-        lCopy.dbDescription = lSource.dbDescription
-        lCopy.dbDriver = lSource.dbDriver
-        lCopy.dbDSN = lSource.dbDSN
-        lCopy.dbMDB = lSource.dbMDB
-        lCopy.dbName = lSource.dbName
-        lCopy.dbPersistSecurityInfo = lSource.dbPersistSecurityInfo
-        lCopy.dbPWD = lSource.dbPWD
-        lCopy.dbQueryTimeout = lSource.dbQueryTimeout
-        lCopy.dbServer = lSource.dbServer
-        lCopy.dbType = lSource.dbType
-        lCopy.dbUID = lSource.dbUID
-        lCopy.dbUseLogonIdentity = lSource.dbUseLogonIdentity
-        lCopy.dbTrustedConnection = lSource.dbTrustedConnection
-        Return lCopy
-    End Function
 
     Private Sub RefreshList(Optional ByVal NameSelect As String = "")
 

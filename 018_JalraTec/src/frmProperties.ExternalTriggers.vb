@@ -12,7 +12,7 @@ Partial Public Class frmProperties
         Else
             ' Settings belong to this plug-in only if the stored string starts with the selected
             ' page's name. Otherwise setup starts from blank settings.
-            If lTriggerProperties.Length >= navMain.SelectedPage.Text.Length AndAlso lTriggerProperties.Substring(0, navMain.SelectedPage.Text.Length) = navMain.SelectedPage.Text Then
+            If lTriggerProperties.StartsWith(navMain.SelectedPage.Text, StringComparison.Ordinal) Then
                 lReturnValue = SetupTrigger(navMain.SelectedPage.Text, lTriggerProperties)
             Else
                 lReturnValue = SetupTrigger(navMain.SelectedPage.Text, "")

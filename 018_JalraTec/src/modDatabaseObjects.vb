@@ -121,6 +121,13 @@ Class clsDBpreset
     Public dbPersistSecurityInfo As Boolean
     Public dbTrustedConnection As Boolean
 
+    ''' <summary>
+    ''' A copy with every field of this preset, so edits to the copy leave this one unchanged.
+    ''' </summary>
+    Friend Function Clone() As clsDBpreset
+        Return DirectCast(MemberwiseClone(), clsDBpreset)
+    End Function
+
 End Class
 
 Class clsDatabase
