@@ -214,7 +214,7 @@ StartCheck:
                     lDatabase.dbCON.DB = lPreset.dbDB
                 Case DatabaseDriver.dbAccess
                     lDatabase.dbCON = New DatabaseACCESS
-                    lDatabase.dbCON.DBextension = lPreset.dbMDB
+                    lDatabase.dbCON.Database = lPreset.dbMDB
                 Case DatabaseDriver.dbOracleODP
                     lDatabase.dbCON = New DatabaseORACLE
                     lDatabase.dbCON.Data_Source = lPreset.dbDB
