@@ -28,18 +28,21 @@ Module modMailOnServer
                         .User = Data(3)
                         .Password = Data(4)
                         .Connect()
-                        .MaxLines = 0
-                        For i = 1 To .MessageCount
-                            bMatch = False
-                            .MessageNumber = i
-                            .Retrieve()
-                            ' An empty pattern is skipped, and a message matching both patterns
-                            ' still counts once.
-                            If Data(6) <> "" AndAlso Regex.IsMatch(.MessageFrom, Data(6)) Then bMatch = True
-                            If Data(7) <> "" AndAlso Regex.IsMatch(.MessageSubject, Data(7)) Then bMatch = True
-                            If bMatch Then mailcount += 1
-                        Next
-                        .Disconnect()
+                        Try
+                            .MaxLines = 0
+                            For i = 1 To .MessageCount
+                                bMatch = False
+                                .MessageNumber = i
+                                .Retrieve()
+                                ' An empty pattern is skipped, and a message matching both patterns
+                                ' still counts once.
+                                If Data(6) <> "" AndAlso Regex.IsMatch(.MessageFrom, Data(6)) Then bMatch = True
+                                If Data(7) <> "" AndAlso Regex.IsMatch(.MessageSubject, Data(7)) Then bMatch = True
+                                If bMatch Then mailcount += 1
+                            Next
+                        Finally
+                            .Disconnect()
+                        End Try
                     End With
                 Case modLanguage.GetLang(21514) 'IMAP
                     lIMAP = New IPWorks.Imap
@@ -51,30 +54,33 @@ Module modMailOnServer
                         .User = Data(3)
                         .Password = Data(4)
                         .Connect()
-                        .Mailbox = Data(5)
-                        .SelectMailbox()
-                        If .MessageCount > 0 Then
-                            ' This bulk fetch fills gMessages through lIMAP_OnMessageInfo; the
-                            ' loop below reads sender and subject from there, not from the fetch.
-                            .MessageSet = modLanguage.GetLang(21566) & .MessageCount.ToString
-                            .FetchMessageInfo()
-                            For Each lMessage In gMessages
-                                bMatch = False
-                                .MessageSet = lMessage.intSet
-                                ' Fetching this one message again refreshes MessageFlags for the
-                                ' unread test.
+                        Try
+                            .Mailbox = Data(5)
+                            .SelectMailbox()
+                            If .MessageCount > 0 Then
+                                ' This bulk fetch fills gMessages through lIMAP_OnMessageInfo; the
+                                ' loop below reads sender and subject from there, not from the fetch.
+                                .MessageSet = modLanguage.GetLang(21566) & .MessageCount.ToString
                                 .FetchMessageInfo()
-                                ' A Data(8) value other than the two options fails this test, so
-                                ' no message counts. And and Or do not short-circuit, so
-                                ' MessageFlags is always read.
-                                If (Data(8) = modLanguage.GetLang(21574) And Not .MessageFlags.Contains(modLanguage.GetLang(21580))) Or Data(8) = modLanguage.GetLang(21594) Then
-                                    If Data(6) <> "" AndAlso Regex.IsMatch(lMessage.strFrom, Data(6)) Then bMatch = True
-                                    If Data(7) <> "" AndAlso Regex.IsMatch(lMessage.strSubject, Data(7)) Then bMatch = True
-                                End If
-                                If bMatch Then mailcount += 1
-                            Next
-                        End If
-                        .Disconnect()
+                                For Each lMessage In gMessages
+                                    bMatch = False
+                                    .MessageSet = lMessage.intSet
+                                    ' Fetching this one message again refreshes MessageFlags for the
+                                    ' unread test.
+                                    .FetchMessageInfo()
+                                    ' A Data(8) value other than the two options fails this test, so
+                                    ' no message counts. And and Or do not short-circuit, so
+                                    ' MessageFlags is always read.
+                                    If (Data(8) = modLanguage.GetLang(21574) And Not .MessageFlags.Contains(modLanguage.GetLang(21580))) Or Data(8) = modLanguage.GetLang(21594) Then
+                                        If Data(6) <> "" AndAlso Regex.IsMatch(lMessage.strFrom, Data(6)) Then bMatch = True
+                                        If Data(7) <> "" AndAlso Regex.IsMatch(lMessage.strSubject, Data(7)) Then bMatch = True
+                                    End If
+                                    If bMatch Then mailcount += 1
+                                Next
+                            End If
+                        Finally
+                            .Disconnect()
+                        End Try
                     End With
                     gMessages = Nothing
             End Select
