@@ -117,11 +117,12 @@ Class DatabaseACCESS
 
 	Public Sub CommitTransaction()
 		Try
-			' A failed commit only records the message; the transaction flag is cleared either
-			' way.
+			' A failed commit records the message and rethrows; the transaction flag is cleared
+			' only after a successful commit.
 			dbTrans.Commit()
 		Catch ex As Exception
 			lErrorMessage = ex.Message
+			Throw
 		End Try
 		lTransaction = False
 	End Sub
