@@ -23,7 +23,7 @@ Module modEncryption
 			Return Encoding.ASCII.GetString(des.CreateDecryptor().TransformFinalBlock(inputByteArray, 0, inputByteArray.Length))
 
 		Catch ex As Exception
-			'Do nothing
+			Throw
 		Finally
 			des.Clear()
 			hashmd5.Clear()
@@ -127,6 +127,7 @@ Module modEncryption
 
 
 		Catch ex As Exception
+			Throw
 		End Try
 
 		'***********************************************************************************
