@@ -171,7 +171,7 @@ Class DatabaseACCESS
             lStartTime = Now
             dbAdapter = New OdbcDataAdapter
 
-            If Not Regex.IsMatch(sqlQuery, "(^INSERT)|(^UPDATE)|(^CREATE)|(^ALTER)|(^DROP)|(^TRUNCATE)") Then
+            If Not Regex.IsMatch(sqlQuery, "^\s*SELECT\s", RegexOptions.IgnoreCase) Then
 
                 lIsNonquery = True
 
@@ -256,19 +256,19 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
 
                     Select Case colType(i)
 
-                        Case "OdbcParameter"
+                        Case "Char"
                             lCommand.Parameters(colName(i)).Value = colValue(i)
-                        Case "OdbcParameterCollection"
+                        Case "DateTime"
                             lCommand.Parameters.Item(colName(i)).Value = Convert.ToDateTime(colValue(i))
-                        Case "OdbcProperty"
+                        Case "Decimal"
                             lCommand.Parameters.Item(colName(i)).Value = CType(colValue(i), Decimal)
-                        Case "OdbcError"
+                        Case "Double"
                             lCommand.Parameters(colName(i)).Value = CDbl(colValue(i))
-                        Case "OdbcConnection"
+                        Case "Int"
                             lCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-                        Case "OdbcCommand"
+                        Case "SmallInt"
                             lCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-                        Case "OdbcDataReader"
+                        Case "VarChar"
                             lCommand.Parameters(colName(i)).Value = colValue(i)
                     End Select
                 End If
