@@ -130,9 +130,9 @@ Friend Class DatabaseXML
                 lCurrentLine = lArrLine(lLine)
                 'Check for a namespace imports
                 If System.Text.RegularExpressions.Regex.IsMatch(lCurrentLine, "<!--nmspace:", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                    lCurrentLine = System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "-->", "")
                     xMAN.AddNamespace("aa", System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "<!--nmspace:", ""))
                     modCommon.LogMessage("Namespace found: " & System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "<!--nmspace:", ""), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
-                    lCurrentLine = System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "-->", "")
                 End If
                 ' Only lines that use the aa prefix and still hold a comment are scanned for a
                 ' prefixed attribute. The word before its colon and its quoted value are
@@ -145,7 +145,7 @@ Friend Class DatabaseXML
                             Dim uri As String = System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "<[^>]+ [^>]+:[^>]+=.([^""']+).[^>]+>", "$1")
                             xMAN.AddNamespace(ns, uri)
                             modCommon.LogMessage("custom Namespace: " & ns & " imported with uri: " & uri, modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
-                            lCurrentLine = System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "<!--[^>]+-->", "")
+                            lCurrentLine = System.Text.RegularExpressions.Regex.Replace(lCurrentLine, "<!--.*?(-->|$)", "")
                         Else
                             Exit While
                         End If
@@ -173,7 +173,7 @@ Friend Class DatabaseXML
             ' The text before the "--", lowercased, picks the layout: "horizontalresult" or empty
             ' gives one row per node, anything else one row per item. Returns True without
             ' touching dbDataset, so ReadDataset still gives the previous result.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "[^']--.*$") Then 'Comments start with --
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(^|[^'])--.*$") Then 'Comments start with --
                 Dim strCommand As String = System.Text.RegularExpressions.Regex.Replace(sqlQuery, "--.*$", "").ToLower
                 Select Case strCommand
                     Case "horizontalresult", ""
