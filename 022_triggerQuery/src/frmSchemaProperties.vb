@@ -13,7 +13,7 @@ Partial Public Class frmSchemaProperties
         Public strFormat As String
         Public strSeparator As String
         Public strEncoding As String
-        Public cColumns As Collection
+        Public cColumns As New Collection
     End Class
 
     Private Class clsColumn
@@ -128,7 +128,7 @@ Partial Public Class frmSchemaProperties
                             lSchemaEntry = New clsSchemaEntry
 
                             If Regex.IsMatch(strLine, "(?<=\[).*(?=\])", RegexOptions.IgnoreCase) Then
-                                lSchemaEntry.strName = Regex.Replace(strLine, "(?<=\[).*(?=\])", "", RegexOptions.IgnoreCase)
+                                lSchemaEntry.strName = Regex.Match(strLine, "(?<=\[).*(?=\])", RegexOptions.IgnoreCase).Value
                             Else
                                 lSchemaEntry.strName = Regex.Replace(strLine, "[^a-zA-Z0-9]+", "")
                             End If
@@ -144,8 +144,8 @@ Partial Public Class frmSchemaProperties
                                 ' line written after each entry on save.
                                 If strLine = "" Or Regex.IsMatch(strLine, "^$\t+") Then Exit Do
 
-                                strDef = Regex.Replace(strLine, "[^a-zA-Z]+", " ").Trim
-                                strParam = Regex.Replace(strLine, "\t+", "").Trim
+                                strDef = Regex.Replace(strLine, "=.*$", "").Trim
+                                strParam = Regex.Replace(strLine, "^[^=]*=|\t+", "").Trim
 
                                 Select Case strDef.ToUpper
                                     Case "[TABLE]"
@@ -154,7 +154,7 @@ Partial Public Class frmSchemaProperties
                                     Case "FORMAT"
                                         lSchemaEntry.strFormat = strParam
                                         If Strings.Left(lSchemaEntry.strFormat, 9).ToUpper = "DELIMITED" Then
-                                            lSchemaEntry.strSeparator = Regex.Replace(strParam, "[^=]+=", "")
+                                            lSchemaEntry.strSeparator = Regex.Match(strParam, "(?<=\().*(?=\))").Value
                                             lSchemaEntry.strFormat = "Delimited"
                                         End If
                                     Case Else
@@ -167,7 +167,7 @@ Partial Public Class frmSchemaProperties
                                             ' the item spelling in colDataType.
                                             lColumn.colDataType = strParam.Split(" "c)(1).Substring(0, 1).ToUpper & strParam.Split(" "c)(1).Substring(1, strParam.Split(" "c)(1).Length - 1).ToLower
                                             If strParam.Split(" "c).Length >= 3 Then
-                                                lColumn.colDataSize = CInt(strParam.Split(" "c)(3))
+                                                lColumn.colDataSize = CInt(strParam.Split(" "c).Last)
                                             Else
                                                 ' With fewer than three tokens, the size defaults to
                                                 ' 1.
