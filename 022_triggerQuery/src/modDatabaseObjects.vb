@@ -58,14 +58,15 @@ Module modDatabaseObjects
         Try
             For Each p In gDatabasePresets
                 If p.dbName = strName Then
+                    p = p.Clone()
                     If Not IsNumeric(p.dbConnectionTimeout) Then
                         p.dbConnectionTimeout = Integer.Parse(CommandInterpreter(p.dbConnectionTimeout))
                     End If
                     If Not IsNumeric(p.dbQueryTimeout) Then
                         p.dbQueryTimeout = Integer.Parse(CommandInterpreter(p.dbQueryTimeout))
                     End If
-                    ' This writes expanded values back into the stored preset, so later calls
-                    ' expand already expanded text.
+                    ' Expanded values go into a copy, so the stored preset keeps its original
+                    ' text for later calls.
                     p.dbServer = CommandInterpreter(p.dbServer)
                     p.dbDSN = CommandInterpreter(p.dbDSN)
                     p.dbMDB = CommandInterpreter(p.dbMDB)
@@ -216,4 +217,8 @@ Friend Class clsDBpreset
     Public dbUseLogonIdentity As Boolean
     Public dbPersistSecurityInfo As Boolean
     Public dbTrustedConnection As Boolean
+    ''' <summary>A copy of every field, so changes to it leave the stored preset as it is.</summary>
+    Friend Function Clone() As clsDBpreset
+        Return DirectCast(MemberwiseClone(), clsDBpreset)
+    End Function
 End Class
