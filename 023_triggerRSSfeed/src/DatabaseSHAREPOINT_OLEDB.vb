@@ -273,7 +273,7 @@ Friend Class DatabaseSHAREPOINT_OLEDB
                             ' decides lCurrentListID.
                             If splittedWord.ToUpper = CStr(SchemaRow("TableName")).ToUpper Then
                                 lCurrentListID = SchemaRow("TableName")
-                                resQuery &= "["
+                                resQuery &= "[" & SchemaRow("DisplayName").ToString & "]"
                                 substituted = True
                                 Exit For
                             End If
