@@ -175,10 +175,11 @@ Class DatabaseXML
         Try
             Dim mStartTime As Date
 
-            ' This match is case-sensitive and finds the words anywhere in the text. Matching text
+            ' This match is case-sensitive and finds the words only where they stand alone between
+            ' whitespace or the ends of the text. Matching text
             ' is never run as XPath. It only sets the output mode from its first word and returns
             ' True, leaving the previous dataset and counters as they were.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(update|delete|insert|alter|create)") = True Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(^|\s)(update|delete|insert|alter|create)(\s|$)") = True Then
                 Dim itemp As String
                 'chek if the first word is a command selecting many fields 
                 itemp = System.Text.RegularExpressions.Regex.Replace(sqlQuery, "[ ].*", "").ToLower
