@@ -90,6 +90,7 @@ Module modDatabaseObjects
             For Each lDBpreset As clsDBpreset In gDatabasePresets
                 If lDBpreset.dbName = strName Then
                     'interpret all needed values
+                    lDBpreset = lDBpreset.Clone()
                     If Not IsNumeric(lDBpreset.dbConnectionTimeout) Then lDBpreset.dbConnectionTimeout = CInt(CommandInterpreter(lDBpreset.dbConnectionTimeout))
                     If Not IsNumeric(lDBpreset.dbQueryTimeout) Then lDBpreset.dbQueryTimeout = CInt(CommandInterpreter(lDBpreset.dbQueryTimeout))
                     lDBpreset.dbServer = CommandInterpreter(lDBpreset.dbServer)
@@ -275,5 +276,9 @@ Friend Class clsDBpreset
     Public dbPersistSecurityInfo As Boolean 'for sql server but applies to CON generally
 
     Public dbTrustedConnection As Boolean
+    ''' <summary>A copy of every field, so changes to it leave the stored preset as it is.</summary>
+    Friend Function Clone() As clsDBpreset
+        Return DirectCast(MemberwiseClone(), clsDBpreset)
+    End Function
 
 End Class
