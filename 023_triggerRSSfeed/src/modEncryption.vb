@@ -150,6 +150,7 @@ Module modEncryption
             bytKey = System.Text.Encoding.Default.GetBytes(vstrEncryptionKey.ToCharArray)
             myRijndael = New RijndaelManaged
         Catch ex As Exception
+            Throw
         End Try
 
         Try
@@ -164,7 +165,7 @@ Module modEncryption
             mstream.Close()
             cstream.Close()
         Catch ex As Exception
-
+            Throw
         End Try
 
         ' Return Base64 String
