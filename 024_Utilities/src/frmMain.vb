@@ -155,9 +155,12 @@ EndError:
         objServices.MachineName = "."
         objServices.ServiceName = ProcesName
 
-        ' Only Running counts as running. StopPending, Paused and every other state return False,
-        ' so the wait loop ends as soon as the service leaves Running.
-        If objServices.Status = ServiceProcess.ServiceControllerStatus.Running Then
+        ' Only Stopped counts as not running. StopPending, Paused and every other state return
+        ' True, so the wait loop ends only once the service has fully stopped.
+        Dim objStatus As ServiceProcess.ServiceControllerStatus = objServices.Status
+        objServices.Dispose()
+
+        If objStatus <> ServiceProcess.ServiceControllerStatus.Stopped Then
 
             Return True
 
@@ -170,6 +173,7 @@ EndError:
 EndError:
 
         Call LogMessage("ProcesRunning:" & Err.Description)
+        If objServices IsNot Nothing Then objServices.Dispose()
 
         Me.Close()
 
