@@ -518,14 +518,17 @@ Module modMain
         Try
             ' The service controller's status, as frmMain reads it: a service's process need not carry
             ' its name (under Mono it is "mono").
-            Dim sControl As New ServiceProcess.ServiceController
-            sControl.MachineName = "."
-            sControl.ServiceName = ProcesName
-            If sControl.Status = ServiceProcess.ServiceControllerStatus.Running Then
-                Return True
-            Else
-                Return False
-            End If
+            Using sControl As New ServiceProcess.ServiceController
+                sControl.MachineName = "."
+                sControl.ServiceName = ProcesName
+                ' Every state but Stopped counts as running, so the wait goes on while the service
+                ' is still stopping.
+                If sControl.Status <> ServiceProcess.ServiceControllerStatus.Stopped Then
+                    Return True
+                Else
+                    Return False
+                End If
+            End Using
         Catch ex As Exception
             LogMessage("ProcesRunning: " & ex.Message, True)
             Return False
