@@ -482,6 +482,7 @@ Public Class comClass
             ' A form shown with ShowDialog is not disposed when it closes, so it is released here.
             frmProperties.Dispose()
         Catch excError As Exception
+            If frmProperties IsNot Nothing Then frmProperties.Dispose()
             MessageBox.Show(excError.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
