@@ -481,6 +481,7 @@ Public Class comClass
             End Select
             frm.Dispose()
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
             MessageBox.Show(ex.Message, "Properties", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
