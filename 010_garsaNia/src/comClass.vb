@@ -518,6 +518,7 @@ Imports System.Data.Odbc
             'release form
             frmTemp.Dispose()
         Catch exc As Exception
+            If frmTemp IsNot Nothing Then frmTemp.Dispose()
             ' Exceptions are shown to the user and not rethrown, so the host sees no error from
             ' this call.
             MessageBox.Show(exc.Message, "Fatal error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
