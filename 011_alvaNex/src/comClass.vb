@@ -492,9 +492,8 @@ skipARG:
         ' this plugin in the Workflow Design screen. Normally calls PropertiesTrial() to display 
         ' the custom interface to set initialization parameters and built a single 
         ' string to initialize the plugin in Setup/ExecuteTrial() methods.
+        Dim frm As KryptonForm
         Try
-            Dim frm As KryptonForm
-
             frm = New KryptonForm
             ' An empty CommandData means a new instance; gData then holds MAXDATA + 1 empty
             ' slots.
@@ -530,6 +529,7 @@ skipARG:
             frm.Dispose()
 
         Catch E As Exception
+            If frm IsNot Nothing Then frm.Dispose()
             ' Errors are shown to the user and not rethrown, so the host gets no exception
             ' from this call.
             MessageBox.Show(E.Message, "Simple Image Convert Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
