@@ -525,10 +525,10 @@ Public Class comClass
 
     Public Sub PropertiesTrial(ByVal PluginName As String, ByVal CommandData As String)
         'DESCRIPTION: Sets the Data in ed and Form environment for RTE
+        ' Starts as a plain form so Dispose below has an object when no name matches. In that
+        ' case no dialog is shown and SetupCanceled stays False.
+        Dim dummy As New KryptonForm
         Try
-            ' Starts as a plain form so Dispose below has an object when no name matches. In that
-            ' case no dialog is shown and SetupCanceled stays False.
-            Dim dummy As New KryptonForm
 
             If CommandData <> "" Then
                 gData = Split(CommandData, "]|[", , CompareMethod.Binary)
@@ -607,6 +607,7 @@ Public Class comClass
             dummy.Dispose()
 
         Catch ex As Exception
+            If dummy IsNot Nothing Then dummy.Dispose()
             MessageBox.Show(ex.Message, "Module Plug-In Properties", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
