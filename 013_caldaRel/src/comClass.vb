@@ -500,9 +500,8 @@ Imports ComponentFactory.Krypton.Toolkit
 		' CommandData is of following format:
 		' parameters(1)//parameters(n)
 		
+		Dim frm As KryptonForm = New KryptonForm
 		Try
-			
-			Dim frm As KryptonForm = New KryptonForm
 			
 			If CommandData = "" Then
 				'initialize variables which will hold data
@@ -551,6 +550,7 @@ Imports ComponentFactory.Krypton.Toolkit
 			
 			frm.Dispose()
 		Catch e As Exception
+			If frm IsNot Nothing Then frm.Dispose()
 			'handle any errors (especially worth adding to Outlook-related commands as
 			'those can generate lots of unforeseen errors)
 			
