@@ -266,9 +266,12 @@ Public Class comClass
             Case "PDFREMOVEPAGES" : frmSetup = New frmCommandPDFRemovePages
             Case Else : Exit Sub
         End Select
-        ' Any result other than OK, closing the window included, counts as canceled.
-        If frmSetup.ShowDialog <> DialogResult.OK Then lSetupCanceled = True
-        frmSetup.Dispose()
+        Try
+            ' Any result other than OK, closing the window included, counts as canceled.
+            If frmSetup.ShowDialog <> DialogResult.OK Then lSetupCanceled = True
+        Finally
+            frmSetup.Dispose()
+        End Try
     End Sub
 
     '***EXECUTE: Data holds the stored slots from index 1
