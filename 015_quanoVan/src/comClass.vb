@@ -758,6 +758,7 @@ Public Class comClass
             objForm.Dispose()
 
         Catch e As Exception
+            If objForm IsNot Nothing Then objForm.Dispose()
 
             ' Show error message
             MessageBox.Show(e.Message, "quanoVan Client Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
