@@ -497,6 +497,7 @@ Public Class comClass
             End Select
             frm.Dispose()
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
             MessageBox.Show(ex.Message, MTLstr(26), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
