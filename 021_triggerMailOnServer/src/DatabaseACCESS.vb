@@ -169,9 +169,9 @@ Class DatabaseACCESS
             time_start = Now
             ' Test if a SELECT or an action
             dbAdapter = New OdbcDataAdapter
-            ' Only text starting with "SELECT " in any case, after optional blanks, is filled into
-            ' a DataSet; anything else runs as a non-query.
-            If Regex.IsMatch(sqlQuery, "^\s*SELECT ", RegexOptions.IgnoreCase) Then
+            ' Only text starting with "SELECT" in any case, after optional blanks, and followed by a
+            ' blank, tab or line break is filled into a DataSet; anything else runs as a non-query.
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT\s", RegexOptions.IgnoreCase) Then
                 ' Test if a SELECT
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OdbcCommand(sqlQuery, dbCon)
@@ -181,6 +181,7 @@ Class DatabaseACCESS
                 dbDataset = New Data.DataSet
                 dbAdapter.Fill(dbDataset)
 
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -219,7 +220,8 @@ Class DatabaseACCESS
 
 	''' <summary>
 	''' Parameters come as parallel arrays indexed by position. colName sets the count, and the
-	''' other arrays must be at least as long. colVariable is read only for "Output" entries.
+	''' other arrays must be at least as long. colVariable is read only for "Output" and
+	''' "InputOutput" entries.
 	''' </summary>
 	Public Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
 		Dim msSQL As OdbcCommand
@@ -250,9 +252,8 @@ Class DatabaseACCESS
 				msSQL.Parameters.Add(colName(iParam1), mType, Convert.ToInt32(colSize(iParam1)))
                 msSQL.Parameters(colName(iParam1)).Direction = DirectCast([Enum].Parse(GetType(System.Data.ParameterDirection), colDirection(iParam1)), ParameterDirection)
 
-				' Only the exact text "Input" gets a value; InputOutput parameters are sent
-				' without one.
-				If (colDirection(iParam1) = "Input") Then
+				' Only the exact texts "Input" and "InputOutput" get a value.
+				If (colDirection(iParam1) = "Input" OrElse colDirection(iParam1) = "InputOutput") Then
 					LogMessage("Parameter(" & colName(iParam1) & ").Value:=" & colValue(iParam1), LogMessageEnum.eNormal, gAutoLog)
 				Else
 					' Only input parameters get a value
@@ -272,7 +273,7 @@ Class DatabaseACCESS
                     Case "Int" ' Int32
                         msSQL.Parameters(colName(iParam1)).Value = Convert.ToInt32(colValue(iParam1))
                     Case "Float"
-                        msSQL.Parameters(colName(iParam1)).Value = Convert.ToInt32(colValue(iParam1))
+                        msSQL.Parameters(colName(iParam1)).Value = CDbl(colValue(iParam1))
                     Case "VarChar"
                         msSQL.Parameters(colName(iParam1)).Value = colValue(iParam1)
                 End Select
@@ -289,7 +290,7 @@ nextParam:
 			' Get result command
 			For iParam2 = 0 To colDirection.Length - 1
 				' Verify direction type (possible values: Input | InputOutput | Output | ReturnValue)
-				If (colDirection(iParam2) = "Output") Then
+				If (colDirection(iParam2) = "Output" OrElse colDirection(iParam2) = "InputOutput") Then
 					LogMessage("Parameter(" & colName(iParam2) & ").Value:=" & msSQL.Parameters(colName(iParam2)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
 					SetUserVar(colVariable(iParam2), Convert.ToString(msSQL.Parameters(colName(iParam2)).Value))
 				End If
