@@ -125,11 +125,12 @@ Friend Class DatabaseMYSQL
 
     Public Sub CommitTransaction()
         Try
-            ' This raises, and the error is recorded, if BeginTransaction never succeeded. The
-            ' transaction flag is cleared either way.
+            ' This raises, and the error is recorded and passed to the caller, also if
+            ' BeginTransaction never succeeded. The flag is cleared only after a successful commit.
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            Throw
         End Try
         lTransaction = False
         dbTrans = Nothing
@@ -162,7 +163,8 @@ Friend Class DatabaseMYSQL
             ' parts are ignored.
             If lServer.Contains(":") Then server1 = lServer.Split(":"c)(0) : port = lServer.Split(":"c)(1)
 
-            Dim conString As String = "Data Source=" & server1 & ";Username=" & lUsername & ";Password=" & lPassword & ";Database=" & lDatabase & ";"
+            Dim conParts As New System.Data.Common.DbConnectionStringBuilder From {{"Data Source", server1}, {"Username", lUsername}, {"Password", lPassword}, {"Database", lDatabase}}
+            Dim conString As String = conParts.ConnectionString & ";"
             ' The zero-datetime conversion and the Port setting are only added when a port was
             ' given.
             If port = "" Then GoTo no_port
@@ -198,9 +200,9 @@ no_port:
             timeBefore = Now
 
             dbAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-            ' The match ignores case and is unanchored, so "select" anywhere in the text takes the
-            ' Fill path.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            ' The match ignores case and is anchored at the start, so only text beginning with
+            ' "select" or "with" takes the Fill path; everything else takes the ExecuteNonQuery path.
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^[\s(]*(select|with)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
 
                 dbAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(sqlQuery, dbCon)
@@ -208,8 +210,8 @@ no_port:
                 dbAdapter.SelectCommand.Transaction = dbTrans
                 dbDataset = New DataSet
                 dbAdapter.Fill(dbDataset)
-                ' When the result holds no table, AffectedRecords keeps the value from the
-                ' previous call.
+                ' When the result holds no table, AffectedRecords is 0.
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -272,9 +274,8 @@ no_port:
                 ' The size must be numeric text, because an empty string raises a format error.
                 dbCommand.Parameters.Add(colName(i), realType, Convert.ToInt32(colSize(i)))
                 dbCommand.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-                ' Only parameters whose direction is exactly "Input" get a value, so InputOutput
-                ' parameters are sent without one.
-                If colDirection(i) <> "Input" Then GoTo continue_0
+                ' Only parameters whose direction is exactly "Input" or "InputOutput" get a value.
+                If colDirection(i) <> "Input" AndAlso colDirection(i) <> "InputOutput" Then GoTo continue_0
                 'add input value
                 LogMessage("Adding Value for Variable " & colName(i) & " Value=" & colValue(i), LogMessageEnum.eNormal, gAutoLog)
                 typeGlob = colType(i)
@@ -282,7 +283,7 @@ no_port:
                 If typeGlob = "Character" Then
                     dbCommand.Parameters(colName(i)).Value = CChar(colValue(i))
                 ElseIf typeGlob = "Binary" Then
-                    dbCommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
+                    dbCommand.Parameters(colName(i)).Value = Encoding.UTF8.GetBytes(colValue(i))
                 ElseIf typeGlob = "Decimal" Then
                     dbCommand.Parameters(colName(i)).Value = CDec(colValue(i))
                 ElseIf typeGlob = "Real" Then
@@ -302,7 +303,7 @@ continue_0:
             lLastTimeDuration = CInt(deltaTime.TotalMilliseconds)
             'save output parameters
             For j = 0 To colDirection.Length - 1
-                If colDirection(j) = "Output" Then
+                If colDirection(j) = "Output" OrElse colDirection(j) = "InputOutput" Then
                     LogMessage("Output parameter " & colName(j) & " is " & dbCommand.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(j), Convert.ToString(dbCommand.Parameters(colName(j)).Value))
                 End If
