@@ -117,9 +117,10 @@ Class DatabaseACCESS
             dbTrans.Commit()
         Catch e As Exception
             lErrorMessage = e.Message
+            Throw
         End Try
-        ' The flag is cleared even if Commit throws, so the class always treats the transaction as
-        ' ended.
+        ' A failed commit is passed to the caller, and the flag is cleared only after a successful
+        ' one.
         lTransaction = False
     End Sub
 
@@ -192,11 +193,12 @@ Class DatabaseACCESS
                 dbDataset = New DataSet
                 dbAdapter.Fill(dbDataset)
 
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then lAffectedRecords = dbDataset.Tables(0).Rows.Count
             End If
 
             ' ExecuteNonQuery returns -1 for statements that report no row count, so negatives are
-            ' stored as 0. When Fill yields no table, the count from the previous call is kept.
+            ' stored as 0. When Fill yields no table, the count is 0.
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
             Dim lEndTime As Date = Now
@@ -248,9 +250,9 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
                 ' index i, so none may be shorter than colName. Each size must parse as an Int32.
                 lCommand.Parameters.Add(colName(i), lType, Convert.ToInt32(colSize(i)))
                 lCommand.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-                ' Only parameters marked exactly "Input" get a value, and each value is logged
-                ' before it is converted.
-                If colDirection(i) = "Input" Then
+                ' Only parameters marked exactly "Input" or "InputOutput" get a value, and each
+                ' value is logged before it is converted.
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
 
                     modCommon.LogMessage("DatabaseACCESS.RunStoredProcedure parameter " & colName(i) & " = " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
@@ -283,7 +285,7 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
             ' Output values exist only after ExecuteNonQuery, so they are copied into user
             ' variables here. Each one goes to the variable at the same index.
             For j = 0 To colDirection.Length - 1
-                If colDirection(j) = "Output" Then
+                If colDirection(j) = "Output" OrElse colDirection(j) = "InputOutput" Then
                     modCommon.LogMessage("DatabaseACCESS.RunStoredProcedure output parameter " & colName(j) & " = " & lCommand.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     modQuery.SetUserVar(colVariable(j), Convert.ToString(lCommand.Parameters(colName(j)).Value))
                 End If
