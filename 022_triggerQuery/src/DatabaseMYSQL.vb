@@ -137,8 +137,9 @@ Friend Class DatabaseMYSQL
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            Throw
         End Try
-        ' The flag is cleared even when Commit fails.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful one.
         lTransaction = False
         dbTrans = Nothing
     End Sub
@@ -180,17 +181,8 @@ Friend Class DatabaseMYSQL
                 nPort = lServer.Split(Chr(58))(1)
             End If
 
-            Dim conParts(8) As String
-            conParts(0) = "server="
-            conParts(1) = nServer
-            conParts(2) = ";user id="
-            conParts(3) = lUsername
-            conParts(4) = ";password="
-            conParts(5) = lPassword
-            conParts(6) = ";database="
-            conParts(7) = lDatabase
-            conParts(8) = ";"
-            conStr = String.Concat(conParts)
+            Dim conParts As New System.Data.Common.DbConnectionStringBuilder From {{"server", nServer}, {"user id", lUsername}, {"password", lPassword}, {"database", lDatabase}}
+            conStr = conParts.ConnectionString & ";"
             If nPort <> "" Then
                 conStr = String.Concat(conStr, "port=", nPort, ";")
             End If
@@ -238,10 +230,10 @@ Friend Class DatabaseMYSQL
             '   else use Command & ExecuteNonQuery
             dbAdapter = New MySqlDataAdapter
 
-            ' SELECT, in any case, must be preceded only by spaces and followed by a space. Text
-            ' such as "SELECT" followed by a newline takes the ExecuteNonQuery branch and fills no
-            ' DataSet. The rest of the text may span lines.
-            If Regex.IsMatch(sqlQuery, "^ *(?i:SELECT) (?s-i:.*)$") Then
+            ' SELECT may be in any case, preceded only by whitespace and followed by whitespace.
+            ' Other text takes the ExecuteNonQuery branch and fills no DataSet. The rest of the
+            ' text may span lines.
+            If Regex.IsMatch(sqlQuery, "^\s*(?i:SELECT)\s(?s:.*)$") Then
                 ' for Select statements
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New MySqlCommand(sqlQuery, dbCon)
@@ -252,7 +244,9 @@ Friend Class DatabaseMYSQL
                 dbDataset = New DataSet
                 dbAdapter.Fill(dbDataset)
 
-                ' Only the first result table is counted when a batch returns several.
+                ' Only the first result table is counted when a batch returns several, and none
+                ' counts 0.
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -374,7 +368,7 @@ Friend Class DatabaseMYSQL
                             ' direct input value
                             dbCmd.Parameters(colName(I)).Value = Convert.ToInt32(colValue(I))
                         Case modCommon.Datatypes.VarCharType
-                            dbCmd.Parameters(colName(I)).Value = Convert.ToInt32(colValue(I))
+                            dbCmd.Parameters(colName(I)).Value = colValue(I)
                         Case modCommon.Datatypes.DoublePrecType
                             dbCmd.Parameters(colName(I)).Value = colValue(I)
                     End Select
