@@ -105,11 +105,12 @@ Friend Class DatabaseACCESS
     'Commit the changes we made in the database, using current transaction
     Public Sub CommitTransaction()
         Try
-            ' The flag is cleared below even when the commit fails, so check ErrorMessage
-            ' afterwards.
+            ' A failed commit is passed to the caller, and the flag below is cleared only after a
+            ' successful one.
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            Throw
         End Try
         lTransaction = False
     End Sub
@@ -151,9 +152,10 @@ Friend Class DatabaseACCESS
             lLastTimeDuration = Nothing
             Dim t As Date = Now
             dbAdapter = New OdbcDataAdapter()
-            ' The match ignores case and may occur anywhere in the text; only "select " sends the
-            ' query to Fill, and everything else runs through ExecuteNonQuery.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select ", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            ' The match ignores case and may occur anywhere in the text; only "select" followed by a
+            ' blank, tab or line break sends the query to Fill, and everything else runs through
+            ' ExecuteNonQuery.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New OdbcCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -168,7 +170,9 @@ Friend Class DatabaseACCESS
                 dbAdapter.SelectCommand.Transaction = dbTrans
                 dbDataset = New DataSet
                 dbAdapter.Fill(dbDataset)
-                ' For a select, AffectedRecords is the row count of the first result table only.
+                ' For a select, AffectedRecords is the row count of the first result table only, or
+                ' 0 without one.
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then lAffectedRecords = dbDataset.Tables(0).Rows.Count
             End If
             ' to avoid oracle's error when we non-approperiate get the value
@@ -207,27 +211,28 @@ Friend Class DatabaseACCESS
                 ' The text must be an OdbcType member name, and an unknown name throws.
                 Dim itemType As OdbcType = [Enum].Parse(GetType(OdbcType), colType(i))
                 dbComm.Parameters.Add(colName(i), itemType, Convert.ToInt32(colSize(i)))
-                ' Direction text must be a ParameterDirection name; only exactly "Input" gets a
-                ' value and only exactly "Output" is copied back.
+                ' Direction text must be a ParameterDirection name; only exactly "Input" and
+                ' "InputOutput" get a value and only exactly "Output" and "InputOutput" are copied
+                ' back.
                 dbComm.Parameters(colName(i)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(i))
-                If colDirection(i) = "Input" Then
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("Adding Input Parameter " & colName(i) & " Value: " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
                     With dbComm.Parameters(colName(i))
                         ' A type name not listed here leaves the parameter value unset.
                         Select Case colType(i)
-                            Case "System.Char"
+                            Case "Char"
                                 .Value = colValue(i)
-                            Case "System.DateTime"
+                            Case "DateTime"
                                 .Value = Convert.ToDateTime(colValue(i))
-                            Case "System.Decimal"
+                            Case "Decimal"
                                 .Value = CType(colValue(i), Decimal)
-                            Case "System.Double"
+                            Case "Double"
                                 .Value = CDbl(colValue(i))
-                            Case "System.Int32"
+                            Case "Int"
                                 .Value = Convert.ToInt32(colValue(i))
-                            Case "System.String"
-                                .Value = Convert.ToInt32(colValue(i))
-                            Case "System.UniqueIdentifier"
+                            Case "VarChar"
+                                .Value = colValue(i)
+                            Case "UniqueIdentifier"
                                 .Value = colValue(i)
                         End Select
                     End With
@@ -240,7 +245,7 @@ Friend Class DatabaseACCESS
             ' Output values are only available after ExecuteNonQuery, so they are read in a second
             ' pass.
             For i As Integer = 0 To colDirection.Length - 1
-                If colDirection(i) = "Output" Then
+                If colDirection(i) = "Output" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("Updating return variable '" & colName(i) & "'=" & dbComm.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' Each output value is stored under the user variable name given at the same
                     ' index.
