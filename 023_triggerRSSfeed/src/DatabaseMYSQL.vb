@@ -133,10 +133,11 @@ Imports MySql.Data.MySqlClient
 
         Catch ex As Exception
             lErrorMessage = ex.Message
+            Throw
         End Try
 
-        ' The flag is cleared even if Commit threw. Check ErrorMessage to learn whether the commit
-        ' happened.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful
+        ' one.
         lTransaction = False
         dbTrans = Nothing
     End Sub
@@ -176,11 +177,9 @@ Imports MySql.Data.MySqlClient
             End If
 
             Dim dbConnectionString As String
+            Dim dbConnectionParts As New System.Data.Common.DbConnectionStringBuilder From {{"server", strServer}, {"user id", lUsername}, {"password", lPassword}, {"database", lDatabase}}
 
-            dbConnectionString = "server=" & strServer & ";" & _
-                                 "user id=" & lUsername & ";" & _
-                                 "password=" & lPassword & ";" & _
-                                 "database=" & lDatabase & ";"
+            dbConnectionString = dbConnectionParts.ConnectionString & ";"
 
             If strPort <> "" Then
                 dbConnectionString = dbConnectionString & "port=" & strPort & ";"
@@ -226,9 +225,9 @@ Imports MySql.Data.MySqlClient
 
             ' create a dataadapter to run the query
             dbAdapter = New MySqlDataAdapter()
-            ' The match ignores case and looks anywhere in the text. Any query containing
-            ' "SELECT" fills the DataSet, and every other query runs as a non-query.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            ' The match ignores case and is anchored at the start. A query beginning with "SELECT"
+            ' or "WITH" fills the DataSet, and every other query runs as a non-query.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^[\s(]*(SELECT|WITH)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
 
                 dbAdapter.UpdateCommand = New MySqlCommand(sqlQuery, dbCon)
@@ -248,8 +247,8 @@ Imports MySql.Data.MySqlClient
                 dbDataset = New DataSet()
                 dbAdapter.Fill(dbDataset)
 
-                ' If the SELECT produced no table, AffectedRecords keeps the value from the
-                ' previous call.
+                ' If the SELECT produced no table, AffectedRecords is 0.
+                lAffectedRecords = 0
                 If (dbDataset.Tables.Count > 0) Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -307,7 +306,7 @@ Imports MySql.Data.MySqlClient
             For intParaCount As Integer = 0 To colName.Length - 1
 
                 If colType(intParaCount) = "date" Then
-                    dbDataTypeEnum = MySqlDbType.Int32
+                    dbDataTypeEnum = MySqlDbType.Date
                 Else
                     ' Enum.Parse needs a MySqlDbType member name, in any case.
                     dbDataTypeEnum = [Enum].Parse(GetType(MySqlDbType), colType(intParaCount), True)
@@ -319,9 +318,9 @@ Imports MySql.Data.MySqlClient
                 ' "Output".
                 dbSPcommand.Parameters(colName(intParaCount)).Direction = ([Enum].Parse(GetType(ParameterDirection), colDirection(intParaCount)))
 
-                ' Only the exact value "Input" gets a value assigned. A type not listed below
-                ' leaves the parameter without a value.
-                If colDirection(intParaCount) = "Input" Then
+                ' Only the exact values "Input" and "InputOutput" get a value assigned. A type not
+                ' listed below leaves the parameter without a value.
+                If colDirection(intParaCount) = "Input" OrElse colDirection(intParaCount) = "InputOutput" Then
                     modCommon.LogMessage("Parameter " & colName(intParaCount) & ": " & colValue(intParaCount), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
 
                     Select Case colType(intParaCount)
@@ -329,7 +328,7 @@ Imports MySql.Data.MySqlClient
                             dbSPcommand.Parameters(colName(intParaCount)).Value = CChar(colValue(intParaCount))
                             Exit Select
 
-                        Case "datetime"
+                        Case "datetime", "date"
                             dbSPcommand.Parameters(colName(intParaCount)).Value = Convert.ToDateTime(colValue(intParaCount))
                             Exit Select
 
@@ -342,7 +341,7 @@ Imports MySql.Data.MySqlClient
                             Exit Select
 
                         Case "float"
-                            dbSPcommand.Parameters(colName(intParaCount)).Value = Convert.ToInt32(colValue(intParaCount))
+                            dbSPcommand.Parameters(colName(intParaCount)).Value = CSng(colValue(intParaCount))
                             Exit Select
 
                         Case "int"
@@ -368,9 +367,9 @@ Imports MySql.Data.MySqlClient
 
             'Return the variables
             For intParaCount As Integer = 0 To colDirection.Length - 1
-                ' Only parameters marked exactly "Output" are copied back, each into the user
-                ' variable named at the same index in colVariable.
-                If colDirection(intParaCount) = "Output" Then
+                ' Only parameters marked exactly "Output" or "InputOutput" are copied back, each
+                ' into the user variable named at the same index in colVariable.
+                If colDirection(intParaCount) = "Output" OrElse colDirection(intParaCount) = "InputOutput" Then
                     ' Return the output
                     modCommon.LogMessage("Return parameter " & colName(intParaCount) & ": " & dbSPcommand.Parameters(colName(intParaCount)).Value.ToString(), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
 
