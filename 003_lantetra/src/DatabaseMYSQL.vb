@@ -133,9 +133,10 @@ Friend Class DatabaseMYSQL
             dbTrans.Commit()
         Catch ae As Exception
             lErrorMessage = ae.Message
+            Throw
         End Try
-        ' The flag is cleared even when Commit fails, so it says nothing about whether data was
-        ' committed.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful
+        ' one.
         lTransaction = False
         dbTrans = Nothing
     End Sub
@@ -170,11 +171,8 @@ Friend Class DatabaseMYSQL
                 port = lServer.Split(":"c)(1)
             End If
 
-            connInfo = New String() {"server=", server, ";user id=", lUsername, _
-                                     ";password=", lPassword, _
-                                     ";database=", lDatabase, _
-                                     ""}
-            res = String.Concat(connInfo)
+            Dim connParts As New System.Data.Common.DbConnectionStringBuilder From {{"server", server}, {"user id", lUsername}, {"password", lPassword}, {"database", lDatabase}}
+            res = connParts.ConnectionString
             If port <> "" Then
                 res = res & ";port=" & port
             End If
@@ -207,9 +205,9 @@ Friend Class DatabaseMYSQL
             ' Set Timing (startpoint)
             start = Now
             dbAdapter = New MySqlDataAdapter
-            ' The match ignores case and is not anchored, so any text with "SELECT" followed by
-            ' whitespace is filled into a DataSet, and everything else runs as a non-query.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "\s*SELECT\s", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            ' The match ignores case and is anchored, so only text that starts with "SELECT" or
+            ' "WITH" is filled into a DataSet, and everything else runs as a non-query.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^[\s(]*(SELECT|WITH)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New MySqlCommand(sqlQuery, dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -224,8 +222,9 @@ Friend Class DatabaseMYSQL
                 dbAdapter.SelectCommand.Transaction = dbTrans
                 dbDataset = New DataSet
                 dbAdapter.Fill(dbDataset)
-                ' The count is the row count of the first result table, and it keeps its previous
-                ' value when the result has no tables.
+                ' The count is the row count of the first result table, and 0 when the result has
+                ' no tables.
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then lAffectedRecords = dbDataset.Tables(0).Rows.Count
             End If
             ' ExecuteNonQuery can return -1 for statements that affect no rows, so negative counts
@@ -304,7 +303,7 @@ Friend Class DatabaseMYSQL
             ' Every output value is logged and then copied into the user variable named at the
             ' same index of colVariable.
             For i = 0 To colDirection.Length - 1
-                If colDirection(i) = "OUTPUT" Then
+                If colDirection(i) = "OUTPUT" OrElse colDirection(i) = "INPUTOUTPUT" Then
                     LogMessage("SP OUTPUT: " & colName(i) & " Value = " & (dbCmd.Parameters(colName(i)).Value).ToString, modCommonAll.LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(i), Convert.ToString(dbCmd.Parameters(colName(i)).Value))
                 End If
