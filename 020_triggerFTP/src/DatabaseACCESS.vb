@@ -105,9 +105,10 @@ Friend Class DatabaseACCESS
             dbTrans.Commit()
         Catch Err As Exception
             lErrorMessage = Err.Message
+            Throw
         End Try
-        ' The flag is cleared even when Commit throws, so later calls act as if no transaction is
-        ' open.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful
+        ' one.
         lTransaction = False
     End Sub
     Public Sub RollbackTransaction()
@@ -159,9 +160,9 @@ Friend Class DatabaseACCESS
             StartDate = Now
             dbAdapter = New OdbcDataAdapter
 
-            ' Only text containing "SELECT " in any letter case, followed by a space, is filled
-            ' into a DataSet. Anything else runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "SELECT ", RegexOptions.IgnoreCase) Then
+            ' Only text containing "SELECT" in any letter case, followed by a blank, tab or line
+            ' break, is filled into a DataSet. Anything else runs through ExecuteNonQuery.
+            If Regex.IsMatch(sqlQuery, "SELECT\s", RegexOptions.IgnoreCase) Then
 
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OdbcCommand(sqlQuery, dbCon)
@@ -169,6 +170,7 @@ Friend Class DatabaseACCESS
                 dbAdapter.SelectCommand.Transaction = dbTrans
                 dbDataset = New DataSet()
                 dbAdapter.Fill(dbDataset)
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -241,9 +243,9 @@ Friend Class DatabaseACCESS
                 dbParameters.Parameters.Add(colName(rParameter), dbDirection, Convert.ToInt32(colSize(rParameter)))
                 dbParameters.Parameters(colName(rParameter)).Direction = System.Enum.Parse(GetType(ParameterDirection), colDirection(rParameter))
 
-                ' Only the exact direction "Input" gets a value assigned. Types not listed below
-                ' leave the value unset.
-                If colDirection(rParameter) = "Input" Then
+                ' Only the exact directions "Input" and "InputOutput" get a value assigned. Types
+                ' not listed below leave the value unset.
+                If colDirection(rParameter) = "Input" OrElse colDirection(rParameter) = "InputOutput" Then
                     LogMessage("Database with parameter [ " & colName(rParameter) & " ] = " & colValue(rParameter), LogMessageEnum.eNormal, gAutoLog)
 
                     Select Case colType(rParameter)
@@ -274,9 +276,9 @@ Friend Class DatabaseACCESS
             lLastTimeDuration = CInt(DurationTime.TotalMilliseconds)
 
             ' Output values exist only after execution, so they are read back in a second pass.
-            ' Only the exact direction "Output" is copied into user variables.
+            ' Only the exact directions "Output" and "InputOutput" are copied into user variables.
             For sParameter = 0 To colDirection.Length - 1
-                If colDirection(sParameter) = "Output" Then
+                If colDirection(sParameter) = "Output" OrElse colDirection(sParameter) = "InputOutput" Then
 
                     LogMessage("Database got output parameter [ " & colName(sParameter) & " ] = " & dbParameters.Parameters(colName(sParameter)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(sParameter), Convert.ToString(dbParameters.Parameters(colName(sParameter)).Value))
