@@ -138,9 +138,10 @@ Friend Class DatabaseMYSQL
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            Throw
         End Try
 
-        ' Cleared whether or not the commit succeeded.
+        ' A failed commit is passed to the caller; cleared only after a successful one.
         lTransaction = False
         dbTrans = Nothing
     End Sub
@@ -179,7 +180,8 @@ Friend Class DatabaseMYSQL
                 sDatabaseName = lServer.Split(":"c)(1)
             End If
 
-            sConnectString = "Server=" & sServerName & ";UserID=" & lUsername & ";Password=" & lPassword & ";Database=" & lDatabase & ";"
+            Dim sConnectParts As New System.Data.Common.DbConnectionStringBuilder From {{"Server", sServerName}, {"UserID", lUsername}, {"Password", lPassword}, {"Database", lDatabase}}
+            sConnectString = sConnectParts.ConnectionString & ";"
             'Port defined in server name
             If sDatabaseName <> "" Then
                 sConnectString &= "Port=" & sDatabaseName & ";"
@@ -220,9 +222,9 @@ Friend Class DatabaseMYSQL
 
             sTimeStart = Now
             dbAdapter = New MySqlDataAdapter 'MySqlDataAdapter
-            ' Text containing "select" in any case followed by whitespace is filled into a new
-            ' DataSet, and any other text runs through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "\s*select\s+", RegexOptions.IgnoreCase) Then
+            ' Text starting with "select" or "with" in any case is filled into a new DataSet, and
+            ' any other text runs through ExecuteNonQuery.
+            If Regex.IsMatch(sqlQuery, "^[\s(]*(select|with)\b", RegexOptions.IgnoreCase) Then
                 'SELECT QUERY:
                 lIsNonquery = False
 
@@ -236,7 +238,8 @@ Friend Class DatabaseMYSQL
                 dbAdapter.Fill(dbDataset)
 
                 ' AffectedRecords counts only rows of the first table. If Fill yields no table,
-                ' the previous count is kept.
+                ' the count is 0.
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -317,9 +320,9 @@ Friend Class DatabaseMYSQL
                 End Select
                 cmdSP.Parameters.Add(colName(i), SQLtype, Convert.ToInt32(colSize(i)))
                 cmdSP.Parameters(colName(i)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(i))
-                ' Only the exact direction "Input" gets a value. The value is logged before
-                ' conversion, so a failed conversion follows its log line.
-                If colDirection(i) = "Input" Then
+                ' Only the exact directions "Input" and "InputOutput" get a value. The value is
+                ' logged before conversion, so a failed conversion follows its log line.
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("Set procedure input paramater " & colName(i) & " to " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
                     ' A type name not listed here leaves Value unset.
                     Select Case colType(i)
@@ -356,7 +359,7 @@ Friend Class DatabaseMYSQL
             ' Output values are read only after ExecuteNonQuery has run, then copied into the
             ' named user variables.
             For i = 0 To colDirection.Length - 1
-                If colDirection(i) = "Output" Then
+                If colDirection(i) = "Output" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("Set procedure output paramater " & colName(i) & " to " & cmdSP.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(i), Convert.ToString(cmdSP.Parameters(colName(i)).Value))
                 End If
