@@ -124,8 +124,9 @@ Class DatabaseACCESS
 			dbTrans.Commit()
 		Catch e As Exception
 			lErrorMessage = e.Message
+			Throw
 		End Try
-		' Cleared even when the commit fails.
+		' A failed commit is passed to the caller; cleared only after a successful one.
 		lTransaction = False
 	End Sub
 
@@ -201,6 +202,7 @@ Class DatabaseACCESS
 
 				dbAdapter.Fill(dbDataset)
 
+				lAffectedRecords = 0
 				If dbDataset.Tables.Count > 0 Then lAffectedRecords = dbDataset.Tables(0).Rows.Count
 			End If
 
@@ -258,9 +260,9 @@ Class DatabaseACCESS
 				' ... Set the direction of the parameter being passed (Default is Input only, also need to set oleDirection.INPUT for variables that we want updated)
 				tSQLcommand.Parameters(colName(ii)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(ii))
 
-				' Values are bound only when the direction text is exactly "Input". Any type not
-				' listed below leaves the value unset.
-				If colDirection(ii) = "Input" Then
+				' Values are bound only when the direction text is exactly "Input" or "InputOutput".
+				' Any type not listed below leaves the value unset.
+				If colDirection(ii) = "Input" OrElse colDirection(ii) = "InputOutput" Then
 					LogMessage("STORED PROCEDURE: Binding Variable " & colName(ii) & " with value " & colValue(ii), LogMessageEnum.eNormal, gAutoLog)
 					Select Case colType(ii)
 						Case "Char"
@@ -292,7 +294,7 @@ Class DatabaseACCESS
 			lLastTimeDuration = CInt(tTimeDuration.TotalMilliseconds)
 			' ... Retrieve the return values and set the corresponding variables
 			For ii = 0 To colDirection.Length - 1
-				If colDirection(ii) = "Output" Then LogMessage("  " & colName(ii) & " = " & Convert.ToString(tSQLcommand.Parameters(colName(ii)).Value), LogMessageEnum.eNormal, gAutoLog) : SetUserVar(colVariable(ii), Convert.ToString(tSQLcommand.Parameters(colName(ii)).Value)) ' Write out the output returned
+				If colDirection(ii) = "Output" OrElse colDirection(ii) = "InputOutput" Then LogMessage("  " & colName(ii) & " = " & Convert.ToString(tSQLcommand.Parameters(colName(ii)).Value), LogMessageEnum.eNormal, gAutoLog) : SetUserVar(colVariable(ii), Convert.ToString(tSQLcommand.Parameters(colName(ii)).Value)) ' Write out the output returned
 			Next
 
 		Catch ex As Exception
