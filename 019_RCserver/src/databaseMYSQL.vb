@@ -148,12 +148,13 @@ Class DatabaseMYSQL
         Catch ex As Exception
 
             lErrorMessage = ex.Message
+            Throw
 
         End Try
 
 
-        ' The flag is cleared even when the commit fails, so ErrorMessage is the only sign of a
-        ' failed commit.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful
+        ' one.
         lTransaction = False
         dbTrans = Nothing
 
@@ -204,7 +205,8 @@ Class DatabaseMYSQL
             End If
 
             ' valorizza la connection string
-            ConnectionString = "host=" & ServerName & ";user id=" & lUsername & ";password=" & lPassword & ";database=" & lDatabase & ";"
+            Dim ConnectionParts As New System.Data.Common.DbConnectionStringBuilder From {{"host", ServerName}, {"user id", lUsername}, {"password", lPassword}, {"database", lDatabase}}
+            ConnectionString = ConnectionParts.ConnectionString & ";"
 
             If sTemp <> "" Then
                 ConnectionString = ConnectionString & "port=" & sTemp & ";"
@@ -274,6 +276,7 @@ Class DatabaseMYSQL
                 dbAdapter.Fill(dbDataset)
 
                 ' conteggio dei records 
+                lAffectedRecords = 0
                 If dbDataset.Tables.Count > 0 Then
                     lAffectedRecords = dbDataset.Tables(0).Rows.Count
                 End If
@@ -395,7 +398,7 @@ Class DatabaseMYSQL
             For x = 0 To colDirection.Length - 1
 
 
-                If colDirection(x) = "Output" Then
+                If colDirection(x) = "Output" OrElse colDirection(x) = "InputOutput" Then
                     LogMessage("Lettura valore di uscita parametro <" & colName(x) & ">=<" & dbAdoCmd.Parameters(colName(x)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
 
                     SetUserVar(colVariable(x), Convert.ToString(dbAdoCmd.Parameters(colName(x)).Value))
