@@ -93,12 +93,16 @@ Class DatabaseACCESS
         If Not lTransaction Then lErrorMessage = Err.Description
     End Sub
     ''' <summary>
-    ''' The flag is cleared even when Commit fails; the failure's text is kept in ErrorMessage.
+    ''' A failed commit keeps its text in ErrorMessage and is passed to the caller; the flag is
+    ''' cleared only after a successful one.
     ''' </summary>
     Public Sub CommitTransaction()
-        On Error Resume Next
-        dbTrans.Commit()
-        If Err.Number <> 0 Then lErrorMessage = Err.Description
+        Try
+            dbTrans.Commit()
+        Catch ex As Exception
+            lErrorMessage = ex.Message
+            Throw
+        End Try
         lTransaction = False
     End Sub
     Public Sub RollbackTransaction()
@@ -191,9 +195,10 @@ Class DatabaseACCESS
                 Dim lType As System.Data.Odbc.OdbcType = System.Enum.Parse(GetType(System.Data.Odbc.OdbcType), colType(lIndex))
                 lQuery.Parameters.Add(colName(lIndex), lType, Convert.ToInt32(colSize(lIndex)))
                 lQuery.Parameters(colName(lIndex)).Direction = System.Enum.Parse(GetType(System.Data.ParameterDirection), colDirection(lIndex))
-                ' Only Input parameters get a value, and only for the seven type names below; any
-                ' other type is sent without one. "Numeric" is converted to Decimal like "Decimal".
-                If colDirection(lIndex) = "Input" Then
+                ' Only Input and InputOutput parameters get a value, and only for the seven type
+                ' names below; any other type is sent without one. "Numeric" is converted to Decimal
+                ' like "Decimal".
+                If colDirection(lIndex) = "Input" OrElse colDirection(lIndex) = "InputOutput" Then
                     LogMessage("add parameter " + colName(lIndex) + "=" + colValue(lIndex), LogMessageEnum.eNormal, gAutoLog)
                     Select Case colType(lIndex)
                         Case "Char" : lQuery.Parameters(colName(lIndex)).Value = colValue(lIndex)
@@ -214,9 +219,9 @@ Class DatabaseACCESS
 
             'return ouput variables
             For lIndex As Integer = 0 To colDirection.Length - 1
-                ' Only "Output" parameters are read back, each into the user variable named by
-                ' colVariable at the same index.
-                If colDirection(lIndex) = "Output" Then
+                ' Only "Output" and "InputOutput" parameters are read back, each into the user
+                ' variable named by colVariable at the same index.
+                If colDirection(lIndex) = "Output" OrElse colDirection(lIndex) = "InputOutput" Then
                     LogMessage("output parameter " + colName(lIndex) + "=" + lQuery.Parameters(colName(lIndex)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(lIndex), Convert.ToString(lQuery.Parameters(colName(lIndex)).Value))
                 End If
