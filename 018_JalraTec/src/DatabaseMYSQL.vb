@@ -176,7 +176,8 @@ Imports MySql.Data.MySqlClient
 				tPort = lServer.Split(CChar(":"))(1)
 			End If
 			' Setup connection
-			tConnectionString = "Server=" & tServer & ";" & "User Id=" & lUsername & ";Password=" & lPassword & ";Database=" & lDatabase & ";"
+			Dim tConnectionParts As New System.Data.Common.DbConnectionStringBuilder From {{"Server", tServer}, {"User Id", lUsername}, {"Password", lPassword}, {"Database", lDatabase}}
+			tConnectionString = tConnectionParts.ConnectionString & ";"
 			' The Port setting is added only when a port was given.
 			If tPort <> "" Then
 				tConnectionString = tConnectionString & ";Port=" & tPort
@@ -229,6 +230,7 @@ Imports MySql.Data.MySqlClient
 				' Run command
 				dbAdapter.Fill(dbDataset)
 				' Get number of tuples
+				lAffectedRecords = 0
 				If dbDataset.Tables.Count > 0 Then
 					' Only the first result table is counted.
 					lAffectedRecords = dbDataset.Tables.Item(0).Rows.Count
@@ -306,9 +308,9 @@ Imports MySql.Data.MySqlClient
 				' The direction text must be a ParameterDirection name such as "Input" or
 				' "Output".
 				tCommand.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-				' Only parameters marked exactly "Input" are logged and given a value. Other
-				' directions and any type not listed below are sent with no value set.
-				If colDirection(i) = "Input" Then
+				' Only parameters marked exactly "Input" or "InputOutput" are logged and given a value.
+				' Other directions and any type not listed below are sent with no value set.
+				If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
 					LogMessage("SP " & colName(i) & " = " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 					tSQLtype = colType(i)
 					Select Case tSQLtype
@@ -337,7 +339,7 @@ Imports MySql.Data.MySqlClient
 			lLastTimeDuration = CInt(tDuration.TotalMilliseconds)
 			' Log parameter values
 			For j = 0 To colDirection.Length - 1
-				If colDirection(j) = "Output" Then
+				If colDirection(j) = "Output" OrElse colDirection(j) = "InputOutput" Then
 					LogMessage("Assign " & colName(j) & " = " & tCommand.Parameters.Item(colName(j)).Value.ToString(), LogMessageEnum.eNormal, gAutoLog)
 					' Each output value is stored in the user variable named at the same index.
 					SetUserVar(colVariable(j), Convert.ToString(tCommand.Parameters.Item(colName(j)).Value))
