@@ -115,10 +115,8 @@ Class DatabaseMYSQL
                 dbPort = dbHost(1)
             End If
 
-            Dim dbConStr As String = "Server=" & tmpDbHost & _
-              ";User Id=" & lUsername & _
-              ";Password=" & lPassword & _
-              ";Database=" & lDatabase & ";"
+            Dim dbConParts As New System.Data.Common.DbConnectionStringBuilder From {{"Server", tmpDbHost}, {"User Id", lUsername}, {"Password", lPassword}, {"Database", lDatabase}}
+            Dim dbConStr As String = dbConParts.ConnectionString & ";"
 
             ' Port is added only when one was split off the server text. Otherwise the driver
             ' default applies.
