@@ -122,7 +122,8 @@ Friend Class DatabaseMYSQL
                 lPort = ""
             End If
 
-            connectionString = "server=" & lHost & ";user id=" & lUsername & ";password=" & lPassword & ";database=" & lDatabase
+            Dim connectionParts As New System.Data.Common.DbConnectionStringBuilder From {{"server", lHost}, {"user id", lUsername}, {"password", lPassword}, {"database", lDatabase}}
+            connectionString = connectionParts.ConnectionString
 
             If lPort <> "" Then
                 connectionString &= ";port=" & lPort
