@@ -129,9 +129,8 @@ Friend Class DatabaseMYSQL
             ' With a port the result looks like
             ' "Server=localhost;Uid=u;Pwd=p;Database=d;Port=1234;Connection Timeout=15;default
             ' command timeout=30".
-            tStr = {"Server=", lHost, ";Uid=", lUsername,
-                    ";Pwd=", lPassword, ";Database=", lDatabase, ";"}
-            tConnectString = String.Concat(tStr)
+            Dim tConnectParts As New System.Data.Common.DbConnectionStringBuilder From {{"Server", lHost}, {"Uid", lUsername}, {"Pwd", lPassword}, {"Database", lDatabase}}
+            tConnectString = tConnectParts.ConnectionString & ";"
 
             If lPort <> "" Then
                 tConnectString = tConnectString & "Port=" & lPort & ";"
