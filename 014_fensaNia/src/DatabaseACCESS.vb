@@ -139,9 +139,9 @@ Friend Class DatabaseACCESS
                 dbRead.Close()
             End If
 
-            ' Only statements containing "SELECT" (in any case) followed by a space, anywhere in
-            ' the text, return rows.
-            If (Regex.IsMatch(sqlQuery, "SELECT ", RegexOptions.IgnoreCase)) Then
+            ' Only statements containing "SELECT" (in any case) followed by a blank, tab or line
+            ' break, anywhere in the text, return rows.
+            If (Regex.IsMatch(sqlQuery, "SELECT\s", RegexOptions.IgnoreCase)) Then
                 dbRead = cmd.ExecuteReader()
                 lReadOpen = True
             Else
