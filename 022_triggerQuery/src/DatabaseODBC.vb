@@ -263,7 +263,7 @@ Friend Class DatabaseODBC
 
                 ' colType(i) must name an OdbcType member. An unknown name throws and ends the
                 ' call with False.
-                pType = CType([Enum].Parse(GetType(OdbcType), colType(i)), OdbcType)
+                pType = CType([Enum].Parse(GetType(OdbcType), colType(i), True), OdbcType)
                 ' colSize(i) must be numeric text, e.g. "10".
                 sprocCommand.Parameters.Add(colName(i), pType, Convert.ToInt32(colSize(i)))
 
@@ -274,7 +274,7 @@ Friend Class DatabaseODBC
                 ' A type not listed below leaves Value unset.
                 If colDirection(i) = "Input" Then
                     LogMessage("Sproc: variable: " & colName(i) & ", value: " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
-                    Select Case colType(i)
+                    Select Case colType(i).ToLowerInvariant()
                         Case "char"
                             sprocCommand.Parameters(colName(i)).Value = colValue(i)
                         Case "datetime"
