@@ -52,7 +52,7 @@ Friend Class DatabaseORACLE
     End Property
     Public ReadOnly Property SchemaTables As DataTable
         Get
-            Return dbCon.GetSchema("COLUMNS")
+            Return dbCon.GetSchema("TABLES")
         End Get
     End Property
     Public ReadOnly Property SchemaColumns(Optional ByVal tableName As String = "") As DataTable
