@@ -282,8 +282,8 @@ Friend Class DatabaseODBC
             dbAdapter = New Odbc.OdbcDataAdapter
 
             ' Create Adapter and peform the query, we hope.
-            ' Queries that do not match the pattern use ExecuteNonQuery.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*delete|update|insert|replace from.*") Then
+            ' Queries that match the pattern use ExecuteNonQuery.
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*delete|update|insert|replace from.*") Then
 
                 lIsNonquery = True
 
@@ -380,44 +380,44 @@ Friend Class DatabaseODBC
                 sqlCom.Parameters.Add(colName(i), paramType, Convert.ToInt32(colSize(i)))
                 sqlCom.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
 
-                If colDirection(i) = "ODBCINPUT" Then
+                If sqlCom.Parameters(colName(i)).Direction = ParameterDirection.Input Then
 
                     LogMessage("Input " & colName(i) & " = " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
                     ' Get the current column type and interpret
-                    Select Case colType(i)
+                    Select Case paramType
 
-                        Case "ODBCINTEGER"
+                        Case Odbc.OdbcType.Int
 
                             ' Get the parameter value from SQL type for column and convert
                             sqlCom.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
 
-                        Case "ODBCFLOAT"
+                        Case Odbc.OdbcType.Double
 
                             ' Get the parameter value from SQL type for column and convert
                             sqlCom.Parameters(colName(i)).Value = CDbl(colValue(i))
 
-                        Case "ODBCDATETIME"
+                        Case Odbc.OdbcType.DateTime
 
                             ' Get the parameter value from SQL type for column and convert
                             sqlCom.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
 
-                        Case "ODBCCHAR"
+                        Case Odbc.OdbcType.Char
 
                             ' Get the parameter value from SQL type for column and convert
                             sqlCom.Parameters(colName(i)).Value = colValue(i)
 
-                        Case "ODBCDECIMAL"
+                        Case Odbc.OdbcType.Decimal
 
                             ' Get the parameter value from SQL type for column and convert
                             sqlCom.Parameters(colName(i)).Value = CDec(colValue(i))
 
-                        Case "ODBCSMALLINT"
+                        Case Odbc.OdbcType.SmallInt
 
                             ' Get the parameter value from SQL type for column and convert
                             sqlCom.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
 
-                        Case "ODBCVARCHAR"
+                        Case Odbc.OdbcType.VarChar
 
                             ' Pass the value through as text
                             sqlCom.Parameters(colName(i)).Value = colValue(i)
@@ -440,7 +440,7 @@ Friend Class DatabaseODBC
 
             ' Hand the output parameters back to their variables
             For i = 0 To colDirection.Length - 1
-                If colDirection(i) = "ODBCOUTPUT" Then
+                If sqlCom.Parameters(colName(i)).Direction = ParameterDirection.Output Then
                     LogMessage("Output " & colName(i) & " = " & sqlCom.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     ' Set the passed in variable to the SP value
                     SetUserVar(colVariable(i), Convert.ToString(sqlCom.Parameters(colName(i)).Value))
