@@ -155,10 +155,10 @@ Friend Class DatabaseORACLE
             lLastTimeDuration = 0
             ldStartTime = Now
             dbAdapter = New Oracle.DataAccess.Client.OracleDataAdapter
-            ' The match is case-sensitive, so only the lowercase keywords count. Text with them
-            ' goes through ExecuteNonQuery and stores its row count; text without them is filled
-            ' into a new DataSet.
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "insert into|delete from|update") Then
+            ' "insert into" and "delete from" match in any case, "update" only in lowercase. Text
+            ' with them goes through ExecuteNonQuery and stores its row count; text without them
+            ' is filled into a new DataSet.
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(?i:insert into|delete from)|update") Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New Oracle.DataAccess.Client.OracleCommand(sqlQuery, Me.dbCon)
                 dbAdapter.UpdateCommand.CommandTimeout = dbQueryTimeout
@@ -223,7 +223,7 @@ Friend Class DatabaseORACLE
                 Dim ProcParam As Oracle.DataAccess.Client.OracleDbType
 
                 If (ParamName = "DATETIME") Then
-                    ProcParam = Oracle.DataAccess.Client.OracleDbType.Int32
+                    ProcParam = Oracle.DataAccess.Client.OracleDbType.Date
                 Else
                     ' Enum.Parse needs an OracleDbType member name, in any case. Only "DATETIME" is
                     ' mapped by hand here.
