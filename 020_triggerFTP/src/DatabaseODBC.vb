@@ -226,7 +226,7 @@ Friend Class DatabaseODBC
 lFromHere:
             lTimeNow = Now
             dbAdapter = New OdbcDataAdapter
-            If Regex.IsMatch(sqlQuery, "^(Create|Update|Insert|Delete|Drop|Alter)") Then
+            If Regex.IsMatch(sqlQuery, "^(Create|Update|Insert|Delete|Drop|Alter)", RegexOptions.IgnoreCase) Then
                 GoTo UpdateDB
             End If
             lIsNonquery = False
@@ -306,23 +306,23 @@ FinishQuery:
                 ' Set the Direction of the Parameter [INPUT/OUTPUT]
                 cmdMyCommand.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
 
-                ' Only InputOutput parameters are given a value from colValue.
-                If colDirection(i) = "InputOutput" Then
+                ' Input and InputOutput parameters are given a value from colValue.
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("RunStoredProcedure colVariable " & colName(i) & " " & colValue(i), modCommon.LogMessageEnum.eNormal, gAutoLog)
-                    Select Case colType(i)
-                        Case Is = "isChar"
+                    Select Case tmpOdbcType
+                        Case Is = OdbcType.Char
                             cmdMyCommand.Parameters(colName(i)).Value = colValue(i)
-                        Case Is = "isNumeric"
+                        Case Is = OdbcType.Numeric
                             cmdMyCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-                        Case Is = "isDecimal"
+                        Case Is = OdbcType.Decimal
                             cmdMyCommand.Parameters(colName(i)).Value = CDec(colValue(i))
-                        Case Is = "isSingle"
+                        Case Is = OdbcType.Real
                             cmdMyCommand.Parameters(colName(i)).Value = Convert.ToInt32(colValue(i))
-                        Case Is = "isDouble"
+                        Case Is = OdbcType.Double
                             cmdMyCommand.Parameters(colName(i)).Value = CDbl(colValue(i))
-                        Case Is = "isDatetime"
+                        Case Is = OdbcType.DateTime
                             cmdMyCommand.Parameters(colName(i)).Value = Convert.ToDateTime(colValue(i))
-                        Case Is = "isString"
+                        Case Is = OdbcType.VarChar
                             cmdMyCommand.Parameters(colName(i)).Value = colValue(i)
                     End Select
                 End If
