@@ -224,7 +224,7 @@ Option Explicit On
             dtStartTime = Now()
 
             dbAdapter = New Oracle.DataAccess.Client.OracleDataAdapter
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "update|insert|delete|create") = False Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "update|insert|delete|create|(?i:insert into|delete from)") = False Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New Oracle.DataAccess.Client.OracleCommand(sqlQuery, dbCon)
                 dbAdapter.SelectCommand.CommandTimeout = dbQueryTimeout
