@@ -146,15 +146,15 @@ Imports System.Text.RegularExpressions
 			' In seconds; 0 lets a command run with no time limit.
 			dbComm.CommandTimeout = dbQueryTimeout
 			
-			' The statement test below is case-sensitive and anchored at the start, so text such
-			' as "insert" or " Insert" takes the other branch.
+			' The statement test below ignores case and is anchored at the start, so text such as
+			' " Insert" takes the other branch.
 			If lReadOpen Then
 				dbRead.Close()
 			End If
 			
 			''If true, then it's something like an update query or the like.
 			''If false, then an Execute statement that returns data.
-			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
+			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop", RegexOptions.IgnoreCase) Then
 				dbComm.ExecuteNonQuery()
 				
 				lReadOpen = False
@@ -209,7 +209,7 @@ Imports System.Text.RegularExpressions
 				dbRead2.Close()
 			End If
 
-			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop") Then
+			If Regex.IsMatch(sqlQuery, "^Insert|^Update|^Delete|^Create|^Drop", RegexOptions.IgnoreCase) Then
 				dbComm.ExecuteNonQuery()
 
 				lReadOpen2 = False
