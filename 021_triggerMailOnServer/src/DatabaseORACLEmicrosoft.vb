@@ -127,6 +127,8 @@ Friend Class DatabaseORACLEmicrosoft
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even when Commit throws.
         lTransaction = False
@@ -150,7 +152,7 @@ Friend Class DatabaseORACLEmicrosoft
         Try
             lLastTimeDuration = 0
             startTime = Now
-            sqlConnect = "DataSource=" & dbConnectTimeout.ToString & ";Connect Timeout="
+            sqlConnect = "Provider=MSDAORA;Connect Timeout=" & dbConnectTimeout.ToString
             sqlConnect = sqlConnect & ";Data Source=" & lDataSource & ";User ID=" & lUsername & ";Password=" & lPassword & ";"
             If Not dbCon Is Nothing Then dbCon.Close()
             dbCon = New OleDbConnection(sqlConnect)
@@ -236,7 +238,8 @@ Friend Class DatabaseORACLEmicrosoft
 
     ''' <summary>
     ''' All arrays are parallel and indexed by the position in colName, so each must be at least as
-    ''' long as colName. colVariable is read only for entries whose direction is "Output".
+    ''' long as colName. colVariable is read only for entries whose direction is "Output" or
+    ''' "InputOutput".
     ''' </summary>
     Public Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
         Dim cmdSP As OleDbCommand
@@ -263,6 +266,16 @@ Friend Class DatabaseORACLEmicrosoft
                 Select Case colType(loopNr)
                     Case "adVarChar"
                         loopTypes = OleDbType.VarChar
+                    Case "adChar"
+                        loopTypes = OleDbType.Char
+                    Case "adDateTime"
+                        loopTypes = OleDbType.Date
+                    Case "adNumeric"
+                        loopTypes = OleDbType.Numeric
+                    Case "adDouble", "adFloat"
+                        loopTypes = OleDbType.Double
+                    Case "adVarWChar"
+                        loopTypes = OleDbType.VarWChar
                     Case Else
                         ' Any other type string must be an OleDbType member name, or Enum.Parse
                         ' throws and the method returns False.
@@ -273,14 +286,14 @@ Friend Class DatabaseORACLEmicrosoft
                 ' Direction strings must be ParameterDirection member names such as "Input" or
                 ' "Output".
                 cmdSP.Parameters(colName(loopNr)).Direction = DirectCast([Enum].Parse(GetType(System.Data.ParameterDirection), colDirection(loopNr)), ParameterDirection)
-                ' A value is assigned only for "Input". Type strings not listed below leave the
-                ' parameter without a value.
-                If colDirection(loopNr) = "Input" Then
+                ' A value is assigned only for "Input" and "InputOutput". Type strings not listed
+                ' below leave the parameter without a value.
+                If colDirection(loopNr) = "Input" OrElse colDirection(loopNr) = "InputOutput" Then
                     LogMessage("LogMode not Debug; " & "output SP: " & colName(loopNr) & " with value: " & colValue(loopNr), LogMessageEnum.eNormal, gAutoLog)
                     ' Set the value
                     Select Case colType(loopNr)
                         Case "adChar"
-                            cmdSP.Parameters(colName(loopNr)).Value = CChar(colValue(loopNr))
+                            cmdSP.Parameters(colName(loopNr)).Value = colValue(loopNr)
                         Case "adDateTime"
                             cmdSP.Parameters(colName(loopNr)).Value = Convert.ToDateTime(colValue(loopNr))
                         Case "adNumeric"
@@ -288,7 +301,7 @@ Friend Class DatabaseORACLEmicrosoft
                         Case "adDouble"
                             cmdSP.Parameters(colName(loopNr)).Value = CDbl(colValue(loopNr))
                         Case "adFloat"
-                            cmdSP.Parameters(colName(loopNr)).Value = Convert.ToInt32(colValue(loopNr))
+                            cmdSP.Parameters(colName(loopNr)).Value = CDbl(colValue(loopNr))
                         Case "adVarChar"
                             cmdSP.Parameters(colName(loopNr)).Value = colValue(loopNr)
                         Case "adVarWChar"
@@ -306,9 +319,8 @@ Friend Class DatabaseORACLEmicrosoft
             lLastTimeDuration = CInt(timeSpanTotalTimeUsed.TotalMilliseconds)
             loopMaxOutput = colDirection.Length - 1
             For loopOutputNr = 0 To loopMaxOutput
-                ' Output values can only be read after ExecuteNonQuery has returned. InputOutput
-                ' entries are neither given a value nor copied back.
-                If colDirection(loopOutputNr) = "Output" Then
+                ' Output values can only be read after ExecuteNonQuery has returned.
+                If colDirection(loopOutputNr) = "Output" OrElse colDirection(loopOutputNr) = "InputOutput" Then
                     LogMessage("LogMode not Debug; " & "output SP: " & colName(loopOutputNr) & " with value: " & cmdSP.Parameters(colName(loopOutputNr)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(loopOutputNr), Convert.ToString(cmdSP.Parameters(colName(loopOutputNr)).Value))
                 End If
