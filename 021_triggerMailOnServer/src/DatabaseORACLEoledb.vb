@@ -131,6 +131,8 @@ Imports System.Text.RegularExpressions
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even if the commit throws. The cause is then left in ErrorMessage.
         lTransaction = False
@@ -266,13 +268,15 @@ Imports System.Text.RegularExpressions
             ' here, and that error is reported through ErrorMessage.
             For ctr = 0 To colName.Length - 1
                 lType = colType(ctr)
-                If lType = "Int64" Then
-                    lSP = System.Data.OleDb.OleDbType.Integer
-                Else
-                    ' Enum.Parse needs an OleDbType member name, in any case. An unknown name throws
-                    ' before anything runs on the server.
-                    lSP = DirectCast([Enum].Parse(GetType(System.Data.OleDb.OleDbType), colType(ctr), True), System.Data.OleDb.OleDbType)
-                End If
+                Select Case LCase(lType)
+                    Case "int64" : lSP = System.Data.OleDb.OleDbType.BigInt
+                    Case "int32" : lSP = System.Data.OleDb.OleDbType.Integer
+                    Case "string" : lSP = System.Data.OleDb.OleDbType.VarChar
+                    Case Else
+                        ' Enum.Parse needs an OleDbType member name, in any case. An unknown name
+                        ' throws before anything runs on the server.
+                        lSP = DirectCast([Enum].Parse(GetType(System.Data.OleDb.OleDbType), colType(ctr), True), System.Data.OleDb.OleDbType)
+                End Select
 
                 ' The size is text parsed to Int32. A non-numeric size throws and the procedure is
                 ' not run.
@@ -281,17 +285,17 @@ Imports System.Text.RegularExpressions
                 ' The direction text must name a ParameterDirection member, such as "Input",
                 ' "Output", "InputOutput" or "ReturnValue".
                 dbCommand.Parameters(colName(ctr)).Direction = DirectCast([Enum].Parse(GetType(System.Data.ParameterDirection), colDirection(ctr)), System.Data.ParameterDirection)
-                If colDirection(ctr) = "Input" Then
+                If colDirection(ctr) = "Input" OrElse colDirection(ctr) = "InputOutput" Then
                     LogMessage("Input parameter [" & colName(ctr) & "] set to [" & colValue(ctr), LogMessageEnum.eNormal, gAutoLog)
                 Else
-                    ' Only parameters whose direction is exactly "Input" get a value and a log
-                    ' line. Output and other directions are added without a value.
+                    ' Only parameters whose direction is exactly "Input" or "InputOutput" get a
+                    ' value and a log line. Output and other directions are added without a value.
                     Continue For
                 End If
 
-                Select Case colType(ctr)
+                Select Case LCase(colType(ctr))
                     Case "double" : dbCommand.Parameters(colName(ctr)).Value = CDbl(colValue(ctr))
-                    Case "int64" : dbCommand.Parameters(colName(ctr)).Value = Convert.ToInt32(colValue(ctr))
+                    Case "int64" : dbCommand.Parameters(colName(ctr)).Value = Convert.ToInt64(colValue(ctr))
                     Case "int32" : dbCommand.Parameters(colName(ctr)).Value = Convert.ToInt32(colValue(ctr))
                     Case "string" : dbCommand.Parameters(colName(ctr)).Value = colValue(ctr)
                     Case "date" : dbCommand.Parameters(colName(ctr)).Value = Convert.ToDateTime(colValue(ctr))
@@ -310,7 +314,7 @@ Imports System.Text.RegularExpressions
             lLastTimeDuration = CInt(ts.TotalMilliseconds)
             ' ==== Return output
             For ctr = 0 To colDirection.Length - 1
-                If colDirection(ctr) = "Output" Then
+                If colDirection(ctr) = "Output" OrElse colDirection(ctr) = "InputOutput" Then
                     LogMessage("Output parameter [@" & colName(ctr) &
                                "] set to [" & dbCommand.Parameters(colName(ctr)).Value.ToString,
                                LogMessageEnum.eNormal, gAutoLog)
