@@ -125,6 +125,8 @@ Friend Class DatabaseORACLEmicrosoft
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even when the commit throws.
         lTransaction = False
@@ -194,10 +196,9 @@ Friend Class DatabaseORACLEmicrosoft
 
             dbAdapter = New OleDbDataAdapter()
 
-            ' The pattern ignores case and is anchored at the very start. Only text beginning
-            ' with "select" fills a dataset; text with leading spaces runs
-            ' through ExecuteNonQuery.
-            If Regex.IsMatch(sqlQuery, "^select", RegexOptions.IgnoreCase) Then
+            ' The pattern ignores case and leading whitespace. Only text beginning with "select"
+            ' fills a dataset; anything else runs through ExecuteNonQuery.
+            If Regex.IsMatch(sqlQuery, "^\s*select", RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
 
 
@@ -289,11 +290,11 @@ Friend Class DatabaseORACLEmicrosoft
                 End Select
 
                 SPCommand.Parameters.Add(colName(nPar), paramtype, System.Convert.ToInt32(colSize(nPar)))
-                ' Direction names must match ParameterDirection members. Only "Input" gets a value
-                ' set, and only "Output" is read back.
+                ' Direction names must match ParameterDirection members. Only "Input" and
+                ' "InputOutput" get a value set, and only "Output" and "InputOutput" are read back.
                 SPCommand.Parameters(colName(nPar)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(nPar)), ParameterDirection)
 
-                If colDirection(nPar) = "Input" Then
+                If colDirection(nPar) = "Input" OrElse colDirection(nPar) = "InputOutput" Then
                     modCommon.LogMessage("VARIABLE: '" + colName(nPar) + "' = '" + colValue(nPar), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
 
                     ' A type not listed here leaves the input parameter without a value.
@@ -329,7 +330,7 @@ Friend Class DatabaseORACLEmicrosoft
 
             ' put the results to the Variable
             For nParDir As Integer = 0 To colDirection.Length - 1
-                If (colDirection(nParDir) = "Output") Then
+                If (colDirection(nParDir) = "Output" OrElse colDirection(nParDir) = "InputOutput") Then
                     modCommon.LogMessage("SP: '" + colName(nParDir) + "' = '" + SPCommand.Parameters.Item(colName(nParDir)).Value.ToString(), modCommon.LogMessageEnum.eNormal, modCommon.gAutoLog)
                     ' The output value is handed to the user variable named at the same index.
                     modQuery.SetUserVar(colVariable(nParDir), System.Convert.ToString(SPCommand.Parameters.Item(colName(nParDir)).Value))
