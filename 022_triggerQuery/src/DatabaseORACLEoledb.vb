@@ -150,6 +150,8 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch e As Exception
             lErrorMessage = e.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even when Commit failed.
         lTransaction = False
@@ -303,25 +305,32 @@ Friend Class DatabaseORACLEoledb
                 Select Case colType(i)
                     Case "Int32"
                         dataType = OleDbType.Integer
+                    Case "String"
+                        dataType = OleDbType.VarChar
+                    Case "Float"
+                        dataType = OleDbType.Decimal
+                    Case "Date/Time"
+                        dataType = OleDbType.DBTimeStamp
+                    Case "Standard"
+                        dataType = OleDbType.Char
                     Case Else
-                        ' Names other than Int32 must match an OleDbType member exactly. An
+                        ' Names not listed above must match an OleDbType member exactly. An
                         ' unknown name throws, and the call returns False.
                         dataType = CType([Enum].Parse(GetType(OleDbType), colType(i)), OleDbType)
                 End Select
 
                 ' A missing size (Nothing) becomes 0. An empty or non-numeric size throws.
                 cProc.Parameters.Add(colName(i), dataType, Convert.ToInt32(colSize(i)))
-                ' Only the exact name "Input" gets a value below, and only "Output" is read back
-                ' afterwards. InputOutput and ReturnValue parameters are neither set nor copied.
+                ' Only the exact names "Input" and "InputOutput" get a value below, and only
+                ' "Output" and "InputOutput" are read back afterwards.
                 cProc.Parameters(colName(i)).Direction = CType([Enum].Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
 
-                If colDirection(i) = "Input" Then
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("Input parameter: " & colName(i) & " = " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
                     Select Case colType(i)
                         Case "Standard"
-                            ' Only the first character of the value is sent.
-                            cProc.Parameters(colName(i)).Value = CChar(colValue(i))
+                            cProc.Parameters(colName(i)).Value = colValue(i)
 
                         Case "Date/Time"
                             ' Dates and numbers are parsed with the current culture.
@@ -358,7 +367,7 @@ Friend Class DatabaseORACLEoledb
 
             'Get output parameter values
             For j = 0 To colDirection.Length - 1
-                If colDirection(j) = "Output" Then
+                If colDirection(j) = "Output" OrElse colDirection(j) = "InputOutput" Then
                     LogMessage("Output parameter: " & colName(j) & " = " & cProc.Parameters(colName(j)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     modQuery.SetUserVar(colVariable(j), Convert.ToString(cProc.Parameters(colName(j)).Value))
                 End If
