@@ -127,6 +127,8 @@ Imports System.Text.RegularExpressions
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even when Commit fails.
         lTransaction = False
@@ -182,10 +184,10 @@ Imports System.Text.RegularExpressions
             startTime = Now
             dbAdapter = New OleDbDataAdapter
 
-            ' A match sends the text through Fill and counts rows of the first table; any other
-            ' text runs through ExecuteNonQuery. An invalid pattern or failing statement ends in
-            ' the Catch and returns False.
-            If Regex.IsMatch(sqlQuery, "(?si).*(?(-insert)${ins}|(?!))\s+(?(-into)\k'ins'|\s+)into\s") = True Then   'SELECT
+            ' Text starting with "select", in any case and after optional whitespace, goes
+            ' through Fill and counts rows of the first table; any other text runs through
+            ' ExecuteNonQuery. A failing statement ends in the Catch and returns False.
+            If Regex.IsMatch(sqlQuery, "^\s*select\s", RegexOptions.IgnoreCase) = True Then   'SELECT
                 lIsNonquery = False
 
                 dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
@@ -241,8 +243,8 @@ Imports System.Text.RegularExpressions
 
     ''' <summary>
     ''' The arrays are parallel and indexed together. colName sets how many parameters are added,
-    ''' and colDirection sets how many are checked for output. colType must name an OleDbType member
-    ''' and colDirection a ParameterDirection member.
+    ''' and colDirection sets how many are checked for output. colType must be Int32, DateTime or
+    ''' name an OleDbType member, and colDirection a ParameterDirection member.
     ''' </summary>
     Public Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String, ByVal colType() As String, ByVal colSize() As String, ByVal colValue() As String, ByVal colDirection() As String, ByVal colVariable() As String) As Boolean
         Try
@@ -264,8 +266,10 @@ Imports System.Text.RegularExpressions
                 Dim OleDbCMDType As OleDbType
 
                 Select Case colType(i)
-                    Case "Integer"
+                    Case "Integer", "Int32"
                         OleDbCMDType = OleDbType.Integer
+                    Case "DateTime"
+                        OleDbCMDType = OleDbType.Date
                     Case Else
                         ' Enum.Parse is case-sensitive and throws on an unknown name, which ends
                         ' the call with False before the procedure runs.
@@ -273,10 +277,10 @@ Imports System.Text.RegularExpressions
                 End Select
 
                 SPcommand.Parameters.Add(colName(i), OleDbCMDType, Convert.ToInt32(colSize(i)))
-                ' Only the exact text "Input" gets a value and only "Output" is read back, so an
-                ' InputOutput parameter is neither filled nor copied.
+                ' Only "Input" and "InputOutput" get a value, and only "Output" and "InputOutput"
+                ' are read back.
                 SPcommand.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i)), ParameterDirection)
-                If colDirection(i) = "Input" Then
+                If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
                     LogMessage("Test: Input " & colName(i) & " - " & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
                     ' Types not listed here are added with no value set.
@@ -305,10 +309,10 @@ Imports System.Text.RegularExpressions
             elapsedTime = Now.Subtract(startTime)
             lLastTimeDuration = CInt(elapsedTime.TotalMilliseconds)
 
-            ' Outputs can only be read after execution. A DBNull output makes CStr throw, so the
-            ' call returns False even though the procedure has already run.
+            ' Outputs can only be read after execution. A DBNull output is stored as an empty
+            ' string.
             For i = 0 To colDirection.Length - 1
-                If colDirection(i) = "Output" Then            'only record output parameter
+                If colDirection(i) = "Output" OrElse colDirection(i) = "InputOutput" Then            'only record output parameter
                     LogMessage("Test: Output " & colName(i) & " - " & SPcommand.Parameters(colName(i)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
 
                     'Translate value
