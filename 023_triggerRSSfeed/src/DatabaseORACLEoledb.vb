@@ -124,6 +124,8 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch e As Exception
             lErrorMessage = e.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even if Commit threw.
         lTransaction = False
@@ -187,7 +189,9 @@ Friend Class DatabaseORACLEoledb
             iStart = Now
 
             dbAdapter = New OleDbDataAdapter
-            If Not Regex.IsMatch(sqlQuery, "(\binsert\b | \bupdate\b | \bdelete\b)") Then
+            ' Only text starting with insert, update or delete, in any case and after optional
+            ' whitespace, runs through ExecuteNonQuery.
+            If Not Regex.IsMatch(sqlQuery, "^\s*(insert|update|delete)\b", RegexOptions.IgnoreCase) Then
                 lIsNonquery = False
                 dbAdapter.SelectCommand = New OleDbCommand(sqlQuery, dbCon)
                 ' An unset QueryTimeout stays 0, which OleDbCommand treats as no time limit.
@@ -259,8 +263,12 @@ Friend Class DatabaseORACLEoledb
                 Select Case colType(loopCnt)
                     Case "INTEGER"
                         sqlType = OleDbType.Integer
+                    Case "NUMBER"
+                        sqlType = OleDbType.Numeric
+                    Case "FLOAT"
+                        sqlType = OleDbType.Double
                     Case Else
-                        ' Type names other than "INTEGER" must parse as an OleDbType member name, in any case.
+                        ' Other type names must parse as an OleDbType member name, in any case.
                         ' An unknown name throws, and the call returns False.
                         sqlType = [Enum].Parse(GetType(OleDbType), colType(loopCnt), True)
                 End Select
@@ -270,9 +278,9 @@ Friend Class DatabaseORACLEoledb
                 ' first parameter of that name, so the later entry's direction and value land on
                 ' the earlier one.
                 iSPcmd.Parameters(colName(loopCnt)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(loopCnt))
-                ' Only "Input" parameters get a value, and only for the type names listed below.
-                ' Other directions and unlisted types go in without one.
-                If colDirection(loopCnt) = "Input" Then
+                ' Only "Input" and "InputOutput" parameters get a value, and only for the type
+                ' names listed below. Other directions and unlisted types go in without one.
+                If colDirection(loopCnt) = "Input" OrElse colDirection(loopCnt) = "InputOutput" Then
                     LogMessage("Added parameter input """ & colName(loopCnt) & """ value """ & colValue(loopCnt), LogMessageEnum.eNormal, gAutoLog)
 
                     'assign value to parameters with filled "Input" value
@@ -280,7 +288,7 @@ Friend Class DatabaseORACLEoledb
                         Case "CHAR"
                             iSPcmd.Parameters(colName(loopCnt)).Value = colValue(loopCnt)
                         Case "VARCHAR"
-                            iSPcmd.Parameters(colName(loopCnt)).Value = Convert.ToDateTime(colValue(loopCnt))
+                            iSPcmd.Parameters(colName(loopCnt)).Value = colValue(loopCnt)
                         Case "NUMBER"
                             iSPcmd.Parameters.Item(colName(loopCnt)).Value = CDec(colValue(loopCnt))
                         Case "FLOAT"
@@ -288,7 +296,7 @@ Friend Class DatabaseORACLEoledb
                         Case "INTEGER"
                             iSPcmd.Parameters(colName(loopCnt)).Value = Convert.ToInt32(colValue(loopCnt))
                         Case "BIGINT"
-                            iSPcmd.Parameters(colName(loopCnt)).Value = Convert.ToInt32(colValue(loopCnt))
+                            iSPcmd.Parameters(colName(loopCnt)).Value = Convert.ToInt64(colValue(loopCnt))
                         Case "BOOLEAN"
                             iSPcmd.Parameters(colName(loopCnt)).Value = colValue(loopCnt)
                     End Select
@@ -304,7 +312,7 @@ Friend Class DatabaseORACLEoledb
 
             'grab user variables
             For loopCnt = 0 To colDirection.Length - 1
-                If colDirection(loopCnt) = "Output" Then
+                If colDirection(loopCnt) = "Output" OrElse colDirection(loopCnt) = "InputOutput" Then
                     LogMessage("""" & colName(loopCnt) & """ value : " & iSPcmd.Parameters(colName(loopCnt)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(loopCnt), Convert.ToString(iSPcmd.Parameters(colName(loopCnt)).Value))
                 End If
