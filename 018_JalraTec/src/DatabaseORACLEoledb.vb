@@ -145,10 +145,14 @@ Imports System.Text.RegularExpressions
 	End Sub
 	
 	Public Sub CommitTransaction()
-		On Error Resume Next
-		dbTrans.Commit()
-		If Err.Number <> 0 Then lErrorMessage = Err.Description
-		lTransaction = False
+		Try
+			dbTrans.Commit()
+		Catch ex As Exception
+			lErrorMessage = ex.Message
+			Throw
+		Finally
+			lTransaction = False
+		End Try
 	End Sub
 	
 	Public Sub RollbackTransaction()
@@ -171,7 +175,7 @@ Imports System.Text.RegularExpressions
 			
 			Dim sConn As String
 			sConn = "Provider=OraOLEDB.Oracle;"
-			sConn = sConn & "Data Source=" & lDataSource & ";"
+			sConn = sConn & "Data Source=" & lDataSource & ";Connect Timeout=" & dbConnectTimeout.ToString & ";"
 			If lTrusted Then
 				sConn = sConn & "OSAuthent=1;"
 			Else
@@ -312,9 +316,9 @@ Imports System.Text.RegularExpressions
 				End Select
 				dbComm.Parameters.Add(colName(i), dbtData, Convert.ToInt32(colSize(i)))
 				dbComm.Parameters(colName(i)).Direction = [Enum].Parse(GetType(ParameterDirection), colDirection(i))
-				' Only parameters marked exactly "Input" get a value. A type missing from the list
-				' below leaves Value unset.
-				If colDirection(i) = "Input" Then
+				' Only parameters marked exactly "Input" or "InputOutput" get a value. A type missing
+				' from the list below leaves Value unset.
+				If colDirection(i) = "Input" OrElse colDirection(i) = "InputOutput" Then
 					modManagerCommon.LogMessage("add parameter " & colName(i) & "=" & colValue(i), modCommonAll.LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
 					Select Case colType(i)
 						Case "Char"
@@ -344,7 +348,7 @@ Imports System.Text.RegularExpressions
 			
 			'   check for return parameters of stored procedure
 			For i = 0 To colDirection.Length - 1
-				If colDirection(i) = "Output" Then
+				If colDirection(i) = "Output" OrElse colDirection(i) = "InputOutput" Then
 					modManagerCommon.LogMessage("output parameter " & colName(i) & "=" & dbComm.Parameters(colName(i)).Value.ToString, modCommonAll.LogMessageEnum.eNormal, modManagerCommon.gAutoLog)
 					modManagerCommon.SetUserVar(colVariable(i), Convert.ToString(dbComm.Parameters(colName(i)).Value))
 				End If
