@@ -101,10 +101,14 @@ Friend Class DatabaseORACLEmicrosoft
    End Sub
    'Commit changes during the current transaction
    Public Sub CommitTransaction()
-       On Error Resume Next
-
-       dbTrans.Commit()
-       lTransaction = False
+       Try
+           dbTrans.Commit()
+       Catch ex As Exception
+           lErrorMessage = ex.Message
+           Throw
+       Finally
+           lTransaction = False
+       End Try
    End Sub
    'Undo changes during the current transaction
    Public Sub RollbackTransaction()
@@ -124,7 +128,7 @@ Friend Class DatabaseORACLEmicrosoft
            lLastTimeDuration = 0
            dbStartTime = Now
            sConnection = "Provider=msdaora;"
-           sConnection = sConnection & "Data Source=" & lDataSource & ";" & "User ID=" & lUsername & ";" & "Password=" & lPassword & ";"
+           sConnection = sConnection & "Data Source=" & lDataSource & ";" & "User ID=" & lUsername & ";" & "Password=" & lPassword & ";Connect Timeout=" & dbConnectTimeout.ToString & ";"
            'make a connection to the database
            If Not dbCon Is Nothing Then dbCon.Close()
            dbCon = New OleDbConnection(sConnection)
@@ -229,9 +233,9 @@ Friend Class DatabaseORACLEmicrosoft
                dbComm.Parameters.Add(colName(idxName), lType, Convert.ToInt32(colSize(idxName)))
 
                dbComm.Parameters(colName(idxName)).Direction = CType([Enum].Parse(GetType(System.Data.ParameterDirection), colDirection(idxName)), System.Data.ParameterDirection)
-               ' Only "Input" parameters get a value. Types outside the list below are added with
-               ' no value.
-               If colDirection(idxName) = "Input" Then
+               ' Only "Input" and "InputOutput" parameters get a value. Types outside the list
+               ' below are added with no value.
+               If colDirection(idxName) = "Input" OrElse colDirection(idxName) = "InputOutput" Then
                    LogMessage("add parameter " & colName(idxName) & "=" & colValue(idxName), LogMessageEnum.eNormal, gAutoLog)
                    Select Case colType(idxName)
                        Case "Char"
@@ -261,7 +265,7 @@ Friend Class DatabaseORACLEmicrosoft
 
            'Set user variables from Output variables
            For idxOut = 0 To colDirection.Length - 1
-               If colDirection(idxOut) = "Output" Then
+               If colDirection(idxOut) = "Output" OrElse colDirection(idxOut) = "InputOutput" Then
                    LogMessage("output parameter " & colName(idxOut) & "=" & CStr(dbComm.Parameters.Item(colName(idxOut)).Value.ToString), LogMessageEnum.eNormal, gAutoLog)
                    ' colName and colVariable must be at least as long as colDirection.
                    Call SetUserVar(colVariable(idxOut), CStr(If(IsDBNull(dbComm.Parameters.Item(colName(idxOut)).Value), "", dbComm.Parameters.Item(colName(idxOut)).Value)))
