@@ -188,10 +188,12 @@ Friend Class DatabaseORACLEoledb
     Public Sub CommitTransaction()
         Try
             ' If no transaction was begun, dbTrans is Nothing and the resulting exception ends up
-            ' in lErrorMessage. The flag is cleared either way.
+            ' in lErrorMessage and is rethrown. The flag is cleared either way.
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
 
         lTransaction = False
@@ -392,6 +394,8 @@ Friend Class DatabaseORACLEoledb
                 Select Case colType(i)
                     Case "String"
                         paramType = System.Data.OleDb.OleDbType.VarChar
+                    Case "DateTime"
+                        paramType = System.Data.OleDb.OleDbType.Date
                     Case Else
                         ' Enum.Parse is case-sensitive and needs an exact OleDbType member name.
                         ' An unknown name throws, and the procedure returns False with the message
