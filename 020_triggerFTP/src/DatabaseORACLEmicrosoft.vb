@@ -136,8 +136,10 @@ Imports System.Runtime.InteropServices
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
-        ' The flag is cleared even when Commit fails, so check ErrorMessage after calling.
+        ' The flag is cleared even when Commit fails, and the failure is rethrown.
         lTransaction = False
     End Sub
     ' RollbackTransaction
@@ -307,10 +309,16 @@ Imports System.Runtime.InteropServices
             For i = 0 To colName.Length - 1
                 ' Determine the OleDbType stored on the log file and translate to command object
                 If colType(i) = "int" Then
-                    ' "int" is not an OleDbType member name, so it is mapped by hand; any other
-                    ' type text must match an OleDbType name, in any case, or Enum.Parse throws and the
-                    ' call returns False.
+                    ' "int", "datetime", "DBDECIMAL" and "DBNUMERIC" are no OleDbType member names,
+                    ' so they are mapped by hand; any other type text must match an OleDbType name,
+                    ' in any case, or Enum.Parse throws and the call returns False.
                     dType = OleDb.OleDbType.Integer
+                ElseIf colType(i) = "datetime" Then
+                    dType = OleDb.OleDbType.Date
+                ElseIf colType(i) = "DBDECIMAL" Then
+                    dType = OleDb.OleDbType.Decimal
+                ElseIf colType(i) = "DBNUMERIC" Then
+                    dType = OleDb.OleDbType.Numeric
                 Else
                     ' Parse translate the type from the array object to the command object
                     dType = CType(System.Enum.Parse(GetType(System.Data.OleDb.OleDbType), colType(i), True), System.Data.OleDb.OleDbType)
@@ -324,9 +332,9 @@ Imports System.Runtime.InteropServices
                     dbCmd.Parameters(colName(i)).Direction = CType(System.Enum.Parse(GetType(ParameterDirection), colDirection(i), True), ParameterDirection)
                 End If
                 ' Add input value
-                If colDirection(i) = "INPUT" Then
-                    ' Only INPUT rows receive a value; a type not listed below adds the parameter
-                    ' with no value.
+                If colDirection(i) = "INPUT" OrElse colDirection(i) = "IO" Then
+                    ' Only INPUT and IO rows receive a value; a type not listed below adds the
+                    ' parameter with no value.
                     LogMessage("SP: INPUT PARAMETER [" & colName(i) & "]=" & colValue(i), LogMessageEnum.eNormal, gAutoLog)
 
                     ' The type comparison uses the simple s type notation instead of the enum parse in order
