@@ -156,6 +156,8 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            lTransaction = False
+            Throw
         End Try
         ' The flag is cleared even when the commit throws.
         lTransaction = False
@@ -252,7 +254,7 @@ Friend Class DatabaseORACLEoledb
             dbAdapter = New OleDbDataAdapter
 
             'Execute query
-            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(update|insert|delete)") Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*(update|insert|delete)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
 
                 'SQL is an update/delete/insert
                 lIsNonquery = True
@@ -358,8 +360,10 @@ Friend Class DatabaseORACLEoledb
             For colIndex = 0 To colName.Length - 1
 
                 'Add variables
-                If colType(colIndex) = "Number" Then
+                If colType(colIndex) = "Number" OrElse colType(colIndex) = "INT" Then
                     parameterType = OleDbType.Integer
+                ElseIf colType(colIndex) = "Text" Then
+                    parameterType = OleDbType.VarChar
                 Else
                     parameterType = DirectCast([Enum].Parse(GetType(OleDbType), colType(colIndex), True), OleDbType)
                 End If
@@ -372,14 +376,13 @@ Friend Class DatabaseORACLEoledb
                 SQLcommand.Parameters(colName(colIndex)).Direction = DirectCast([Enum].Parse(GetType(ParameterDirection), colDirection(colIndex)), ParameterDirection)
 
                 'Set input values
-                If colDirection(colIndex) = "Input" Then
+                If colDirection(colIndex) = "Input" OrElse colDirection(colIndex) = "InputOutput" Then
                     LogMessage("Input parameter " & colName(colIndex) & " : " & colValue(colIndex), LogMessageEnum.eNormal, gAutoLog)
 
                     ' Type names not listed here leave the parameter Value unset.
                     Select Case colType(colIndex)
                         Case "Text"
-                            ' CChar keeps only the first character of the string.
-                            SQLcommand.Parameters(colName(colIndex)).Value = CChar(colValue(colIndex))
+                            SQLcommand.Parameters(colName(colIndex)).Value = colValue(colIndex)
 
                         Case "DATE"
                             SQLcommand.Parameters(colName(colIndex)).Value = Convert.ToDateTime(colValue(colIndex))
@@ -416,9 +419,9 @@ Friend Class DatabaseORACLEoledb
 
             'Log values
             For colIndex = 0 To colDirection.Length - 1
-                ' Only "Output" parameters are copied, each into the user variable named at the
-                ' same index of colVariable.
-                If colDirection(colIndex) = "Output" Then
+                ' Only "Output" and "InputOutput" parameters are copied, each into the user
+                ' variable named at the same index of colVariable.
+                If colDirection(colIndex) = "Output" OrElse colDirection(colIndex) = "InputOutput" Then
                     LogMessage("Output parameter " & colName(colIndex) & " : " & SQLcommand.Parameters(colName(colIndex)).Value.ToString, LogMessageEnum.eNormal, gAutoLog)
                     SetUserVar(colVariable(colIndex), Convert.ToString(SQLcommand.Parameters(colName(colIndex)).Value))
                 End If
