@@ -126,9 +126,9 @@ Imports System.Data.OleDb
 				dbRead.Close()
 			End If
 
-			' Statements containing lowercase "select" or "show" anywhere get a reader; all others
-			' run as non-queries.
-			If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select|show") Then
+			' Statements containing "select" or "show" anywhere, in any case, get a reader; all
+			' others run as non-queries.
+			If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "select|show", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
 				dbRead = dbcmd.ExecuteReader()
 				lReadOpen = True
 			Else
