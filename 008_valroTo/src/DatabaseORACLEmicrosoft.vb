@@ -136,9 +136,9 @@ Imports System.Text.RegularExpressions
                 dbRead.Close()
             End If
 
-            ' Only text starting with SELECT, in any case, at the first character returns a reader.
-            ' Indented queries run as non-queries and their rows are dropped.
-            If Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) Then
+            ' Only text starting with SELECT, in any case and after optional whitespace, returns a
+            ' reader.
+            If Regex.IsMatch(sqlQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
                 dbRead = dbCommand.ExecuteReader()
                 lReadOpen = True
             Else
