@@ -144,10 +144,10 @@ Friend Class DatabaseORACLEoledb
                 dbRead.Close()
             End If
 
-            ' Only text that starts with "SELECT", in any case, and a space returns a reader.
-            ' Everything else runs as a non-query, and Read then returns the closed reader from
-            ' the previous call.
-            If (Regex.IsMatch(sqlQuery, "^SELECT ", RegexOptions.IgnoreCase)) Then
+            ' Only text that starts with "SELECT", in any case and after optional whitespace, and a
+            ' space or line break returns a reader. Everything else runs as a non-query, and Read
+            ' then returns the closed reader from the previous call.
+            If (Regex.IsMatch(sqlQuery, "^\s*SELECT\s", RegexOptions.IgnoreCase)) Then
                 dbRead = sqlCom.ExecuteReader
                 lReadOpen = True
             Else
