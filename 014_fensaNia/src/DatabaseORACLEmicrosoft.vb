@@ -157,9 +157,9 @@ Friend Class DatabaseORACLEmicrosoft
                 dbRead.Close()
             End If
 
-            ' Only statements containing "SELECT" (in any case) followed by a space return rows.
-            ' For others lReadOpen is cleared only after ExecuteNonQuery succeeds.
-            If (Not Regex.IsMatch(sqlQuery, "SELECT ", RegexOptions.IgnoreCase)) Then
+            ' Only statements containing "SELECT" (in any case) followed by a space or line break
+            ' return rows. For others lReadOpen is cleared only after ExecuteNonQuery succeeds.
+            If (Not Regex.IsMatch(sqlQuery, "SELECT\s", RegexOptions.IgnoreCase)) Then
                 cmd.ExecuteNonQuery()
                 lReadOpen = False
             Else
