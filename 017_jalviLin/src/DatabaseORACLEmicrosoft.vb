@@ -149,9 +149,9 @@ Public Function Query(ByVal sqlQuery As String) As Boolean
         If lReadOpen Then
             dbRead.Close()
         End If
-        ' The match ignores case and is anchored at the first character. Only text starting with
-        ' SELECT gets a reader; anything else runs as a non-query.
-        If Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase) Then
+        ' The match ignores case and leading whitespace. Only text starting with SELECT gets a
+        ' reader; anything else runs as a non-query.
+        If Regex.IsMatch(sqlQuery, "^\s*SELECT", RegexOptions.IgnoreCase) Then
             ' Return a reader for the query
             dbRead = sqlCmd.ExecuteReader
             lReadOpen = True
