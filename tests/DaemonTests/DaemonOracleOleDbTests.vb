@@ -1,0 +1,21 @@
+Imports Xunit
+Imports lantetra
+
+''' <summary>
+''' The daemon's two Oracle drivers over OLE DB, as its CommitTransaction command calls them (and logs
+''' what they throw). Mono has no OLE DB provider, so only what runs without a connection is tried.
+''' </summary>
+Public Class DaemonOracleOleDbTests
+
+    <Fact>
+    Public Sub OracleCommitThatFailsIsReportedToTheCaller()
+        ' No transaction could be begun, so the commit fails; the caller must not take the data as committed.
+        Dim microsoft As New DatabaseORACLEmicrosoft
+        microsoft.BeginTransaction()
+        Assert.ThrowsAny(Of Exception)(Sub() microsoft.CommitTransaction())
+        Dim oledb As New DatabaseORACLEoledb
+        oledb.BeginTransaction()
+        Assert.ThrowsAny(Of Exception)(Sub() oledb.CommitTransaction())
+    End Sub
+
+End Class
