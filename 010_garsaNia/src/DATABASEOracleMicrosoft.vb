@@ -133,9 +133,9 @@ Friend Class DatabaseORACLEmicrosoft
 
     End Function
     ''' <summary>
-    ''' Only a statement that starts with uppercase SELECT, after optional whitespace, runs as a
-    ''' reader. Anything else runs through ExecuteNonQuery, including "select" in lowercase. Any
-    ''' exception becomes a False return, with the message in ErrorMessage.
+    ''' Only a statement that starts with SELECT in any case, after optional whitespace, runs as a
+    ''' reader. Anything else runs through ExecuteNonQuery. Any exception becomes a False return,
+    ''' with the message in ErrorMessage.
     ''' </summary>
     Public Function Query(ByVal sqlQuery As String) As Boolean
         '------------------------------------------------------------------------------------------
