@@ -103,9 +103,9 @@ Imports System.Text.RegularExpressions
                 For Each lRow In lSchemaTable.Rows
                     If lRow.Item("Table_name") = strTable Then
                         lNewRow = lSchemaInfo.NewRow
-                        lNewRow.Item("Column_name") = "NAME"
-                        lNewRow.Item("Data_type") = strTable
-                        lNewRow.Item("Column_size") = lRow.Item("Column_name")
+                        lNewRow.Item("Column_name") = lRow.Item("Column_name")
+                        lNewRow.Item("Data_type") = lRow.Item("Data_type")
+                        lNewRow.Item("Column_size") = lRow.Item("Column_size")
                         lSchemaInfo.Rows.Add(lNewRow)
                     End If
                 Next
@@ -159,6 +159,10 @@ Imports System.Text.RegularExpressions
                 lSchemaTable.Columns.Add("Table_name")
                 lSchemaTable.Columns.Add("File_encoding")
                 lSchemaTable.Columns.Add("Separator")
+                lSchemaTable.Columns.Add("Table_type")
+                lSchemaTable.Columns.Add("Column_name")
+                lSchemaTable.Columns.Add("Data_type")
+                lSchemaTable.Columns.Add("Column_size")
 
                 'and finally, open all schema entries
                 cSchemaInfo = GetSchemaInfo()
@@ -206,14 +210,17 @@ Imports System.Text.RegularExpressions
             Dim lValue As String
             Dim lColumn As clsColumn
             Dim lProp As String
+            Dim lPending As Boolean
 
             Try
                 GetSchemaInfo = New Collection
 
                 Using objReader As New StreamReader(lSchemaFolder & "\" & "Schema.dat")
 
-                    Do Until objReader.EndOfStream
-                        lLine = objReader.ReadLine
+                    Do Until objReader.EndOfStream And Not lPending
+                        ' A header that ended the previous entry has already been read.
+                        If Not lPending Then lLine = objReader.ReadLine
+                        lPending = False
 
                         'find table entry
                         If Regex.IsMatch(lLine, "\[Table=[A-Za-z0-9_$#]*\]") Then
@@ -233,6 +240,7 @@ Imports System.Text.RegularExpressions
 
                                 'if the line is empty then this entry is finished
                                 If lLine = "" Or Regex.IsMatch(lLine, "\[Table=[A-Za-z0-9_$#]*\]") = True Then
+                                    lPending = (lLine <> "")
                                     Exit Do
                                 Else
                                     'check the property name
@@ -331,6 +339,8 @@ Imports System.Text.RegularExpressions
                             lSchemaRow("Table_type") = "TABLE"
                             lSchemaRow("Table_name") = strTable
                             lSchemaRow("Column_name") = lColumn.colName
+                            lSchemaRow("Data_type") = lColumn.colDataType
+                            lSchemaRow("Column_size") = lColumn.colDataSize
 
                             lSchemaTable.Rows.Add(lSchemaRow)
                         Next
@@ -433,7 +443,7 @@ Imports System.Text.RegularExpressions
                         lCount = 0
 
                         lSeparator = lCurrentSchema.Separator
-                        If lCurrentSchema.Format.ToUpper = "FIXED" Then
+                        If lCurrentSchema.Format.ToUpper = "TABDELIMITED" Then
                             lSeparator = vbTab
                         End If
                         lLinecount = 0
@@ -709,14 +719,14 @@ Imports System.Text.RegularExpressions
                     ' A space is appended so a keyword at the very end of the statement still has
                     ' the trailing whitespace the patterns require.
                     If Regex.IsMatch(sqlQuery & " ", "[\s]{1,}from[\s]{1,}[" & vbCrLf & vbTab & "]{0,}", RegexOptions.IgnoreCase) Then
-                        For Each sqlMatch In System.Text.RegularExpressions.Regex.Matches(sqlQuery & " ", "[\s]{1,}from[\s]{1,}[" & vbCrLf & vbTab & "]{0,}", RegexOptions.IgnoreCase)
-                            tableList.Add(sqlMatch.Value)
+                        For Each sqlMatch In System.Text.RegularExpressions.Regex.Matches(sqlQuery & " ", "[\s]{1,}from[\s]{1,}([A-Za-z0-9_$#]{1,})", RegexOptions.IgnoreCase)
+                            tableList.Add(sqlMatch.Groups(1).Value)
                             LogMessage("Processing statement " & sqlMatch.Value & "...", LogMessageEnum.eNormal, True)
                         Next
                     ElseIf System.Text.RegularExpressions.Regex.IsMatch(sqlQuery & " ", "create[\s]{1,}table[\s]{0,}", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
 
-                        For Each tableMatch In System.Text.RegularExpressions.Regex.Matches(sqlQuery & " ", "create[\s]{1,}table[\s]{0,}[a-z0-9_]{0,}", RegexOptions.IgnoreCase)
-                            tableList.Add(tableMatch.Value)
+                        For Each tableMatch In System.Text.RegularExpressions.Regex.Matches(sqlQuery & " ", "create[\s]{1,}table[\s]{0,}([a-z0-9_]{0,})", RegexOptions.IgnoreCase)
+                            tableList.Add(tableMatch.Groups(1).Value)
                             LogMessage("Processing statement " & tableMatch.Value & "...", LogMessageEnum.eNormal, True)
                         Next
 
@@ -765,7 +775,7 @@ Imports System.Text.RegularExpressions
                         RemoveHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
                         AddHandler QueryADataSet.DsCommand.Print, AddressOf dsCommandWriteline
 
-                        If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "insert[\s]{1,}into[\s]{0,}") Then
+                        If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^[\s]{0,}select[\s]{1,}", RegexOptions.IgnoreCase) Then
                             'drop into database
                             lIsNonquery = True
                             ' After a non-query, ExportDatabase writes every loaded table back,
