@@ -241,9 +241,10 @@ Friend Class DatabaseTEXT
                                     lSchemaInfo.Format = strColumn.ToUpper
                                     ' Format is stored in upper case. A value starting with
                                     ' DELIMITED sets Format to exactly "DELIMITED" and derives
-                                    ' Separator from the original-case value.
+                                    ' Separator from what follows the keyword: "Delimited;" and
+                                    ' "Delimited(;)" both give ";".
                                     If Left(lSchemaInfo.Format, 9) = "DELIMITED" Then
-                                        lSchemaInfo.Separator = Regex.Replace(strColumn, "del*", "")
+                                        lSchemaInfo.Separator = Regex.Replace(strColumn, "^delimited\((.+)\)$|^delimited", "$1", RegexOptions.IgnoreCase)
                                         lSchemaInfo.Format = "DELIMITED"
                                     End If
                                 Case "FILEENCODING"
@@ -379,7 +380,9 @@ Friend Class DatabaseTEXT
                     Dim j As Integer = 0
                     Dim strSeparator As String = lCurrentSchema.Separator
                     If lCurrentSchema.Format.ToUpper = "DELIMITED" Then
-                        strSeparator = ",(?=([^""]*""[^""]*"")*(?![^""]*""[^""]*$))"
+                        strSeparator = Regex.Escape(lCurrentSchema.Separator) & "(?=([^""]*""[^""]*"")*(?![^""]*""[^""]*$))"
+                    ElseIf lCurrentSchema.Format.ToUpper = "CSV" Then
+                        strSeparator = "|"
                     End If
                     Dim lLineNumber As Integer = 0
                     While Not reader.EndOfStream
@@ -420,11 +423,16 @@ Friend Class DatabaseTEXT
                                         j += 1
                                     Next
                                 Case Else
-                                    ' Split treats strSeparator as literal text, compared
+                                    ' DELIMITED splits on its separator outside double quotes;
+                                    ' otherwise Split treats strSeparator as literal text, compared
                                     ' case-insensitively. ReDim Preserve pads missing trailing
                                     ' fields with Nothing and drops extra ones, so StringFields(j)
                                     ' stays in range for every column.
-                                    StringFields = Split(strLine, strSeparator, -1, CompareMethod.Text)
+                                    If lCurrentSchema.Format.ToUpper = "DELIMITED" Then
+                                        StringFields = Regex.Split(strLine, strSeparator, RegexOptions.ExplicitCapture)
+                                    Else
+                                        StringFields = Split(strLine, strSeparator, -1, CompareMethod.Text)
+                                    End If
                                     ReDim Preserve StringFields(lCurrentSchema.Columns.Count)
                             End Select
 
@@ -608,20 +616,20 @@ Friend Class DatabaseTEXT
                 lDataSet = New DataSet
                 ' The query gets a trailing space so that patterns ending in a space can match at
                 ' the end of the string. For example, "... FROM News;" plus " " satisfies "[,;]+ "
-                ' below. Each branch stores the matched text as a table source.
+                ' below. Each branch stores the table name found in the matched text as a table source.
                 If Regex.IsMatch(sqlQuery & " ", "selecti*.*from.*where", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     For Each mLoop As Match In Regex.Matches(sqlQuery & " ", "FROM *.* *WHERE", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                        tblStoreSources.Add(mLoop.Value)
+                        tblStoreSources.Add(Trim(Regex.Replace(mLoop.Value, "^FROM|WHERE$", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)))
                         LogMessage("Database: LOAD=" & mLoop.Value & ".", LogMessageEnum.eNormal, True)
                     Next mLoop
                 ElseIf Regex.IsMatch(sqlQuery & " ", "selecti*.*from.*[,;]", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                     For Each mLoop As Match In Regex.Matches(sqlQuery & " ", "FROM +.*[,;]+ ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-                        tblStoreSources.Add(mLoop.Value)
+                        tblStoreSources.Add(Trim(Regex.Replace(mLoop.Value, "^FROM|[,;]+ $", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)))
                         LogMessage("Database: LOAD=" & mLoop.Value & ".", LogMessageEnum.eNormal, True)
 
                     Next mLoop
                 ElseIf Regex.IsMatch(sqlQuery & " ", "selecti*.*from.*", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
-                    tblStoreSources.Add(Regex.Replace(sqlQuery & " ", ".*? +FROM +", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase))
+                    tblStoreSources.Add(Trim(Regex.Replace(sqlQuery & " ", ".*? +FROM +", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)))
                     LogMessage("Database: LOAD=" & Regex.Replace(sqlQuery & " ", ".*? +FROM +", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase) & ".", LogMessageEnum.eNormal, True)
                 Else
                     lErrorMessage = "table not defined by query"
