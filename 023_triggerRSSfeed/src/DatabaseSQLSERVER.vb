@@ -206,9 +206,9 @@ Friend Class DatabaseSQLSERVER
             timeMark = Now
 
             dbAdapter = New SqlDataAdapter
-            ' The match ignores case and looks anywhere in the text. So any statement containing
-            ' "SELECT" is filled into a DataSet.
-            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "SELECT", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            ' The match ignores case and looks only at the first keyword. A statement that starts
+            ' with SELECT or WITH is filled into a DataSet; anything else runs as a non-query.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "^\s*(SELECT|WITH)\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 lIsNonquery = True
 
                 dbAdapter.UpdateCommand = New SqlCommand(sqlQuery, dbCon)
@@ -370,7 +370,7 @@ Friend Class DatabaseSQLSERVER
         Try
 
             Dim blnFound As Boolean = False
-            Dim strIndex As String = "_5DTsys_FNIndexes"
+            Dim strIndex As String = "FNFile_5DTfilename_directory_href"
 
 
             Dim arrIndexColumns() As String = strIndex.Split("_"c)
@@ -433,11 +433,11 @@ Friend Class DatabaseSQLSERVER
         Try
 
             Dim blnFound As Boolean = False
-            Dim strIndex As String = "5DTsys_FNIndexes"
+            Dim strIndex As String = "FNFile_5DTfilename_directory"
 
 
-            ' "5DTsys_FNIndexes" splits into "5DTsys" and "FNIndexes". Both must exist as columns
-            ' of strTable.
+            ' The index string splits into "FNFile", "5DTfilename" and "directory", the columns
+            ' created below. All must exist as columns of strTable.
             Dim arrIndexColumns() As String = strIndex.Split("_"c)
 
 
