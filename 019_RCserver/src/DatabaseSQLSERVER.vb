@@ -254,10 +254,9 @@ Friend Class DatabaseSQLSERVER
             tStart = Now
             dbAdapter = New SqlDataAdapter
 
-            ' Only text starting with uppercase SELECT, with nothing before it, is filled into a
-            ' DataSet. Lowercase, leading spaces or any other statement go through
-            ' ExecuteNonQuery.
-            If Not (Regex.IsMatch(sqlQuery, "^SELECT")) Then
+            ' Only text starting with SELECT in any case, with nothing before it, is filled into a
+            ' DataSet. Leading spaces or any other statement go through ExecuteNonQuery.
+            If Not (Regex.IsMatch(sqlQuery, "^SELECT", RegexOptions.IgnoreCase)) Then
                 lIsNonquery = True
                 dbAdapter.UpdateCommand = New SqlCommand(sqlQuery, dbCon)
                 ' A QueryTimeout of 0, the value when never set, means no time limit for the
