@@ -193,9 +193,9 @@ Class DatabaseSQLSERVER
             dbCmd = New SqlCommand(sqlQuery, dbCon)
             dbCmd.CommandTimeout = dbQueryTimeout 'DEFAULT waktu timeout database adalah 30 detik
             If lReadOpen Then dbRead.Close()
-            ' The match ignores case and is unanchored. Only text containing SELECT
-            ' anywhere gets a reader; everything else runs as a non-query and returns no rows.
-            If Regex.IsMatch(sqlQuery, "SELECT", RegexOptions.IgnoreCase) Then
+            ' The match ignores case and looks only at the first keyword. Only text starting with
+            ' SELECT or WITH gets a reader; everything else runs as a non-query and returns no rows.
+            If Regex.IsMatch(sqlQuery, "^\s*(SELECT|WITH)\b", RegexOptions.IgnoreCase) Then
                 dbRead = dbCmd.ExecuteReader
                 lReadOpen = True
                 lIsNonquery = False
