@@ -182,8 +182,9 @@ Imports System.Text.RegularExpressions
             Dim cmd As New SqlCommand(sqlQuery, dbCon)
             cmd.CommandTimeout = dbQueryTimeout
             If lReadOpen Then dbRead.Close()
-            ' Case-insensitive: "select", "exec" and "EXECUTE" in any case open a reader.
-            If Regex.IsMatch(sqlQuery, "SELECT|exec|EXECUTE|SHOW", RegexOptions.IgnoreCase) Then
+            ' Case-insensitive: a statement starting with "select", "exec", "EXECUTE", "show" or
+            ' "with" in any case opens a reader.
+            If Regex.IsMatch(sqlQuery, "^\s*(SELECT|exec|EXECUTE|SHOW|WITH)\b", RegexOptions.IgnoreCase) Then
                 dbRead = cmd.ExecuteReader
                 lIsNonquery = False
                 lReadOpen = True
