@@ -217,7 +217,7 @@ Friend Class DatabaseSQLSERVER
             End If
 
             'BOOLEAN MATCH
-            If Regex.IsMatch(sqlQuery, "select", RegexOptions.IgnoreCase) = False Then
+            If Regex.IsMatch(sqlQuery, "^\s*(select|with)\b", RegexOptions.IgnoreCase) = False Then
                 'NON QUERY
                 lAffectedRecords = cmd.ExecuteNonQuery()
                 lReadOpen = False
