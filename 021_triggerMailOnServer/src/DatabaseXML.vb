@@ -183,15 +183,15 @@ Friend Class DatabaseXML
         Return True
     End Function
     ''' <summary>
-    ''' A string containing "select" or "SELECT" only sets the output mode from its first word and
-    ''' runs nothing. The previous dataset is kept. Any other string is run as XPath against the
-    ''' registered namespaces.
+    ''' A string holding "select" or "SELECT" as a word of its own only sets the output mode from
+    ''' its first word and runs nothing. The previous dataset is kept. Any other string is run as
+    ''' XPath against the registered namespaces.
     ''' </summary>
     Public Function Query(ByVal sqlQuery As String) As Boolean
         Dim tStart As DateTime
         Dim r As Integer   'row pointing
         Try
-            If Regex.IsMatch(sqlQuery, "select|SELECT") Then
+            If Regex.IsMatch(sqlQuery, "(^|\s)(select|SELECT)(\s|$)") Then
                 'nonquery running
                 Select Case (Regex.Replace(sqlQuery, "[ ].*", "")).ToLower()
                 Case "horizontal", "vertical"
