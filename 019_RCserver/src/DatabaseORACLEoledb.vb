@@ -192,11 +192,10 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
-            lTransaction = False
             Throw
+        Finally
+            lTransaction = False
         End Try
-
-        lTransaction = False
     End Sub
 
     ''' <summary>

@@ -136,11 +136,11 @@ Imports System.Runtime.InteropServices
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even when Commit fails, and the failure is rethrown.
+            lTransaction = False
         End Try
-        ' The flag is cleared even when Commit fails, and the failure is rethrown.
-        lTransaction = False
     End Sub
     ' RollbackTransaction
     Public Sub RollbackTransaction()

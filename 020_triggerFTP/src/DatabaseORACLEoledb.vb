@@ -156,11 +156,11 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even when the commit throws.
+            lTransaction = False
         End Try
-        ' The flag is cleared even when the commit throws.
-        lTransaction = False
 
     End Sub
 

@@ -131,11 +131,12 @@ Imports System.Text.RegularExpressions
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even if the commit throws. The cause is then left in ErrorMessage
+            ' and rethrown.
+            lTransaction = False
         End Try
-        ' The flag is cleared even if the commit throws. The cause is then left in ErrorMessage.
-        lTransaction = False
     End Sub
 
     Public Sub RollbackTransaction()

@@ -125,11 +125,11 @@ Friend Class DatabaseORACLEmicrosoft
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even when the commit throws.
+            lTransaction = False
         End Try
-        ' The flag is cleared even when the commit throws.
-        lTransaction = False
     End Sub
 
     Public Sub RollbackTransaction()

@@ -150,11 +150,11 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch e As Exception
             lErrorMessage = e.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even when Commit failed.
+            lTransaction = False
         End Try
-        ' The flag is cleared even when Commit failed.
-        lTransaction = False
     End Sub
 
     Public Sub RollbackTransaction()

@@ -127,11 +127,11 @@ Imports System.Text.RegularExpressions
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even when Commit fails.
+            lTransaction = False
         End Try
-        ' The flag is cleared even when Commit fails.
-        lTransaction = False
     End Sub
 
 

@@ -124,11 +124,11 @@ Friend Class DatabaseORACLEoledb
             dbTrans.Commit()
         Catch e As Exception
             lErrorMessage = e.Message
-            lTransaction = False
             Throw
+        Finally
+            ' The flag is cleared even if Commit threw.
+            lTransaction = False
         End Try
-        ' The flag is cleared even if Commit threw.
-        lTransaction = False
     End Sub
 
     Sub RollbackTransaction()
