@@ -191,10 +191,10 @@ ShutMeDown:
 
             ReDim aRunHours(23)
             ReDim aRunMinutes(11)
-            For intHours As Short = 0 To 55 Step 5
-                ' Fills the 12 slots "00", "05" through "55". intHours / 5 is a Double that
+            For intMinutes As Short = 0 To 55 Step 5
+                ' Fills the 12 slots "00", "05" through "55". intMinutes / 5 is a Double that
                 ' converts exactly, since every step is a multiple of 5.
-                aRunMinutes(intHours / 5) = intHours.ToString().PadLeft(2, "0")
+                aRunMinutes(intMinutes / 5) = intMinutes.ToString().PadLeft(2, "0")
             Next
 
             For intHours As Short = 0 To 23 Step 1

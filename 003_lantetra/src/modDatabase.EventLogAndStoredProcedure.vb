@@ -32,43 +32,43 @@ Partial Module modDatabase
 	''' </summary>
 	Private Function GetGroupPrincipal(ByVal strDomain As String, ByVal strOU As String, ByVal strIdentity As String) As GroupPrincipal
 		Dim strServer As String = "localhost"
-		Dim strDomain2 As String = ""
+		Dim strDomainDN As String = ""
 		
 		Dim objRootDSE As Object
 		Dim arrDomain() As String
 		Dim h As Integer
-		Dim principalContext1 As PrincipalContext
+		Dim prContext As PrincipalContext
 		Try
 			If strDomain = "RootDSE" Then
 				objRootDSE = GetObject("LDAP://" & strDomain)
-				strDomain2 = objRootDSE.Get("defaultNamingContext")
+				strDomainDN = objRootDSE.Get("defaultNamingContext")
 			ElseIf strDomain.Contains(".") Then
 				' A dotted name gives the server from its first label and one DC= part per
 				' non-empty label, so "ad.local" means server "ad" and container "DC=ad,DC=local".
 				arrDomain = strDomain.Split("."c)
 				strServer = arrDomain(0)
 				For h = 0 To arrDomain.Length - 1
-					If Not arrDomain(h) = "" Then strDomain2 = strDomain2 & "DC=" & arrDomain(h) & ","
+					If Not arrDomain(h) = "" Then strDomainDN = strDomainDN & "DC=" & arrDomain(h) & ","
 				Next h
 				' Empty labels from doubled or trailing dots are skipped above, but each part
 				' still appends a comma, so the last one is removed here.
-				If Right(strDomain2, 1) = "," Then strDomain2 = Left(strDomain2, strDomain2.Length - 1)
+				If Right(strDomainDN, 1) = "," Then strDomainDN = Left(strDomainDN, strDomainDN.Length - 1)
 			Else
 				strServer = strDomain
-				strDomain2 = "DC=" & strDomain
+				strDomainDN = "DC=" & strDomain
 			End If
 			' With no OU given, the search is scoped to the default CN=Users container. A given OU
 			' is used as written, so it must be a DN fragment such as "OU=Groups".
 			If strOU = "" Then
-				strDomain2 = "CN=Users," & strDomain2
+				strDomainDN = "CN=Users," & strDomainDN
 			Else
-				strDomain2 = strOU & "," & strDomain2
+				strDomainDN = strOU & "," & strDomainDN
 			End If
 			
-			principalContext1 = New PrincipalContext(ContextType.Domain, strServer, strDomain2)
-			GetGroupPrincipal = GroupPrincipal.FindByIdentity(principalContext1, strIdentity)
+			prContext = New PrincipalContext(ContextType.Domain, strServer, strDomainDN)
+			GetGroupPrincipal = GroupPrincipal.FindByIdentity(prContext, strIdentity)
 		Catch ex As Exception
-			LogMessage(">>> WARNING in GetGroupPrincipal (Server=" & strServer & ", Domain=" & strDomain2 & ", Identity=" & strIdentity & ") : " & ex.Message, modCommonAll.LogMessageEnum.eWarning, True)
+			LogMessage(">>> WARNING in GetGroupPrincipal (Server=" & strServer & ", Domain=" & strDomainDN & ", Identity=" & strIdentity & ") : " & ex.Message, modCommonAll.LogMessageEnum.eWarning, True)
 			Return Nothing
 		End Try
 	End Function
