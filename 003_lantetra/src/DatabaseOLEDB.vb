@@ -317,7 +317,6 @@ Friend Class DatabaseOLEDB
             ' other arrays must be at least as long.
             For index As Integer = 0 To colName.Length - 1
                 Dim dataType As OleDbType
-                Dim var As String
 
                 'Acquisizione della tipologia per ogni parametro
                 If colType(index) = "OBJECT" Then
@@ -348,9 +347,8 @@ Friend Class DatabaseOLEDB
                     LogMessage("Definizione parametro sp: """ + colName(index) + """Valore [" + colValue(index), LogMessageEnum.eNormal, gAutoLog)
 
                     'Preparo le variabili per assegnare i valori ai parametri
-                    var = colType(index)
                     ' A type name not listed here leaves the parameter without a value.
-                    Select Case var
+                    Select Case colType(index)
                         Case "Char"
                             SpCommand.Parameters.Item(colName(index)).Value = colValue(index)
                         Case "DateTime"

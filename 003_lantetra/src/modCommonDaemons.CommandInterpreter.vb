@@ -176,7 +176,7 @@ Partial Module modCommonDaemons
 
                         'OTHER Variables
                     Case "FORNEXTVALUE"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gForNextValue.ToString)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gForNextValue)
                     Case "FOREACHVALUE"
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gForEachValue)
                     Case "COMPUTERNAME"
@@ -191,7 +191,7 @@ Partial Module modCommonDaemons
                     Case "ERRORMESSAGE"
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gErrorMessage)
                     Case "ERRORCOMMANDID"
-                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gErrorID.ToString)
+                        strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gErrorID)
                     Case "DATABASEERRORS" 'This environment variable is obsolete
                         strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, gDatabaseError)
                         'WORKFLOW-RELATED
@@ -304,7 +304,7 @@ Partial Module modCommonDaemons
 
                                     Case "SF_FORMAT" 'SF_FORMAT|text to convert|format
                                         If avarParts.Length = 3 Then
-                                            strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, CType(Format(avarParts(1), avarParts(2)), String))
+                                            strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, Format(avarParts(1), avarParts(2)))
                                         Else
                                             strCommand = System.Text.RegularExpressions.Regex.Replace(strCommand, varFullSearchText, "??" & varSearchText & "??")
                                         End If

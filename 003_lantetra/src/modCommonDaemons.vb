@@ -183,7 +183,7 @@ ShutMeDown:
             ' any button!
             isDaemon = True
 
-            gInfo.StartupDir = Path.GetDirectoryName(myAssembly.Location.ToString())
+            gInfo.StartupDir = Path.GetDirectoryName(myAssembly.Location)
             gInifile = gInfo.StartupDir & "\Config\" & gInfo.ConfigIni & dInstance & ".ini"
 
             ' Cleaning "File Distributor"-Entries from registry
