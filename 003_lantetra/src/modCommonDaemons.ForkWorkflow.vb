@@ -116,7 +116,7 @@ Partial Module modCommonDaemons
                             ' is cleared before leaving, the same as on normal completion.
                             If gRunning = False Then
                                 gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
-                                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+                                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = eParentScanner.eNone
                                 Exit Sub
                             End If
                         Case enumTrigger.eHotfolder
@@ -208,7 +208,7 @@ Partial Module modCommonDaemons
 
                                         If gRunning = False Then
                                             gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
-                                            gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+                                            gWorkflows.Item(lngIndexOfForkWF).ParentScanner = eParentScanner.eNone
                                             Exit Sub
                                         Else
                                             ' The counters grow whenever the commands ran and the
@@ -248,7 +248,7 @@ Partial Module modCommonDaemons
 
                 If gRunning = False Then
                     gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
-                    gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+                    gWorkflows.Item(lngIndexOfForkWF).ParentScanner = eParentScanner.eNone
                     Exit Sub
                 End If
             Next lngLPC
@@ -283,7 +283,7 @@ Partial Module modCommonDaemons
             gActiveWorkflow.Trigger = enmOrgTrigger
             If gRunning = False Then
                 gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
-                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = eParentScanner.eNone
                 Exit Sub
             End If
         End If
@@ -291,7 +291,7 @@ Partial Module modCommonDaemons
         ' On normal completion, control goes back to the parent, and -2 marks this workflow as no
         ' longer forked.
         gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
-        gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+        gWorkflows.Item(lngIndexOfForkWF).ParentScanner = eParentScanner.eNone
         Exit Sub
 
 ErrHandler:
@@ -301,7 +301,7 @@ ErrHandler:
             If gActiveWorkflow.Index = gWorkflows.Item(lngIndexOfForkWF).Index Then
                 gActiveWorkflow.Trigger = enmOrgTrigger
                 gActiveWorkflow = gWorkflows.Item("I" & gWorkflows.Item(lngIndexOfForkWF).ParentScanner.ToString)
-                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = -2
+                gWorkflows.Item(lngIndexOfForkWF).ParentScanner = eParentScanner.eNone
             End If
         End If
     End Sub
