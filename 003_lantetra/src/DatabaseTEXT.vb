@@ -125,8 +125,8 @@ Imports System.Text.RegularExpressions
     End Sub
 
     ''' <summary>
-    ''' A missing or unreadable Schema.txt does not make Open fail. GetSchemaInfo catches the error,
-    ''' sets ErrorMessage and returns Nothing, and Open still returns True. Check ErrorMessage after
+    ''' A missing or unreadable Schema.txt makes Open fail. GetSchemaInfo catches the error,
+    ''' sets ErrorMessage and returns Nothing, and Open then returns False. Check ErrorMessage after
     ''' opening.
     ''' </summary>
     Public Function Open() As Boolean
