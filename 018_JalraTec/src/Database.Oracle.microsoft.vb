@@ -283,11 +283,10 @@ Friend Class DatabaseORACLEmicrosoft
        On Error GoTo L0
 
        Dim lExists As Boolean = False
-       Dim FindMe As String = "STRSERVER_STRINSTANCE"
        Dim Tokens As String()
        Dim SearchFor As String
        ' Splitting gives the required columns STRSERVER and STRINSTANCE.
-       Tokens = FindMe.Split("_"c)
+       Tokens = "STRSERVER_STRINSTANCE".Split("_"c)
        Dim dtSchema As DataTable
        Dim r As DataRow
        dtSchema = dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)
@@ -339,12 +338,11 @@ L0:
        On Error GoTo L0
 
        Dim lExists As Boolean = False
-       Dim FindMe As String = "STRHASH_STRSERVER_STRINSTANCE"
        Dim Tokens As String()
        Dim SearchFor As String
        ' Splitting gives the required columns STRHASH, STRSERVER and STRINSTANCE, checked the
        ' same way as the partner table.
-       Tokens = FindMe.Split("_"c)
+       Tokens = "STRHASH_STRSERVER_STRINSTANCE".Split("_"c)
        Dim dtSchema As DataTable
        Dim r As DataRow
        dtSchema = dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)

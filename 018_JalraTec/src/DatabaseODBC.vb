@@ -385,14 +385,12 @@ Imports System.Text.RegularExpressions
     Public Function CheckCreatePartnerTable(strTable As String) As Boolean
         On Error GoTo L0
         Dim strNames() As String
-        Dim allNames As String
         Dim bFound As Boolean = False
 
 
         ' get the structure
-        allNames = "STRSERVER_STRINSTANCE"
         ' Splitting on "_" gives the required column names STRSERVER and STRINSTANCE.
-        strNames = allNames.Split("_".Chars(0))
+        strNames = "STRSERVER_STRINSTANCE".Split("_".Chars(0))
 
         ' check the ODBC schema of the columns
         Dim dtColumns As DataTable = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)
@@ -445,14 +443,12 @@ L0:
     Public Function CheckCreateHashingTable(strTable As String) As Boolean
         On Error GoTo L0
         Dim strNames() As String
-        Dim allNames As String
         Dim bFound As Boolean = False
 
 
         ' get the structure
-        allNames = "STRHASH_STRSERVER_STRINSTANCE"
         ' Splitting on "_" gives the required column names STRHASH, STRSERVER and STRINSTANCE.
-        strNames = allNames.Split("_".Chars(0))
+        strNames = "STRHASH_STRSERVER_STRINSTANCE".Split("_".Chars(0))
 
         ' check the ODBC schema of the columns
         Dim dtColumns As DataTable = dbCon.GetSchema(OdbcMetaDataCollectionNames.Columns)

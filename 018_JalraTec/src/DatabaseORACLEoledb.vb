@@ -364,16 +364,13 @@ Imports System.Text.RegularExpressions
 	Public Function CheckCreatePartnerTable(ByVal strTable As String) As Boolean
 		On Error GoTo CheckCreatePartnerTable_Error
 		Dim strParts() As String
-		Dim strFind As String
 		Dim dColumns As System.Data.DataTable
 		Dim dRow As System.Data.DataRow
 		Dim blnFound As Boolean = False
 		
-		strFind = "STRSERVER_STRINSTANCE"
-		
 		' Gives the required column names {"STRSERVER", "STRINSTANCE"}. They are compared in upper
 		' case against the schema columns.
-		strParts = strFind.Split("_")
+		strParts = "STRSERVER_STRINSTANCE".Split("_")
 		dColumns = dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)
 		
 		'   check we have all fields?
@@ -435,15 +432,12 @@ CheckCreatePartnerTable_Error:
 	Public Function CheckCreateHashingTable(ByVal strTable As String) As Boolean
 		On Error GoTo CheckCreateHashingTable_Error
 		Dim strParts() As String
-		Dim strFind As String
 		Dim dColumns As System.Data.DataTable
 		Dim dRow As System.Data.DataRow
 		Dim blnFound As Boolean = False
 		
 		' Gives the required column names {"STRHASH", "STRSERVER", "STRINSTANCE"}.
-		strFind = "STRHASH_STRSERVER_STRINSTANCE"
-		
-		strParts = strFind.Split("_")
+		strParts = "STRHASH_STRSERVER_STRINSTANCE".Split("_")
 		
 		dColumns = dbCon.GetSchema(OleDbMetaDataCollectionNames.Columns)
 		

@@ -731,7 +731,7 @@ Friend Class DatabaseTEXT
 
 					For lCount = 1 To objTableList.Count
 
-						lDataTable(lCount - 1) = New DataTable(CStr(objTableList.Item(CInt(lCount))))
+						lDataTable(lCount - 1) = New DataTable(CStr(objTableList.Item(lCount)))
 						' now ammend the schema definition to the user-defined dataset
                         For Each lCurrentSchema In cSchemaInfo
                             If lCurrentSchema.TableName.ToUpper() = objTableList.Item(lCount).ToString.ToUpper Then

@@ -104,8 +104,7 @@ Public Class IconNode
 
         Dim sText As SizeF = Parent.MeasureString(title, MyBase.Font, Int32.MaxValue, format)
 
-        Dim sReturn As New SizeF(Math.Max(iRect.Width, sText.Width), iRect.Height + sText.Height)
-        Return sReturn
+        Return New SizeF(Math.Max(iRect.Width, sText.Width), iRect.Height + sText.Height)
     End Function 'CalculateSize
 
     Protected Overrides Sub UpdateCreate(ByVal current As PointF)

@@ -23,14 +23,14 @@ Public Class frmCommandTrackingUpdateStep
         ' Field order in gData is group;flow;status;progress;step;description;queue, and the queue
         ' field has no trailing semicolon.
         gData = cmbFlowGroup.Text + ";"
-        gData = CStr(gData) + cmbFlowName.Text + ";"
-        gData = CStr(gData) + cmbStepStatus.Text + ";"
-        gData = CStr(gData) + txtStepProgress.Text + ";"
+        gData = gData + cmbFlowName.Text + ";"
+        gData = gData + cmbStepStatus.Text + ";"
+        gData = gData + txtStepProgress.Text + ";"
         ' The step number is the 1-based list position, not the step name read from the database:
         ' the third entry gives 3, whatever its prefix says.
-        gData = CStr(gData) + (listSteps.SelectedIndex + 1).ToString + ";"
-        gData = CStr(gData) + txtStepDescription.Text + ";"
-        gData = CStr(gData) + txtQueue.Text
+        gData = gData + (listSteps.SelectedIndex + 1).ToString + ";"
+        gData = gData + txtStepDescription.Text + ";"
+        gData = gData + txtQueue.Text
 
         ' Setting DialogResult on a modal dialog closes it, and the caller reads gData afterwards.
         Me.DialogResult = Windows.Forms.DialogResult.OK

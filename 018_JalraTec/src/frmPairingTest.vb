@@ -190,7 +190,7 @@ ErrHandler:
 
 ' Any runtime error shows its description and then still goes through the shared cleanup.
 ErrHandlerErr:
-        MessageBox.Show(CStr(Err.Description), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        MessageBox.Show(Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         GoTo ErrHandler
     End Sub
 
