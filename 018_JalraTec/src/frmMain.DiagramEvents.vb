@@ -496,7 +496,7 @@ Partial Public Class frmMain
             newBox.ShadowOffsetY = 0
             newBox.HyperLink = gSelectedWorkflow.UpperIndex.ToString
             gSelectedWorkflow.UpperIndex += 1
-            SetCommentColor(newBox, 0)
+            SetCommentColor(newBox, modManagerCommon.CommentProps.enumColor.Blue)
             newBox.ZBottom()
         End If
     End Sub
@@ -509,13 +509,13 @@ Partial Public Class frmMain
         If lShape Is Nothing Then Exit Sub
         lShape.Tag = CShort(iColor)
         Select Case iColor
-            Case 1
+            Case modManagerCommon.CommentProps.enumColor.Gray
                 lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 250, 250, 250)
-            Case 2
+            Case modManagerCommon.CommentProps.enumColor.Green
                 lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 220, 255, 220)
-            Case 3
+            Case modManagerCommon.CommentProps.enumColor.Red
                 lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 255, 220, 220)
-            Case 4
+            Case modManagerCommon.CommentProps.enumColor.Yellow
                 lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 255, 255, 220)
             Case Else
                 lShape.Brush = diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 220, 220, 255)
@@ -526,23 +526,23 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmDiagramColorBlue_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorBlue.Click
-        SetCommentColor(selectedShape, 0)
+        SetCommentColor(selectedShape, modManagerCommon.CommentProps.enumColor.Blue)
     End Sub
 
     Private Sub cmDiagramColorGray_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorGray.Click
-        SetCommentColor(selectedShape, 1)
+        SetCommentColor(selectedShape, modManagerCommon.CommentProps.enumColor.Gray)
     End Sub
 
     Private Sub cmDiagramColorGreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorGreen.Click
-        SetCommentColor(selectedShape, 2)
+        SetCommentColor(selectedShape, modManagerCommon.CommentProps.enumColor.Green)
     End Sub
 
     Private Sub cmDiagramColorRed_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorRed.Click
-        SetCommentColor(selectedShape, 3)
+        SetCommentColor(selectedShape, modManagerCommon.CommentProps.enumColor.Red)
     End Sub
 
     Private Sub cmDiagramColorYellow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmDiagramColorYellow.Click
-        SetCommentColor(selectedShape, 4)
+        SetCommentColor(selectedShape, modManagerCommon.CommentProps.enumColor.Yellow)
     End Sub
 
     ''' <summary>

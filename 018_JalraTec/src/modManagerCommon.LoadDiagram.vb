@@ -279,13 +279,13 @@ errorHandler:
                         ' The light blue default covers lColor 0 and any code outside 1 to 4.
                         commentBrush = frmMain.diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 220, 220, 255)
                         Select Case tmpCom.lColor
-                            Case 1
+                            Case CommentProps.enumColor.Gray
                                 commentBrush = frmMain.diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 250, 250, 250)
-                            Case 2
+                            Case CommentProps.enumColor.Green
                                 commentBrush = frmMain.diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 220, 255, 220)
-                            Case 3
+                            Case CommentProps.enumColor.Red
                                 commentBrush = frmMain.diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 255, 220, 220)
-                            Case 4
+                            Case CommentProps.enumColor.Yellow
                                 commentBrush = frmMain.diaWorkflow.ScriptHelper.CreateSolidBrush(boxAlpha, 255, 255, 220)
                         End Select
 
