@@ -342,7 +342,7 @@ Public Class frmCommandReadEventLog
 
     End Sub
 
-    Private Sub picEventCode_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picCategory.MouseDown
+    Private Sub picCategory_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picCategory.MouseDown
 
         Me.txtCategory.Focus()
         myPopup.Show(CType(sender, Control), e.Location)

@@ -638,15 +638,15 @@ Partial Public Class frmMain
         SetMainStyle(5)
     End Sub
 
-    Private Sub mnuStyle6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStyle9.Click
+    Private Sub mnuStyle9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStyle9.Click
         SetMainStyle(9)
     End Sub
 
-    Private Sub mnuStyle7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStyle10.Click
+    Private Sub mnuStyle10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStyle10.Click
         SetMainStyle(10)
     End Sub
 
-    Private Sub mnuStyle8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStyle11.Click
+    Private Sub mnuStyle11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStyle11.Click
         SetMainStyle(11)
     End Sub
 

@@ -198,13 +198,13 @@ Partial Public Class frmMain
 
 #Region "Style"
 
-    Private Sub mnuStyle6_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle6.Click
+    Private Sub mnuStyle6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle6.Click
         SetMainStyle(6)
     End Sub
-    Private Sub mnuStyle8_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle8.Click
+    Private Sub mnuStyle8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle8.Click
         SetMainStyle(8)
     End Sub
-    Private Sub mnuStyle7_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle7.Click
+    Private Sub mnuStyle7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStyle7.Click
         SetMainStyle(7)
     End Sub
 

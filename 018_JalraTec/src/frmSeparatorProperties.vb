@@ -38,7 +38,7 @@ Public Class frmSeparatorProperties
 
     End Sub
 
-    Private Sub frmInput_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmSeparatorProperties_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Focus is set in Shown, since the box cannot take focus before the form is visible.
         iCanceled = True
         txtData.Focus()

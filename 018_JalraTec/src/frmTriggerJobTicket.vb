@@ -7,7 +7,7 @@ Public Class frmTriggerJobTicket
     ''' </summary>
     Public setupData As String
 
-    Private Sub frmTriggerSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTriggerJobTicket_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Offers local and shared variables as {%name%} placeholders. A name that appears in both
         ' lists is added twice.
         Me.cmbTicketID.Items.Clear()

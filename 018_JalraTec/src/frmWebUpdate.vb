@@ -9,7 +9,7 @@ Public Class frmWebUpdate
         WebBrowser.Navigate(gInfo.WebUpdateUrl)
     End Sub
 
-    Private Sub frmWebUpdateNew_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmWebUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' A failing statement, such as a missing Manager key, is skipped alone, so the beep still
         ' sounds.
         On Error Resume Next
