@@ -180,7 +180,7 @@ Friend Class DatabaseSQLSERVER
     Public Function Open() As Boolean
         Try
             Dim providerString As String
-            Dim v() As String
+            Dim providerParts() As String
             Dim tStart As Date
             Dim tDelta As TimeSpan
 
@@ -190,17 +190,17 @@ Friend Class DatabaseSQLSERVER
             tStart = Now
 
             'create provider string
-            ReDim v(6)
+            ReDim providerParts(6)
             ' If ConnectionTimeout was never set this is 0, which SqlClient treats as waiting
             ' without limit.
-            v(0) = "Connect Timeout="
-            v(1) = dbConnectTimeout.ToString()
-            v(2) = ";Data Source="
-            v(3) = lServer
-            v(4) = ";Initial Catalog="
-            v(5) = lDatabase
-            v(6) = ";"
-            providerString = String.Concat(v)
+            providerParts(0) = "Connect Timeout="
+            providerParts(1) = dbConnectTimeout.ToString()
+            providerParts(2) = ";Data Source="
+            providerParts(3) = lServer
+            providerParts(4) = ";Initial Catalog="
+            providerParts(5) = lDatabase
+            providerParts(6) = ";"
+            providerString = String.Concat(providerParts)
 
             If dbPersistSecurityInfo Then
                 providerString = providerString + ";Persist Security Info=true"
@@ -213,14 +213,14 @@ Friend Class DatabaseSQLSERVER
                 ' are not added.
                 providerString = providerString + ";Integrated Security=SSPI"
             Else
-                ReDim v(5)
-                v(0) = providerString
-                v(1) = ";UID="
-                v(2) = lUsername
-                v(3) = ";PWD="
-                v(4) = lPassword
-                v(5) = ";"
-                providerString = String.Concat(v)
+                ReDim providerParts(5)
+                providerParts(0) = providerString
+                providerParts(1) = ";UID="
+                providerParts(2) = lUsername
+                providerParts(3) = ";PWD="
+                providerParts(4) = lPassword
+                providerParts(5) = ";"
+                providerString = String.Concat(providerParts)
             End If
 
             If Not dbCon Is Nothing Then dbCon.Close()

@@ -209,7 +209,7 @@ Friend Class DatabaseXML
     Public Function Query(sqlQuery As String) As Boolean
         Try
             Dim command As String
-            Dim xlines As Integer
+            Dim matchNumber As Integer
             Dim tempDataTable As DataTable
             Dim tempTime As Date
             Dim diffTime As TimeSpan
@@ -235,7 +235,7 @@ Friend Class DatabaseXML
                 lAffectedRecords = 0
 
                 ' Loop on children
-                xlines = 1
+                matchNumber = 1
                 ' Requires a successful Open. An expression that does not yield a node set throws
                 ' here and is reported through ErrorMessage.
                 xITT = xNAV.Select(sqlQuery, xMAN)
@@ -261,7 +261,7 @@ Friend Class DatabaseXML
                 Do While xITT.MoveNext
                     ' tree_info is a dotted path. "2.1.3" means the second match, then its first
                     ' child, then that child's third child.
-                    lTreeInfo = xlines.ToString
+                    lTreeInfo = matchNumber.ToString
 
                     ' Loop on attributes
                     tempRow = tempDataTable.NewRow
@@ -312,7 +312,7 @@ Friend Class DatabaseXML
                         ' have been written into it.
                         tempDataTable.Rows.Add(tempRow)
                     End If
-                    xlines += 1
+                    matchNumber += 1
                 Loop
                 dbDataset.Tables.Add(tempDataTable)
 
@@ -410,14 +410,14 @@ Friend Class DatabaseXML
     Private Function getAttributes(ByRef myItt As XPath.XPathNodeIterator, ByRef lDataTable As DataTable, ByRef lRow As DataRow) As Boolean
         Dim tempRow As DataRow
         Try
-            Dim x As Boolean
+            Dim onAttribute As Boolean
             ' Work on a clone so that moving onto the attributes leaves the caller's iterator on
             ' its node.
             Dim xitt As XPath.XPathNodeIterator = myItt.Clone
 
             ' Add attributes
-            x = xitt.Current.MoveToFirstAttribute()
-            Do While x
+            onAttribute = xitt.Current.MoveToFirstAttribute()
+            Do While onAttribute
                 If Not lHorizontal Then
                     ' Add Row
                     tempRow = lDataTable.NewRow
@@ -442,7 +442,7 @@ Friend Class DatabaseXML
                     lRow("@" & xitt.Current.Name) = xitt.Current.Value
                 End If
 
-                x = xitt.Current.MoveToNextAttribute()
+                onAttribute = xitt.Current.MoveToNextAttribute()
             Loop
             Return True
         Catch ex As Exception

@@ -215,7 +215,7 @@ Partial Module modMain
     End Function
 
     Friend Function LoadSchema(ByVal strSchemaFile As String) As String
-        Dim dummy As Microsoft.VisualBasic.Collection
+        Dim colSchemaEntries As Microsoft.VisualBasic.Collection
         Dim strSchema As String = ""
         Dim schemaEntry As clsSchemaEntry
         Dim StreamToParse As StreamReader = Nothing
@@ -227,7 +227,7 @@ Partial Module modMain
 
             'read schema.ini
             strSchema = ""
-            dummy = New Collection
+            colSchemaEntries = New Collection
             StreamToParse = New StreamReader(strSchemaFile)
 
             Do Until StreamToParse.EndOfStream
@@ -307,7 +307,7 @@ Partial Module modMain
                     Loop
 
                     'add scanned schema entry to schema collection
-                    dummy.Add(schemaEntry)
+                    colSchemaEntries.Add(schemaEntry)
 
                 End If
 
@@ -318,7 +318,7 @@ Partial Module modMain
             'assemble schema string
             strSchema &= vbNewLine
 
-            For Each schemaEntry In dummy
+            For Each schemaEntry In colSchemaEntries
                 ' Each entry is written as its name, then Format=, CharSet= and Separator='x'
                 ' lines, then one "Name Type Width n" line per column and a blank line.
                 strSchema &= schemaEntry.strName & vbNewLine & "Format=" & schemaEntry.strFormat & vbNewLine & "CharSet=" & schemaEntry.strEncoding & vbNewLine & "Separator='" & schemaEntry.strSeparator & "'" & vbNewLine
