@@ -880,7 +880,6 @@ Public Class RCserver
     Function TrackingFlowEdit(ByVal strSessionID As String, ByVal strGroup As String, ByVal strFlowName As String, ByVal strNewName As String, ByVal strFlowDescription As String, ByVal iSteps As Integer, ByVal bEnabled As Boolean, ByVal bDeleteJobs As Boolean) As String Implements IRCinterface.IRCinterface.TrackingFlowEdit
         Try
             Dim sLogData() As String
-            Dim sReturn As String = ""
             If modmain.ValidClient(strSessionID) Then
                 sLogData = New String(5) {}
                 sLogData(0) = "Modify (add) flow in group: "
@@ -890,8 +889,7 @@ Public Class RCserver
                 sLogData(4) = ", client: "
                 sLogData(5) = strSessionID
                 LogMessage(String.Concat(sLogData), LogMessageEnum.eNormal, False)
-                sReturn = modmain.TrackingFlowEdit(strGroup, strFlowName, strNewName, strFlowDescription, iSteps, bEnabled, bDeleteJobs)
-                Return sReturn
+                Return modmain.TrackingFlowEdit(strGroup, strFlowName, strNewName, strFlowDescription, iSteps, bEnabled, bDeleteJobs)
             End If
         Catch ex As Exception
             LogMessage("Error modifying flow: " & ex.Message, LogMessageEnum.eError, False)
@@ -926,7 +924,6 @@ Public Class RCserver
     Function TrackingLoadSteps(ByVal strSessionID As String, ByVal strGroup As String, ByVal strFlow As String) As String Implements IRCinterface.IRCinterface.TrackingLoadSteps
         Try
             Dim sLogData() As String
-            Dim sReturn As String = ""
             If modmain.ValidClient(strSessionID) Then
                 sLogData = New String(5) {}
                 sLogData(0) = "Download the detailed flow structure, group: "
@@ -936,8 +933,7 @@ Public Class RCserver
                 sLogData(4) = ", client: "
                 sLogData(5) = strSessionID
                 LogMessage(String.Concat(sLogData), LogMessageEnum.eNormal, False)
-                sReturn = modmain.TrackingLoadSteps(strGroup, strFlow)
-                Return sReturn
+                Return modmain.TrackingLoadSteps(strGroup, strFlow)
             End If
         Catch ex As Exception
             LogMessage("Error creating a listing of detailed tracking steps: " & ex.Message, LogMessageEnum.eError, False)
@@ -1004,11 +1000,9 @@ Public Class RCserver
     ''' string is terminated by two CrLf's </returns>
     Function TrackingSaveSteps(ByVal strSessionID As String, ByVal strGroup As String, ByVal strFlow As String, ByVal strStepData As String) As String Implements IRCinterface.IRCinterface.TrackingSaveSteps
         Try
-            Dim sReturn As String = ""
             If modmain.ValidClient(strSessionID) Then
                 LogMessage("Add/modify tracking step, group: " & strGroup & ", flow name: " & strFlow & ", client: " & strSessionID, LogMessageEnum.eNormal, False)
-                sReturn = modmain.TrackingSaveSteps(strGroup, strFlow, strStepData)
-                Return sReturn
+                Return modmain.TrackingSaveSteps(strGroup, strFlow, strStepData)
             End If
         Catch ex As Exception
             LogMessage("Error in TrackSaveSteps: " & ex.Message, LogMessageEnum.eError, False)

@@ -49,8 +49,7 @@ Partial Module modMain
                 textFile = Nothing
             End If
 
-            For Each dummy As String In lines
-                strText = dummy
+            For Each strText In lines
 
                 If Regex.IsMatch(strText, "^\s*\[(.*?)\]\s*$") Then
                     strCurrentSection = Regex.Replace(strText, "^\s*\[(.*?)\]\s*$", "$1")
