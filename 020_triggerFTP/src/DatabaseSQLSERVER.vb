@@ -427,12 +427,11 @@ Class DatabaseSQLSERVER
         Try
             Dim strColumnData() As String
             Dim mydrv As DataRow
-            Dim mystr As String
+            Dim columnList As String
             Dim bRef As Boolean = False
             Dim myDT As DataTable
 
-            mystr = "alias,pkey"
-            Dim columnList As String = mystr
+            columnList = "alias,pkey"
             strColumnData = columnList.Split(New Char() {","c})
 
             ' In the Columns schema collection, index 2 is TABLE_NAME and index 3 is COLUMN_NAME.
@@ -494,12 +493,11 @@ Class DatabaseSQLSERVER
         Try
             Dim strColumnData() As String
             Dim mydrv As DataRow
-            Dim mystr As String
+            Dim columnList As String
             Dim bRef As Boolean = False
             Dim myDT As DataTable
 
-            mystr = "Filename,Hashing,EDINo,ErrMessage,RunDate"
-            Dim columnList As String = mystr
+            columnList = "Filename,Hashing,EDINo,ErrMessage,RunDate"
             strColumnData = columnList.Split(New Char() {","c})
 
             myDT = dbCon.GetSchema(SqlClientMetaDataCollectionNames.Columns)
