@@ -133,8 +133,8 @@ Friend Class DatabaseXML
             Dim allText() As String
             Dim intRow As Integer
             Dim strString As String
-            Dim lARG1 As String
-            Dim lARG2 As String
+            Dim lPrefix As String
+            Dim lNamespaceUri As String
             Dim tSpan As TimeSpan
             lLastTimeDuration = 0
             tStart = Now()
@@ -159,10 +159,10 @@ Friend Class DatabaseXML
                     ' remove the declaration it has just registered.
                     Do While strString.Contains("xmlns:")
                         If Regex.IsMatch(strString, " xmlns:.*?=") Then
-                            lARG1 = Regex.Replace(strString, " xmlns:| =.*?$", "")
-                            lARG2 = Regex.Replace(strString, " xmlns:("","""")*?$", """")
-                            xMAN.AddNamespace(lARG1, lARG2)
-                            LogMessage("nsxmlXMLAdded namespace: " & lARG1 & " with URI:" & lARG2, LogMessageEnum.eNormal, gAutoLog)
+                            lPrefix = Regex.Replace(strString, " xmlns:| =.*?$", "")
+                            lNamespaceUri = Regex.Replace(strString, " xmlns:("","""")*?$", """")
+                            xMAN.AddNamespace(lPrefix, lNamespaceUri)
+                            LogMessage("nsxmlXMLAdded namespace: " & lPrefix & " with URI:" & lNamespaceUri, LogMessageEnum.eNormal, gAutoLog)
                             strString = Regex.Replace(strString, " xmlns:("","""")*(.*?=("","""")(.*?)" & Chr(34), "")
                         End If
                     Loop

@@ -279,7 +279,7 @@ Public Class comClass
     End Property
 
     Public Sub SetACRlist(ByVal strVarlist As String)
-        Dim sVarADU() As String
+        Dim sEntryParts() As String
         Dim oTrigger As clsTrigger
         Try
             ' The list is replaced before parsing. An entry without vP_DELIMITER throws and ends
@@ -296,10 +296,10 @@ Public Class comClass
                     Dim Varl As String
                     Varl = SplitVarAcr(i)
                     If Varl <> "" Then
-                        sVarADU = Split(Varl, vP_DELIMITER, -1, CompareMethod.Text)  'separator
+                        sEntryParts = Split(Varl, vP_DELIMITER, -1, CompareMethod.Text)  'separator
                         oTrigger = New clsTrigger
-                        oTrigger.varTrigger = sVarADU(0)
-                        oTrigger.varDescription = sVarADU(1)
+                        oTrigger.varTrigger = sEntryParts(0)
+                        oTrigger.varDescription = sEntryParts(1)
                         gACRlist.Add(oTrigger)
                     End If
                 Next
