@@ -479,7 +479,7 @@ Imports System.Data.Odbc
                     existsCols = False
                     For Each schemaColRow As DataRow In schemaColTbl.Rows
                         If schemaColRow(2).ToString = strTable Then
-                            If CStr(schemaColRow(3).ToString).ToUpper = col.ToUpper Then
+                            If schemaColRow(3).ToString.ToUpper = col.ToUpper Then
                                 existsCols = True
                                 Exit For
                             End If
