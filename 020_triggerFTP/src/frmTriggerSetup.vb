@@ -7,7 +7,7 @@ Partial Public Class frmTriggerSetup
     ''' Fills every field from gData, indexes 1 to 27, where an empty entry usually means "keep the
     ''' default".
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTriggerSetup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim securityList As ComponentFactory.Krypton.Toolkit.KryptonComboBox
 
         With Me
