@@ -182,7 +182,7 @@ Module modQuery
                         ' the offsets of the earlier ranges unchanged. Deleting front to back
                         ' would shift every later range and remove the wrong text.
                         For i As Integer = trl.Count - 1 To 0 Step -1
-                            editor.Document.DeleteText(CType(11, DocumentModificationType), trl.Item(i))
+                            editor.Document.DeleteText(DocumentModificationType.Delete, trl.Item(i))
                         Next
                     End If
                     qt = editor.Text
