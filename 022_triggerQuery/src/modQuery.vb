@@ -164,25 +164,25 @@ Module modQuery
                 Using editor As New SyntaxEditor
                     editor.Document.LoadLanguageFromXml(Application.StartupPath & gACTIPROxmlPath, 0)
                     editor.Text = commandText
-                    Dim trl As New List(Of TextRange)
+                    Dim strippedRanges As New List(Of TextRange)
                     Dim stream As TextStream = editor.Document.GetTextStream(0)
                     While Not stream.IsAtDocumentEnd
                         ' A token is collected when its Key equals one of these entries. The list
                         ' is rebuilt on every token, but its content never changes.
-                        Dim SortOnAlphabet() As String = {"Comment", "WhiteSpace", "Identifier", "SingleLineComment", "Semicolon", "", ""}
-                        For Each sKey As String In SortOnAlphabet
+                        Dim strippedKeys() As String = {"Comment", "WhiteSpace", "Identifier", "SingleLineComment", "Semicolon", "", ""}
+                        For Each sKey As String In strippedKeys
                             If stream.Token.Key = sKey Then
-                                trl.Add(stream.Token.TextRange)
+                                strippedRanges.Add(stream.Token.TextRange)
                             End If
                         Next
                         stream.GoToNextToken()
                     End While
-                    If trl.Count > 0 Then
+                    If strippedRanges.Count > 0 Then
                         ' Ranges are deleted from the last to the first, so each deletion leaves
                         ' the offsets of the earlier ranges unchanged. Deleting front to back
                         ' would shift every later range and remove the wrong text.
-                        For i As Integer = trl.Count - 1 To 0 Step -1
-                            editor.Document.DeleteText(DocumentModificationType.Delete, trl.Item(i))
+                        For i As Integer = strippedRanges.Count - 1 To 0 Step -1
+                            editor.Document.DeleteText(DocumentModificationType.Delete, strippedRanges.Item(i))
                         Next
                     End If
                     qt = editor.Text
