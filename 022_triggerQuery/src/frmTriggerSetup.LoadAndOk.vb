@@ -10,7 +10,7 @@ Partial Public Class frmTriggerSetup
     ''' Fills every control from gData, whose slots 1 to 39 each hold one stored setting as text.
     ''' Empty slots mostly leave the control's current value in place.
     ''' </summary>
-    Private Sub frmCommandFTPdownload_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTriggerSetup_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         If File.Exists(Application.StartupPath & "") Then
             rtQuery.Document.LoadLanguageFromXml(Application.StartupPath & "", 0)
         End If
