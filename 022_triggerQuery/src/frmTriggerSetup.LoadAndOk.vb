@@ -128,7 +128,7 @@ Partial Public Class frmTriggerSetup
         ' text throws.
         If gData(27) <> "" Then chkOracleTrusted.Checked = gData(27)
 
-        ' getTextEntries must run before the gData(28) check so Contains sees the current entries.
+        ' LoadSchemaEntries must run before the gData(28) check so Contains sees the current entries.
         ' A stored entry that is not listed is ignored.
         Call LoadSchemaEntries()
 
