@@ -314,7 +314,7 @@ Friend Class DatabaseXML
                         lRowChildRow = lDataTable.NewRow
                         lRowChildRow.Item("Result") = "Value"
                         lRowChildRow.Item("Position") = lTreeInfo
-                        lRowChildRow.Item("Value") = CType(lChildITT.Current, System.Xml.XPath.XPathItem).Value
+                        lRowChildRow.Item("Value") = lChildITT.Current.Value
                         lRowChildRow.Item("Name") = lChildITT.Current.Name
                         lRowChildRow.Item("LocalName") = lChildITT.Current.LocalName
                         lRowChildRow.Item("Prefix") = lChildITT.Current.Prefix
