@@ -87,9 +87,7 @@ Partial Public Class frmTriggerSetup
         End Try
     End Sub
     Private Sub cmdSchemaProperties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSchemaProperties.Click
-        Dim frmProperties As KryptonForm = New KryptonForm
-
-        frmProperties = New frmSchemaProperties
+        Dim frmProperties As KryptonForm = New frmSchemaProperties
 
         ' This must be set before ShowDialog, since the properties form is created without the
         ' folder.
