@@ -10,7 +10,7 @@ Module modRSSfeed
             With lRSS
 
                 Dim i As Integer
-                Dim vHistoryFolder As String
+                Dim vHistoryFile As String
                 Dim vLastTitle As String
                 Dim vCurrTitle As String
 
@@ -31,14 +31,14 @@ Module modRSSfeed
                     'Monitor RSS feed changes
                 ElseIf Data(2) = "NewArticlesQuery" Then
 
-                    vHistoryFolder = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Workflow" & gInstance & "_" & gWorkflowID & ".tmp")
+                    vHistoryFile = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Workflow" & gInstance & "_" & gWorkflowID & ".tmp")
                     vLastTitle = ""
                     vCurrTitle = ""
 
                     'Read the last feed history from file
-                    If System.IO.File.Exists(vHistoryFolder) Then
+                    If System.IO.File.Exists(vHistoryFile) Then
 
-                        vLastTitle = System.IO.File.ReadAllText(vHistoryFolder)
+                        vLastTitle = System.IO.File.ReadAllText(vHistoryFile)
 
                     End If
 
@@ -52,7 +52,7 @@ Module modRSSfeed
                     vCurrTitle = CreateHash(vCurrTitle)
 
                     'Write current feed history to File
-                    Call System.IO.File.WriteAllText(vHistoryFolder, vCurrTitle)
+                    Call System.IO.File.WriteAllText(vHistoryFile, vCurrTitle)
 
                     'If the current and last hash are different
                     'Then return TRUE
