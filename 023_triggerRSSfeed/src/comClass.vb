@@ -280,7 +280,7 @@ Public Class comClass
     End Property
     Public Sub SetACRlist(ByVal strVarlist As String)
         Dim varList As String()
-        Dim P As clsTrigger
+        Dim lTrigger As clsTrigger
         Dim ndx As Integer
         Dim varItem As String()
 
@@ -301,10 +301,10 @@ Public Class comClass
                             ' logged, the remaining entries are skipped, and entries added before
                             ' it stay in the list.
                             varItem = Split(varList(ndx), vP_DELIMITER, , CompareMethod.Text)
-                            P = New clsTrigger
-                            P.varTrigger = varItem(0)
-                            P.varDescription = varItem(1)
-                            gACRlist.Add(P)
+                            lTrigger = New clsTrigger
+                            lTrigger.varTrigger = varItem(0)
+                            lTrigger.varDescription = varItem(1)
+                            gACRlist.Add(lTrigger)
                     End Select
                 Next
 
