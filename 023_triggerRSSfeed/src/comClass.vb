@@ -328,17 +328,17 @@ Public Class comClass
 
     Public ReadOnly Property ErrorList() As String
         Get
-            Dim Err As clsErrorList
+            Dim lError As clsErrorList
             Dim errData As String = ""
 
             Try
 
-                For Each Err In gErrorList
+                For Each lError In gErrorList
 
                     ' Each error becomes six fields joined by vN_DELIMITER, and every record ends
                     ' with vR_DELIMITER. The trailing delimiter is kept here, unlike in SetupData.
                     ' A field that contains either delimiter will break parsing on the host side.
-                    errData = errData + Err.Command + vN_DELIMITER + Err.ErrorID + vN_DELIMITER + Err.ErrorMessage + vN_DELIMITER + Err.Logfile + vN_DELIMITER + Err.Timestamp + vN_DELIMITER + Err.WorkflowName + vR_DELIMITER
+                    errData = errData + lError.Command + vN_DELIMITER + lError.ErrorID + vN_DELIMITER + lError.ErrorMessage + vN_DELIMITER + lError.Logfile + vN_DELIMITER + lError.Timestamp + vN_DELIMITER + lError.WorkflowName + vR_DELIMITER
 
                 Next
                 ErrorList = errData
