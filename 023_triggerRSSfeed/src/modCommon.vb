@@ -62,7 +62,7 @@ Partial Module modCommon
         Dim strStep As String
         Dim strLogDirectory As String
         Dim aLine() As String
-        Dim rsxEntry As clsErrorList
+        Dim thisError As clsErrorList
         Dim logEntry As clsTrigger
         ' Empty messages are dropped before any counter or timestamp changes.
         If strMessage = "" Then
@@ -127,15 +127,15 @@ Partial Module modCommon
                 strStep = "03"
                 '   Collect errors
                 If gCollectErrors AndAlso mStatus = LogMessageEnum.eError Then
-                    rsxEntry = New clsErrorList
-                    rsxEntry.Command = gTriggerName
-                    rsxEntry.Timestamp = strLogMessage
+                    thisError = New clsErrorList
+                    thisError.Command = gTriggerName
+                    thisError.Timestamp = strLogMessage
                     ' ErrorID is the running error count, already incremented for this message.
-                    rsxEntry.ErrorID = CStr(gErrorCounter)
-                    rsxEntry.ErrorMessage = strMessage
-                    rsxEntry.WorkflowName = gWorkflowName
-                    rsxEntry.Logfile = strLogDirectory & "\" & strLogfilename
-                    gErrorList.Add(rsxEntry)
+                    thisError.ErrorID = CStr(gErrorCounter)
+                    thisError.ErrorMessage = strMessage
+                    thisError.WorkflowName = gWorkflowName
+                    thisError.Logfile = strLogDirectory & "\" & strLogfilename
+                    gErrorList.Add(thisError)
                 End If
                 strStep = "04"
                 '   Evaluate triggers
