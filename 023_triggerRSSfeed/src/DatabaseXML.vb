@@ -180,13 +180,13 @@ Class DatabaseXML
             ' is never run as XPath. It only sets the output mode from its first word and returns
             ' True, leaving the previous dataset and counters as they were.
             If System.Text.RegularExpressions.Regex.IsMatch(sqlQuery, "(^|\s)(update|delete|insert|alter|create)(\s|$)") = True Then
-                Dim itemp As String
+                Dim firstWord As String
                 'chek if the first word is a command selecting many fields 
-                itemp = System.Text.RegularExpressions.Regex.Replace(sqlQuery, "[ ].*", "").ToLower
+                firstWord = System.Text.RegularExpressions.Regex.Replace(sqlQuery, "[ ].*", "").ToLower
 
                 ' For example, "info update" turns on horizontal output, and "x update" turns it
                 ' off.
-                Select Case itemp
+                Select Case firstWord
                     Case "detail", "info"
                         lHorizontal = True 'columns output
                     Case Else
