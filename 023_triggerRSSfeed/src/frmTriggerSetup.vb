@@ -1,15 +1,12 @@
 Public Class frmTriggerSetup
 
     Private Sub frmTriggerSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sFeedHasArticles As String
-
         With Me
             .txtFeedAddress.Text = gData(1)
-            sFeedHasArticles = gData(2)
 
             ' Must match the keys SaveSettings writes to gData(2). An unknown or empty value falls
             ' back to "feed has articles".
-            Select Case sFeedHasArticles
+            Select Case gData(2)
                 Case "ArticlesQuery"
                     .optFeedHasArticles.Checked = True
                 Case "NewArticlesQuery"
