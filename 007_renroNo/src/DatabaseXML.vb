@@ -139,11 +139,11 @@ Imports System.Xml
 
     Function Open(Optional ByVal bSilent As Boolean = False) As Boolean
         Dim startTime As Date
-        Dim xvTemp As String
-        Dim xvTemp1 As String
-        Dim xvTemp2 As String
-        Dim xvTemp3 As Integer
-        Dim xvArr() As String
+        Dim xmlLine As String
+        Dim nsPrefix As String
+        Dim nsUri As String
+        Dim lineIndex As Integer
+        Dim xmlLines() As String
         Try
 
             lTransaction = False
@@ -162,41 +162,41 @@ Imports System.Xml
 
             ' The file is read a second time as plain text because namespace declarations are
             ' taken from the raw lines, not from the parsed document.
-            xvArr = IO.File.ReadAllLines(lXMLfile)
+            xmlLines = IO.File.ReadAllLines(lXMLfile)
 
-            For xvTemp3 = 0 To xvArr.Length - 1
+            For lineIndex = 0 To xmlLines.Length - 1
 
-                xvTemp = xvArr(xvTemp3)
+                xmlLine = xmlLines(lineIndex)
 
-                If Regex.IsMatch(xvTemp, "xmlns\s*=\s*[""'][^""']*[""']", RegexOptions.IgnoreCase) Then
+                If Regex.IsMatch(xmlLine, "xmlns\s*=\s*[""'][^""']*[""']", RegexOptions.IgnoreCase) Then
                     ' XPath has no default namespace, so a default xmlns is registered under the
                     ' prefix "defaultNS" and queries must use that prefix. A later matching line
                     ' replaces the earlier URI.
-                    xMAN.AddNamespace("defaultNS", Regex.Replace(xvTemp, "^.*xmlns\s*=\s*[""']([^""']*)[""'].*$", "$1", RegexOptions.IgnoreCase))
-                    If bSilent = False Then LogMessage("Output Namespace added:" + Regex.Replace(xvTemp, "^.*xmlns\s*=\s*[""']([^""']*)[""'].*$", "$1", RegexOptions.IgnoreCase), LogMessageEnum.eNormal, gAutoLog, False)
+                    xMAN.AddNamespace("defaultNS", Regex.Replace(xmlLine, "^.*xmlns\s*=\s*[""']([^""']*)[""'].*$", "$1", RegexOptions.IgnoreCase))
+                    If bSilent = False Then LogMessage("Output Namespace added:" + Regex.Replace(xmlLine, "^.*xmlns\s*=\s*[""']([^""']*)[""'].*$", "$1", RegexOptions.IgnoreCase), LogMessageEnum.eNormal, gAutoLog, False)
 
                     ' This strips the declaration from the working copy of the line only, so the
                     ' prefixed scan below does not see it again.
-                    xvTemp = Regex.Replace(xvTemp, "xmlns\S+?=.+?(\s)", "$1")
+                    xmlLine = Regex.Replace(xmlLine, "xmlns\S+?=.+?(\s)", "$1")
 
                 End If
 
                 ' Prefixed declarations are only read from lines that contain "<!-".
-                If xvTemp.Contains("<!-") Then
+                If xmlLine.Contains("<!-") Then
                     ' Each pass must remove one declaration at the replace below, or this loop
                     ' never ends.
-                    Do While xvTemp.Contains("xmlns:")
+                    Do While xmlLine.Contains("xmlns:")
 
-                        If Regex.IsMatch(xvTemp, "xmlns:") Then
+                        If Regex.IsMatch(xmlLine, "xmlns:") Then
 
-                            xvTemp1 = Regex.Replace(xvTemp, "<.+xmlns:(.+)=.+", "$1")
-                            xvTemp2 = Regex.Replace(xvTemp, "^.*<.+xmlns:[^\s=]+\s*=\s*[""']([^""']*)[""'].*$", "$1")
+                            nsPrefix = Regex.Replace(xmlLine, "<.+xmlns:(.+)=.+", "$1")
+                            nsUri = Regex.Replace(xmlLine, "^.*<.+xmlns:[^\s=]+\s*=\s*[""']([^""']*)[""'].*$", "$1")
 
-                            xMAN.AddNamespace(xvTemp1, xvTemp2)
+                            xMAN.AddNamespace(nsPrefix, nsUri)
 
-                            If bSilent = False Then LogMessage("Namespace added:" + xvTemp1 + " = " + xvTemp2, LogMessageEnum.eNormal, gAutoLog, False)
+                            If bSilent = False Then LogMessage("Namespace added:" + nsPrefix + " = " + nsUri, LogMessageEnum.eNormal, gAutoLog, False)
 
-                            xvTemp = Regex.Replace(xvTemp, "xmlns:(?:[^\s=]*\s*=\s*\S+?(?=\s|>|$))?", "")
+                            xmlLine = Regex.Replace(xmlLine, "xmlns:(?:[^\s=]*\s*=\s*\S+?(?=\s|>|$))?", "")
 
                         End If
 
@@ -224,10 +224,10 @@ Imports System.Xml
 
         Dim startTime As Date
         Dim dtHeader As DataTable
-        Dim ColCount As Integer
-        Dim treeinfo As TimeSpan
+        Dim matchNumber As Integer
+        Dim tFinish As TimeSpan
         Dim xRow As DataRow
-        Dim xvSql As String
+        Dim modeWord As String
 
         Try
             ' A query containing this marker only switches the output mode, and its first word
@@ -235,8 +235,8 @@ Imports System.Xml
             ' match. No XPath runs and the previous DataSet is kept.
             If Regex.IsMatch(sqlQuery, "------XXXX------") Then
 
-                xvSql = Regex.Replace(sqlQuery, "^\s*(\S+)\s+.*$", "$1").ToLower
-                Select Case xvSql
+                modeWord = Regex.Replace(sqlQuery, "^\s*(\S+)\s+.*$", "$1").ToLower
+                Select Case modeWord
 
                     Case "horizontal", "<xsl:for-each"
                         lHorizontal = True
@@ -260,7 +260,7 @@ Imports System.Xml
             lAffectedRecords = 0
             ' Numbering starts at 1, so the first match has treeinfo "1" and its second child has
             ' "1,2".
-            ColCount = 1
+            matchNumber = 1
 
             'Create iterator
             xITT = xNAV.Select(sqlQuery, xMAN)
@@ -290,7 +290,7 @@ Imports System.Xml
             While xITT.MoveNext
 
                 'Assignamos TreeInfo
-                lTreeInfo = ColCount.ToString
+                lTreeInfo = matchNumber.ToString
 
                 'Generar nueva linea de valor
                 xRow = dtHeader.NewRow
@@ -347,7 +347,7 @@ Imports System.Xml
                 End If
 
                 'Aumentamos el contador
-                ColCount += 1
+                matchNumber += 1
 
             End While
 
@@ -358,8 +358,8 @@ Imports System.Xml
 
             If lAffectedRecords < 0 Then lAffectedRecords = 0
 
-            treeinfo = Now.Subtract(startTime)
-            lLastTimeDuration = CInt(treeinfo.TotalMilliseconds)
+            tFinish = Now.Subtract(startTime)
+            lLastTimeDuration = CInt(tFinish.TotalMilliseconds)
 
             Return True
 
