@@ -344,12 +344,12 @@ Friend Class DatabaseXML
             ' the caller's iterator.
             attrItt = myItt.Clone
 
-            Dim y As Boolean
+            Dim onAttribute As Boolean
 
             'get all attributes of the given node
-            y = attrItt.Current.MoveToFirstAttribute
+            onAttribute = attrItt.Current.MoveToFirstAttribute
 
-            While y
+            While onAttribute
                 ' lRow must be the row of the record being built; nothing is added to the
                 ' table here.
                 If lHorizontal Then 'if  horizontal, current line should be already present
@@ -371,7 +371,7 @@ Friend Class DatabaseXML
 
                     lDataTable.Rows.Add(newRow)
                 End If
-                y = attrItt.Current.MoveToNextAttribute
+                onAttribute = attrItt.Current.MoveToNextAttribute
             End While
 
             Return True
