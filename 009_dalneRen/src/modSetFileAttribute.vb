@@ -52,23 +52,22 @@ Module modSetFileAttribute
 
                 Case "ADD"
                     If Data(3) = "1" Then
-                        ' 1, 2, 4 and 32 are the ReadOnly, Hidden, System and Archive values. The
-                        ' check stops a set bit from being added again and carrying into the next
-                        ' flag; for example, 1 + 1 would give 2 (Hidden).
-                        If CBool((lAttr And 1) = 0) Then lAttr = lAttr + System.IO.FileAttributes.ReadOnly
+                        ' The check stops a set flag from being added again and carrying into the
+                        ' next one; for example, ReadOnly + ReadOnly would give Hidden.
+                        If (lAttr And System.IO.FileAttributes.ReadOnly) = 0 Then lAttr = lAttr + System.IO.FileAttributes.ReadOnly
                         ' The attribute is named in the message even when it was already set.
                         sMsgText = sMsgText & "ReadOnly,"
                     End If
                     If Data(4) = "1" Then
-                        If CBool((lAttr And 2) = 0) Then lAttr = lAttr + System.IO.FileAttributes.Hidden
+                        If (lAttr And System.IO.FileAttributes.Hidden) = 0 Then lAttr = lAttr + System.IO.FileAttributes.Hidden
                         sMsgText = sMsgText & "Hidden,"
                     End If
                     If Data(5) = "1" Then
-                        If CBool((lAttr And 4) = 0) Then lAttr = lAttr + System.IO.FileAttributes.System
+                        If (lAttr And System.IO.FileAttributes.System) = 0 Then lAttr = lAttr + System.IO.FileAttributes.System
                         sMsgText = sMsgText & "System,"
                     End If
                     If Data(6) = "1" Then
-                        If CBool((lAttr And 32) = 0) Then lAttr = lAttr + System.IO.FileAttributes.Archive
+                        If (lAttr And System.IO.FileAttributes.Archive) = 0 Then lAttr = lAttr + System.IO.FileAttributes.Archive
                         sMsgText = sMsgText & "Archive"
                     End If
 
