@@ -8,7 +8,7 @@ Imports esmiSECghiXXOHjvrI
 Partial Public Class frmCommandXMLexport
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Declare Function ReleaseOdbcEnv Lib "odbc32.dll" Alias "SQLFreeEnv" (ByVal henv As IntPtr) As Int16
+    Private Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal henv As IntPtr) As Int16
 
     Private Sub LoadDSN()
 
@@ -52,7 +52,7 @@ Partial Public Class frmCommandXMLexport
 
         Loop Until ReturnCode <> SQL_SUCCESS
 
-        ReleaseOdbcEnv(henv)
+        SQLFreeEnv(henv)
 
     End Sub
 
