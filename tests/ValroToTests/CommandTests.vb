@@ -18,10 +18,10 @@ Public Class CommandTests
     Public Sub ExportTable_WritesTheRowsOfTheOdbcTableToTheFile(ByVal dsn As String)
         Using con As New OdbcConnection("DSN=" & dsn & ";UID=workflows;PWD=workflows;")
             con.Open()
-            Call New OdbcCommand("DROP TABLE IF EXISTS export16", con).ExecuteNonQuery()
-            Call New OdbcCommand("CREATE TABLE export16 (id INT, name VARCHAR(10))", con).ExecuteNonQuery()
+            Call New OdbcCommand("DROP TABLE IF EXISTS exportrows", con).ExecuteNonQuery()
+            Call New OdbcCommand("CREATE TABLE exportrows (id INT, name VARCHAR(10))", con).ExecuteNonQuery()
             For Each row As String() In {({"1", "one"}), ({"2", "two"})}
-                Dim insert As New OdbcCommand("INSERT INTO export16 VALUES (?, ?)", con)
+                Dim insert As New OdbcCommand("INSERT INTO exportrows VALUES (?, ?)", con)
                 insert.Parameters.AddWithValue("id", CInt(row(0)))
                 insert.Parameters.AddWithValue("name", row(1))
                 insert.ExecuteNonQuery()
@@ -32,7 +32,7 @@ Public Class CommandTests
                                                               Ctl(f, "txtODBCusername").Text = "workflows"
                                                               Ctl(f, "txtODBCpassword").Text = "workflows"
                                                               Ctl(f, "txtODBCdatabase").Text = "workflows"
-                                                              Ctl(f, "cmbTable").Text = "export16"
+                                                              Ctl(f, "cmbTable").Text = "exportrows"
                                                               Ctl(f, "txtDelimiter").Text = ";"
                                                               Ctl(f, "txtOutputFile").Text = dir & "/out.txt"
                                                           End Sub)
@@ -46,9 +46,9 @@ Public Class CommandTests
     Public Sub ExportTable_WritesTheRowsOfAQueryWithACreatedAtColumn()
         Using con As New OdbcConnection("DSN=WorkflowMariaDB;UID=workflows;PWD=workflows;")
             con.Open()
-            Call New OdbcCommand("DROP TABLE IF EXISTS export48", con).ExecuteNonQuery()
-            Call New OdbcCommand("CREATE TABLE export48 (id INT, CREATED_AT VARCHAR(10))", con).ExecuteNonQuery()
-            Call New OdbcCommand("INSERT INTO export48 VALUES (1, 'monday'), (2, 'tuesday')", con).ExecuteNonQuery()
+            Call New OdbcCommand("DROP TABLE IF EXISTS exportcreated", con).ExecuteNonQuery()
+            Call New OdbcCommand("CREATE TABLE exportcreated (id INT, CREATED_AT VARCHAR(10))", con).ExecuteNonQuery()
+            Call New OdbcCommand("INSERT INTO exportcreated VALUES (1, 'monday'), (2, 'tuesday')", con).ExecuteNonQuery()
         End Using
         Dim data As String = Setup(p, "ExportTable", "", Sub(f)
                                                               Ctl(f, "cmbDSN").Text = "WorkflowMariaDB"
@@ -56,7 +56,7 @@ Public Class CommandTests
                                                               Ctl(f, "txtODBCpassword").Text = "workflows"
                                                               Ctl(f, "txtODBCdatabase").Text = "workflows"
                                                               CType(Ctl(f, "chkUseQuery"), CheckBox).Checked = True
-                                                              Ctl(f, "rtQuery").Text = "SELECT id, CREATED_AT FROM export48 ORDER BY id"
+                                                              Ctl(f, "rtQuery").Text = "SELECT id, CREATED_AT FROM exportcreated ORDER BY id"
                                                               Ctl(f, "txtDelimiter").Text = ";"
                                                               Ctl(f, "txtOutputFile").Text = dir & "/out.txt"
                                                           End Sub)
