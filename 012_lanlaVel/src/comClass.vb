@@ -155,10 +155,10 @@ Public Class comClass
     Public ReadOnly Property ErrorList() As String
         Get
             Dim results As String = ""
-            For Each abc As clsErrorList In gErrorList
+            For Each objError As clsErrorList In gErrorList
                 ' Each entry ends in "}|{" and its six fields are joined with "]|[", as the daemon
                 ' splits them; with no errors the result is an empty string.
-                results = results & abc.Command & "]|[" & abc.ErrorID & "]|[" & abc.ErrorMessage & "]|[" & abc.Logfile & "]|[" & abc.Timestamp & "]|[" & abc.WorkflowName & "}|{"
+                results = results & objError.Command & "]|[" & objError.ErrorID & "]|[" & objError.ErrorMessage & "]|[" & objError.Logfile & "]|[" & objError.Timestamp & "]|[" & objError.WorkflowName & "}|{"
             Next
             Return results
         End Get
@@ -377,7 +377,7 @@ Public Class comClass
         'PARAMETER: strVarlist consist of variable pairs that seperate variable and variablegroup.
         'This funktion is typically used in the structure for storing used variables. It creates a Collection that shall be used by other functionalities to list available variables.
         Dim varData() As String
-        Dim varACR As New clsVariable
+        Dim varItem As New clsVariable
         Dim varArray() As String
         Dim i As Integer
 
@@ -385,15 +385,15 @@ Public Class comClass
         If strVarList = "" Then Exit Sub
         varArray = Split(strVarList, "]|[", , CompareMethod.Text)
         For i = 0 To varArray.Length - 1
-            Dim q = varArray(i)
-            If q = "" Then Continue For
+            Dim strEntry = varArray(i)
+            If strEntry = "" Then Continue For
             ' Format is "name]~[group]|[name]~[group", as the manager sends it. Each non-empty
             ' entry must contain "]~[" or varData(1) throws.
-            varData = Split(q, "]~[", , CompareMethod.Text)
-            varACR = New clsVariable
-            varACR.varName = varData(0)
-            varACR.varGroup = varData(1)
-            gVariables.Add(varACR)
+            varData = Split(strEntry, "]~[", , CompareMethod.Text)
+            varItem = New clsVariable
+            varItem.varName = varData(0)
+            varItem.varGroup = varData(1)
+            gVariables.Add(varItem)
         Next
     End Sub
 
@@ -410,11 +410,11 @@ Public Class comClass
         If strVarList = "" Then Exit Sub
         varArray = Split(strVarList, "]|[", , CompareMethod.Text)
         For i = 0 To varArray.Length - 1
-            Dim q = varArray(i)
-            If q = "" Then Continue For
+            Dim strEntry = varArray(i)
+            If strEntry = "" Then Continue For
             ' As in SetVariables, each entry still needs a "]~[" part followed by a group, not a
             ' bare variable name.
-            varData = Split(q, "]~[", , CompareMethod.Text)
+            varData = Split(strEntry, "]~[", , CompareMethod.Text)
             varshared = New clsVariable
             varshared.varName = varData(0)
             varshared.varGroup = varData(1)
@@ -527,7 +527,7 @@ Public Class comClass
         'DESCRIPTION: Sets the Data in ed and Form environment for RTE
         ' Starts as a plain form so Dispose below has an object when no name matches. In that
         ' case no dialog is shown and SetupCanceled stays False.
-        Dim dummy As New KryptonForm
+        Dim frm As New KryptonForm
         Try
 
             If CommandData <> "" Then
@@ -541,73 +541,73 @@ Public Class comClass
 
             lSetupCanceled = False
             ' Matching ignores case, so every name tested below must be written in upper case.
-            Dim q = PluginName.ToUpper
-            If q = "RCP" Then
-                dummy.Dispose()
-                dummy = New frmCommandRCP
+            Dim strCommand = PluginName.ToUpper
+            If strCommand = "RCP" Then
+                frm.Dispose()
+                frm = New frmCommandRCP
                 ' Any result other than OK, including closing the window, counts as canceled.
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
-            ElseIf q = "REXEC" Then
-                dummy.Dispose()
-                dummy = New frmCommandREXEC
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ElseIf strCommand = "REXEC" Then
+                frm.Dispose()
+                frm = New frmCommandREXEC
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
-            ElseIf q = "RSH" Then
-                dummy.Dispose()
-                dummy = New frmCommandRSH
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ElseIf strCommand = "RSH" Then
+                frm.Dispose()
+                frm = New frmCommandRSH
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
-            ElseIf q = "IMAPRECEIVEMAIL" Then
-                dummy.Dispose()
-                dummy = New frmCommandIMAPreceiveMail
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ElseIf strCommand = "IMAPRECEIVEMAIL" Then
+                frm.Dispose()
+                frm = New frmCommandIMAPreceiveMail
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
-            ElseIf q = "TFTPDOWNLOAD" Then
-                dummy.Dispose()
-                dummy = New frmCommandTFTPdownload
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Else
-                    lSetupCanceled = True
-                End If
-
-            ElseIf q = "TFTPUPLOAD" Then
-                dummy.Dispose()
-                dummy = New frmCommandTFTPupload
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ElseIf strCommand = "TFTPDOWNLOAD" Then
+                frm.Dispose()
+                frm = New frmCommandTFTPdownload
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
 
-            ElseIf q = "POPRECEIVEMAIL" Then
-                dummy.Dispose()
-                dummy = New frmCommandPOPreceiveMail
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ElseIf strCommand = "TFTPUPLOAD" Then
+                frm.Dispose()
+                frm = New frmCommandTFTPupload
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
 
-            ElseIf q = "GETURL" Then
-                dummy.Dispose()
-                dummy = New frmCommandGetURL
-                If dummy.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ElseIf strCommand = "POPRECEIVEMAIL" Then
+                frm.Dispose()
+                frm = New frmCommandPOPreceiveMail
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Else
+                    lSetupCanceled = True
+                End If
+
+            ElseIf strCommand = "GETURL" Then
+                frm.Dispose()
+                frm = New frmCommandGetURL
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Else
                     lSetupCanceled = True
                 End If
 
             End If
-            dummy.Dispose()
+            frm.Dispose()
 
         Catch ex As Exception
-            If dummy IsNot Nothing Then dummy.Dispose()
+            If frm IsNot Nothing Then frm.Dispose()
             MessageBox.Show(ex.Message, "Module Plug-In Properties", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -629,23 +629,23 @@ Public Class comClass
             gErrorCounter = 0                                               'Number of Errors
             gErrorList = New Collection                                     'remove old List of Errors
 
-            Dim q = PluginName.ToUpper
-            If q = "RCP" Then
+            Dim strCommand = PluginName.ToUpper
+            If strCommand = "RCP" Then
                 RunRCP(Data, DataOrg)
-            ElseIf q = "REXEC" Then
+            ElseIf strCommand = "REXEC" Then
                 RunREXEC(Data, DataOrg)
-            ElseIf q = "RSH" Then
+            ElseIf strCommand = "RSH" Then
                 RunRSH(Data, DataOrg)
-            ElseIf q = "IMAPRECEIVEMAIL" Then
+            ElseIf strCommand = "IMAPRECEIVEMAIL" Then
                 RunIMAPreceiveMail(Data, DataOrg)
-            ElseIf q = "TFTPDOWNLOAD" Then
+            ElseIf strCommand = "TFTPDOWNLOAD" Then
                 RunTFTPdownload(Data, DataOrg)
-            ElseIf q = "TFTPUPLOAD" Then
+            ElseIf strCommand = "TFTPUPLOAD" Then
                 RunTFTPupload(Data, DataOrg)
-            ElseIf q = "POPRECEIVEMAIL" Then
+            ElseIf strCommand = "POPRECEIVEMAIL" Then
                 RunPOPreceiveMail(Data, DataOrg)
 
-            ElseIf q = "GETURL" Then
+            ElseIf strCommand = "GETURL" Then
                 RunGetURL(Data, DataOrg)
 
             Else
