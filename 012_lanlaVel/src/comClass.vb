@@ -245,15 +245,13 @@ Public Class comClass
     Public ReadOnly Property SetupData() As String
         Get
             Dim SetupString As String
-            Dim tmpData As String
             Dim i As Integer
 
             SetupString = ""
             ' Once PropertiesTrial has run, gData holds MAXDATA+1 entries, so the string carries
             ' that many fields, with Nothing entries becoming empty text.
             For i = 0 To gData.Length - 1
-                tmpData = gData(i)
-                SetupString = SetupString & tmpData & "]|["
+                SetupString = SetupString & gData(i) & "]|["
             Next
 
             If SetupString <> "" Then SetupString = SetupString.Substring(0, SetupString.Length - 3)
