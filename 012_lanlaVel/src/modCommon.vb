@@ -61,18 +61,18 @@ Partial Module modCommon
         ' An empty message is dropped before any error counting, alert matching or web monitor
         ' write.
         If strMessage = "" Then Exit Sub
-        Dim strIcon As String
+        Dim strStage As String
         Dim strStatus As String = ""
         Dim strLogStatus As String = ""
-        Dim bDoadditionaLogging As Boolean = False
+        Dim bTriggerMatched As Boolean = False
         Dim strTrigger As String = ""
         Dim strLogDir As String = ""
         Dim strTimeStamp As String = ""
         Dim strLastLogString As String = ""
         Dim ACrequest As clsTrigger
-        ' strIcon names the current stage so the event log entry shows where an exception
+        ' strStage names the current stage so the event log entry shows where an exception
         ' happened.
-        strIcon = "Start"
+        strStage = "Start"
         Try
             Select Case mStatus
                 Case LogMessageEnum.eNormal
@@ -109,25 +109,25 @@ Partial Module modCommon
             strTimeStamp = strLastLogString & "." & gLogTime.ToString.PadLeft(2, "0"c)
 
             If bDoLog Then
-                strIcon = "Log directory"
+                strStage = "Log directory"
                 ' One folder per instance and day, e.g. instance "3" gives
                 ' "<gLogDir>\03-yyyyMMdd".
                 strLogDir = gLogDir & "\" & gInstance.PadLeft(2, "0"c) & "-" & Now.Year.ToString & Now.Month.ToString.PadLeft(2, "0"c) & Now.Day.ToString.PadLeft(2, "0"c)
-                strIcon = "Error list"
+                strStage = "Error list"
 
                 If gCollectErrors Then
                     If mStatus = LogMessageEnum.eError Then
-                        Dim ErrorList1 As New clsErrorList
-                        ErrorList1.Command = gCommandName
-                        ErrorList1.Timestamp = strTimeStamp
-                        ErrorList1.ErrorID = gErrorCounter
-                        ErrorList1.ErrorMessage = strMessage
-                        ErrorList1.WorkflowName = gWorkflowName
-                        ErrorList1.Logfile = strLogDir & ": " & strLogStatus
-                        gErrorList.Add(ErrorList1)
+                        Dim objError As New clsErrorList
+                        objError.Command = gCommandName
+                        objError.Timestamp = strTimeStamp
+                        objError.ErrorID = gErrorCounter
+                        objError.ErrorMessage = strMessage
+                        objError.WorkflowName = gWorkflowName
+                        objError.Logfile = strLogDir & ": " & strLogStatus
+                        gErrorList.Add(objError)
                     End If
                 End If
-                strIcon = "ACR"
+                strStage = "ACR"
 
                 If gACR Then
 
@@ -140,19 +140,19 @@ Partial Module modCommon
                             If Regex.IsMatch(strMessage, ACrequest.varTrigger) Then
                                 strMessage = strMessage & " " & "[" & ACrequest.varTrigger & "]" & ": " & ACrequest.varDescription
                                 strTrigger = ACrequest.varTrigger & "-" & ACrequest.varDescription
-                                bDoadditionaLogging = True
+                                bTriggerMatched = True
                             End If
                         Next 'GetACRtrigger
                     End If
                 End If
-                strIcon = "Log file"
+                strStage = "Log file"
 
                 If gEnableLogging Then
 
                     ' Each CRLF-separated line becomes its own log record with the same timestamp
                     ' prefix. Blank lines are not written.
-                    Dim ff As String() = Split(strMessage, vbCrLf, -1, CompareMethod.Text)
-                    Dim LogWriter1 As StreamWriter
+                    Dim strLines As String() = Split(strMessage, vbCrLf, -1, CompareMethod.Text)
+                    Dim sumLogWriter As StreamWriter
                     Dim line As String
                     If Not Directory.Exists(strLogDir) Then
                         Directory.CreateDirectory(strLogDir)
@@ -160,23 +160,23 @@ Partial Module modCommon
                     ' The summary file is shared by all workflows of this instance and is opened
                     ' in append mode.
                     wfAllLog = gLogDir & "\" & gInstance.PadLeft(2, "0"c) & "-Sum.txt"
-                    LogWriter1 = New StreamWriter(wfAllLog, True, System.Text.Encoding.Default)
-                    Using LogWriter1
+                    sumLogWriter = New StreamWriter(wfAllLog, True, System.Text.Encoding.Default)
+                    Using sumLogWriter
                         wfLog = strLogDir & "\" & strLogStatus
-                        Dim LogWriter2 As StreamWriter = New StreamWriter(wfLog, True, System.Text.Encoding.Default)
-                        Using LogWriter2
+                        Dim workflowLogWriter As StreamWriter = New StreamWriter(wfLog, True, System.Text.Encoding.Default)
+                        Using workflowLogWriter
                             ' Without gLogAll the summary writer is closed at once, though opening
                             ' it still creates the file. The Using block then disposes the closed
                             ' writer again.
                             If Not gLogAll Then
-                                LogWriter1.Close()
+                                sumLogWriter.Close()
                             End If
-                            For Each line In ff
+                            For Each line In strLines
                                 line = line.Replace(vbCrLf, "")
                                 If line.Trim <> "" Then
-                                    LogWriter2.WriteLine("[" & strTimeStamp & "] " & vbTab & strStatus & vbTab & gWorkflowID.PadLeft(3, "0"c) & vbTab & line)
+                                    workflowLogWriter.WriteLine("[" & strTimeStamp & "] " & vbTab & strStatus & vbTab & gWorkflowID.PadLeft(3, "0"c) & vbTab & line)
                                     If gLogAll Then
-                                        LogWriter1.WriteLine("[" & strTimeStamp & "] " & vbTab & strStatus & vbTab & gWorkflowID.PadLeft(3, "0"c) & vbTab & line)
+                                        sumLogWriter.WriteLine("[" & strTimeStamp & "] " & vbTab & strStatus & vbTab & gWorkflowID.PadLeft(3, "0"c) & vbTab & line)
                                     End If
                                 End If
                                 ' The counter advances for every split line, blank ones included,
@@ -186,8 +186,8 @@ Partial Module modCommon
                                 strTimeStamp = strLastLogString & "." & gLogTime.ToString.PadLeft(2, "0"c)
                             Next
 
-                        End Using 'LogWriter2
-                    End Using 'LogWriter1
+                        End Using 'workflowLogWriter
+                    End Using 'sumLogWriter
 
                     ' Database logging only runs when file logging is on. It stores the whole
                     ' message under the millisecond timestamp without the counter suffix.
@@ -206,13 +206,13 @@ Partial Module modCommon
 
             ' The alert client starts at most once per message. It starts after the file, database
             ' and web writes, so those already hold the appended trigger text.
-            If bDoadditionaLogging Then
+            If bTriggerMatched Then
                 TriggerACR(strTrigger)
             End If
         Catch e As Exception
             ' Failures go to the event log instead of LogMessage, so a broken log directory or
             ' database cannot recurse back into this method.
-            LogEvent("In LogMessage: " & strIcon & vbCrLf & "Plugin: " & gCommandName & vbCrLf & e.Message, EventLogEntryType.Error)
+            LogEvent("In LogMessage: " & strStage & vbCrLf & "Plugin: " & gCommandName & vbCrLf & e.Message, EventLogEntryType.Error)
         End Try
     End Sub
 
