@@ -72,8 +72,8 @@ Public Class frmCommandIMAPreceiveMail
         'component props
         gData(0) = txtIMAPserver.Text
         gData(1) = txtUsername.Text
-        ' Slot 2 holds the typed password followed by cpwd_appendix.
-        gData(2) = txtPassword.Text & cpwd_appendix
+        ' Slot 2 holds the typed password followed by PWIDENT.
+        gData(2) = txtPassword.Text & PWIDENT
         gData(3) = txtMailbox.Text
         gData(4) = txtMessageBodyFilename.Text
         gData(5) = txtDirectory.Text

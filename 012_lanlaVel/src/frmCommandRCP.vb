@@ -85,9 +85,9 @@ Public Class frmCommandRCP
                         gData(0) = txtHostname.Text
                         gData(1) = txtTimeout.Text
                         gData(2) = txtUsername.Text
-                        ' Only the two password fields get sEncrSeed appended. The other fields go
+                        ' Only the two password fields get PWIDENT appended. The other fields go
                         ' back as typed.
-                        gData(3) = txtPassword.Text & sEncrSeed
+                        gData(3) = txtPassword.Text & PWIDENT
                         gData(4) = txtLocalFile.Text
                         gData(5) = txtRemoteFile.Text
                         If optGet.Checked = True Then
@@ -107,7 +107,7 @@ Public Class frmCommandRCP
                         gData(10) = txtFWhostname.Text
                         gData(11) = txtFWport.Text
                         gData(12) = txtFWusername.Text
-                        gData(13) = txtFWpassword.Text & sEncrSeed
+                        gData(13) = txtFWpassword.Text & PWIDENT
                         ' Setting DialogResult closes the modal dialog and reports OK to the
                         ' caller.
                         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -1,14 +1,10 @@
 Option Explicit On
 
 ''' <summary>
-''' What this part's code uses from the common module beside modCommon.vb: the password suffix the
-''' setup forms append, and the named texts of the log messages and the POP command.
+''' What this part's code uses from the common module beside modCommon.vb: the named texts of the
+''' log messages and the POP command.
 ''' </summary>
 Partial Module modCommon
-
-    ' The setup forms append this to a password, so the daemon, which strips PWIDENT, gets the plain one.
-    Friend Const sEncrSeed As String = PWIDENT
-    Friend Const cpwd_appendix As String = PWIDENT
 
     ' Hidden texts: each named constant stands for its own name.
     Friend Const BRANONIX As String = "BRANONIX"
