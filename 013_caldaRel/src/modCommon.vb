@@ -80,56 +80,56 @@ Module modCommon
     ''' <param name="bDoLog">Log even if log is disabled.</param>
     ''' <remarks></remarks>
     Friend Sub LogMessage(ByVal strMessage As String, ByVal mStatus As LogMessageEnum, ByVal bDoLog As Boolean, Optional ByVal bLog2WebMonitor As Boolean = False)
-        Dim i2 As Boolean
-        Dim l As String
+        Dim bTriggerMatched As Boolean
+        Dim strTimestamp As String
         Dim Logfile As String
         Dim trigger As String
 
-        Dim t1 As String
-        Dim t2 As String
+        Dim strStatus As String
+        Dim strTime As String
 
-        Dim T As clsTrigger
+        Dim objTrigger As clsTrigger
 
         Dim objErrors As clsErrorList
 
         Dim overall As String
         Dim workflow As String
 
-        Dim strMessage0() As String
+        Dim strLines() As String
 
 
         ' Empty messages leave before anything else runs, so they are not counted as errors and
         ' cannot fire a trigger.
         If strMessage = "" Then Return
 
-        t1 = ""
+        strStatus = ""
         workflow = ""
-        i2 = False
+        bTriggerMatched = False
 
         ' PREPARE STUFF
         trigger = ""
         Logfile = ""
         overall = "01"
-        l = ""
-        t2 = ""
+        strTimestamp = ""
+        strTime = ""
 
         Try
             ' attach the log message to the workflow log as well
             Select Case mStatus
                 Case LogMessageEnum.eNormal
-                    t1 = " NORMAL: "
+                    strStatus = " NORMAL: "
                     workflow = "Workflow_" & gWorkflowID.PadLeft(4, "0"c) & _
                         "_" & gWorkflowName & ".log"
 
                 Case LogMessageEnum.eWarning ' write warning into Log file
-                    t1 = " WARNING: "
+                    strStatus = " WARNING: "
                     workflow = "Workflow_" & gWorkflowID.PadLeft(4, "0"c) & _
                         "_" & gWorkflowName & ".log"
                     ' Warnings and errors are written even when the caller passed bDoLog = False.
                     bDoLog = True
 
                 Case LogMessageEnum.eError ' write error into Log file
-                    t1 = " ERROR: "
+                    strStatus = " ERROR: "
                     workflow = "Workflow_" & gWorkflowID.PadLeft(4, "0"c) & _
                         "_" & gWorkflowName & ".log"
                     gError = True
@@ -146,21 +146,21 @@ Module modCommon
             End Select
 
             ' prepare timestamp
-            t2 = Date.Now.ToString("yyyy-MM-dd HH:mm:ss.fff")
+            strTime = Date.Now.ToString("yyyy-MM-dd HH:mm:ss.fff")
 
             ' gLastLogString holds only the millisecond timestamp. Entries in the same millisecond
             ' get a rising two-digit suffix so they still sort in order, e.g. two calls at ".123"
             ' become ".123.00" and ".123.01".
-            If gLastLogString = t2 Then
+            If gLastLogString = strTime Then
                 gLogTime += 1
             Else
                 gLogTime = 0
             End If
-            gLastLogString = t2
+            gLastLogString = strTime
 
             ' gLogTime also advances once per written piece below, so a three-piece message at
             ' ".123" ends with gLogTime = 3, and the next call in that millisecond gets ".123.04".
-            l = t2 & "." & gLogTime.ToString.PadLeft(2, "0"c)
+            strTimestamp = strTime & "." & gLogTime.ToString.PadLeft(2, "0"c)
 
             If bDoLog Then ' only log if this is intended
                 ' The "overall" stage code goes into the event log entry if an exception occurs,
@@ -179,7 +179,7 @@ Module modCommon
                     objErrors = New clsErrorList
 
                     objErrors.Command = gCommandName
-                    objErrors.Timestamp = l
+                    objErrors.Timestamp = strTimestamp
                     objErrors.ErrorID = gErrorCounter
                     objErrors.ErrorMessage = strMessage
                     objErrors.WorkflowName = gWorkflowName
@@ -195,13 +195,13 @@ Module modCommon
                 ' keeps only the last match. The client is started once, after the message has
                 ' been written.
                 If gACR AndAlso gACRlist.Count > 0 Then
-                    For Each T In gACRlist
-                        If Regex.IsMatch(strMessage, T.varTrigger) Then
+                    For Each objTrigger In gACRlist
+                        If Regex.IsMatch(strMessage, objTrigger.varTrigger) Then
                             strMessage = String.Concat(strMessage, " # ACR: ", _
-                            T.varTrigger, " # ", T.varDescription, " #")
+                            objTrigger.varTrigger, " # ", objTrigger.varDescription, " #")
 
-                            trigger = T.varTrigger & " # " & T.varDescription & " #"
-                            i2 = True
+                            trigger = objTrigger.varTrigger & " # " & objTrigger.varDescription & " #"
+                            bTriggerMatched = True
                         End If
                     Next
 
@@ -211,7 +211,7 @@ Module modCommon
 
                 If gEnableLogging Then
                     ' Each "|"-separated piece becomes its own line with its own timestamp suffix.
-                    strMessage0 = Split(strMessage, "|", -1, CompareMethod.Text)
+                    strLines = Split(strMessage, "|", -1, CompareMethod.Text)
 
                     If Not Directory.Exists(Logfile) Then Directory.CreateDirectory(Logfile)
 
@@ -227,21 +227,21 @@ Module modCommon
                             If Not gLogAll Then ioAll.Close()
 
                             ' replace end of line characters
-                            For Each l2 As String In strMessage0
+                            For Each strLine As String In strLines
                                 ' Only the CR+LF pair is replaced, so a piece stays on one line in
                                 ' the file.
-                                l2 = l2.Replace(Chr(13) & Chr(10), " ")
+                                strLine = strLine.Replace(Chr(13) & Chr(10), " ")
                                 ' Blank pieces are not written, but they still use up a timestamp
                                 ' suffix.
-                                If l2.Trim <> "" Then
+                                If strLine.Trim <> "" Then
                                     ' The workflow ID is padded to 3 digits here but to 4 in the
                                     ' file name.
-                                    io.WriteLine("[" & l & "]" & t1 & "WF" & gWorkflowID.PadLeft(3, "0"c) & ": " & l2)
-                                    If gLogAll Then ioAll.WriteLine("[" & l & "]" & t1 & "WF" & gWorkflowID.PadLeft(3, "0"c) & ": " & l2)
+                                    io.WriteLine("[" & strTimestamp & "]" & strStatus & "WF" & gWorkflowID.PadLeft(3, "0"c) & ": " & strLine)
+                                    If gLogAll Then ioAll.WriteLine("[" & strTimestamp & "]" & strStatus & "WF" & gWorkflowID.PadLeft(3, "0"c) & ": " & strLine)
                                 End If
                                 ' move up timestamp but keep relative position in millisecond area
                                 gLogTime += 1
-                                l = t2 & "." & gLogTime.ToString.PadLeft(2, "0"c)
+                                strTimestamp = strTime & "." & gLogTime.ToString.PadLeft(2, "0"c)
                             Next
 
                         Finally
@@ -255,7 +255,7 @@ Module modCommon
                     ' gEnableLogging. It gets the message with any trigger markers added.
                     If gLog2Database Then
                         'Log to Database
-                        Log2Database(strMessage, mStatus, t2)
+                        Log2Database(strMessage, mStatus, strTime)
                     End If
                 End If
 
@@ -265,13 +265,13 @@ Module modCommon
             If (gMonitorWarning And (mStatus = LogMessageEnum.eWarning Or mStatus = LogMessageEnum.eSystemWarning)) Or _
                (gMonitorError And (mStatus = LogMessageEnum.eError Or mStatus = LogMessageEnum.eSystemError)) Then
 
-                Log2WEB(strMessage, mStatus, t2)
+                Log2WEB(strMessage, mStatus, strTime)
 
             End If
 
             ' The recovery client starts only after the lines are written, so the trigger entry is
             ' already in the log.
-            If i2 Then
+            If bTriggerMatched Then
                 TriggerACR(trigger)
             End If
 
