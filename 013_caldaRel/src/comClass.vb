@@ -121,9 +121,9 @@ Imports ComponentFactory.Krypton.Toolkit
 	
 	Public Sub SetACRlist(ByVal strVarlist As String)
 		Dim trigger() As String
-		Dim strTmp As clsTrigger
-		Dim z As Integer
-		Dim tmp() As String
+		Dim objTrigger As clsTrigger
+		Dim i As Integer
+		Dim strArr() As String
 		
 		' VAR//DESC
 		
@@ -133,18 +133,18 @@ Imports ComponentFactory.Krypton.Toolkit
 		' Entries are split on gVar2, then each into variable and description on gVar. An entry
 		' without gVar throws on trigger(1).
 		If strVarlist <> "" Then
-			tmp = Split(strVarlist, gVar2, -1, CompareMethod.Text)
+			strArr = Split(strVarlist, gVar2, -1, CompareMethod.Text)
 			
-			For z = 0 To tmp.Length - 1
-				Dim strItem As String = tmp(z)
+			For i = 0 To strArr.Length - 1
+				Dim strItem As String = strArr(i)
 				
 				If strItem <> "" Then
 					trigger = Split(strItem, gVar, -1, CompareMethod.Text)
-					strTmp = New clsTrigger
+					objTrigger = New clsTrigger
 					
-					strTmp.varTrigger = trigger(0)
-					strTmp.varDescription = trigger(1)
-					gACRlist.Add(strTmp)
+					objTrigger.varTrigger = trigger(0)
+					objTrigger.varDescription = trigger(1)
+					gACRlist.Add(objTrigger)
 				End If
 				
 			Next 
@@ -170,16 +170,16 @@ Imports ComponentFactory.Krypton.Toolkit
 	
 	Public ReadOnly Property ErrorList() As String
 		Get
-			Dim strerrtmp As clsErrorList
-			Dim files As String = ""
+			Dim objError As clsErrorList
+			Dim strErrors As String = ""
 			
-			For Each strerrtmp In gErrorList
+			For Each objError In gErrorList
 				' Each entry ends in "}|{" and its six fields are joined with "]|[", as the daemon
 				' splits them.
-				files = files & strerrtmp.Command & "]|[" & strerrtmp.ErrorID & "]|[" & strerrtmp.ErrorMessage & "]|[" & strerrtmp.Logfile & "]|[" & strerrtmp.Timestamp & "]|[" & strerrtmp.WorkflowName & "}|{"
+				strErrors = strErrors & objError.Command & "]|[" & objError.ErrorID & "]|[" & objError.ErrorMessage & "]|[" & objError.Logfile & "]|[" & objError.Timestamp & "]|[" & objError.WorkflowName & "}|{"
 			Next
 			
-			ErrorList = files
+			ErrorList = strErrors
 		End Get
 	End Property
 	
@@ -377,7 +377,7 @@ Imports ComponentFactory.Krypton.Toolkit
 		End Get
 	End Property
 	Public Sub SetVariables(ByVal strVarList As String)
-		Dim tmp As String
+		Dim strItem As String
 		Dim i As Integer
 		Dim strArr() As String
 		Dim varItem As New clsVariable
@@ -392,11 +392,11 @@ Imports ComponentFactory.Krypton.Toolkit
 		
 		For i = 0 To strArr.Length - 1
 			
-			tmp = strArr(i)
-			If tmp <> "" Then
+			strItem = strArr(i)
+			If strItem <> "" Then
 				
 				' Each entry needs a gCMD2 separator between name and group, or varTmp(1) throws.
-				Dim varTmp() As String = Split(tmp, gCMD2, -1, CompareMethod.Text)
+				Dim varTmp() As String = Split(strItem, gCMD2, -1, CompareMethod.Text)
 				varItem = New clsVariable
 				With varItem
 					.varName = varTmp(0)
