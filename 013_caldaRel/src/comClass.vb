@@ -257,14 +257,12 @@ Imports ComponentFactory.Krypton.Toolkit
 	Public ReadOnly Property SetupData() As String
 		Get
 			Dim strTmp As String
-			Dim strResult() As String
 			Dim i As String
 			
 			If 1 = 1 Then
 				strTmp = ""
-				strResult = gData
 				
-				For	Each  i In  strResult
+				For	Each  i In  gData
 					strTmp = strTmp & i & gCMD
 				Next i
 				
