@@ -149,10 +149,10 @@ Public Class comClass
 
             'Splits the variable and its value
             Dim varDetail() As String = Split(Arg, "]~[", -1, CompareMethod.Text)
-            Dim d As New clsTrigger()
-            d.varTrigger = varDetail(0)
-            d.varDescription = varDetail(1)
-            gACRlist.Add(d)
+            Dim objTrigger As New clsTrigger()
+            objTrigger.varTrigger = varDetail(0)
+            objTrigger.varDescription = varDetail(1)
+            gACRlist.Add(objTrigger)
 
 
 skipARG:
@@ -174,15 +174,15 @@ skipARG:
     End Property
     Public ReadOnly Property ErrorList() As String
         Get
-            Dim sb As String = ""
+            Dim strErrors As String = ""
 
             ' Produces one record per error, ending in "}|{", with "]|["-separated fields in the
             ' order Command, ErrorID, ErrorMessage, Logfile, Timestamp, WorkflowName. An empty
             ' list gives "".
             For Each errorObject As clsErrorList In gErrorList
-                sb &= errorObject.Command & "]|[" & errorObject.ErrorID & "]|[" & errorObject.ErrorMessage & "]|[" & errorObject.Logfile & "]|[" & errorObject.Timestamp & "]|[" & errorObject.WorkflowName & "}|{"
+                strErrors &= errorObject.Command & "]|[" & errorObject.ErrorID & "]|[" & errorObject.ErrorMessage & "]|[" & errorObject.Logfile & "]|[" & errorObject.Timestamp & "]|[" & errorObject.WorkflowName & "}|{"
             Next
-            Return sb
+            Return strErrors
         End Get
 
     End Property
@@ -365,7 +365,7 @@ skipARG:
 
         Dim ArgArr() As String
 
-        Dim d As New clsVariable()
+        Dim varItem As New clsVariable()
 
         'Resets the collection
         gVariables = New Collection
@@ -385,10 +385,10 @@ skipARG:
             Dim varDetail() As String = Split(Arg, "]~[", -1, CompareMethod.Text)
             ' A new object is needed on every pass. The collection keeps references, so
             ' reusing one instance would leave every entry holding the last name and group.
-            d = New clsVariable()
-            d.varName = varDetail(0)
-            d.varGroup = varDetail(1)
-            gVariables.Add(d)
+            varItem = New clsVariable()
+            varItem.varName = varDetail(0)
+            varItem.varGroup = varDetail(1)
+            gVariables.Add(varItem)
 
 skipARG:
         Next i
@@ -416,10 +416,10 @@ skipARG:
 
             'Splits the variable and its value
             Dim varDetail() As String = Split(Arg, "]~[", -1, CompareMethod.Text)
-            Dim d As New clsVariable
-            d.varName = varDetail(0)
-            d.varGroup = varDetail(1)
-            gVariablesShared.Add(d)
+            Dim varItem As New clsVariable
+            varItem.varName = varDetail(0)
+            varItem.varGroup = varDetail(1)
+            gVariablesShared.Add(varItem)
 
 
 skipARG:
