@@ -159,9 +159,9 @@ Public Class CertificateListForm
         nodeLocation = New TreeNode(location.ToString(), 2, 2)
         nodeLocation.Tag = location
 
-        ' Store name 0 is always tried regardless of its count. Every location that opens
+        ' Store name None is always tried regardless of its count. Every location that opens
         ' therefore gets at least this node, and RemoveStores keeps it.
-        AddStore(nodeLocation, location, CType(0, Briderix.PowerTCP.Ftp.CertificateStoreName))
+        AddStore(nodeLocation, location, Briderix.PowerTCP.Ftp.CertificateStoreName.None)
 
         If (menuOptionsAllNames.Checked) Then
             AddStores(nodeLocation)
@@ -195,18 +195,18 @@ Public Class CertificateListForm
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        AddStore(node, location, CType(5, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(9, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(1, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(12, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(8, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(7, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(4, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(2, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(6, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(3, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(10, Briderix.PowerTCP.Ftp.CertificateStoreName))
-        AddStore(node, location, CType(11, Briderix.PowerTCP.Ftp.CertificateStoreName))
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.Disallowed)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.Trust)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.My)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.Untrusted)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.SmartCardRoot)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.Root)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.CA)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.AddressBook)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.Request)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.AuthRoot)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.TrustedPeople)
+        AddStore(node, location, Briderix.PowerTCP.Ftp.CertificateStoreName.TrustedPublisher)
     End Sub
 
     Private Sub AddStore(ByVal parent As TreeNode, _
@@ -215,8 +215,8 @@ Public Class CertificateListForm
 
         Try
             store = New Briderix.PowerTCP.Ftp.CertificateStore(location, name)
-            ' Empty stores are skipped, except name 0.
-            If store.Count > 0 OrElse name = 0 Then
+            ' Empty stores are skipped, except name None.
+            If store.Count > 0 OrElse name = Briderix.PowerTCP.Ftp.CertificateStoreName.None Then
                 Dim newNode As New TreeNode(name.ToString, 0, 1)
 
                 parent.Nodes.Add(newNode)
@@ -230,10 +230,10 @@ Public Class CertificateListForm
 
     Private Sub RemoveStores(ByVal node As TreeNode)
         Dim i As Integer
-        ' Backwards so removal doesn't shift the indices still to visit. Only the name-0 node
+        ' Backwards so removal doesn't shift the indices still to visit. Only the None node
         ' survives.
         For i = node.Nodes.Count - 1 To 0 Step -1
-            If node.Nodes(i).Text <> CType(0, Briderix.PowerTCP.Ftp.CertificateStoreName).ToString Then
+            If node.Nodes(i).Text <> Briderix.PowerTCP.Ftp.CertificateStoreName.None.ToString Then
                 node.Nodes(i).Remove()
             End If
         Next
