@@ -225,7 +225,7 @@ skipARG:
     End Property
     Public ReadOnly Property Version() As String
         Get
-            Version = CType(System.Reflection.Assembly.GetExecutingAssembly.GetName().Version, System.Version).ToString
+            Version = System.Reflection.Assembly.GetExecutingAssembly.GetName().Version.ToString
         End Get
     End Property
     Public ReadOnly Property ErrorMessage() As String
