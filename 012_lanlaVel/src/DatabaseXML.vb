@@ -155,7 +155,7 @@ Imports System.IO
                     End While
                 End If
             Next
-            With CType((Now.Subtract(initTime)), TimeSpan)
+            With Now.Subtract(initTime)
                 ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
                 lLastTimeDuration = CInt(.TotalMilliseconds)
             End With
@@ -260,7 +260,7 @@ Imports System.IO
                 dbDataset.Tables.Add(lDataTable)
                 lAffectedRecords = lDataTable.Rows.Count
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
-                With CType((Now.Subtract(initTime)), TimeSpan)
+                With Now.Subtract(initTime)
                     lLastTimeDuration = CInt(.TotalMilliseconds)
                 End With
             End If
