@@ -918,8 +918,8 @@ skip2:
     Private Function GetFile(ByVal lFile As clsFileInfo, ByVal LocalDir As String, ByVal KeepDir As String, ByVal Overwrite As String, ByVal TransferMode As String, ByVal AutoDelete As String) As Boolean
         Try
 
-            Dim date1 As DateTime
-            Dim date2 As DateTime
+            Dim dtmStart As DateTime
+            Dim dtmEnd As DateTime
             Dim lngTimeElapsed As Long
             Dim strTransfertime As String
             Dim strRemoteFile As String
@@ -997,10 +997,10 @@ skip2:
             If Not DoCwd(lFile.Directory) Then
                 Return False
             End If
-            date1 = DateTime.Now
+            dtmStart = DateTime.Now
             briderixFTP.Get(strRemoteFile, strLocalFile)
-            date2 = DateTime.Now
-            lngTimeElapsed = DateDiff(DateInterval.Second, date1, date2)
+            dtmEnd = DateTime.Now
+            lngTimeElapsed = DateDiff(DateInterval.Second, dtmStart, dtmEnd)
             If lngTimeElapsed > 0 Then
                 strTransfertime = Int(lFile.FileSize / lngTimeElapsed / 1024).ToString
             Else
@@ -1401,10 +1401,10 @@ skip2:
         Dim res As Invoke
         Dim cmd As String
         Dim pars As String
-        Dim note As String
+        Dim strVarName As String
         Dim errpos As Integer
         Dim imax As Integer
-        Dim s As String
+        Dim strEntry As String
 
         Try
 
@@ -1421,12 +1421,12 @@ skip2:
 
             For errpos = 0 To imax
 
-                s = Split(Data(5), ts(31202), -1, CompareMethod.Text)(errpos)
+                strEntry = Split(Data(5), ts(31202), -1, CompareMethod.Text)(errpos)
 
-                If s = "" Then Continue For
-                cmd = Split(s, ts(31212), -1, CompareMethod.Text)(0)
-                pars = Split(s, ts(31222), -1, CompareMethod.Text)(1)
-                note = Split(Split(DataOrg(5), ts(31232), -1, CompareMethod.Text)(errpos), ts(31242), -1, CompareMethod.Text)(2)
+                If strEntry = "" Then Continue For
+                cmd = Split(strEntry, ts(31212), -1, CompareMethod.Text)(0)
+                pars = Split(strEntry, ts(31222), -1, CompareMethod.Text)(1)
+                strVarName = Split(Split(DataOrg(5), ts(31232), -1, CompareMethod.Text)(errpos), ts(31242), -1, CompareMethod.Text)(2)
 
                 ' Write protocol step
                 If pars = "" Then
@@ -1443,8 +1443,8 @@ skip2:
 
                 Call LogMessage(ts(31400) & res.Response.ToString, LogMessageEnum.eNormal, gAutoLog)
 
-                If note <> "" Then
-                    Save2Variable(note, res.ToString)
+                If strVarName <> "" Then
+                    Save2Variable(strVarName, res.ToString)
                 End If
 
             Next
