@@ -127,18 +127,18 @@ Module modFTPcommon
         Try
 
             If lTrace = True Then
-                Dim strDate As DateTime
+                Dim dtmNow As DateTime
 
                 Dim traceFile As FileStream = New FileStream(lTraceLogfile, FileMode.Append)
                 Dim msg As String
                 If e.Segment.Sent Then
 
-                    strDate = Now
+                    dtmNow = Now
                     ' the password must not end up in the trace file
-                    msg = strDate.ToString & ts(26018) & System.Text.RegularExpressions.Regex.Replace(e.Segment.ToString, "^(PASS\s)[^\r\n]*", "$1********", System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Multiline)
+                    msg = dtmNow.ToString & ts(26018) & System.Text.RegularExpressions.Regex.Replace(e.Segment.ToString, "^(PASS\s)[^\r\n]*", "$1********", System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Multiline)
                 Else
-                    strDate = Now()
-                    msg = strDate.ToString & ts(26030) & e.Segment.ToString
+                    dtmNow = Now()
+                    msg = dtmNow.ToString & ts(26030) & e.Segment.ToString
                 End If
                 traceFile.Write(Encoding.ASCII.GetBytes(msg), 0, msg.Length)
                 traceFile.Close()
