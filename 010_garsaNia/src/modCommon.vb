@@ -264,7 +264,7 @@ Module modCommon
                 If gEnableLogging Then                              ' if gEnableLogging is enabled (<logging><file>true</file></logging>
                     ' Each CR/LF-separated part is written as its own line with its own timestamp.
                     ' Only the CR/LF pair splits; a lone LF does not.
-                    Dim m = Split(strMessage, vbCrLf, -1, CompareMethod.Text)            'Fix for CR/LF. When having a CR/LF it starts a new line, so a timestamp is required.
+                    Dim strLines = Split(strMessage, vbCrLf, -1, CompareMethod.Text)            'Fix for CR/LF. When having a CR/LF it starts a new line, so a timestamp is required.
                     'logging - start physical file logging
                     '
                     ' 1) Check - and create if needed - the (dated) log directory
@@ -303,7 +303,7 @@ Module modCommon
                                 ' below check gLogAll again before using it.
                                 aLogAll.Close()
                             End If
-                            For Each strLine In m                       ' fo every line in the message
+                            For Each strLine In strLines                       ' fo every line in the message
                                 strLine = strLine.Replace(vbTab, cTab)      ' replace the <TAB> characters
                                 If strLine.Trim <> "" Then                  ' Write every non empty line
                                     aLog.WriteLine(strTag & strTimestamp & spSep & strErrorMessage & spSep & gWorkflowID.PadLeft(3, "0") & spSep & strLine)
