@@ -10,8 +10,6 @@ Partial Public Class frmCommandFTP
 
         'Handle OK button
 
-        Dim spCommand As String
-
         'Check whether we've got a host
 
         If txtHostname.Text = Nothing Then
@@ -57,11 +55,10 @@ Partial Public Class frmCommandFTP
                 'Everthing seems ok
 
                 'Now see what command is selected
-                spCommand = gCommandName
 
 
                 ' Commands not listed here, such as FTP Command, need only a host and a port.
-                Select Case spCommand
+                Select Case gCommandName
 
                     Case "FTP Rename", "ftp_move"
 
