@@ -459,15 +459,15 @@ Friend Class DatabaseXML
 
   Private Function getAttributes(ByRef myItt As XPathNodeIterator, ByRef lDataTable As DataTable, ByRef lRow As DataRow) As Boolean
     Dim tempitt As XPathNodeIterator
-    Dim bb As Boolean
+    Dim onAttribute As Boolean
     Dim lNewRow As DataRow
     Try
 
       tempitt = myItt.Clone
 
-      bb = tempitt.Current.MoveToFirstAttribute
+      onAttribute = tempitt.Current.MoveToFirstAttribute
 
-      While (bb)
+      While (onAttribute)
         'horizontal
         If lHorizontal Then
           'only output a label for the first table
@@ -496,7 +496,7 @@ Friend Class DatabaseXML
 
           lDataTable.Rows.Add(lNewRow)
         End If
-        bb = tempitt.Current.MoveToNextAttribute
+        onAttribute = tempitt.Current.MoveToNextAttribute
       End While
 
     Catch ex As Exception

@@ -38,8 +38,8 @@ Module modPDFSplitPages
 			divResult = tDoc.PagesCount \ tPagesPerDoc
 			Dim tModResult As Integer
 			tModResult = CInt(tDoc.PagesCount - divResult * tPagesPerDoc)
-			Dim tg As Integer
-			tg = 0
+			Dim fileCount As Integer
+			fileCount = 0
 			' Rounds up so leftover pages get their own file: 10 pages at 3 each gives 4
 			' files.
 			If tModResult <> 0 Then divResult += 1
@@ -69,12 +69,12 @@ Module modPDFSplitPages
 				Else
 					tFiles(i).fileName = IO.Path.GetDirectoryName(Data(1)) & "\" & IO.Path.GetFileNameWithoutExtension(Data(1)) & "-" & tFiles(i).beginPageNumber.ToString() & "-" & tFiles(i).endPageNumber.ToString() & ".pdf"
 				End If
-				tg = tg + 1
+				fileCount = fileCount + 1
 			Next
 			LogMessage("Splitting file", LogMessageEnum.eNormal, gAutoLog, False)
 			tDoc.SplitFile(tFiles)
 			tDoc.Close()
-			LogMessage("Document splitted on " + tg.ToString() + " subdocuments", LogMessageEnum.eNormal, gAutoLog, False)
+			LogMessage("Document splitted on " + fileCount.ToString() + " subdocuments", LogMessageEnum.eNormal, gAutoLog, False)
 			LogMessage("RunPDFSplitPages: done", LogMessageEnum.eNormal, gAutoLog, False)
 		Catch eEx As Exception
 			LogMessage(gCommandName & " operation resulted in error: " & eEx.Message, LogMessageEnum.eError, True, False)
