@@ -8,23 +8,23 @@ Partial Public Class frmCommandJobTicket
 	Private Sub frmCommandJobTicket_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 		'load global variables into combo boxes for datasource
-		For Each dummy In gVariables
+		For Each oVariable In gVariables
 			' Items are stored as "<name>", and saved variables are matched against that exact
 			' form.
-			cmbReadVar1.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar2.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar3.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar4.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar5.Items.Add("<" & dummy.varName & ">")
+			cmbReadVar1.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar2.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar3.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar4.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar5.Items.Add("<" & oVariable.varName & ">")
 		Next
 
 		' Shared variables follow the plain ones, so a name defined in both lists appears twice.
-		For Each dummy In gVariablesShared
-			cmbReadVar1.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar2.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar3.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar4.Items.Add("<" & dummy.varName & ">")
-			cmbReadVar5.Items.Add("<" & dummy.varName & ">")
+		For Each oVariable In gVariablesShared
+			cmbReadVar1.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar2.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar3.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar4.Items.Add("<" & oVariable.varName & ">")
+			cmbReadVar5.Items.Add("<" & oVariable.varName & ">")
 		Next
 
 		' gData layout, which cmdOk_Click must keep in step: 0 is the ticket, 1-10 are pairs of
