@@ -196,10 +196,10 @@ Imports System.Runtime.InteropServices
             Next
 
             ' computing duration
-            Dim rDate As TimeSpan
-            rDate = Now.Subtract(dTime)
+            Dim elapsed As TimeSpan
+            elapsed = Now.Subtract(dTime)
             ' Elapsed time in whole milliseconds, hours included; 1 min 2.5 s gives 62500.
-            lLastTimeDuration = CInt(rDate.TotalMilliseconds)
+            lLastTimeDuration = CInt(elapsed.TotalMilliseconds)
 
         Catch ex As Exception
             lErrorMessage = "ERROR opening XML file: " & ex.Message
@@ -311,9 +311,9 @@ Imports System.Runtime.InteropServices
                 lAffectedRecords = dData.Rows.Count
                 If lAffectedRecords < 0 Then lAffectedRecords = 0
 
-                Dim rData2 As TimeSpan
-                rData2 = Now.Subtract(dTime)
-                lLastTimeDuration = CInt(rData2.TotalMilliseconds)
+                Dim elapsed As TimeSpan
+                elapsed = Now.Subtract(dTime)
+                lLastTimeDuration = CInt(elapsed.TotalMilliseconds)
 
             Else
                 ' output mode command
