@@ -157,8 +157,7 @@ Module modPDFCompareFiles
                 End Using
             End If
             ' A missing file gives Nothing rather than an empty list.
-            fDiff = Nothing
-            Return fDiff
+            Return Nothing
 
         Catch ex As Exception
             LogMessage("Error file compare: " & ex.Message, LogMessageEnum.eError, True, False)
