@@ -681,8 +681,7 @@ errHandler:
         avDoc = Nothing
         feDoc = Nothing
 
-        strTmp = ""
-        Return strTmp
+        Return ""
 
     End Function
 
