@@ -12,459 +12,459 @@ Partial Class frmCommandPDFCompress
     ''' is used.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetKryptonLabel18(e As Object, o As Object)
+    Friend Shared Sub SetKryptonLabel18(frm As Object, value As Object)
         ' This overwrites the form's field with whatever control is passed. Getters read the field
         ' at call time, so they return Nothing until a setter like this has run.
-        DirectCast(e, frmCommandPDFCompress).KryptonLabel18 = DirectCast(o, KryptonLabel)
+        DirectCast(frm, frmCommandPDFCompress).KryptonLabel18 = DirectCast(value, KryptonLabel)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetChkHideWindowControls(e As Object, o As Object)
-        DirectCast(e, frmCommandPDFCompress).chkHideWindowControls = DirectCast(o, KryptonCheckBox)
+    Friend Shared Sub SetChkHideWindowControls(frm As Object, value As Object)
+        DirectCast(frm, frmCommandPDFCompress).chkHideWindowControls = DirectCast(value, KryptonCheckBox)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetCmbPageLayout(e As Object, o As Object)
-        DirectCast(e, frmCommandPDFCompress).cmbPageLayout = DirectCast(o, KryptonComboBox)
+    Friend Shared Sub SetCmbPageLayout(frm As Object, value As Object)
+        DirectCast(frm, frmCommandPDFCompress).cmbPageLayout = DirectCast(value, KryptonComboBox)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetCmbNavigationTab(e As Object, o As Object)
-        DirectCast(e, frmCommandPDFCompress).cmbNavigationTab = DirectCast(o, KryptonComboBox)
+    Friend Shared Sub SetCmbNavigationTab(frm As Object, value As Object)
+        DirectCast(frm, frmCommandPDFCompress).cmbNavigationTab = DirectCast(value, KryptonComboBox)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub CallSuspendLayout(e As Object)
+    Friend Shared Sub CallSuspendLayout(ctl As Object)
         ' Layout stays suspended until a matching ResumeLayout on the same control. Every call
         ' here needs that pair, or the child controls added in between are never arranged.
-        DirectCast(e, Control).SuspendLayout()
+        DirectCast(ctl, Control).SuspendLayout()
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonNavigator1(e As Object) As Object
+    Friend Shared Function GetKryptonNavigator1(frm As Object) As Object
         ' Returns the form's field as Object, so the caller casts it again before use. A read
         ' before the field is assigned gives Nothing.
-        Return DirectCast(e, frmCommandPDFCompress).KryptonNavigator1
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonNavigator1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub CallBeginInit(e As Object)
+    Friend Shared Sub CallBeginInit(component As Object)
         ' Initialization is deferred until a matching EndInit. Properties set in between are
         ' applied together at EndInit, so BeginInit must come before they are set and EndInit
         ' after.
-        DirectCast(e, System.ComponentModel.ISupportInitialize).BeginInit()
+        DirectCast(component, System.ComponentModel.ISupportInitialize).BeginInit()
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageCompress(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).pageCompress
+    Friend Shared Function GetPageCompress(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).pageCompress
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox2(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox2
+    Friend Shared Function GetKryptonGroupBox2(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox2
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox1(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox1
+    Friend Shared Function GetKryptonGroupBox1(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbSecurityCompatibility(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbSecurityCompatibility
+    Friend Shared Function GetCmbSecurityCompatibility(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbSecurityCompatibility
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicAuthor(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picAuthor
+    Friend Shared Function GetPicAuthor(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picAuthor
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbPageLayout(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbPageLayout
+    Friend Shared Function GetCmbPageLayout(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbPageLayout
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicOutput(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picOutput
+    Friend Shared Function GetPicOutput(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picOutput
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetControlsOf(e As Object) As Object
+    Friend Shared Function GetControlsOf(ctl As Object) As Object
         ' Returns the ControlCollection that AddControl expects as its first argument. Any other
         ' object passed there fails the cast.
-        Return DirectCast(e, Control).Controls
+        Return DirectCast(ctl, Control).Controls
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonPanel(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonPanel
+    Friend Shared Function GetKryptonPanel(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonPanel
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetNavigatorButton(e As Object) As Object
+    Friend Shared Function GetNavigatorButton(nav As Object) As Object
         ' Returns the navigator's button settings object, not a control. It cannot be passed to
         ' the Control-based setters.
-        Return DirectCast(e, KryptonNavigator).Button
+        Return DirectCast(nav, KryptonNavigator).Button
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel3(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel3
+    Friend Shared Function GetKryptonLabel3(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel3
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddControl(e As Object, o As Object)
+    Friend Shared Sub AddControl(controls As Object, ctl As Object)
         ' A control belongs to only one parent at a time. Adding it here takes it out of any
         ' collection it was already in.
-        DirectCast(e, Control.ControlCollection).Add(DirectCast(o, Control))
+        DirectCast(controls, Control.ControlCollection).Add(DirectCast(ctl, Control))
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetMinimumSizeOf(e As Object, o As Size)
+    Friend Shared Sub SetMinimumSizeOf(ctl As Object, value As Size)
         ' When the minimum is larger than the current Size, the control grows to meet it. A later
         ' SetSizeOf below the minimum is raised to it.
-        DirectCast(e, Control).MinimumSize = o
+        DirectCast(ctl, Control).MinimumSize = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbOption(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbOption
+    Friend Shared Function GetCmbOption(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbOption
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetTabIndexOf(e As Object, o As Integer)
+    Friend Shared Sub SetTabIndexOf(ctl As Object, value As Integer)
         ' Tab order runs among siblings of one parent. Siblings that share an index follow their
         ' z-order.
-        DirectCast(e, Control).TabIndex = o
+        DirectCast(ctl, Control).TabIndex = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetGroupBoxPanel(e As Object) As Object
+    Friend Shared Function GetGroupBoxPanel(grp As Object) As Object
         ' The group box's inner panel is where child controls go. Adding them to the group box
         ' itself bypasses that panel.
-        Return DirectCast(e, KryptonGroupBox).Panel
+        Return DirectCast(grp, KryptonGroupBox).Panel
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkRemoveLayers(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkRemoveLayers
+    Friend Shared Function GetChkRemoveLayers(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkRemoveLayers
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkRemoveForms(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkRemoveForms
+    Friend Shared Function GetChkRemoveForms(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkRemoveForms
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetHeading(e As Object, o As Object)
+    Friend Shared Sub SetHeading(headerValues As Object, value As Object)
         ' Accepts any HeaderValuesBase, so it works for each Krypton header values object derived
         ' from it. A Nothing string is accepted by the cast and is assigned as is.
-        DirectCast(e, HeaderValuesBase).Heading = DirectCast(o, String)
+        DirectCast(headerValues, HeaderValuesBase).Heading = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetSizeOf(e As Object, o As Size)
+    Friend Shared Sub SetSizeOf(ctl As Object, value As Size)
         ' Size and Location are in pixels relative to the parent's client area.
-        DirectCast(e, Control).Size = o
+        DirectCast(ctl, Control).Size = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkRemoveArticles(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkRemoveArticles
+    Friend Shared Function GetChkRemoveArticles(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkRemoveArticles
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkRemoveLabels(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkRemoveLabels
+    Friend Shared Function GetChkRemoveLabels(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkRemoveLabels
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetLabelText(e As Object, o As Object)
+    Friend Shared Sub SetLabelText(labelValues As Object, value As Object)
         ' Writes to a label's values object from GetLabelValues, not to the label control. Passing
         ' the KryptonLabel itself fails the cast.
-        DirectCast(e, LabelValues).Text = DirectCast(o, String)
+        DirectCast(labelValues, LabelValues).Text = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetLocationOf(e As Object, o As Point)
-        DirectCast(e, Control).Location = o
+    Friend Shared Sub SetLocationOf(ctl As Object, value As Point)
+        DirectCast(ctl, Control).Location = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkRemoveAnnotations(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkRemoveAnnotations
+    Friend Shared Function GetChkRemoveAnnotations(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkRemoveAnnotations
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetNameOf(e As Object, o As Object)
+    Friend Shared Sub SetNameOf(ctl As Object, value As Object)
         ' Name identifies the control in lookups by key and is separate from any text it shows.
-        DirectCast(e, Control).Name = DirectCast(o, String)
+        DirectCast(ctl, Control).Name = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel10(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel10
+    Friend Shared Function GetKryptonLabel10(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel10
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel7(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel7
+    Friend Shared Function GetKryptonLabel7(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel7
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetLabelStyle(e As Object, o As LabelStyle)
+    Friend Shared Sub SetLabelStyle(lbl As Object, value As LabelStyle)
         ' Changes the label's palette style, which sets its font and colours. The text is left as
         ' it was.
-        DirectCast(e, KryptonLabel).LabelStyle = o
+        DirectCast(lbl, KryptonLabel).LabelStyle = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblValue1(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).lblValue1
+    Friend Shared Function GetLblValue1(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).lblValue1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel8(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel8
+    Friend Shared Function GetKryptonLabel8(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel8
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkCreateObjectStreams(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkCreateObjectStreams
+    Friend Shared Function GetChkCreateObjectStreams(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkCreateObjectStreams
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel11(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel11
+    Friend Shared Function GetKryptonLabel11(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel11
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbMonochromeCompression(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbMonochromeCompression
+    Friend Shared Function GetCmbMonochromeCompression(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbMonochromeCompression
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel9(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel9
+    Friend Shared Function GetKryptonLabel9(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel9
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTbImage(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).tbImage
+    Friend Shared Function GetTbImage(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).tbImage
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetTrackBarValue(e As Object, o As Integer)
+    Friend Shared Sub SetTrackBarValue(trk As Object, value As Integer)
         ' TrackBar rejects a value outside Minimum..Maximum with ArgumentOutOfRangeException.
         ' Minimum and Maximum must therefore be set before this is called.
-        DirectCast(e, TrackBar).Value = o
+        DirectCast(trk, TrackBar).Value = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel6(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel6
+    Friend Shared Function GetKryptonLabel6(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel6
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbPDFcompression(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbPDFcompression
+    Friend Shared Function GetCmbPDFcompression(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbPDFcompression
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel4(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel4
+    Friend Shared Function GetKryptonLabel4(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel4
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPageFlags(e As Object, o As Integer)
+    Friend Shared Sub SetPageFlags(page As Object, value As Integer)
         ' The integer replaces the page's whole flag set in one assignment rather than adding to
         ' it. Pass the full combined value, not a single flag.
-        DirectCast(e, KryptonPage).Flags = o
+        DirectCast(page, KryptonPage).Flags = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageSecurity(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).pageSecurity
+    Friend Shared Function GetPageSecurity(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).pageSecurity
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkEncrypt(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkEncrypt
+    Friend Shared Function GetChkEncrypt(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkEncrypt
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkPassword(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkPassword
+    Friend Shared Function GetChkPassword(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPanelEncrypt(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).panelEncrypt
+    Friend Shared Function GetPanelEncrypt(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).panelEncrypt
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox3(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox3
+    Friend Shared Function GetKryptonGroupBox3(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox3
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetEnabledOf(e As Object, o As Boolean)
+    Friend Shared Sub SetEnabledOf(ctl As Object, value As Boolean)
         ' Disabling a container also makes every child inside it unusable, whatever each child's
         ' own Enabled value is.
-        DirectCast(e, Control).Enabled = o
+        DirectCast(ctl, Control).Enabled = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkEnableCopying(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkEnableCopying
+    Friend Shared Function GetChkEnableCopying(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkEnableCopying
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbChanges(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbChanges
+    Friend Shared Function GetCmbChanges(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbChanges
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel17(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel17
+    Friend Shared Function GetKryptonLabel17(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel17
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbPrinting(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmbPrinting
+    Friend Shared Function GetCmbPrinting(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmbPrinting
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel16(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel16
+    Friend Shared Function GetKryptonLabel16(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel16
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtChangePermissionPassword(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).txtChangePermissionPassword
+    Friend Shared Function GetTxtChangePermissionPassword(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).txtChangePermissionPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox4(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox4
+    Friend Shared Function GetKryptonGroupBox4(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox4
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetGroupBoxValues(e As Object) As Object
+    Friend Shared Function GetGroupBoxValues(grp As Object) As Object
         ' Returns the group box's header values. They are the target for SetHeading, since the
         ' group box is not a HeaderValuesBase itself.
-        Return DirectCast(e, KryptonGroupBox).Values
+        Return DirectCast(grp, KryptonGroupBox).Values
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkEnableTextAccess(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkEnableTextAccess
+    Friend Shared Function GetChkEnableTextAccess(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkEnableTextAccess
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLabelValues(e As Object) As Object
-        Return DirectCast(e, KryptonLabel).Values
+    Friend Shared Function GetLabelValues(lbl As Object) As Object
+        Return DirectCast(lbl, KryptonLabel).Values
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel15(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel15
+    Friend Shared Function GetKryptonLabel15(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel15
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPanelPassword(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).panelPassword
+    Friend Shared Function GetPanelPassword(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).panelPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPasswordChar(e As Object, o As Char)
+    Friend Shared Sub SetPasswordChar(txt As Object, value As Char)
         ' The mask changes only what is drawn. Text still returns the typed characters unchanged.
-        DirectCast(e, KryptonTextBox).PasswordChar = o
+        DirectCast(txt, KryptonTextBox).PasswordChar = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtOpenPassword(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).txtOpenPassword
+    Friend Shared Function GetTxtOpenPassword(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).txtOpenPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblInfo(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).lblInfo
+    Friend Shared Function GetLblInfo(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).lblInfo
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetOptEncryptExcept(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).optEncryptExcept
+    Friend Shared Function GetOptEncryptExcept(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).optEncryptExcept
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetOptEncryptAll(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).optEncryptAll
+    Friend Shared Function GetOptEncryptAll(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).optEncryptAll
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel13(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel13
+    Friend Shared Function GetKryptonLabel13(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel13
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtKeywords(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).txtKeywords
+    Friend Shared Function GetTxtKeywords(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).txtKeywords
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtSubject(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).txtSubject
+    Friend Shared Function GetTxtSubject(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).txtSubject
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel19(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel19
+    Friend Shared Function GetKryptonLabel19(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel19
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicTitle(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picTitle
+    Friend Shared Function GetPicTitle(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picTitle
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel21(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel21
+    Friend Shared Function GetKryptonLabel21(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel21
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicKeywords(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picKeywords
+    Friend Shared Function GetPicKeywords(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picKeywords
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureSizeMode(e As Object, o As PictureBoxSizeMode)
+    Friend Shared Sub SetPictureSizeMode(pic As Object, value As PictureBoxSizeMode)
         ' Chooses how the picture is fitted to the box. It does not change the box's Size.
-        DirectCast(e, PictureBox).SizeMode = o
+        DirectCast(pic, PictureBox).SizeMode = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureTabStop(e As Object, o As Boolean)
+    Friend Shared Sub SetPictureTabStop(pic As Object, value As Boolean)
         ' This cast is narrowed the same way: only a PictureBox is accepted.
-        DirectCast(e, PictureBox).TabStop = o
+        DirectCast(pic, PictureBox).TabStop = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel20(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel20
+    Friend Shared Function GetKryptonLabel20(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel20
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureImage(e As Object, o As Object)
+    Friend Shared Sub SetPictureImage(pic As Object, value As Object)
         ' The Image object is assigned without a copy. Passing Nothing clears the picture.
-        DirectCast(e, PictureBox).Image = DirectCast(o, Image)
+        DirectCast(pic, PictureBox).Image = DirectCast(value, Image)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicSubject(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picSubject
+    Friend Shared Function GetPicSubject(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picSubject
     End Function
 
     ''' <summary>
@@ -472,90 +472,90 @@ Partial Class frmCommandPDFCompress
     ''' though Control has TabIndex.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureTabIndex(e As Object, o As Integer)
-        DirectCast(e, PictureBox).TabIndex = o
+    Friend Shared Sub SetPictureTabIndex(pic As Object, value As Integer)
+        DirectCast(pic, PictureBox).TabIndex = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtAuthor(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).txtAuthor
+    Friend Shared Function GetTxtAuthor(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).txtAuthor
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox7(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox7
+    Friend Shared Function GetKryptonGroupBox7(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox7
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageView(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).pageView
+    Friend Shared Function GetPageView(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).pageView
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox6(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox6
+    Friend Shared Function GetKryptonGroupBox6(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox6
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonGroupBox8(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonGroupBox8
+    Friend Shared Function GetKryptonGroupBox8(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonGroupBox8
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkHideWindowControls(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkHideWindowControls
+    Friend Shared Function GetChkHideWindowControls(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkHideWindowControls
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCheckBoxValues(e As Object) As Object
+    Friend Shared Function GetCheckBoxValues(chk As Object) As Object
         ' Returns the check box's values object, which carries its text and image separately from
         ' the control.
-        Return DirectCast(e, KryptonCheckBox).Values
+        Return DirectCast(chk, KryptonCheckBox).Values
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetGroupBackStyle(e As Object, o As PaletteBackStyle)
+    Friend Shared Sub SetGroupBackStyle(grp As Object, value As PaletteBackStyle)
         ' Sets only the style used to draw the group area's background.
-        DirectCast(e, KryptonGroupBox).GroupBackStyle = o
+        DirectCast(grp, KryptonGroupBox).GroupBackStyle = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkCenterWindow(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkCenterWindow
+    Friend Shared Function GetChkCenterWindow(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkCenterWindow
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkResizeWindow(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkResizeWindow
+    Friend Shared Function GetChkResizeWindow(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkResizeWindow
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicOpenToPage(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picOpenToPage
+    Friend Shared Function GetPicOpenToPage(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picOpenToPage
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel24(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel24
+    Friend Shared Function GetKryptonLabel24(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel24
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel23(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel23
+    Friend Shared Function GetKryptonLabel23(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel23
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetDropDownStyle(e As Object, o As ComboBoxStyle)
+    Friend Shared Sub SetDropDownStyle(cmb As Object, value As ComboBoxStyle)
         ' With DropDownList the user can only pick existing items and cannot type free text.
-        DirectCast(e, KryptonComboBox).DropDownStyle = o
+        DirectCast(cmb, KryptonComboBox).DropDownStyle = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddComboItems(e As Object, o As Object)
+    Friend Shared Sub AddComboItems(items As Object, newItems As Object)
         ' AddRange appends to the existing items and never clears them, so a second call with the
         ' same array lists every entry twice. A String() array passes this cast through array
         ' covariance. A Nothing element inside the array raises ArgumentNullException.
-        DirectCast(e, ComboBox.ObjectCollection).AddRange(DirectCast(o, Object()))
+        DirectCast(items, ComboBox.ObjectCollection).AddRange(DirectCast(newItems, Object()))
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
@@ -566,8 +566,8 @@ Partial Class frmCommandPDFCompress
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkFastWebViewing(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).chkFastWebViewing
+    Friend Shared Function GetChkFastWebViewing(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).chkFastWebViewing
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
@@ -578,51 +578,51 @@ Partial Class frmCommandPDFCompress
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmdBrowseSource1(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmdBrowseSource1
+    Friend Shared Function GetCmdBrowseSource1(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmdBrowseSource1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetButtonValues(e As Object) As Object
-        Return DirectCast(e, KryptonButton).Values
+    Friend Shared Function GetButtonValues(cmd As Object) As Object
+        Return DirectCast(cmd, KryptonButton).Values
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel1(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel1
+    Friend Shared Function GetKryptonLabel1(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtSourcefile(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).txtSourcefile
+    Friend Shared Function GetTxtSourcefile(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).txtSourcefile
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetMarginOf(e As Object, o As Padding)
+    Friend Shared Sub SetMarginOf(ctl As Object, value As Padding)
         ' Margin affects placement only inside a parent that lays out its children, such as a flow
         ' or table layout panel. Under plain absolute positioning it has no effect.
-        DirectCast(e, Control).Margin = o
+        DirectCast(ctl, Control).Margin = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicSource1(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).picSource1
+    Friend Shared Function GetPicSource1(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).picSource1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmdBrowseOutput(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).cmdBrowseOutput
+    Friend Shared Function GetCmdBrowseOutput(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).cmdBrowseOutput
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetButtonImage(e As Object, o As Object)
+    Friend Shared Sub SetButtonImage(buttonValues As Object, value As Object)
         ' Writes to the button's values object from GetButtonValues, not to the KryptonButton.
         ' Passing Nothing removes the image.
-        DirectCast(e, ButtonValues).Image = DirectCast(o, Image)
+        DirectCast(buttonValues, ButtonValues).Image = DirectCast(value, Image)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel2(e As Object) As Object
-        Return DirectCast(e, frmCommandPDFCompress).KryptonLabel2
+    Friend Shared Function GetKryptonLabel2(frm As Object) As Object
+        Return DirectCast(frm, frmCommandPDFCompress).KryptonLabel2
     End Function
 End Class

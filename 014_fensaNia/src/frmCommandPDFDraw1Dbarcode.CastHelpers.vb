@@ -17,21 +17,21 @@ Partial Public Class frmCommandPDFDraw1Dbarcode
 #End Region
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function ContainsText(e As Object, o As Object) As Boolean
-        ' Both arguments must be strings or DirectCast throws; Nothing for o makes Contains throw,
-        ' and an empty o always returns True.
-        Return DirectCast(e, String).Contains(DirectCast(o, String))
+    Friend Shared Function ContainsText(text As Object, part As Object) As Boolean
+        ' Both arguments must be strings or DirectCast throws; Nothing for part makes Contains throw,
+        ' and an empty part always returns True.
+        Return DirectCast(text, String).Contains(DirectCast(part, String))
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetDialogFileName(e As Object, o As Object)
-        ' e must be a FileDialog, or DirectCast throws.
-        DirectCast(e, System.Windows.Forms.FileDialog).FileName = DirectCast(o, String)
+    Friend Shared Sub SetDialogFileName(dlg As Object, value As Object)
+        ' dlg must be a FileDialog, or DirectCast throws.
+        DirectCast(dlg, System.Windows.Forms.FileDialog).FileName = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlEnabled(e As Object, o As Boolean)
-        DirectCast(e, System.Windows.Forms.Control).Enabled = o
+    Friend Shared Sub SetControlEnabled(ctl As Object, value As Boolean)
+        DirectCast(ctl, System.Windows.Forms.Control).Enabled = value
     End Sub
 
 End Class
