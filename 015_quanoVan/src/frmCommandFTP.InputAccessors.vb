@@ -9,102 +9,102 @@ Partial Class frmCommandFTP
     ''' NullReferenceException. NoInlining keeps each helper a separate call after JIT compilation.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkIgnoreDate(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkIgnoreDate
+    Friend Shared Function GetChkIgnoreDate(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkIgnoreDate
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtRenameDestination(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtRenameDestination
+    Friend Shared Function GetTxtRenameDestination(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtRenameDestination
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtPort(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtPort
+    Friend Shared Function GetTxtPort(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtPort
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtRenameSource(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtRenameSource
+    Friend Shared Function GetTxtRenameSource(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtRenameSource
     End Function
 
     ''' <summary>
     ''' The text is cast to String, so a non-string message throws rather than being converted.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetProviderError(d As Object, e As Object, o As Object)
-        DirectCast(d, System.Windows.Forms.ErrorProvider).SetError(DirectCast(e, System.Windows.Forms.Control), DirectCast(o, String))
+    Friend Shared Sub SetProviderError(errorProvider As Object, ctl As Object, message As Object)
+        DirectCast(errorProvider, System.Windows.Forms.ErrorProvider).SetError(DirectCast(ctl, System.Windows.Forms.Control), DirectCast(message, String))
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetNavigatorSelectedPage(d As Object, e As Object)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonNavigator).SelectedPage = DirectCast(e, ComponentFactory.Krypton.Navigator.KryptonPage)
+    Friend Shared Sub SetNavigatorSelectedPage(nav As Object, value As Object)
+        DirectCast(nav, ComponentFactory.Krypton.Navigator.KryptonNavigator).SelectedPage = DirectCast(value, ComponentFactory.Krypton.Navigator.KryptonPage)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtPassword(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtPassword
+    Friend Shared Function GetTxtPassword(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtPassword
     End Function
 
     ''' <summary>
     ''' The text comes back as Object; callers must cast it before using string members.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTextBoxText(d As Object) As Object
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text
+    Friend Shared Function GetTextBoxText(txt As Object) As Object
+        Return DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCheckBoxChecked(d As Object) As Boolean
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Checked
+    Friend Shared Function GetCheckBoxChecked(chk As Object) As Boolean
+        Return DirectCast(chk, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Checked
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetRadioButtonChecked(d As Object) As Boolean
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonRadioButton).Checked
+    Friend Shared Function GetRadioButtonChecked(opt As Object) As Boolean
+        Return DirectCast(opt, ComponentFactory.Krypton.Toolkit.KryptonRadioButton).Checked
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtProxyHost(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtProxyHost
+    Friend Shared Function GetTxtProxyHost(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtProxyHost
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetComboBoxText(d As Object) As Object
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonComboBox).Text
+    Friend Shared Function GetComboBoxText(cmb As Object) As Object
+        Return DirectCast(cmb, ComponentFactory.Krypton.Toolkit.KryptonComboBox).Text
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicProxyPort(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picProxyPort
+    Friend Shared Function GetPicProxyPort(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picProxyPort
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblProxyPort(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblProxyPort
+    Friend Shared Function GetLblProxyPort(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblProxyPort
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblProxyHost(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblProxyHost
+    Friend Shared Function GetLblProxyHost(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblProxyHost
     End Function
 
     ''' <summary>
-    ''' The point is in client coordinates of the control e, not the screen. A MouseEventArgs
+    ''' The point is in client coordinates of the control ctl, not the screen. A MouseEventArgs
     ''' location from that same control can be passed straight in.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub ShowDropDown(d As Object, e As Object, o As System.Drawing.Point)
-        DirectCast(d, System.Windows.Forms.ToolStripDropDown).Show(DirectCast(e, System.Windows.Forms.Control), o)
+    Friend Shared Sub ShowDropDown(menu As Object, ctl As Object, location As System.Drawing.Point)
+        DirectCast(menu, System.Windows.Forms.ToolStripDropDown).Show(DirectCast(ctl, System.Windows.Forms.Control), location)
     End Sub
 
     ''' <summary>
     ''' The location is relative to the control that raised the mouse event, which is what
-    ''' ShowDropDown expects when e is that control.
+    ''' ShowDropDown expects when ctl is that control.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetMouseLocation(d As Object) As System.Drawing.Point
-        Return DirectCast(d, System.Windows.Forms.MouseEventArgs).Location
+    Friend Shared Function GetMouseLocation(args As Object) As System.Drawing.Point
+        Return DirectCast(args, System.Windows.Forms.MouseEventArgs).Location
     End Function
 
     ''' <summary>
@@ -112,31 +112,31 @@ Partial Class frmCommandFTP
     ''' disabled, so callers should check the result.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function FocusTextBox(d As Object) As Boolean
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Focus()
+    Friend Shared Function FocusTextBox(txt As Object) As Boolean
+        Return DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Focus()
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtLogfile(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtLogfile
+    Friend Shared Function GetTxtLogfile(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtLogfile
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetDialogFileName(d As Object, e As Object)
-        DirectCast(d, System.Windows.Forms.FileDialog).FileName = DirectCast(e, String)
+    Friend Shared Sub SetDialogFileName(dlg As Object, value As Object)
+        DirectCast(dlg, System.Windows.Forms.FileDialog).FileName = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetOpenFileDialog(d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).OpenFileDialog
+    Friend Shared Function GetOpenFileDialog(frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).OpenFileDialog
     End Function
 
     ''' <summary>
-    ''' An empty e always gives True, and a Nothing e throws ArgumentNullException, so an empty
+    ''' An empty part always gives True, and a Nothing part throws ArgumentNullException, so an empty
     ''' search text matches every string.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function StringContains(d As Object, e As Object) As Boolean
-        Return DirectCast(d, String).Contains(DirectCast(e, String))
+    Friend Shared Function StringContains(text As Object, part As Object) As Boolean
+        Return DirectCast(text, String).Contains(DirectCast(part, String))
     End Function
 End Class

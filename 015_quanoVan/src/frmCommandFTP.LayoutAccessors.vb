@@ -10,25 +10,25 @@ Partial Public Class frmCommandFTP
     ''' that the JIT will not fold into its caller.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlText(ByVal d As Object, ByVal e As Object)
-        ' DirectCast to String lets Nothing through unchanged. Any non-String e, such as a number,
+    Friend Shared Sub SetControlText(ByVal ctl As Object, ByVal value As Object)
+        ' DirectCast to String lets Nothing through unchanged. Any non-String value, such as a number,
         ' throws instead of being converted.
-        DirectCast(d, System.Windows.Forms.Control).Text = DirectCast(e, String)
+        DirectCast(ctl, System.Windows.Forms.Control).Text = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageFTPserver(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).pageFTPserver
+    Friend Shared Function GetPageFTPserver(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).pageFTPserver
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicHostname(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picHostname
+    Friend Shared Function GetPicHostname(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picHostname
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPageSize(ByVal d As Object, ByVal e As System.Drawing.Size)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonPage).Size = e
+    Friend Shared Sub SetPageSize(ByVal page As Object, ByVal value As System.Drawing.Size)
+        DirectCast(page, ComponentFactory.Krypton.Navigator.KryptonPage).Size = value
     End Sub
 
     ''' <summary>
@@ -36,33 +36,33 @@ Partial Public Class frmCommandFTP
     ''' TabStop and TabIndex exist on every Control; SetControlTabIndex covers the general case.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureBoxTabStop(ByVal d As Object, ByVal e As Boolean)
-        DirectCast(d, System.Windows.Forms.PictureBox).TabStop = e
+    Friend Shared Sub SetPictureBoxTabStop(ByVal pic As Object, ByVal value As Boolean)
+        DirectCast(pic, System.Windows.Forms.PictureBox).TabStop = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlMargin(ByVal d As Object, ByVal e As System.Windows.Forms.Padding)
-        DirectCast(d, System.Windows.Forms.Control).Margin = e
+    Friend Shared Sub SetControlMargin(ByVal ctl As Object, ByVal value As System.Windows.Forms.Padding)
+        DirectCast(ctl, System.Windows.Forms.Control).Margin = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel3(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel3
+    Friend Shared Function GetKryptonLabel3(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel3
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicPassword(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picPassword
+    Friend Shared Function GetPicPassword(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel2(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel2
+    Friend Shared Function GetKryptonLabel2(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel2
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtUsername(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtUsername
+    Friend Shared Function GetTxtUsername(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtUsername
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
@@ -71,18 +71,18 @@ Partial Public Class frmCommandFTP
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlTabIndex(ByVal d As Object, ByVal e As Integer)
-        DirectCast(d, System.Windows.Forms.Control).TabIndex = e
+    Friend Shared Sub SetControlTabIndex(ByVal ctl As Object, ByVal value As Integer)
+        DirectCast(ctl, System.Windows.Forms.Control).TabIndex = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLabelValues(ByVal d As Object) As Object
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonLabel).Values
+    Friend Shared Function GetLabelValues(ByVal lbl As Object) As Object
+        Return DirectCast(lbl, ComponentFactory.Krypton.Toolkit.KryptonLabel).Values
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtHostname(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtHostname
+    Friend Shared Function GetTxtHostname(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtHostname
     End Function
 
     ''' <summary>
@@ -90,28 +90,28 @@ Partial Public Class frmCommandFTP
     ''' combination, built from KryptonPageFlags values joined with Or.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPageFlags(ByVal d As Object, ByVal e As Integer)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonPage).Flags = e
+    Friend Shared Sub SetPageFlags(ByVal page As Object, ByVal value As Integer)
+        DirectCast(page, ComponentFactory.Krypton.Navigator.KryptonPage).Flags = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageSource(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).pageSource
+    Friend Shared Function GetPageSource(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).pageSource
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPageUniqueName(ByVal d As Object, ByVal e As Object)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonPage).UniqueName = DirectCast(e, String)
+    Friend Shared Sub SetPageUniqueName(ByVal page As Object, ByVal value As Object)
+        DirectCast(page, ComponentFactory.Krypton.Navigator.KryptonPage).UniqueName = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkIncludeSubdir(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkIncludeSubdir
+    Friend Shared Function GetChkIncludeSubdir(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkIncludeSubdir
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCheckBoxValues(ByVal d As Object) As Object
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Values
+    Friend Shared Function GetCheckBoxValues(ByVal chk As Object) As Object
+        Return DirectCast(chk, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Values
     End Function
 
     ''' <summary>
@@ -119,74 +119,74 @@ Partial Public Class frmCommandFTP
     ''' ButtonValues object goes through SetButtonValuesText instead.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetLabelValuesText(ByVal d As Object, ByVal e As Object)
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.LabelValues).Text = DirectCast(e, String)
+    Friend Shared Sub SetLabelValuesText(ByVal labelValues As Object, ByVal value As Object)
+        DirectCast(labelValues, ComponentFactory.Krypton.Toolkit.LabelValues).Text = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtSearchPattern(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtSearchPattern
+    Friend Shared Function GetTxtSearchPattern(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtSearchPattern
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTextBoxStateCommon(ByVal d As Object) As Object
-        Return DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonTextBox).StateCommon
+    Friend Shared Function GetTextBoxStateCommon(ByVal txt As Object) As Object
+        Return DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).StateCommon
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlBackColor(ByVal d As Object, ByVal e As System.Drawing.Color)
-        DirectCast(d, System.Windows.Forms.Control).BackColor = e
+    Friend Shared Sub SetControlBackColor(ByVal ctl As Object, ByVal value As System.Drawing.Color)
+        DirectCast(ctl, System.Windows.Forms.Control).BackColor = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicSearchPattern(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picSearchPattern
+    Friend Shared Function GetPicSearchPattern(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picSearchPattern
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel11(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel11
+    Friend Shared Function GetKryptonLabel11(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel11
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicRootPath(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picRootPath
+    Friend Shared Function GetPicRootPath(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picRootPath
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageSourceUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).pageSourceUpload
+    Friend Shared Function GetPageSourceUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).pageSourceUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtSourceUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtSourceUpload
+    Friend Shared Function GetTxtSourceUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtSourceUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPageToolTipTitle(ByVal d As Object, ByVal e As Object)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonPage).ToolTipTitle = DirectCast(e, String)
+    Friend Shared Sub SetPageToolTipTitle(ByVal page As Object, ByVal value As Object)
+        DirectCast(page, ComponentFactory.Krypton.Navigator.KryptonPage).ToolTipTitle = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetButtonValuesImage(ByVal d As Object, ByVal e As Object)
-        ' A non-Image e throws InvalidCastException, while Nothing passes the cast unchanged.
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.ButtonValues).Image = DirectCast(e, System.Drawing.Image)
+    Friend Shared Sub SetButtonValuesImage(ByVal buttonValues As Object, ByVal value As Object)
+        ' A non-Image value throws InvalidCastException, while Nothing passes the cast unchanged.
+        DirectCast(buttonValues, ComponentFactory.Krypton.Toolkit.ButtonValues).Image = DirectCast(value, System.Drawing.Image)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel19(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel19
+    Friend Shared Function GetKryptonLabel19(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel19
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicSourceUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picSourceUpload
+    Friend Shared Function GetPicSourceUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picSourceUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPageAutoHiddenSlideSize(ByVal d As Object, ByVal e As System.Drawing.Size)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonPage).AutoHiddenSlideSize = e
+    Friend Shared Sub SetPageAutoHiddenSlideSize(ByVal page As Object, ByVal value As System.Drawing.Size)
+        DirectCast(page, ComponentFactory.Krypton.Navigator.KryptonPage).AutoHiddenSlideSize = value
     End Sub
 
     ''' <summary>
@@ -194,53 +194,53 @@ Partial Public Class frmCommandFTP
     ''' not fail here, only where the returned value is first used.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetResourceObject(ByVal d As Object, ByVal e As Object) As Object
-        Return DirectCast(d, System.Resources.ResourceManager).GetObject(DirectCast(e, String))
+    Friend Shared Function GetResourceObject(ByVal resources As Object, ByVal name As Object) As Object
+        Return DirectCast(resources, System.Resources.ResourceManager).GetObject(DirectCast(name, String))
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel22(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel22
+    Friend Shared Function GetKryptonLabel22(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel22
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicRenameSource(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picRenameSource
+    Friend Shared Function GetPicRenameSource(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picRenameSource
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetNavOverwrite(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).navOverwrite
+    Friend Shared Function GetNavOverwrite(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).navOverwrite
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageDestination(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).pageDestination
+    Friend Shared Function GetPageDestination(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).pageDestination
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetNavigatorGroup(ByVal d As Object) As Object
-        Return DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonNavigator).Group
+    Friend Shared Function GetNavigatorGroup(ByVal nav As Object) As Object
+        Return DirectCast(nav, ComponentFactory.Krypton.Navigator.KryptonNavigator).Group
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetNavigatorMode(ByVal d As Object, ByVal e As ComponentFactory.Krypton.Navigator.NavigatorMode)
-        DirectCast(d, ComponentFactory.Krypton.Navigator.KryptonNavigator).NavigatorMode = e
+    Friend Shared Sub SetNavigatorMode(ByVal nav As Object, ByVal value As ComponentFactory.Krypton.Navigator.NavigatorMode)
+        DirectCast(nav, ComponentFactory.Krypton.Navigator.KryptonNavigator).NavigatorMode = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonPage1(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonPage1
+    Friend Shared Function GetKryptonPage1(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonPage1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetOptOverwriteOverwrite(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).optOverwriteOverwrite
+    Friend Shared Function GetOptOverwriteOverwrite(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).optOverwriteOverwrite
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetOptOverwriteSkip(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).optOverwriteSkip
+    Friend Shared Function GetOptOverwriteSkip(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).optOverwriteSkip
     End Function
 
     ''' <summary>
@@ -248,13 +248,13 @@ Partial Public Class frmCommandFTP
     ''' example, MinimumSize 200x50 with Size 150x80 ends as 200x80.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlMinimumSize(ByVal d As Object, ByVal e As System.Drawing.Size)
-        DirectCast(d, System.Windows.Forms.Control).MinimumSize = e
+    Friend Shared Sub SetControlMinimumSize(ByVal ctl As Object, ByVal value As System.Drawing.Size)
+        DirectCast(ctl, System.Windows.Forms.Control).MinimumSize = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonPage2(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonPage2
+    Friend Shared Function GetKryptonPage2(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonPage2
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
@@ -263,160 +263,160 @@ Partial Public Class frmCommandFTP
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel14(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel14
+    Friend Shared Function GetKryptonLabel14(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel14
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicDestinationFolder(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picDestinationFolder
+    Friend Shared Function GetPicDestinationFolder(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picDestinationFolder
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPictureBoxTabIndex(ByVal d As Object, ByVal e As Integer)
-        DirectCast(d, System.Windows.Forms.PictureBox).TabIndex = e
+    Friend Shared Sub SetPictureBoxTabIndex(ByVal pic As Object, ByVal value As Integer)
+        DirectCast(pic, System.Windows.Forms.PictureBox).TabIndex = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPageDestinationUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).pageDestinationUpload
+    Friend Shared Function GetPageDestinationUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).pageDestinationUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtDestinationUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtDestinationUpload
+    Friend Shared Function GetTxtDestinationUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtDestinationUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicDestinationUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picDestinationUpload
+    Friend Shared Function GetPicDestinationUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picDestinationUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtTempfile(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtTempfile
+    Friend Shared Function GetTxtTempfile(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtTempfile
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel21(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel21
+    Friend Shared Function GetKryptonLabel21(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel21
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtDestinationFilename(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtDestinationFilename
+    Friend Shared Function GetTxtDestinationFilename(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtDestinationFilename
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicDestinationFilename(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picDestinationFilename
+    Friend Shared Function GetPicDestinationFilename(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picDestinationFilename
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkCreateDirUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkCreateDirUpload
+    Friend Shared Function GetChkCreateDirUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkCreateDirUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkRemoveDir(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkRemoveDir
+    Friend Shared Function GetChkRemoveDir(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkRemoveDir
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblStableTime(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblStableTime
+    Friend Shared Function GetLblStableTime(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblStableTime
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkCreateLogfile(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkCreateLogfile
+    Friend Shared Function GetChkCreateLogfile(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkCreateLogfile
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblThrottle(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblThrottle
+    Friend Shared Function GetLblThrottle(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblThrottle
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicBlocksize(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picBlocksize
+    Friend Shared Function GetPicBlocksize(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picBlocksize
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkCheckStableTime(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkCheckStableTime
+    Friend Shared Function GetChkCheckStableTime(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkCheckStableTime
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetButtonValuesText(ByVal d As Object, ByVal e As Object)
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.ButtonValues).Text = DirectCast(e, String)
+    Friend Shared Sub SetButtonValuesText(ByVal buttonValues As Object, ByVal value As Object)
+        DirectCast(buttonValues, ComponentFactory.Krypton.Toolkit.ButtonValues).Text = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblThrottle2(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblThrottle2
+    Friend Shared Function GetLblThrottle2(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblThrottle2
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtThrottle(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtThrottle
+    Friend Shared Function GetTxtThrottle(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtThrottle
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetControlEnabled(ByVal d As Object, ByVal e As Boolean)
-        DirectCast(d, System.Windows.Forms.Control).Enabled = e
+    Friend Shared Sub SetControlEnabled(ByVal ctl As Object, ByVal value As Boolean)
+        DirectCast(ctl, System.Windows.Forms.Control).Enabled = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkKeepDirs(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkKeepDirs
+    Friend Shared Function GetChkKeepDirs(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkKeepDirs
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel13(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel13
+    Friend Shared Function GetKryptonLabel13(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel13
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtRetries(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtRetries
+    Friend Shared Function GetTxtRetries(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtRetries
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicRetries(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picRetries
+    Friend Shared Function GetPicRetries(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picRetries
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel8(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel8
+    Friend Shared Function GetKryptonLabel8(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel8
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtTimeout(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtTimeout
+    Friend Shared Function GetTxtTimeout(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtTimeout
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetTextBoxTextAlign(ByVal d As Object, ByVal e As System.Windows.Forms.HorizontalAlignment)
+    Friend Shared Sub SetTextBoxTextAlign(ByVal txt As Object, ByVal value As System.Windows.Forms.HorizontalAlignment)
         ' Only a KryptonTextBox is accepted; the combo boxes named txt above and the plain
         ' txtStableTime throw here.
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonTextBox).TextAlign = e
+        DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).TextAlign = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicTimeout(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picTimeout
+    Friend Shared Function GetPicTimeout(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picTimeout
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtBlocksize(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtBlocksize
+    Friend Shared Function GetTxtBlocksize(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtBlocksize
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkPassive(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkPassive
+    Friend Shared Function GetChkPassive(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkPassive
     End Function
 
     ''' <summary>
@@ -424,120 +424,120 @@ Partial Public Class frmCommandFTP
     ''' entry, so a timeout, block size or throttle read back from such a box may hold any text.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetComboBoxDropDownStyle(ByVal d As Object, ByVal e As System.Windows.Forms.ComboBoxStyle)
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonComboBox).DropDownStyle = e
+    Friend Shared Sub SetComboBoxDropDownStyle(ByVal cmb As Object, ByVal value As System.Windows.Forms.ComboBoxStyle)
+        DirectCast(cmb, ComponentFactory.Krypton.Toolkit.KryptonComboBox).DropDownStyle = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkIgnoreName(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkIgnoreName
+    Friend Shared Function GetChkIgnoreName(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkIgnoreName
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPanelSecurity(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).panelSecurity
+    Friend Shared Function GetPanelSecurity(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).panelSecurity
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetPanelBackStyle(ByVal d As Object, ByVal e As ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonPanel).PanelBackStyle = e
+    Friend Shared Sub SetPanelBackStyle(ByVal pnl As Object, ByVal value As ComponentFactory.Krypton.Toolkit.PaletteBackStyle)
+        DirectCast(pnl, ComponentFactory.Krypton.Toolkit.KryptonPanel).PanelBackStyle = value
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel10(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel10
+    Friend Shared Function GetKryptonLabel10(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel10
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkIgnoreCA(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkIgnoreCA
+    Friend Shared Function GetChkIgnoreCA(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkIgnoreCA
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtCertificate(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtCertificate
+    Friend Shared Function GetTxtCertificate(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtCertificate
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel16(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel16
+    Friend Shared Function GetKryptonLabel16(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel16
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmbSecurity(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).cmbSecurity
+    Friend Shared Function GetCmbSecurity(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).cmbSecurity
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtProxyPort(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtProxyPort
+    Friend Shared Function GetTxtProxyPort(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtProxyPort
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonLabel15(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonLabel15
+    Friend Shared Function GetKryptonLabel15(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonLabel15
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtProxyPassword(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtProxyPassword
+    Friend Shared Function GetTxtProxyPassword(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtProxyPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicProxyPassword(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picProxyPassword
+    Friend Shared Function GetPicProxyPassword(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picProxyPassword
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblProxyUsername(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblProxyUsername
+    Friend Shared Function GetLblProxyUsername(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblProxyUsername
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetTextBoxText(ByVal d As Object, ByVal e As Object)
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text = DirectCast(e, String)
+    Friend Shared Sub SetTextBoxText(ByVal txt As Object, ByVal value As Object)
+        DirectCast(txt, ComponentFactory.Krypton.Toolkit.KryptonTextBox).Text = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicProxyHost(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picProxyHost
+    Friend Shared Function GetPicProxyHost(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picProxyHost
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPictureBox1(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).PictureBox1
+    Friend Shared Function GetPictureBox1(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).PictureBox1
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetCmdOk(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).cmdOk
+    Friend Shared Function GetCmdOk(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).cmdOk
     End Function
 
     ''' <summary>
     ''' Requires a Form; for any other control SetControlText sets the same Text property.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetFormText(ByVal d As Object, ByVal e As Object)
-        DirectCast(d, System.Windows.Forms.Form).Text = DirectCast(e, String)
+    Friend Shared Sub SetFormText(ByVal frm As Object, ByVal value As Object)
+        DirectCast(frm, System.Windows.Forms.Form).Text = DirectCast(value, String)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetKryptonPanel(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).KryptonPanel
+    Friend Shared Function GetKryptonPanel(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).KryptonPanel
     End Function
 
     ''' <summary>
-    ''' With e True, layout queued while layout was suspended runs immediately. With e False it
+    ''' With performLayout True, layout queued while layout was suspended runs immediately. With performLayout False it
     ''' waits for the next layout pass, which PerformControlLayout forces.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub ResumeControlLayout(ByVal d As Object, ByVal e As Boolean)
-        DirectCast(d, System.Windows.Forms.Control).ResumeLayout(e)
+    Friend Shared Sub ResumeControlLayout(ByVal ctl As Object, ByVal performLayout As Boolean)
+        DirectCast(ctl, System.Windows.Forms.Control).ResumeLayout(performLayout)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub PerformControlLayout(ByVal d As Object)
-        DirectCast(d, System.Windows.Forms.Control).PerformLayout()
+    Friend Shared Sub PerformControlLayout(ByVal ctl As Object)
+        DirectCast(ctl, System.Windows.Forms.Control).PerformLayout()
     End Sub
 
     ''' <summary>
@@ -546,13 +546,13 @@ Partial Public Class frmCommandFTP
     ''' component. The cast throws for a component that does not implement ISupportInitialize.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub EndInitComponent(ByVal d As Object)
-        DirectCast(d, System.ComponentModel.ISupportInitialize).EndInit()
+    Friend Shared Sub EndInitComponent(ByVal component As Object)
+        DirectCast(component, System.ComponentModel.ISupportInitialize).EndInit()
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetErrorProvider1(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).ErrorProvider1
+    Friend Shared Function GetErrorProvider1(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).ErrorProvider1
     End Function
 
     ''' <summary>
@@ -560,13 +560,13 @@ Partial Public Class frmCommandFTP
     ''' Show or ShowDialog to run at all.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddFormLoadHandler(ByVal d As Object, ByVal e As Object)
-        AddHandler DirectCast(d, System.Windows.Forms.Form).Load, DirectCast(e, System.EventHandler)
+    Friend Shared Sub AddFormLoadHandler(ByVal frm As Object, ByVal handler As Object)
+        AddHandler DirectCast(frm, System.Windows.Forms.Form).Load, DirectCast(handler, System.EventHandler)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddMouseDownHandler(ByVal d As Object, ByVal e As Object)
-        AddHandler DirectCast(d, System.Windows.Forms.Control).MouseDown, DirectCast(e, System.Windows.Forms.MouseEventHandler)
+    Friend Shared Sub AddMouseDownHandler(ByVal ctl As Object, ByVal handler As Object)
+        AddHandler DirectCast(ctl, System.Windows.Forms.Control).MouseDown, DirectCast(handler, System.Windows.Forms.MouseEventHandler)
     End Sub
 
     ''' <summary>
@@ -575,13 +575,13 @@ Partial Public Class frmCommandFTP
     ''' method on the same target.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub RemoveMouseDownHandler(ByVal d As Object, ByVal e As Object)
-        RemoveHandler DirectCast(d, System.Windows.Forms.Control).MouseDown, DirectCast(e, System.Windows.Forms.MouseEventHandler)
+    Friend Shared Sub RemoveMouseDownHandler(ByVal ctl As Object, ByVal handler As Object)
+        RemoveHandler DirectCast(ctl, System.Windows.Forms.Control).MouseDown, DirectCast(handler, System.Windows.Forms.MouseEventHandler)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub RemoveClickHandler(ByVal d As Object, ByVal e As Object)
-        RemoveHandler DirectCast(d, System.Windows.Forms.Control).Click, DirectCast(e, System.EventHandler)
+    Friend Shared Sub RemoveClickHandler(ByVal ctl As Object, ByVal handler As Object)
+        RemoveHandler DirectCast(ctl, System.Windows.Forms.Control).Click, DirectCast(handler, System.EventHandler)
     End Sub
 
     ''' <summary>
@@ -589,28 +589,28 @@ Partial Public Class frmCommandFTP
     ''' existing subscription.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub AddCheckedChangedHandler(ByVal d As Object, ByVal e As Object)
-        AddHandler DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).CheckedChanged, DirectCast(e, System.EventHandler)
+    Friend Shared Sub AddCheckedChangedHandler(ByVal chk As Object, ByVal handler As Object)
+        AddHandler DirectCast(chk, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).CheckedChanged, DirectCast(handler, System.EventHandler)
     End Sub
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetChkUseControlAddress(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).chkUseControlAddress
+    Friend Shared Function GetChkUseControlAddress(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).chkUseControlAddress
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetTxtStableTime(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).txtStableTime
+    Friend Shared Function GetTxtStableTime(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).txtStableTime
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetPicSecureUpload(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).picSecureUpload
+    Friend Shared Function GetPicSecureUpload(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).picSecureUpload
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function GetLblTransferMode(ByVal d As Object) As Object
-        Return DirectCast(d, frmCommandFTP).lblTransferMode
+    Friend Shared Function GetLblTransferMode(ByVal frm As Object) As Object
+        Return DirectCast(frm, frmCommandFTP).lblTransferMode
     End Function
 
     ''' <summary>
@@ -620,8 +620,8 @@ Partial Public Class frmCommandFTP
     ''' than falling back to a default.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function StringToBoolean(ByVal d As Object) As Boolean
-        Return CBool(DirectCast(d, String))
+    Friend Shared Function StringToBoolean(ByVal text As Object) As Boolean
+        Return CBool(DirectCast(text, String))
     End Function
 
     ''' <summary>
@@ -629,21 +629,21 @@ Partial Public Class frmCommandFTP
     ''' AddCheckedChangedHandler before this call therefore also runs for the value loaded here.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Sub SetCheckBoxChecked(ByVal d As Object, ByVal e As Boolean)
-        DirectCast(d, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Checked = e
+    Friend Shared Sub SetCheckBoxChecked(ByVal chk As Object, ByVal value As Boolean)
+        DirectCast(chk, ComponentFactory.Krypton.Toolkit.KryptonCheckBox).Checked = value
     End Sub
 
     ''' <summary>
-    ''' Returns -1, 0 or 1 as StrComp does. With o True the comparison ignores case under the
-    ''' current culture, so "abc" against "ABC" gives 0. With o False it compares character codes,
+    ''' Returns -1, 0 or 1 as StrComp does. With ignoreCase True the comparison ignores case under the
+    ''' current culture, so "abc" against "ABC" gives 0. With ignoreCase False it compares character codes,
     ''' so "abc" against "ABC" gives 1 because 'a' (97) sorts after 'A' (65). Nothing is compared as
     ''' an empty string.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)>
-    Friend Shared Function CompareStrings(ByVal d As Object, ByVal e As Object, ByVal o As Boolean) As Integer
+    Friend Shared Function CompareStrings(ByVal text1 As Object, ByVal text2 As Object, ByVal ignoreCase As Boolean) As Integer
         ' The third argument is a plain Boolean rather than a CompareMethod, so callers select
         ' ignore-case with True and exact character codes with False.
-        Return StrComp(DirectCast(d, String), DirectCast(e, String), If(o, CompareMethod.Text, CompareMethod.Binary))
+        Return StrComp(DirectCast(text1, String), DirectCast(text2, String), If(ignoreCase, CompareMethod.Text, CompareMethod.Binary))
     End Function
 
 End Class
