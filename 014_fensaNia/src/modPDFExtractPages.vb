@@ -82,28 +82,28 @@ Module modPDFExtractPages
     ''' These helpers take Object and DirectCast it, so passing any other type throws
     ''' InvalidCastException.
     ''' </summary>
-    Friend Function ContainsText(e As Object, o As Object) As Boolean
-        Return DirectCast(e, String).Contains(DirectCast(o, String))
+    Friend Function ContainsText(text As Object, part As Object) As Boolean
+        Return DirectCast(text, String).Contains(DirectCast(part, String))
     End Function
 
-    Friend Function GetFileTitle(e As Object) As Object
-        Return Path.GetFileNameWithoutExtension(DirectCast(e, String))
+    Friend Function GetFileTitle(fileName As Object) As Object
+        Return Path.GetFileNameWithoutExtension(DirectCast(fileName, String))
     End Function
 
-    Friend Function GetFolderName(e As Object) As Object
-        Return Path.GetDirectoryName(DirectCast(e, String))
+    Friend Function GetFolderName(fileName As Object) As Object
+        Return Path.GetDirectoryName(DirectCast(fileName, String))
     End Function
 
-    Friend Sub ClosePdfOperation(e As Object)
-        DirectCast(e, PDFTech.PDFOperation).Close()
+    Friend Sub ClosePdfOperation(pdfOperation As Object)
+        DirectCast(pdfOperation, PDFTech.PDFOperation).Close()
     End Sub
 
-    Friend Sub ExtractPdfPage(e As Object, o As Object, p As Integer)
-        DirectCast(e, PDFTech.PDFOperation).ExtractPage(DirectCast(o, String), p)
+    Friend Sub ExtractPdfPage(pdfOperation As Object, fileName As Object, pageNumber As Integer)
+        DirectCast(pdfOperation, PDFTech.PDFOperation).ExtractPage(DirectCast(fileName, String), pageNumber)
     End Sub
 
-    Friend Sub AbortPdfOperation(e As Object)
-        DirectCast(e, PDFTech.PDFOperation).Abort()
+    Friend Sub AbortPdfOperation(pdfOperation As Object)
+        DirectCast(pdfOperation, PDFTech.PDFOperation).Abort()
     End Sub
 
 End Module

@@ -110,15 +110,15 @@ Module modPDFExtractText
 
     End Sub
 
-    Friend Function ConcatText(e As Object, o As Object, p As Object) As Object
-        Return DirectCast(e, String) & DirectCast(o, String) & DirectCast(p, String)
+    Friend Function ConcatText(text1 As Object, text2 As Object, text3 As Object) As Object
+        Return DirectCast(text1, String) & DirectCast(text2, String) & DirectCast(text3, String)
     End Function
 
-    Friend Function CompareTextValues(e As Object, o As Object, p As Boolean) As Integer
-        Return StrComp(DirectCast(e, String), DirectCast(o, String), If(p, CompareMethod.Text, CompareMethod.Binary))
+    Friend Function CompareTextValues(text1 As Object, text2 As Object, ignoreCase As Boolean) As Integer
+        Return StrComp(DirectCast(text1, String), DirectCast(text2, String), If(ignoreCase, CompareMethod.Text, CompareMethod.Binary))
     End Function
 
-    Friend Function GetTextLength(e As Object) As Integer
-        Return DirectCast(e, String).Length
+    Friend Function GetTextLength(text As Object) As Integer
+        Return DirectCast(text, String).Length
     End Function
 End Module

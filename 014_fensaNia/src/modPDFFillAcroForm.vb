@@ -53,15 +53,15 @@ Module modPDFFillAcroForm
 
     End Sub
 
-    Friend Function GetCurrentPage(e As Object) As Object
-        Return DirectCast(e, PDFTech.PDFDocument).CurrentPage
+    Friend Function GetCurrentPage(doc As Object) As Object
+        Return DirectCast(doc, PDFTech.PDFDocument).CurrentPage
     End Function
 
-    Friend Function CompareFieldName(e As Object, o As Object, p As Boolean) As Integer
-        Return StrComp(DirectCast(e, String), DirectCast(o, String), If(p, CompareMethod.Text, CompareMethod.Binary))
+    Friend Function CompareFieldName(text1 As Object, text2 As Object, ignoreCase As Boolean) As Integer
+        Return StrComp(DirectCast(text1, String), DirectCast(text2, String), If(ignoreCase, CompareMethod.Text, CompareMethod.Binary))
     End Function
 
-    Friend Function GetFormField(e As Object, o As Object) As Object
-        Return DirectCast(e, PDFTech.PDFControls).Item(DirectCast(o, String))
+    Friend Function GetFormField(fields As Object, name As Object) As Object
+        Return DirectCast(fields, PDFTech.PDFControls).Item(DirectCast(name, String))
     End Function
 End Module
