@@ -16,18 +16,17 @@ Partial Public Class frmCommandFTP
     ''' 37.
     ''' </summary>
     Private Sub frmCommandFTPdownload_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The entries are the enum names of the Ftp.Security values, added in the order 0, 5, 6,
-        ' 2, 3, 4, 1, 7. The list is in display order, not numeric order, so an entry's position
-        ' in the list is not its enum value.
+        ' The entries are the enum names of the Ftp.Security values. The list is in display order,
+        ' not numeric order, so an entry's position in the list is not its enum value.
         With cmbSecurity
-            .Items.Add(CType(0, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(5, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(6, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(2, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(3, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(4, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(1, Briderix.PowerTCP.Ftp.Security).ToString)
-            .Items.Add(CType(7, Briderix.PowerTCP.Ftp.Security).ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.[None].ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Ssh.ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Ssh1.ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Implicit.ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Tunnel.ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Telnet.ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Explicit.ToString)
+            .Items.Add(Briderix.PowerTCP.Ftp.Security.Socks5.ToString)
         End With
 
         ' Each case sets the same set of controls, so the layout depends only on gCommandName. If
@@ -56,9 +55,9 @@ Partial Public Class frmCommandFTP
                 pageDestination.Visible = False
                 pageDestinationUpload.Visible = False
 
-                ' The default security is the name of enum value 1. A non-empty gData(19) replaces
+                ' The default security is Explicit. A non-empty gData(19) replaces
                 ' it further down.
-                cmbSecurity.Text = CType(1, Briderix.PowerTCP.Ftp.Security).ToString
+                cmbSecurity.Text = Briderix.PowerTCP.Ftp.Security.Explicit.ToString
 
                 chkUseControlAddress.Visible = False
                 pageRename.Visible = True
@@ -95,7 +94,7 @@ Partial Public Class frmCommandFTP
                 pageDestination.Visible = True
                 pageDestinationUpload.Visible = False
 
-                cmbSecurity.Text = CType(1, Briderix.PowerTCP.Ftp.Security).ToString
+                cmbSecurity.Text = Briderix.PowerTCP.Ftp.Security.Explicit.ToString
 
                 chkUseControlAddress.Visible = True
                 pageRename.Visible = False
@@ -131,7 +130,7 @@ Partial Public Class frmCommandFTP
                 pageDestination.Visible = False
                 pageDestinationUpload.Visible = True
 
-                cmbSecurity.Text = CType(1, Briderix.PowerTCP.Ftp.Security).ToString
+                cmbSecurity.Text = Briderix.PowerTCP.Ftp.Security.Explicit.ToString
 
                 chkUseControlAddress.Visible = True
                 pageRename.Visible = False

@@ -62,7 +62,7 @@ Module modsFTPcommon
       sFTPclient.UseInternalSocket = True
       sFTPclient.AutoAdjustTransferBlock = True
 
-      sFTPclient.CertAuthMode = CType(0, SBSSHClient.TSBSSHCertAuthMode)
+      sFTPclient.CertAuthMode = SBSSHClient.TSBSSHCertAuthMode.camAuto
       sFTPclient.AutoAdjustCiphers = False
       sFTPclient.ThreadSafe = True
       sFTPclient.TreatZeroSizeAsUndefined = True
@@ -332,7 +332,7 @@ Module modsFTPcommon
             Case "Y"
               If Data(14) = "X" Then
                 LogMessage("Uploading: " & Data(7) & " to: " & Data(15) & " in directory: " & currentDir, LogMessageEnum.eNormal, gAutoLog, False)
-                sFTPclient.UploadFiles(Data(7), Data(15), currentDir, CType(0, SBSftpCommon.TSBSFTPFileTransferMode), False, CType(0, SBSftpCommon.TSBSFTPCaseConversion), CBool(CInt(Data(13))))
+                sFTPclient.UploadFiles(Data(7), Data(15), currentDir, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite, False, SBSftpCommon.TSBSFTPCaseConversion.sccNone, CBool(CInt(Data(13))))
               Else
                 If lUploadTempFile <> "" Then
                   LogMessage("Uploading: " & Data(7) & " to: " & lUploadTempFile & " (" & (fi.Length / 1024).ToString & "Kb)", LogMessageEnum.eNormal, gAutoLog, False)
@@ -342,34 +342,34 @@ Module modsFTPcommon
                 If Data(10) <> "" Then
                   If Data(21) = "Y" Then
                     If lUploadTempFile <> "" Then
-                      sFTPclient.UploadFile(Data(7), lUploadTempFile, CType(0, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lUploadTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite)
                       LogMessage("Renaming: " & lUploadTempFile & " to: " & lBackupTempFile, LogMessageEnum.eNormal, gAutoLog, False)
                       If sFTPclient.FileExists(lBackupTempFile) Then sFTPclient.RemoveFile(lBackupTempFile)
                       sFTPclient.RenameFile(lUploadTempFile, lBackupTempFile)
                     Else
-                      sFTPclient.UploadFile(Data(7), lBackupFile, CType(0, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lBackupFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite)
                       LogMessage("Renaming: " & lBackupFile & " to: " & lBackupTempFile, LogMessageEnum.eNormal, gAutoLog, False)
                       If sFTPclient.FileExists(lBackupTempFile) Then sFTPclient.RemoveFile(lBackupTempFile)
                       sFTPclient.RenameFile(lBackupFile, lBackupTempFile)
                     End If
                   Else
                     If lUploadTempFile <> "" Then
-                      sFTPclient.UploadFile(Data(7), lUploadTempFile, CType(0, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lUploadTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite)
                       LogMessage("Renaming: " & lUploadTempFile & " to: " & lBackupTempFile, LogMessageEnum.eNormal, gAutoLog, False)
                       If sFTPclient.FileExists(lBackupTempFile) Then sFTPclient.RemoveFile(lBackupTempFile)
                       sFTPclient.RenameFile(lUploadTempFile, lBackupTempFile)
                     Else
-                      sFTPclient.UploadFile(Data(7), lBackupTempFile, CType(0, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lBackupTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite)
                     End If
                   End If
                 Else
                   If lUploadTempFile <> "" Then
-                    sFTPclient.UploadFile(Data(7), lUploadTempFile, CType(0, SBSftpCommon.TSBSFTPFileTransferMode))
+                    sFTPclient.UploadFile(Data(7), lUploadTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite)
                     LogMessage("Renaming: " & lUploadTempFile & " to: " & lBackupFile, LogMessageEnum.eNormal, gAutoLog, False)
                     If sFTPclient.FileExists(lBackupFile) Then sFTPclient.RemoveFile(lBackupFile)
                     sFTPclient.RenameFile(lUploadTempFile, lBackupFile)
                   Else
-                    sFTPclient.UploadFile(Data(7), lBackupFile, CType(0, SBSftpCommon.TSBSFTPFileTransferMode))
+                    sFTPclient.UploadFile(Data(7), lBackupFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmOverwrite)
                   End If
                 End If
               End If
@@ -377,7 +377,7 @@ Module modsFTPcommon
             Case Else
               If Data(14) = "X" Then
                 LogMessage("Uploading: " & Data(7) & " to: " & Data(15) & " in directory: " & currentDir, LogMessageEnum.eNormal, gAutoLog, False)
-                sFTPclient.UploadFiles(Data(7), Data(15), currentDir, CType(1, SBSftpCommon.TSBSFTPFileTransferMode), False, CType(0, SBSftpCommon.TSBSFTPCaseConversion), CBool(CInt(Data(13))))
+                sFTPclient.UploadFiles(Data(7), Data(15), currentDir, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip, False, SBSftpCommon.TSBSFTPCaseConversion.sccNone, CBool(CInt(Data(13))))
               Else
                 If lUploadTempFile <> "" Then
                   LogMessage("Uploading: " & Data(7) & " to: " & lUploadTempFile & " (" & (fi.Length / 1024).ToString & "Kb)", LogMessageEnum.eNormal, gAutoLog, False)
@@ -387,30 +387,30 @@ Module modsFTPcommon
                 If Data(10) <> "" Then
                   If Data(21) = "Y" Then
                     If lUploadTempFile <> "" Then
-                      sFTPclient.UploadFile(Data(7), lUploadTempFile, CType(1, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lUploadTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip)
                       LogMessage("Renaming: " & lUploadTempFile & " to: " & lBackupTempFile, LogMessageEnum.eNormal, gAutoLog, False)
                       sFTPclient.RenameFile(lUploadTempFile, lBackupTempFile)
                     Else
-                      sFTPclient.UploadFile(Data(7), lBackupFile, CType(1, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lBackupFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip)
                       LogMessage("Renaming: " & lBackupFile & " to: " & lBackupTempFile, LogMessageEnum.eNormal, gAutoLog, False)
                       sFTPclient.RenameFile(lBackupFile, lBackupTempFile)
                     End If
                   Else
                     If lUploadTempFile <> "" Then
-                      sFTPclient.UploadFile(Data(7), lUploadTempFile, CType(1, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lUploadTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip)
                       LogMessage("Renaming: " & lUploadTempFile & " to: " & lBackupTempFile, LogMessageEnum.eNormal, gAutoLog, False)
                       sFTPclient.RenameFile(lUploadTempFile, lBackupTempFile)
                     Else
-                      sFTPclient.UploadFile(Data(7), lBackupTempFile, CType(1, SBSftpCommon.TSBSFTPFileTransferMode))
+                      sFTPclient.UploadFile(Data(7), lBackupTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip)
                     End If
                   End If
                 Else
                   If lUploadTempFile <> "" Then
-                    sFTPclient.UploadFile(Data(7), lUploadTempFile, CType(1, SBSftpCommon.TSBSFTPFileTransferMode))
+                    sFTPclient.UploadFile(Data(7), lUploadTempFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip)
                     LogMessage("Renaming: " & lUploadTempFile & " to: " & lBackupFile, LogMessageEnum.eNormal, gAutoLog, False)
                     sFTPclient.RenameFile(lUploadTempFile, lBackupFile)
                   Else
-                    sFTPclient.UploadFile(Data(7), lBackupFile, CType(1, SBSftpCommon.TSBSFTPFileTransferMode))
+                    sFTPclient.UploadFile(Data(7), lBackupFile, SBSftpCommon.TSBSFTPFileTransferMode.ftmSkip)
                   End If
                 End If
               End If
@@ -885,7 +885,7 @@ Module modsFTPcommon
           listItem1.Timestamp = sfi.Attributes.MTime
 
           listItem1.isDirectory = sfi.Attributes.Directory
-          If sfi.Attributes.FileType = CType(2, SBSftpCommon.TSBSftpFileType) Then
+          If sfi.Attributes.FileType = SBSftpCommon.TSBSftpFileType.ftSymblink Then
             If listItem1.isDirectory Then
               listItem1.isFolderLink = True
             Else
