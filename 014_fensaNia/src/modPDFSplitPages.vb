@@ -37,7 +37,7 @@ Module modPDFSplitPages
 			Dim divResult As Integer
 			divResult = tDoc.PagesCount \ tPagesPerDoc
 			Dim tModResult As Integer
-			tModResult = CInt(tDoc.PagesCount - divResult * tPagesPerDoc)
+			tModResult = tDoc.PagesCount - divResult * tPagesPerDoc
 			Dim fileCount As Integer
 			fileCount = 0
 			' Rounds up so leftover pages get their own file: 10 pages at 3 each gives 4
@@ -48,13 +48,13 @@ Module modPDFSplitPages
 			For i = 0 To tFiles.Length - 1
 				Dim tStart As Integer
 				Dim tEnd As Integer
-				tStart = i * CInt(tPagesPerDoc) + 1
+				tStart = i * tPagesPerDoc + 1
 				tEnd = tStart + tPagesPerDoc - 1
 				If tModResult <> 0 Then
 					If i = tFiles.Length - 1 Then
 						' Equals i * tPagesPerDoc + 1; with 10 pages at 3 each the last range
 						' is 10 to 10.
-						tStart = (i - 1) * CInt(tPagesPerDoc) + CInt(tPagesPerDoc) + 1
+						tStart = (i - 1) * tPagesPerDoc + tPagesPerDoc + 1
 						tEnd = tStart + tModResult - 1
 					End If
 				End If
