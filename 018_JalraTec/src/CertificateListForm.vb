@@ -127,9 +127,9 @@ Public Class CertificateListForm
         Dim locationNode As New TreeNode(location.ToString(), 2, 2)
         locationNode.Tag = location
 
-        ' Store name 0 is always tried, so each location gets at least that node if it can be
+        ' Store name None is always tried, so each location gets at least that node if it can be
         ' opened.
-        AddStore(locationNode, location, CType(0, CertificateStoreName))
+        AddStore(locationNode, location, CertificateStoreName.None)
 
         If menuOptionsAllNames.Checked Then
             AddStores(locationNode)
@@ -160,26 +160,26 @@ Public Class CertificateListForm
         Dim location As CertificateStoreLocation = CType(node.Tag, CertificateStoreLocation)
         Cursor.Current = Cursors.WaitCursor
 
-        AddStore(node, location, CType(5, CertificateStoreName))
-        AddStore(node, location, CType(9, CertificateStoreName))
-        AddStore(node, location, CType(1, CertificateStoreName))
-        AddStore(node, location, CType(12, CertificateStoreName))
-        AddStore(node, location, CType(8, CertificateStoreName))
-        AddStore(node, location, CType(7, CertificateStoreName))
-        AddStore(node, location, CType(4, CertificateStoreName))
-        AddStore(node, location, CType(2, CertificateStoreName))
-        AddStore(node, location, CType(6, CertificateStoreName))
-        AddStore(node, location, CType(3, CertificateStoreName))
-        AddStore(node, location, CType(10, CertificateStoreName))
-        AddStore(node, location, CType(11, CertificateStoreName))
+        AddStore(node, location, CertificateStoreName.Disallowed)
+        AddStore(node, location, CertificateStoreName.Trust)
+        AddStore(node, location, CertificateStoreName.My)
+        AddStore(node, location, CertificateStoreName.Untrusted)
+        AddStore(node, location, CertificateStoreName.SmartCardRoot)
+        AddStore(node, location, CertificateStoreName.Root)
+        AddStore(node, location, CertificateStoreName.CA)
+        AddStore(node, location, CertificateStoreName.AddressBook)
+        AddStore(node, location, CertificateStoreName.Request)
+        AddStore(node, location, CertificateStoreName.AuthRoot)
+        AddStore(node, location, CertificateStoreName.TrustedPeople)
+        AddStore(node, location, CertificateStoreName.TrustedPublisher)
     End Sub
 
     Private Sub AddStore(ByVal parent As TreeNode, ByVal location As CertificateStoreLocation, ByVal name As CertificateStoreName)
         Try
             store = New CertificateStore(location, name)
 
-            ' Empty stores are hidden, except name 0, which is shown even with no certificates.
-            If store.Count > 0 OrElse name = CType(0, CertificateStoreName) Then
+            ' Empty stores are hidden, except name None, which is shown even with no certificates.
+            If store.Count > 0 OrElse name = CertificateStoreName.None Then
                 Dim storeNode As New TreeNode(name.ToString(), 0, 1)
 
                 parent.Nodes.Add(storeNode)
@@ -193,9 +193,9 @@ Public Class CertificateListForm
         Dim storeIndex As Integer = node.Nodes.Count - 1
 
         While storeIndex >= 0
-            ' Store nodes are matched by display text, so name 0 survives and only the extra
+            ' Store nodes are matched by display text, so name None survives and only the extra
             ' stores are removed.
-            If node.Nodes(storeIndex).Text <> CType(0, CertificateStoreName).ToString() Then
+            If node.Nodes(storeIndex).Text <> CertificateStoreName.None.ToString() Then
                 node.Nodes(storeIndex).Remove()
             End If
             storeIndex -= 1
