@@ -2,6 +2,9 @@
 ' feeds that python3 -m http.server serves from a temporary folder on 127.0.0.1.
 Imports System.Windows.Forms
 
+' Two classes that create the trigger at the same time fail in CreateObject now and then.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class FeedServer
     Implements IDisposable
 
