@@ -159,13 +159,14 @@ ErrHandler:
         Dim strEnabled As String = ""
 
         ' "THIS" changes the running workflow. Any other value selects a workflow by exact name
-        ' match on Data(2).
+        ' match on Data(2); a name that matches none changes nothing and is reported as an error.
         If Data(1) = "THIS" Then
             Workflow = gActiveWorkflow
         Else
             For Each Workflow In gWorkflows
                 If Workflow.Name = Data(2) Then Exit For
             Next
+            If Workflow.Name <> Data(2) Then Err.Raise(5, , "Workflow [" & Data(2) & "] not found")
         End If
 
         ' Codes: 0 Disabled, 1 Enabled, 2 Standby. Any other code leaves Enabled as it was and

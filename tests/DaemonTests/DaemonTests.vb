@@ -222,6 +222,21 @@ Public Class DaemonTests
     End Sub
 
     <Fact>
+    Public Sub SetWorkflowOnAnUnknownNameChangesNoOtherWorkflow()
+        gConfiguration = New clsConfiguration With {.EnableLogging = False}
+        gWorkflows = New Collection
+        gWorkflows.Add(New clsWorkflow With {.Name = "A", .Enabled = enumEnabled.eEnabled})
+        gWorkflows.Add(New clsWorkflow With {.Name = "B", .Enabled = enumEnabled.eEnabled})
+        gActiveWorkflow = gWorkflows(1)
+        Dim data() As String = {"SetWorkflow", "OTHER", "Missing", "1", "0"}
+        ReDim Preserve data(MAXDATA)
+
+        CallDaemon("DoSetWorkflow", data, data)
+        Assert.Equal(enumEnabled.eEnabled, gWorkflows(2).Enabled)
+        Assert.Equal(1, gWorkflows(1).ErrorCounter)
+    End Sub
+
+    <Fact>
     Public Sub EvenAndOddTakeTheSign()
         Assert.True(CBool(CallDaemon("ExecuteOperator", "IsOdd", "-3", "", "", "")))
         Assert.False(CBool(CallDaemon("ExecuteOperator", "IsEven", "-3", "", "", "")))
