@@ -124,15 +124,12 @@ InitFileListRecordSetError:
 		'// ----------------------------------------
 		gDatabase(strHandle).rsTable1 = New System.Data.DataTable
 		Dim oColumn As System.Data.DataColumn
-		' Columns are added only inside the row loop, so an empty source (EOF right after
-		' MoveFirst) leaves the new table with no columns at all.
+		' The columns are copied once, whatever the number of rows, and the source stays at its
+		' first row for the caller that reads it next.
 		gDatabase(strSource).MoveFirst()
-		Do While Not gDatabase(strSource).isEOF
-			For Each oColumn In gDatabase(strSource).rsTable1.Columns
-				gDatabase(strHandle).rsTable1.Columns.Add(New System.Data.DataColumn(oColumn.ColumnName, oColumn.DataType))
-			Next
-			gDatabase(strSource).MoveNext()
-		Loop
+		For Each oColumn In gDatabase(strSource).rsTable1.Columns
+			gDatabase(strHandle).rsTable1.Columns.Add(New System.Data.DataColumn(oColumn.ColumnName, oColumn.DataType))
+		Next
 
 		LogMessage(" • initialized RecordSet [" + strHandle + "]", LogMessageEnum.eNormal, gAutoLog)
 
