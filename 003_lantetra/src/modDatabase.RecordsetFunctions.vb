@@ -61,7 +61,7 @@ Partial Module modDatabase
                         ' source; a group that appears twice apart starts again from scratch.
                         ' Starting from "" and 0 gives the first row the same result whichever
                         ' branch it takes.
-                        If (gDatabase(Data(1)).rsTable1.Rows.Item(Data(5)).ToString & "") <> strAllData Then
+                        If (gDatabase(Data(1)).rsTable1.Rows.Item(gDatabase(Data(1)).intCurrentRecord).Item(Data(5)).ToString & "") <> strAllData Then
                             ' Data(4) is either a fixed step or the name of a column to add. A
                             ' step of "1" over groups A,A,B gives 1,2,1; amounts 5,3,4 over the
                             ' same groups give 5,8,4. A value that is not an integer, or that
@@ -69,13 +69,13 @@ Partial Module modDatabase
                             If IsNumeric(Data(4)) Then
                                 cptRec = Convert.ToInt32(Data(4))
                             Else
-                                cptRec = Convert.ToInt32(gDatabase(Data(1)).rsTable1.Rows.Item(Data(4)))
+                                cptRec = Convert.ToInt32(gDatabase(Data(1)).rsTable1.Rows.Item(gDatabase(Data(1)).intCurrentRecord).Item(Data(4)))
                             End If
                         Else
                             If IsNumeric(Data(4)) Then
                                 cptRec += Convert.ToInt32(Data(4))
                             Else
-                                cptRec += Convert.ToInt32(gDatabase(Data(1)).rsTable1.Rows.Item(Data(4)))
+                                cptRec += Convert.ToInt32(gDatabase(Data(1)).rsTable1.Rows.Item(gDatabase(Data(1)).intCurrentRecord).Item(Data(4)))
                             End If
                         End If
                         myRow = gDatabase(Data(2)).rsTable1.NewRow
@@ -84,13 +84,13 @@ Partial Module modDatabase
                         ' each of them plus Data(6). A missing column ends the loop with the rows
                         ' added so far left in the target.
                         For Each myCol In gDatabase(Data(1)).rsTable1.Columns
-                            myRow(myCol.ColumnName) = gDatabase(Data(1)).rsTable1.Rows.Item(myCol.ColumnName)
+                            myRow(myCol.ColumnName) = gDatabase(Data(1)).rsTable1.Rows.Item(gDatabase(Data(1)).intCurrentRecord).Item(myCol.ColumnName)
                         Next
 
                         myRow(Data(6)) = cptRec
                         gDatabase(Data(2)).rsTable1.Rows.Add(myRow)
 
-                        strAllData = gDatabase(Data(1)).rsTable1.Rows.Item(Data(5)).ToString & ""
+                        strAllData = gDatabase(Data(1)).rsTable1.Rows.Item(gDatabase(Data(1)).intCurrentRecord).Item(Data(5)).ToString & ""
 
                         gDatabase(Data(1)).MoveNext
                     Loop

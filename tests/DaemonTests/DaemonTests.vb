@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -234,6 +235,23 @@ Public Class DaemonTests
         CallDaemon("DoSetWorkflow", data, data)
         Assert.Equal(enumEnabled.eEnabled, gWorkflows(2).Enabled)
         Assert.Equal(1, gWorkflows(1).ErrorCounter)
+    End Sub
+
+    <Fact>
+    Public Sub CumulTotalsEachGroupOfTheSourceRows()
+        gConfiguration = New clsConfiguration With {.EnableLogging = False}
+        Dim source As New DataTable
+        source.Columns.Add("Grp", GetType(String))
+        source.Columns.Add("Amount", GetType(Integer))
+        source.Columns.Add("Total", GetType(Integer))
+        source.Rows.Add("A", 5, 0)
+        source.Rows.Add("A", 3, 0)
+        source.Rows.Add("B", 4, 0)
+        gDatabase = New Collection
+        gDatabase.Add(New clsDatabase With {.strHandle = "IN", .dbDriver = DatabaseDriver.dbRecordset, .rsTable1 = source, .intNumrec = 3}, "IN")
+
+        rsFunction({"rsFunction", "IN", "OUT", "Cumul", "Amount", "Grp", "Total"})
+        Assert.Equal({5, 8, 4}, CType(gDatabase("OUT"), clsDatabase).rsTable1.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Total"))).ToArray())
     End Sub
 
     <Fact>
