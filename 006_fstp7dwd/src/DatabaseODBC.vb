@@ -117,10 +117,10 @@ Friend Class DatabaseODBC
 
             ' Empty values leave the key out of the connection string entirely.
             If lUsername <> "" Then
-                mCon &= "Uid=" & lUsername & ";"
+                mCon &= "Uid={" & lUsername.Replace("}", "}}") & "};"
             End If
             If lPassword <> "" Then
-                mCon &= "Pwd=" & lPassword & ";"
+                mCon &= "Pwd={" & lPassword.Replace("}", "}}") & "};"
             End If
             If lDatabase <> "" Then
                 mCon &= "Database=" & lDatabase & ";"

@@ -84,3 +84,15 @@ Public Class Fstp7dwdTests
     End Sub
 
 End Class
+
+' The listener's ODBC connection, made as its status pass makes it; its driver is not installed here.
+Public Class Fstp7dwdDatabaseTests
+
+    <Fact>
+    Public Sub PasswordWithSemicolon_ReachesTheDriver()
+        Dim db As New fstp7dwd.DatabaseODBC With {.DataSource = "127.0.0.1", .Username = "workflows", .Password = "pa;ss"}
+        Assert.False(db.Open())
+        Assert.Contains("Microsoft ODBC for Oracle", db.ErrorMessage)
+    End Sub
+
+End Class
