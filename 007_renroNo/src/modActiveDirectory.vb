@@ -394,7 +394,7 @@ Module modActiveDirectory
 
     Public Function RemoveUserFromGroup(userName As String, domainGroup As GroupPrincipal) As Boolean
         Try
-            Dim pUser As UserPrincipal = GetUserPrincipal(userName, Regex.Replace(userName, "^.*\" + "\", "", RegexOptions.IgnoreCase))
+            Dim pUser As UserPrincipal = GetUserPrincipal(Regex.Replace(userName, "^.*\" + "\", "", RegexOptions.IgnoreCase))
 
             If pUser Is Nothing Then
                 Call lLogMessage("User: " & userName & " not found", LogMessageEnum.eError, True)

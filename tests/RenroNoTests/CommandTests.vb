@@ -141,6 +141,20 @@ Public Class CommandTests
         Assert.Equal(removeUsers, Logged().Contains("Removed User cn=jdoe,ou=Staff,dc=corp,dc=local."))
     End Sub
 
+    ' RemoveUserFromGroup, which no command calls: the user named leaves the group.
+    <Fact>
+    Public Sub RemoveUserFromGroup_TakesTheNamedUserOutOfTheGroup()
+        Add(Slapd.Entry("cn=rleave,ou=Staff,dc=corp,dc=local", "user", "cn: rleave", "sAMAccountName: rleave"))
+        Add(Slapd.Entry("cn=Leavers,ou=Groups,dc=corp,dc=local", "group", "cn: Leavers", "sAMAccountName: Leavers", "groupType: 2", "member: cn=rleave,ou=Staff,dc=corp,dc=local"))
+        Dim p As Object = NewPlugin("ixvolorrenroNo.comClass", dir)
+        Dim m As Type = p.GetType().Assembly.GetType("renroNo.modActiveDirectory")
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
+        m.GetMethod("GetDomainInfo", flags).Invoke(Nothing, {"corp.local", "", ""})
+        Dim group As Object = m.GetMethod("GetGroupPrincipal", flags).Invoke(Nothing, {"Leavers", ""})
+        Assert.True(CBool(m.GetMethod("RemoveUserFromGroup", flags).Invoke(Nothing, {"rleave", group})), Logged())
+        Assert.Equal("dn: cn=Leavers,ou=Groups,dc=corp,dc=local  ", Search("(sAMAccountName=Leavers)", "member"))
+    End Sub
+
     ' A stored step reopens in its dialog with the fields as Ok saved them, and Ok gives back the same data.
     <Fact>
     Public Sub DeleteUserAndModifyUser_StoredStepsReopenAsSaved()
