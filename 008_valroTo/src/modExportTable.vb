@@ -338,7 +338,7 @@ Module modExportTable
                                             .AllowPageLocks = lDatabase.Read()("allow_page_locks")
                                             .FillFactor = lDatabase.Read()("fill_factor").ToString.Trim
                                             Dim mTipo As String = lDatabase.Read()("type_desc").ToString.Trim.ToUpper
-                                            If mTipo <> langClustered Then
+                                            If mTipo = langClustered Then
                                                 .isClustered = True
                                             Else
                                                 .isClustered = False
