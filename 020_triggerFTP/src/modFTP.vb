@@ -571,6 +571,7 @@ Module modFTP
             SBUtils.__Global.SetLicenseKey(SBUtils.__Global.BytesOfString("YOUR_SECUREBLACKBOX_LICENSE_KEY"))
             sFTPclient = New TElSimpleSFTPClient
             KeyStorage = New SBSSHKeyStorage.TElSSHMemoryKeyStorage
+            sFTPclient.KeyStorage = KeyStorage
             iTotalSize = 0
 
         Catch ex As Exception
@@ -635,7 +636,7 @@ Module modFTP
             Dim key As New SBSSHKeyStorage.TElSSHKey
             Dim HasKey As Boolean = False
 
-            If Data(24) = "KEY" Then
+            If Data(24) = sFtpauthenticationtypes(1) Then
                 If System.IO.File.Exists(Data(25)) Then
 
                     Dim ErrorLevel As Integer = key.LoadPrivateKey(Data(25), Data(26))

@@ -76,6 +76,35 @@ Public Class TriggerFTPTests
     End Sub
 
     <Fact>
+    Public Sub SFTP_with_key_authentication_logs_in_with_the_key_file()
+        ' The trigger's SFTP reaches port 22 alone: a private sshd there, its own host key, the key file's public half
+        ' authorized for the local user quanovan (.ci/run makes the user and stops the machine's sshd).
+        Dim f As String = Path.Combine(lServer.Folder, "ssh")
+        Directory.CreateDirectory(f)
+        For Each k As String In {"host", "id"}
+            Process.Start(New ProcessStartInfo("ssh-keygen", "-q -t ed25519 -N """" -f " & Path.Combine(f, k)) With {.UseShellExecute = False}).WaitForExit()
+        Next
+        File.WriteAllText(Path.Combine(f, "report1.csv"), "")
+        File.WriteAllText(Path.Combine(f, "sshd_config"), String.Join(vbLf, "Port 22", "ListenAddress 127.0.0.1", "HostKey " & Path.Combine(f, "host"),
+            "PidFile " & Path.Combine(f, "sshd.pid"), "PasswordAuthentication no", "AuthorizedKeysFile " & Path.Combine(f, "id.pub"), "StrictModes no",
+            "Subsystem sftp internal-sftp") & vbLf)
+        Directory.CreateDirectory("/run/sshd")
+        Dim sshd As Process = Process.Start(New ProcessStartInfo("/usr/sbin/sshd", "-D -e -f " & Path.Combine(f, "sshd_config")) With {.UseShellExecute = False})
+        Try
+            WaitForPort(22)
+            Dim data() As String = Properties(22, "^report.*\.csv$", "NO")
+            data(5) = f
+            data(23) = "SFTP"
+            data(24) = "Key authentication"
+            data(25) = Path.Combine(f, "id")
+            data(2) = "quanovan"
+            Assert.True(NewTrigger().Execute(data))
+        Finally
+            sshd.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Unreachable_server_gives_False_and_an_error_record_the_daemon_can_split()
         Dim trigger As Object = NewTrigger()
         Assert.False(trigger.Execute(Properties(FreePort(), ".*", "NO")))
