@@ -350,9 +350,9 @@ ErrHandler:
             ' listed here leaves the queue in collection order.
             Select Case gActiveWorkflow.FileSortOrder
                 Case enumFileOrder.OldestFirst
-                    Call SortCollection(gActiveWorkflow.FileQueue, "Timestamp", False)
-                Case enumFileOrder.NewestFirst
                     Call SortCollection(gActiveWorkflow.FileQueue, "Timestamp", True)
+                Case enumFileOrder.NewestFirst
+                    Call SortCollection(gActiveWorkflow.FileQueue, "Timestamp", False)
                 Case enumFileOrder.SmallestFirst
                     Call SortCollection(gActiveWorkflow.FileQueue, "FileSize", True)
                 Case enumFileOrder.BiggestFirst

@@ -17,16 +17,16 @@ Partial Module modCommonDaemons
         Dim bSwap As Boolean
 
         ' Selection sort over a 1-based Collection. Empty or single-item collections skip the
-        ' loop. Keys are compared as upper-cased text, not as their typed values.
+        ' loop. Keys are compared as their typed values (dates, sizes, text as stored).
         For i As Integer = 1 To col.Count - 1
             Dim temp As Object = col(i)
-            Dim varMin As Object = CallByName(temp, psSortPropertyName, CallType.Get).ToString.ToUpper
+            Dim varMin As Object = CallByName(temp, psSortPropertyName, CallType.Get)
             Dim lMinIndex As Integer = i
 
             For j As Integer = i + 1 To col.Count
                 temp = col(j)
 
-                Dim var As Object = CallByName(temp, psSortPropertyName, CallType.Get).ToString.ToUpper
+                Dim var As Object = CallByName(temp, psSortPropertyName, CallType.Get)
                 If pbAscending Then
                     bSwap = var < varMin
                 Else

@@ -118,6 +118,25 @@ Public Class DaemonTests
         Assert.False(File.Exists(Path.Combine(hot, "b.dat")))
     End Sub
 
+    <Theory>
+    <InlineData("OLDEST")>
+    <InlineData("SMALLEST")>
+    Public Sub HotfolderFilesComeInTheChosenOrder(order As String)
+        Dim hot As String = Path.Combine(dir, "hot")
+        Directory.CreateDirectory(hot)
+        ' a is the older and the smaller file (Mono takes the creation time from the write time)
+        File.WriteAllText(Path.Combine(hot, "a.txt"), New String("x"c, 20))
+        File.WriteAllText(Path.Combine(hot, "b.txt"), New String("x"c, 100))
+        File.SetLastWriteTime(Path.Combine(hot, "a.txt"), New Date(2020, 1, 1))
+        File.SetLastWriteTime(Path.Combine(hot, "b.txt"), New Date(2021, 1, 1))
+        Dim log As String = RunDaemon(
+            Block("Drop", "FILE", "Interval=1" & vbLf & "ScanDirectory=" & hot & vbLf & "FileOrder=" & order & vbLf & "StableTimer=0", "0#1", 1,
+                  "IfThenElse]~[1]~[]~[<FILENAME>]~[EqualsString]~[b.txt]~[CONTINUE]~[]~[0]~[]~[]~[0]~[CONTINUE]~[]~[0]~[]~[]~[0]~[1"),
+            "(b.txt {EqualsString} b.txt)")
+
+        Assert.InRange(log.IndexOf("(a.txt {EqualsString} b.txt)"), 0, log.IndexOf("(b.txt {EqualsString} b.txt)"))
+    End Sub
+
     <Fact>
     Public Sub ExternalWorkflowIsSkippedWhileItsTriggerIsUnregistered()
         ' no licence on this machine: trigger 023 reports Registered = False (its jobs: tests/Trigger*Tests)
