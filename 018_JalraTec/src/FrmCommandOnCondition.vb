@@ -20,12 +20,12 @@ Public Class frmCommandOnCondition
             .txtData1.Text = garrData(0)
             .cmbOperator.Text = garrData(1)
             .txtData2.Text = garrData(2)
-            ' An empty flag leaves the checkbox at its default; otherwise the stored flag is
-            ' converted to a Boolean.
-            If garrData(3) <> "" Then .chkCase.Checked = garrData(3)
-            ' Called after all fields are loaded, so sample text only fills an empty first value
+            ' Called after the values are loaded, so sample text only fills an empty first value
             ' and visibility matches the saved operator.
             SetForm(cmbOperator.Text)
+            ' Applied after SetForm, so its default does not replace the stored flag. An empty
+            ' flag leaves the checkbox as it is; otherwise the stored flag is converted to a Boolean.
+            If garrData(3) <> "" Then .chkCase.Checked = garrData(3)
 
             'populate popup menus
             myPopup = ContextPopupMenu()

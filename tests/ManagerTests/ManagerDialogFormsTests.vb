@@ -1,6 +1,7 @@
 ' The manager's small dialogs as their callers use them: the separator dialog (WorkflowNew), the import
 ' dialog (File > Import), the database presets (frmManageDatabases with frmDatabaseProperties) and the
-' search of the ini files (frmSearch). Dialogs are answered by a timer. Needs a display (xvfb-run).
+' search of the ini files (frmSearch) and the OnCondition dialog. Dialogs are answered by a timer. Needs a
+' display (xvfb-run).
 Imports System.Windows.Forms
 Imports JalraTec
 Imports Program = JalraTec.My.MyProject
@@ -120,6 +121,16 @@ Public Class ManagerDialogFormsTests
         frm.Show()
         frm.cmdOk.PerformClick()
         Assert.True(CType(gDatabasePresets("ORDERS"), clsDBpreset).dbTrustedConnection)
+    End Sub
+
+    <Fact>
+    Public Sub OnCondition_ReopenedRegExpTest_KeepsItsUncheckedCaseFlag()
+        garrData = {"abc,a.c,i", "RegExpTest", "", "0"}
+        Using frm As New frmCommandOnCondition
+            frm.Show()
+            frm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal("abc,a.c,i]|[RegExpTest]|[]|[0", gData)
     End Sub
 
     <Fact>
