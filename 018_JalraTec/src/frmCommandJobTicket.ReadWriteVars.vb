@@ -41,7 +41,7 @@ Partial Public Class frmCommandJobTicket
                     If gDatabase("FSTdb").TableExists("JobTickets") = True Then
 
 
-                    Dim dtTickets As DataTable = gDatabase("FSTdb").GetDataTable("SELECT * FROM JobTickets LIMIT 0")
+                    Dim dtTickets As DataTable = gDatabase("FSTdb").GetDataTable("SELECT * FROM JobTickets")
 
                     If (dtTickets.Rows.Count > 0) Then
 
