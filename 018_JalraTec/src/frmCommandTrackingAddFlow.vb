@@ -7,8 +7,8 @@ Public Class frmCommandTrackingAddFlow
 
         With Me
             If OpenWEBDatabase(gDatabasePresets("Default"), True, False) Then
-                If gDatabase("Reporting").Connection.TableExists("CommandTracking_Steps") Then
-                    For Each cRecordRS In gDatabase("Reporting").Connection.Query.DataSet.Tables(0).Rows
+                If gDatabase("Reporting").Connection.TableExists("CommandTracking_Steps") AndAlso gDatabase("Reporting").Connection.GetDataSet("SELECT Steps FROM CommandTracking_Steps") Then
+                    For Each cRecordRS In gDatabase("Reporting").Connection.LastQuery.DataSet.Tables(0).Rows
                         ' Appending "" turns a null Steps value into an empty item.
                         .cmbFlowGroup.Items.Add(cRecordRS("Steps") & "")
                     Next cRecordRS

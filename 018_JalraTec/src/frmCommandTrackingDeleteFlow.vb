@@ -65,9 +65,9 @@ Public Class frmCommandTrackingDeleteFlow
         ' cannot be opened.
         cmbFlowName.Items.Clear()
         If OpenWEBDatabase(gDatabasePresets("CommandTracking"), True, False) Then
-            ' The argument is a filter on FlowGroupName, and single quotes are doubled so a name
-            ' like O'Neil stays one quoted literal, 'O''Neil'.
-            If gDatabase("CommandTracking").Database.IsTableExists("[FlowGroupName]=" & Chr(39) & cmbFlowGroup.Text.Replace("'", "''") & Chr(39)) Then
+            ' The second argument is a filter on FlowGroupName, and single quotes are doubled so a
+            ' name like O'Neil stays one quoted literal, 'O''Neil'.
+            If gDatabase("CommandTracking").Database.IsTableExists("FlowGroups", "[FlowGroupName]=" & Chr(39) & cmbFlowGroup.Text.Replace("'", "''") & Chr(39)) Then
                 For Each dbRow As DataRow In gDatabase("CommandTracking").Database.Connection.DataSet.Tables(0).Rows
                     cmbFlowName.Items.Add(dbRow("FlowName") & "")
                 Next

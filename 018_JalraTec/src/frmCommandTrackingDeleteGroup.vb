@@ -4,10 +4,9 @@ Public Class frmCommandTrackingDeleteGroup
 
         With Me
             If OpenWEBDatabase(CType(gDatabasePresets("FMS"), clsDBpreset), True, False) Then
-                If gDatabase("FMS").Connection.TableExists("CommandTrackingGroups") Then
-                    ' Rows come from the connection's existing command dataset; no group-name
-                    ' query is issued here.
-                    For Each dr As DataRow In gDatabase("FMS").Connection.Commands.DataSet.Tables(0).Rows
+                If gDatabase("FMS").Connection.TableExists("CommandTrackingGroups") AndAlso gDatabase("FMS").Connection.GetDataSet("SELECT GroupName FROM CommandTrackingGroups") Then
+                    ' Rows come from the group-name query just run.
+                    For Each dr As DataRow In gDatabase("FMS").Connection.LastQuery.DataSet.Tables(0).Rows
                         ' Appending an empty string turns a null GroupName into an empty item
                         ' instead of an error.
                         .cmbFlowGroup.Items.Add(dr.Item("GroupName") & "")
