@@ -37,49 +37,49 @@ Partial Public Class frmCommandPDFCompress
         gData(7) = cmbMonochromeCompression.Text
         gData(8) = tbMonochrome.Value.ToString()
         If chkCreateObjectStreams.Checked = True Then
-            gData(9) = "True"
+            gData(9) = "1"
         Else
-            gData(9) = "False"
+            gData(9) = "0"
         End If
 
-        ' gData(9) becomes eight comma-separated flags in a fixed order: object streams,
+        ' gData(9) becomes eight one-character flags ("1" or "0") in a fixed order: object streams,
         ' bookmarks, JavaScript, forms, labels, layers, embedded files, fast web viewing. For
-        ' example, "True,False,False,False,False,False,False,False" means only object streams.
-        ' Anything splitting this string depends on that order.
+        ' example, "10000000" means only object streams. Load and the run read this string one
+        ' character per flag, in that order.
         If chkRemoveBookmarks.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkRemoveAnnotations.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkRemoveForms.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkRemoveLabels.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkRemoveLayers.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkRemoveArticles.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkFastWebViewing.Checked = True Then
-            gData(9) += ",True"
+            gData(9) += "1"
         Else
-            gData(9) += ",False"
+            gData(9) += "0"
         End If
         If chkEncrypt.Checked = True Then
             gData(10) = "True"
@@ -97,10 +97,10 @@ Partial Public Class frmCommandPDFCompress
             gData(12) = "False"
         End If
 
-        ' ",True" is appended whatever the password is, so a password holding a comma adds another
-        ' field when the value is split.
-        gData(13) = txtOpenPassword.Text & ",True"
-        gData(14) = txtChangePermissionPassword.Text & ",True"
+        ' PWIDENT is appended whatever the password is; the daemon strips it before the run and Load
+        ' before showing it.
+        gData(13) = txtOpenPassword.Text & PWIDENT
+        gData(14) = txtChangePermissionPassword.Text & PWIDENT
         gData(15) = cmbPrinting.Text
         gData(16) = cmbChanges.Text
         If chkEnableCopying.Checked = True Then
@@ -124,31 +124,31 @@ Partial Public Class frmCommandPDFCompress
         gData(25) = cmbMagnification.Text
         gData(26) = txtOpenToPage.Text
         If chkResizeWindow.Checked = True Then
-            gData(27) = "True"
+            gData(27) = "1"
         Else
-            gData(27) = "False"
+            gData(27) = "0"
         End If
         ' gData(27) becomes five flags in the order resize, center, hide menu bar, hide toolbars,
-        ' hide window controls, e.g. "True,True,False,False,False".
+        ' hide window controls, e.g. "11000".
         If chkCenterWindow.Checked = True Then
-            gData(27) += ",True"
+            gData(27) += "1"
         Else
-            gData(27) += ",False"
+            gData(27) += "0"
         End If
         If chkHideMenuBar.Checked = True Then
-            gData(27) += ",True"
+            gData(27) += "1"
         Else
-            gData(27) += ",False"
+            gData(27) += "0"
         End If
         If chkHideToolbars.Checked = True Then
-            gData(27) += ",True"
+            gData(27) += "1"
         Else
-            gData(27) += ",False"
+            gData(27) += "0"
         End If
         If chkHideWindowControls.Checked = True Then
-            gData(27) += ",True"
+            gData(27) += "1"
         Else
-            gData(27) += ",False"
+            gData(27) += "0"
         End If
         ' Setting DialogResult closes a modal dialog, so it is reached only after both text boxes
         ' are non-empty.

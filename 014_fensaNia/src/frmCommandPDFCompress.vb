@@ -26,14 +26,14 @@ Partial Public Class frmCommandPDFCompress
             ' conversion. "True", "False" or a number work; any other text throws
             ' InvalidCastException.
             If gData(2) <> "" Then .chkSource.Checked = gData(2)
-            If gData(3) <> "" Then .cmbOption.Text = gData(3)
+            If gData(3) <> "" Then .cmbSecurityCompatibility.Text = gData(3)
             If gData(4) <> "" Then .cmbPDFcompression.Text = gData(4)
             If gData(5) <> "" Then .cmbImageCompression.Text = gData(5)
             ' Integer.Parse throws FormatException on non-numeric text. A value outside the
             ' TrackBar's Minimum..Maximum throws ArgumentOutOfRangeException.
             If gData(6) <> "" Then .tbImage.Value = Integer.Parse(gData(6))
             If gData(7) <> "" Then .cmbMonochromeCompression.Text = gData(7)
-            If gData(8) <> "" Then .tbImage.Value = Integer.Parse(gData(8))
+            If gData(8) <> "" Then .tbMonochrome.Value = Integer.Parse(gData(8))
             ' Slot 9 holds at least eight characters, one flag per checkbox in this order. Each
             ' "0" or "1" converts to False or True, so "10000001" checks only object streams and
             ' fast web viewing. A shorter string throws ArgumentOutOfRangeException.
@@ -48,12 +48,12 @@ Partial Public Class frmCommandPDFCompress
                 .chkFastWebViewing.Checked = gData(9).Substring(7, 1)
             End If
             If gData(10) <> "" Then .chkEncrypt.Checked = gData(10)
-            ' Only emptiness is tested here. Any non-empty value selects encrypt-all, whatever its
-            ' content.
-            If gData(11) = "" Then .optEncryptExcept.Checked = True Else .optEncryptAll.Checked = True
+            ' Only "True", as cmdOk_Click stores it, selects encrypt-all. "False" or an empty slot
+            ' selects encrypt-except.
+            If gData(11) <> "True" Then .optEncryptExcept.Checked = True Else .optEncryptAll.Checked = True
             If gData(12) <> "" Then .chkPassword.Checked = gData(12)
-            If gData(13) <> "" Then .txtOpenPassword.Text = gData(13)
-            If gData(14) <> "" Then .txtChangePermissionPassword.Text = gData(14)
+            If gData(13) <> "" Then .txtOpenPassword.Text = Replace(gData(13), PWIDENT, "")
+            If gData(14) <> "" Then .txtChangePermissionPassword.Text = Replace(gData(14), PWIDENT, "")
             If gData(15) <> "" Then .cmbPrinting.Text = gData(15)
             If gData(16) <> "" Then .cmbChanges.Text = gData(16)
             If gData(17) <> "" Then .chkEnableCopying.Checked = gData(17)

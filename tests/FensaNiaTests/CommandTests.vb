@@ -113,6 +113,20 @@ Public Class CommandTests
     End Sub
 
     <Fact>
+    Public Sub Compress_ReopenedStepKeepsItsSettings()
+        Dim saved As String = Setup(p, "PDFCompress", "", Sub(f)
+                                                              Fill("txtSourcefile", dir & "/in.pdf", "txtOutput", dir & "/out.pdf")(f)
+                                                              CType(Ctl(f, "cmbSecurityCompatibility"), ComboBox).SelectedIndex = 1
+                                                              CType(Ctl(f, "tbMonochrome"), TrackBar).Value = 3
+                                                              CType(Ctl(f, "chkRemoveBookmarks"), CheckBox).Checked = True
+                                                              CType(Ctl(f, "chkHideToolbars"), CheckBox).Checked = True
+                                                              CType(Ctl(f, "optEncryptExcept"), RadioButton).Checked = True
+                                                              Ctl(f, "txtOpenPassword").Text = "pw"
+                                                          End Sub)
+        Assert.Equal(saved, Setup(p, "PDFCompress", saved, Sub(f) Return))
+    End Sub
+
+    <Fact>
     Public Sub CreatePdfFromText_WritesTheTextOnAPage()
         SetupAndRun("PDFCreatePdfFromText", Fill("txtOutputfile", dir & "/new.pdf", "cmbPageSize", "A4", "txtText", "Hello PDF world", "cmbFontName", "Arial", "cmbFontSize", "14", "txtMargin", "40"))
         Assert.Equal({"Hello PDF world"}, Pages(dir & "/new.pdf"))
