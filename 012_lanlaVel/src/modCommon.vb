@@ -123,7 +123,7 @@ Partial Module modCommon
                         objError.ErrorID = gErrorCounter
                         objError.ErrorMessage = strMessage
                         objError.WorkflowName = gWorkflowName
-                        objError.Logfile = strLogDir & ": " & strLogStatus
+                        objError.Logfile = strLogDir & "\" & strLogStatus.Replace(":", "").Trim
                         gErrorList.Add(objError)
                     End If
                 End If
@@ -162,7 +162,7 @@ Partial Module modCommon
                     wfAllLog = gLogDir & "\" & gInstance.PadLeft(2, "0"c) & "-Sum.txt"
                     sumLogWriter = New StreamWriter(wfAllLog, True, System.Text.Encoding.Default)
                     Using sumLogWriter
-                        wfLog = strLogDir & "\" & strLogStatus
+                        wfLog = strLogDir & "\" & strLogStatus.Replace(":", "").Trim
                         Dim workflowLogWriter As StreamWriter = New StreamWriter(wfLog, True, System.Text.Encoding.Default)
                         Using workflowLogWriter
                             ' Without gLogAll the summary writer is closed at once, though opening

@@ -184,4 +184,12 @@ Public Class CommandTests
         Assert.Equal(6, Split(Split(CStr(p.ErrorList), "}|{")(0), "]|[").Length)
     End Sub
 
+    <Fact>
+    Public Sub An_error_record_names_the_workflow_log_that_holds_the_error()
+        Dim p As Object = NewPlugin(Id, NewDir())
+        Run(p, "POPreceiveMail", PopSetup(p, "wrong", NewDir()))
+        Dim record() As String = Split(Split(CStr(p.ErrorList), "}|{")(0), "]|[")
+        Assert.Contains(record(2), File.ReadAllText(record(3)))
+    End Sub
+
 End Class
