@@ -160,7 +160,7 @@ Imports System.Text.RegularExpressions
 
             startTime = Now
 
-            dbConnect = "Connect Timeout=" & dbConnectTimeout.ToString & ";"
+            dbConnect = "Provider=OraOLEDB.Oracle;Connect Timeout=" & dbConnectTimeout.ToString & ";"
             dbConnect = dbConnect & "Data Source=" & lDataSource & ";"
 
             If lTrusted Then
