@@ -269,7 +269,7 @@ Class DatabaseACCESS
 							tSQLcommand.Parameters(colName(ii)).Value = colValue(ii)
 						Case "Date"
 							tSQLcommand.Parameters(colName(ii)).Value = Convert.ToDateTime(colValue(ii))
-						Case "Decimal"
+						Case "Decimal", "Numeric"
 							tSQLcommand.Parameters(colName(ii)).Value = CDec(colValue(ii))
 						Case "Double"
 							tSQLcommand.Parameters(colName(ii)).Value = CDbl(colValue(ii))

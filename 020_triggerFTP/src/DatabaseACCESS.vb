@@ -252,9 +252,9 @@ Friend Class DatabaseACCESS
                         Case "Bit"
                             ' CBool reads "1" or "True" as True and "0" or "False" as False.
                             dbParameters.Parameters(colName(rParameter)).Value = CBool(colValue(rParameter))
-                        Case "DateTime"
+                        Case "Date", "DateTime"
                             dbParameters.Parameters(colName(rParameter)).Value = Convert.ToDateTime(colValue(rParameter))
-                        Case "Decimal"
+                        Case "Decimal", "Numeric"
                             dbParameters.Parameters(colName(rParameter)).Value = CDec(colValue(rParameter))
                         Case "Double"
                             dbParameters.Parameters(colName(rParameter)).Value = CDbl(colValue(rParameter))
@@ -262,7 +262,7 @@ Friend Class DatabaseACCESS
                             dbParameters.Parameters(colName(rParameter)).Value = Convert.ToInt64(colValue(rParameter))
                         Case "Int"
                             dbParameters.Parameters(colName(rParameter)).Value = Convert.ToInt32(colValue(rParameter))
-                        Case "Char"
+                        Case "Char", "VarChar"
                             dbParameters.Parameters(colName(rParameter)).Value = colValue(rParameter)
                     End Select
 

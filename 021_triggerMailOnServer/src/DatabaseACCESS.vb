@@ -266,9 +266,9 @@ Class DatabaseACCESS
                         msSQL.Parameters(colName(iParam1)).Value = colValue(iParam1)
                     Case "Date" 'DateTime
                         msSQL.Parameters(colName(iParam1)).Value = Convert.ToDateTime(colValue(iParam1))
-                    Case "Decimal" 'Decimal
+                    Case "Decimal", "Numeric" 'Decimal
                         msSQL.Parameters(colName(iParam1)).Value = CDec(colValue(iParam1))
-                    Case "Real"
+                    Case "Real", "Double"
                         msSQL.Parameters(colName(iParam1)).Value = CDbl(colValue(iParam1))
                     Case "Int" ' Int32
                         msSQL.Parameters(colName(iParam1)).Value = Convert.ToInt32(colValue(iParam1))

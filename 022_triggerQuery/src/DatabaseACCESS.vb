@@ -260,9 +260,9 @@ Function RunStoredProcedure(ByVal colSPname As String, ByVal colName() As String
 
                         Case "Char"
                             lCommand.Parameters(colName(i)).Value = colValue(i)
-                        Case "DateTime"
+                        Case "Date", "DateTime"
                             lCommand.Parameters.Item(colName(i)).Value = Convert.ToDateTime(colValue(i))
-                        Case "Decimal"
+                        Case "Decimal", "Numeric"
                             lCommand.Parameters.Item(colName(i)).Value = CType(colValue(i), Decimal)
                         Case "Double"
                             lCommand.Parameters(colName(i)).Value = CDbl(colValue(i))

@@ -222,9 +222,9 @@ Friend Class DatabaseACCESS
                         Select Case colType(i)
                             Case "Char"
                                 .Value = colValue(i)
-                            Case "DateTime"
+                            Case "Date", "DateTime"
                                 .Value = Convert.ToDateTime(colValue(i))
-                            Case "Decimal"
+                            Case "Decimal", "Numeric"
                                 .Value = CType(colValue(i), Decimal)
                             Case "Double"
                                 .Value = CDbl(colValue(i))

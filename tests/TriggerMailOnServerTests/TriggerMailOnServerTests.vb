@@ -1,6 +1,7 @@
 ' Calls triggerMailOnServer.comClass the way the hosts do (CreateObject, late-bound members), against a
 ' dovecot (POP3 on 127.0.0.1:110, IMAP on :143) that the fixture starts with its own configuration and a
-' maildir it fills (dovecot-imapd and dovecot-pop3d must be installed: .ci/run does it).
+' maildir it fills (dovecot-imapd and dovecot-pop3d must be installed: .ci/run does it); and its Access
+' driver (DatabaseACCESS) on the data source WorkflowMariaDB that .ci/run sets up.
 Imports System.Windows.Forms
 
 Public Class MailServer
@@ -124,6 +125,36 @@ Public Class TriggerMailOnServerTests
         timer.Stop()
         Assert.False(trigger.SetupCanceled)
         Assert.Equal(stored, trigger.SetupData)
+    End Sub
+
+    <Fact>
+    Public Sub Access_driver_stored_procedure_binds_Double_and_Numeric_inputs()
+        Dim table As String = "mailmdb_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim db As Object = Activator.CreateInstance(CreateObject("triggerMailOnServer.comClass").GetType().Assembly.GetType("triggerMailOnServer.DatabaseACCESS"))
+        ' the driver opens a data source by name; this one names its login too
+        db.Database = "WorkflowMariaDB;Uid=workflows;Pwd=workflows"
+        Assert.True(db.Open(), db.ErrorMessage)
+        Dim con As Data.Odbc.OdbcConnection = db.Connection
+        Try
+            For Each sql As String In {"CREATE TABLE " & table & " (x DOUBLE, n NUMERIC(6,2))",
+                                       "CREATE PROCEDURE " & table & "_add (IN a DOUBLE, IN b NUMERIC(6,2)) INSERT INTO " & table & " VALUES (a, b)"}
+                Using cmd As New Data.Odbc.OdbcCommand(sql, con)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            ' two type names of the manager's RunStoredProcedure dialog
+            Assert.True(db.RunStoredProcedure("{call " & table & "_add(?, ?)}", {"a", "b"}, {"Double", "Numeric"}, {"8", "6"}, {"2.5", "7.5"}, {"Input", "Input"}, {"", ""}), db.ErrorMessage)
+            Using cmd As New Data.Odbc.OdbcCommand("SELECT CONCAT(x, ' ', n) FROM " & table, con)
+                Assert.Equal("2.5 7.50", cmd.ExecuteScalar().ToString)
+            End Using
+        Finally
+            For Each sql As String In {"DROP PROCEDURE IF EXISTS " & table & "_add", "DROP TABLE IF EXISTS " & table}
+                Using cmd As New Data.Odbc.OdbcCommand(sql, con)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            con.Close()
+        End Try
     End Sub
 
 End Class
