@@ -104,7 +104,7 @@ Class DatabaseORACLEoledb
             Dim connection_str As String
             ' Timeouts are 0 unless ConnectionTimeout or QueryTimeout was set, since this class
             ' has no constructor giving defaults.
-            connection_str = "Connect Timeout=" & dbConnectTimeout.ToString & ";"
+            connection_str = "Provider=OraOLEDB.Oracle;Connect Timeout=" & dbConnectTimeout.ToString & ";"
             connection_str = connection_str & "Data Source=" & lDataSource & ";"
             If lTrusted = True Then
                 ' When trusted, no credentials are added and this is the last item, so it carries
