@@ -156,7 +156,7 @@ Imports System.Text.RegularExpressions
             ' DataSource, Username, Password and ConnectionTimeout must be set before this, since
             ' each call builds a new connection from them.
             If Not dbCon Is Nothing Then dbCon.Close()
-            dbCon = New OleDbConnection("Connection Timeout=" & dbConnectTimeout.ToString & ";" & "Data Source=" & lDataSource &
+            dbCon = New OleDbConnection("Provider=OraOLEDB.Oracle;Connection Timeout=" & dbConnectTimeout.ToString & ";" & "Data Source=" & lDataSource &
                                        ";User ID=" & lUsername & ";Password=" & lPassword & ";")
             dbCon.Open() 'open the database connection
 
