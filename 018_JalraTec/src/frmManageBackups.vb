@@ -5,8 +5,9 @@ Imports System.IO
 Public Class frmManageBackups
 
     ''' <summary>
-    ''' Directory name of the last backup clicked with the mouse. Protect, Delete, Change
-    ''' Description and Restore all act on it, and it stays empty until the first click.
+    ''' Directory name of the last backup clicked with the mouse. Protect and Restore act on it,
+    ''' and it stays empty until the first click. Change Description and Delete act on the
+    ''' selected backup, which the arrow keys can move away from it.
     ''' </summary>
     Dim strBackupID As String = ""
     Private Class clsBackup
@@ -185,7 +186,7 @@ Public Class frmManageBackups
                 MessageBox.Show("Description must not contain the ~ sign!", "Attention", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Else
                 'Save new description
-                writer = New StreamWriter(gConfiguration.BackupDirectory & "\" & strBackupID & "\info", False, System.Text.Encoding.Default)
+                writer = New StreamWriter(gConfiguration.BackupDirectory & "\" & split(1) & "\info", False, System.Text.Encoding.Default)
                 writer.WriteLine(gUserInput)
                 writer.WriteLine(split(3))
                 writer.Close()
@@ -199,10 +200,10 @@ Public Class frmManageBackups
     End Sub
 
     Private Sub BackupDelete()
-        ' Does nothing until a backup has been clicked.
-        If strBackupID = "" Then Exit Sub
+        ' Does nothing until a backup has been selected.
+        If listBackups.SelectedItem Is Nothing Then Exit Sub
         If MessageBox.Show("Are you sure you want to delete the selected backup?", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            Directory.Delete(gConfiguration.BackupDirectory & "\" & strBackupID, True)
+            Directory.Delete(gConfiguration.BackupDirectory & "\" & listBackups.SelectedItem.TagString.Split("~"c)(1), True)
             ListRefresh()
         End If
     End Sub

@@ -125,6 +125,33 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ManageBackups_F2AfterTheArrowKeysRenamesTheSelectedBackup()
+        For Each slot As String In {"01", "02"}
+            Directory.CreateDirectory(BackupFolder(slot))
+            File.WriteAllLines(Path.Combine(BackupFolder(slot), "info"), {"backup " & slot, "stamp " & slot})
+        Next
+        Program.Forms.frmMain.txtBackupDirectory.Text = Path.Combine(lFolder, "Backups")
+        Dim form As frmManageBackups = Program.Forms.frmManageBackups
+        form.Show()
+        Try
+            ' The user clicks the first backup, moves down to the second with the arrow keys and presses F2.
+            form.listBackups.SelectedItem = form.listBackups.Items(0)
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.listBackups, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+            form.listBackups.SelectedItem = form.listBackups.Items(1)
+            WithDialogs(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.listBackups, {New KeyEventArgs(Keys.F2)}),
+                        Sub(f)
+                            CType(f, frmInput).txtData.Text = "renamed"
+                            CType(f, frmInput).cmdOk.PerformClick()
+                        End Sub)
+        Finally
+            form.Close()
+        End Try
+
+        Assert.Equal({"backup 01", "stamp 01"}, File.ReadAllLines(Path.Combine(BackupFolder("01"), "info")))
+        Assert.Equal({"renamed", "stamp 02"}, File.ReadAllLines(Path.Combine(BackupFolder("02"), "info")))
+    End Sub
+
+    <Fact>
     Public Sub Save_StopsAtAWorkflowThatForksToAMissingOne()
         LoadConfig({"VALIDATION=1"}, {"[Fork bad]", "DESCRIPTION=forks", "TRIGGER=TIME", "COMMAND=ForkWorkflow]~[1]~[]~[Missing one", "DIAGRAM=1#40#60:", "CONNECTIONS=0#1:", "ENABLED=1"})
         Dim before As String = File.ReadAllText(lIni)
