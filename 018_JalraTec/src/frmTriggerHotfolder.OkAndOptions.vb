@@ -19,6 +19,10 @@ Partial Public Class frmTriggerHotfolder
   ''' trigger.
   ''' </summary>
   Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs)
+    If Not IsNumeric(txtStabletimer.Text) Then
+      MessageBox.Show("Please enter the stable time as a number", "Invalid input", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+      Exit Sub
+    End If
     If cmbHotfolder.Items.Count > 0 Then
       gSelectedWorkflow.ScanDirectory = ""
       For Each item As Object In cmbHotfolder.Items
@@ -41,8 +45,7 @@ Partial Public Class frmTriggerHotfolder
       setupData &= ""
     End If
 
-    ' CLng throws on empty or non-numeric text. The folder and subfolder settings above are
-    ' already stored by then, and nothing below is.
+    ' Empty or non-numeric text was turned away before anything was stored.
     gSelectedWorkflow.StableTimer = CLng(txtStabletimer.Text)
     setupData = setupData & gSelectedWorkflow.StableTimer.ToString() & ""
 

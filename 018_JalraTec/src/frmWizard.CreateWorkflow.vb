@@ -238,8 +238,7 @@ Partial Public Class frmWizard
                 lWorkflow.InputFilter = txtFilter.Text
             End If
 
-            ' CInt throws on empty or non-numeric text. Nothing has been added to gWorkflows yet
-            ' at that point.
+            ' The hotfolder step lets only numeric text through, so CInt does not throw here.
             lWorkflow.StableTimer = CInt(txtStabletime.Text)
         End If
         lWorkflow.CommandsCounter = 0

@@ -89,7 +89,7 @@ Partial Public Class frmWizard
         ErrorProvider1.SetError(txtFilter, "")
 
 
-        If optHotfolderYes.Checked And txtStabletime.Text = "" Then
+        If optHotfolderYes.Checked And Not IsNumeric(txtStabletime.Text) Then
             ErrorProvider1.SetError(txtStabletime, "Stabletime not configured!")
             Exit Sub
         End If

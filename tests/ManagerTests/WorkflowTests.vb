@@ -1,7 +1,7 @@
 ' The workflow list, the workflow properties and the variables and preferences as the main window runs
 ' them: Reload reads the shared and the instance ini, ConfigurationSave writes them back; copy and assign
-' to another instance; the external trigger page of frmProperties with trigger 023. Dialogs are answered
-' by a timer. Needs a display (xvfb-run).
+' to another instance; the external trigger page of frmProperties with trigger 023; the wizard's hotfolder
+' step. Dialogs are answered by a timer. Needs a display (xvfb-run).
 Imports System.Windows.Forms
 Imports JalraTec
 Imports Program = JalraTec.My.MyProject
@@ -273,6 +273,27 @@ Public Class WorkflowTests
         Assert.Equal("RSSfeed", selected)
         Assert.Equal(enumTrigger.eExternal, gSelectedWorkflow.Trigger)
         Assert.Equal("RSSfeed]|[http://127.0.0.1/other.xml]|[ArticlesQuery]|[999", gSelectedWorkflow.TriggerProperties)
+    End Sub
+
+    <Fact>
+    Public Sub Wizard_HotfolderStepStopsAtAStableTimeThatIsNoNumber()
+        LoadConfig({"[CONFIGURATION]"}, {"[CONFIGURATION]"})
+        Dim wizard As frmWizard = Program.Forms.frmWizard
+        wizard.Show()
+        Try
+            With wizard
+                .optHotfolderYes.Checked = True
+                .txtHotfolder.Text = "/in"
+                .txtStabletime.Text = "20s"
+                GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(.cmdContinue3, {EventArgs.Empty})
+
+                ' The step stays open with its mark, so Finish never reads the text as a number.
+                Assert.Equal("Stabletime not configured!", .ErrorProvider1.GetError(.txtStabletime))
+                Assert.NotSame(.navActions, .navMain.SelectedPage)
+            End With
+        Finally
+            wizard.Dispose()
+        End Try
     End Sub
 
     <Fact>
