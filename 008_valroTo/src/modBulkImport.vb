@@ -129,8 +129,8 @@ Module modBulkImport
                 myProcess.Kill()
                 LogMessage("The bcp.exe process has been terminated because of timeout.", LogMessageEnum.eError, True, False)
             End If
-            ' Only a positive exit code counts as failure.
-            If myProcess.ExitCode > 0 Then
+            ' Any exit code but zero counts as failure, also the negative one of a killed bcp.
+            If myProcess.ExitCode <> 0 Then
                 LogMessage("The bcp.exe process ended with an error code = " + myProcess.ExitCode.ToString(), LogMessageEnum.eError, True, False)
                 Return False
             End If

@@ -648,8 +648,7 @@ Module modExportTable
     End Function
 
     ''' <summary>
-    ''' Runs the bcp utility for a table or view and returns True only when its exit code is not
-    ''' positive.
+    ''' Runs the bcp utility for a table or view and returns True only when its exit code is zero.
     ''' </summary>
     Private Function BCPexport(ByVal Data() As String) As Boolean
 
@@ -750,8 +749,8 @@ Module modExportTable
                 LogMessage("Forced close BCP because timeouted", LogMessageEnum.eError, True, False)
             End If
 
-            ' Only a positive exit code counts as failure. Zero and negative codes return True.
-            If myProcess.ExitCode > 0 Then
+            ' Any exit code but zero counts as failure, also the negative one of a killed bcp.
+            If myProcess.ExitCode <> 0 Then
 
                 LogMessage("BCP Exit Code " & myProcess.ExitCode.ToString, LogMessageEnum.eError, True, False)
                 BCPexport = False
