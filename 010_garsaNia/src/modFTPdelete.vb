@@ -56,7 +56,7 @@ Module modFTPdelete
             If FTPconnect(Data) Then
 
                 If lRootPath <> "" Then
-                    Call DoCwd(lRootPath)
+                    If DoCwd(lRootPath) = False Then Exit Try
                 End If
                 LogMessage("Directory after connecting: " & lCurrentDirectory, LogMessageEnum.eNormal, gAutoLog)
                 lRemoteDirectory = lCurrentDirectory
@@ -128,7 +128,7 @@ Module modFTPdelete
                                 lFileList(i).isLink = True
 
                                 FlagAgain = True
-                                DoCwd(lFileList(i).Directory & "/" & lFileList(i).FileName)
+                                If Not DoCwd(lFileList(i).Directory & "/" & lFileList(i).FileName) Then Return False
                                 mydir = Nothing
                                 Try
                                     mydir = briderixFTP.List("", True)
@@ -282,15 +282,16 @@ Module modFTPdelete
 
     End Function
 
-    Private Sub DoCwd(ByVal d As String)
+    Private Function DoCwd(ByVal d As String) As Boolean
         Try
             briderixFTP.Invoke(FtpCommand.cwd, d)
             lCurrentDirectory = briderixFTP.GetDirectory
         Catch ex As Exception
             LogMessage(ex.Message, LogMessageEnum.eError, True)
+            Return False
         End Try
-
-    End Sub
+        Return True
+    End Function
 
 
     Private Function FTPconnect(ByVal Data() As String) As Boolean

@@ -126,6 +126,26 @@ Public Class FtpCommandTests
     End Sub
 
     <Fact>
+    Public Sub Delete_WithARootPathThatIsMissing_StopsWithAnErrorAndDeletesNothingInTheLoginFolder()
+        File.WriteAllText(Path.Combine(lServer.Folder, "root", "top.txt"), "x")
+        Dim data As String = Configure("FTP Delete", Login("secret", "txtRootPath", "/missing", "txtSearchPattern", "^top\.txt$"))
+        Dim p As Object = Execute("FTP Delete", data)
+        Assert.True(CBool(p.RunError))
+        Assert.DoesNotContain("DELE", lServer.NewLog())
+    End Sub
+
+    <Fact>
+    Public Sub Delete_WithASubfolderItCannotEnter_EndsWithAnError()
+        Dim del As String = lServer.Writable("locked")
+        Directory.CreateDirectory(Path.Combine(del, "sub"))
+        Process.Start("chmod", "000 " & Path.Combine(del, "sub")).WaitForExit()
+        Dim data As String = Configure("FTP Delete", Login("secret", "txtRootPath", "/locked", "txtSearchPattern", "^a.*\.txt$", "chkIncludeSubdir", "True"))
+        Dim p As Object = Nothing
+        Assert.True(Threading.Tasks.Task.Run(Sub() p = Execute("FTP Delete", data)).Wait(60000), "the delete did not end")
+        Assert.True(CBool(p.RunError))
+    End Sub
+
+    <Fact>
     Public Sub Download_ListsTheRootPathAndMatchesThePattern_AndTheDialogReadsItsDataBack()
         Dim folder As String = lServer.Writable("in")
         File.WriteAllText(Path.Combine(folder, "report1.csv"), "x")
