@@ -272,8 +272,8 @@ Partial Public Class frmCommandFTP
                 Me.pageRename.Visible = False
                 Me.pageDestination.Visible = False
                 Me.pageDestinationUpload.Visible = True
-                ' The stored security value in gData(19) is written to cmbSecurity further down,
-                ' not to this control.
+                ' This is only the default for this step type. A non-empty gData(19) replaces it
+                ' further down.
                 Me.cmbSecurity.Text = Security.TlsExplicit.ToString
                 Me.chkUseControlAddress.Visible = True
                 Me.chkSecureMode.Visible = False
