@@ -72,7 +72,8 @@ Module modOutlookReceiveMail
                     End If
                 End If
 
-                For Each oMessage In oFldr.Items
+                ' Listed first, so a message deleted below does not make the loop skip the next one.
+                For Each oMessage In oFldr.Items.Cast(Of Object).ToList
                     If TypeOf oMessage Is Outlook.MailItem Or TypeOf oMessage Is Outlook.ReportItem Then
                         ' Load properties of the message object
                         Dim bTest As Boolean

@@ -134,16 +134,24 @@ Namespace Microsoft.Office.Interop.Outlook
             End Get
         End Property
 
-        ''' <summary>The mails of the folder as they are now, in the order of their file names.</summary>
-        Public ReadOnly Property Items As List(Of Object)
+        ''' <summary>The mails of the folder, in the order of their file names. As in Outlook, each step of an
+        ''' enumeration takes the next position in the folder as it is then, so a mail deleted meanwhile moves
+        ''' the later ones up one place.</summary>
+        Public ReadOnly Property Items As IEnumerable(Of Object)
             Get
-                Dim list As New List(Of Object)
-                For Each f As String In Directory.GetFiles(lDir, "*.eml").OrderBy(Function(x) x)
-                    list.Add(New MailItem(MimeMessage.Load(f), f))
-                Next
-                Return list
+                Return ItemsOf(lDir)
             End Get
         End Property
+
+        Private Shared Iterator Function ItemsOf(ByVal dir As String) As IEnumerable(Of Object)
+            Dim i As Integer = 0
+            Do
+                Dim files As String() = Directory.GetFiles(dir, "*.eml").OrderBy(Function(x) x).ToArray()
+                If i >= files.Length Then Return
+                Yield New MailItem(MimeMessage.Load(files(i)), files(i))
+                i += 1
+            Loop
+        End Function
     End Class
 
     Public Class Recipient
