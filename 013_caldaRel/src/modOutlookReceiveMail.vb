@@ -452,8 +452,8 @@ _lab_err:
             Utils.CleanupLocalObjects()
             oNs.Logoff()
         Catch ex As System.Exception
-            Utils.CleanupLocalObjects()
-            oNs.Logoff()
+            If Not (Utils Is Nothing) Then Utils.CleanupLocalObjects()
+            If Not (oNs Is Nothing) Then oNs.Logoff()
         Finally
 
             If Not (Utils Is Nothing) Then

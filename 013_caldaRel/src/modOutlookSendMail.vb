@@ -202,9 +202,12 @@ cpcSend:
             Utils = Nothing
             oNs.Logoff()
         Catch ex As Exception
-            Utils.QuitOutlook()
-            Utils = Nothing
-            oNs.Logoff()
+            ' Tried again only while Outlook was not yet quit: with no Utils it never started or is gone.
+            If Not (Utils Is Nothing) Then
+                Utils.QuitOutlook()
+                Utils = Nothing
+                oNs.Logoff()
+            End If
         Finally
             'Careful here.  Release each COM object
             'reference that was used, or it will keep

@@ -111,6 +111,16 @@ Public Class MailTests
     End Sub
 
     <Fact>
+    Public Sub OutlookSendMailWithAProfileThatDoesNotExistReportsThatProfile()
+        Dim dir As String = NewDir()
+        NewStore(dir)
+        Dim p As Object = NewPlugin(ProgId, dir)
+        Run(p, "Outlook Send Mail", "ann@example.org]|[Report]|[Hello]|[]|[]|[]|[]|[]|[False]|[]|[]|[]|[]|[]|[NoSuchProfile")
+        Assert.True(CBool(p.RunError))
+        Assert.Contains("NoSuchProfile", CStr(p.ErrorMessage))
+    End Sub
+
+    <Fact>
     Public Sub OutlookReceiveMailSavesTheInboxMailsAndTheirAttachments()
         Dim dir As String = NewDir()
         Dim store As String = NewStore(dir)
@@ -150,6 +160,16 @@ Public Class MailTests
         Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
         Assert.Equal(3, Directory.GetFiles(target).Length)
         Assert.Empty(Directory.GetFiles(Path.Combine(store, "Inbox")))
+    End Sub
+
+    <Fact>
+    Public Sub OutlookReceiveMailWithAProfileThatDoesNotExistReportsThatProfile()
+        Dim dir As String = NewDir()
+        NewStore(dir)
+        Dim p As Object = NewPlugin(ProgId, dir)
+        Run(p, "Outlook Receive Mail", Path.Combine(dir, "out") & "]|[0]|[0]|[0]|[Mail]|[0]|[1]|[]|[]|[]|[0]|[0]|[]|[0]|[NoSuchProfile")
+        Assert.True(CBool(p.RunError))
+        Assert.Contains("NoSuchProfile", CStr(p.ErrorMessage))
     End Sub
 
     <Fact>
