@@ -315,6 +315,7 @@ cpcSend:
                 ' With no sync objects configured, the loop is skipped and True is returned.
                 For Each osy In oNs.SyncObjects
                     SyncTimeout = 0
+                    oSyncReady = False
                     oSync = osy
                     oSync.Start()
                     lTimer.Start()
