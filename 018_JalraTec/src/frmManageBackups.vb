@@ -6,7 +6,8 @@ Public Class frmManageBackups
 
     ''' <summary>
     ''' Directory name of the last backup clicked with the mouse. Protect and Restore act on it,
-    ''' and it stays empty until the first click. Change Description and Delete act on the
+    ''' and it is empty until a click and again after each refresh of the list, which may have
+    ''' deleted or renamed that directory. Change Description and Delete act on the
     ''' selected backup, which the arrow keys can move away from it.
     ''' </summary>
     Dim strBackupID As String = ""
@@ -26,6 +27,7 @@ Public Class frmManageBackups
     ''' </summary>
     Private Sub ListRefresh()
         listBackups.Items.Clear()
+        strBackupID = ""
         ListFiles(True)
         ListFiles(False)
     End Sub
@@ -156,6 +158,7 @@ Public Class frmManageBackups
         Dim BackupDirectory As New DirectoryInfo(gConfiguration.BackupDirectory)
         Dim myDir As DirectoryInfo
         Dim highestNumber As Integer = 1
+        If strBackupID = "" Then Exit Sub
 
         ' The new protected name is the highest numeric suffix among P* directories plus one, and
         ' never below P02. For example, P01 and P07 give P08, and no P directories gives P02.
@@ -242,6 +245,7 @@ Public Class frmManageBackups
     End Sub
 
     Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
+        If strBackupID = "" Then Exit Sub
         If MessageBox.Show("Are you sure you want to restore the selected backup?", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             frmMessage.lbMessage.Text = "Restoring backup....."
             frmMessage.Show()

@@ -152,6 +152,29 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ManageBackups_ProtectAgainAfterTheListIsRefreshedLeavesTheBackupsAlone()
+        Directory.CreateDirectory(BackupFolder("01"))
+        File.WriteAllLines(Path.Combine(BackupFolder("01"), "info"), {"backup 01", "stamp 01"})
+        Program.Forms.frmMain.txtBackupDirectory.Text = Path.Combine(lFolder, "Backups")
+        Dim form As frmManageBackups = Program.Forms.frmManageBackups
+        form.Show()
+        Try
+            ' The user right-clicks the backup and protects it; the refreshed list selects nothing, and a
+            ' right-click beside the rows opens the menu again with Protect still on.
+            form.listBackups.SelectedItem = form.listBackups.Items(0)
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.listBackups, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+            form.mnuProtect.PerformClick()
+            Assert.Null(form.listBackups.SelectedItem)
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.listBackups, {New MouseEventArgs(MouseButtons.Right, 1, 5, 400, 0)})
+            form.mnuProtect.PerformClick()
+        Finally
+            form.Close()
+        End Try
+
+        Assert.Equal({"P02"}, Directory.GetDirectories(Path.Combine(lFolder, "Backups")).Select(Function(d) Path.GetFileName(d)))
+    End Sub
+
+    <Fact>
     Public Sub Save_StopsAtAWorkflowThatForksToAMissingOne()
         LoadConfig({"VALIDATION=1"}, {"[Fork bad]", "DESCRIPTION=forks", "TRIGGER=TIME", "COMMAND=ForkWorkflow]~[1]~[]~[Missing one", "DIAGRAM=1#40#60:", "CONNECTIONS=0#1:", "ENABLED=1"})
         Dim before As String = File.ReadAllText(lIni)
