@@ -213,6 +213,10 @@ Public Class frmDatabaseProperties
         '           -   perform basic checks
         '           -   save the current database settings
         '
+        If Not IsNumeric(txtConnectionTimeout.Text) Or Not IsNumeric(txtQueryTimeout.Text) Then
+            MessageBox.Show("Please enter the timeouts as numbers", "Invalid input", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         SaveSettings()
         ' If SaveSettings throws, this line is not reached and the dialog stays open.
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -234,8 +238,8 @@ Public Class frmDatabaseProperties
         '       - assign common settings
         lDatabase.dbName = txtHandle.Text
         lDatabase.dbDescription = txtDescription.Text
-        ' CInt throws on empty or non-numeric text and rounds fractions to even, e.g. "2.5" gives
-        ' 2 and "3.5" gives 4.
+        ' OK and Test have checked that both are numbers. CInt rounds fractions to even, e.g. "2.5"
+        ' gives 2 and "3.5" gives 4.
         lDatabase.dbConnectionTimeout = CInt(txtConnectionTimeout.Text)
         lDatabase.dbQueryTimeout = CInt(txtQueryTimeout.Text)
         '
@@ -330,6 +334,10 @@ Public Class frmDatabaseProperties
         '       then display it to form user.
         '
         ' *******************************************************************************
+        If Not IsNumeric(txtConnectionTimeout.Text) Or Not IsNumeric(txtQueryTimeout.Text) Then
+            MessageBox.Show("Please enter the timeouts as numbers", "Invalid input", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         sbInfo.Text = "Testing connection, please wait..."
         ' The UI thread stays busy until the test form opens, so the strip is repainted now to

@@ -68,6 +68,27 @@ Public Class DatabaseServiceTests
         Assert.Contains("Access denied", Program.Forms.frmDatabaseTest.ToolTip1.GetToolTip(Program.Forms.frmDatabaseTest.picw1))
     End Sub
 
+    <Fact>
+    Public Sub PresetProperties_OkAndTestStopAtATimeoutThatIsNoNumber()
+        Dim lPreset As clsDBpreset = Preset("WorkflowMariaDB")
+        Program.Forms.frmDatabaseProperties.Dispose()
+        Program.Forms.frmDatabaseProperties.lDatabase = lPreset
+        Program.Forms.frmDatabaseProperties.Show()
+        Try
+            With Program.Forms.frmDatabaseProperties
+                .txtConnectionTimeout.Text = ""
+                .txtQueryTimeout.Text = "5 min"
+                Assert.Equal({"Invalid input"}, Closing(Sub() .cmdOk.PerformClick()))
+                Assert.Equal({"Invalid input"}, Closing(Sub() .cmdTest.PerformClick()))
+                ' The dialog stays open and keeps the preset it was given.
+                Assert.Equal(DialogResult.None, .DialogResult)
+                Assert.Same(lPreset, .lDatabase)
+            End With
+        Finally
+            Program.Forms.frmDatabaseProperties.Close()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("WorkflowMariaDB")>
     <InlineData("WorkflowPostgreSQL")>
