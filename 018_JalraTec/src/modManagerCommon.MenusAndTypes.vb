@@ -121,11 +121,12 @@ exit_Routine:
         For Each oCommand In frmMain.diaWorkflow.Nodes
             If TypeOf oCommand Is IconNode Then
                 If oCommand.Command <> "root" Then
-                    ' The inner Replace cuts the whole text down to the matched "<old>" token. The
-                    ' outer Replace then uses that token as a pattern to swap every occurrence.
+                    ' The inner Replace cuts the whole text, over all its lines, down to the matched
+                    ' "<old>" token. The outer Replace then uses that token as a pattern to swap
+                    ' every occurrence.
                     ' The loop repeats until no match is left.
                     Do Until Not Text.RegularExpressions.Regex.IsMatch(oCommand.CommandData, ".*(<" & strOldName & ">).*")
-                        oCommand.CommandData = System.Text.RegularExpressions.Regex.Replace(oCommand.CommandData, System.Text.RegularExpressions.Regex.Replace(oCommand.CommandData, ".*(<" & strOldName & ">).*", "$1"), "<" & strNewName & ">")
+                        oCommand.CommandData = System.Text.RegularExpressions.Regex.Replace(oCommand.CommandData, System.Text.RegularExpressions.Regex.Replace(oCommand.CommandData, ".*(<" & strOldName & ">).*", "$1", System.Text.RegularExpressions.RegexOptions.Singleline), "<" & strNewName & ">")
                     Loop
                 End If
             End If
@@ -136,20 +137,20 @@ exit_Routine:
         For Each oNewWorkflow In gWorkflows
             For i = 1 To oNewWorkflow.CommandsCounter
                 Do Until Not Text.RegularExpressions.Regex.IsMatch(oNewWorkflow.Commands(i).Data, ".*(<" & strOldName & ">).*")
-                    oNewWorkflow.Commands(i).Data = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.Commands(i).Data, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.Commands(i).Data, ".*(<" & strOldName & ">).*", "$1"), "<" & strNewName & ">")
+                    oNewWorkflow.Commands(i).Data = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.Commands(i).Data, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.Commands(i).Data, ".*(<" & strOldName & ">).*", "$1", System.Text.RegularExpressions.RegexOptions.Singleline), "<" & strNewName & ">")
                 Loop
             Next
             Do Until Not Text.RegularExpressions.Regex.IsMatch(oNewWorkflow.ScanDirectory, ".*(<" & strOldName & ">).*")
-                oNewWorkflow.ScanDirectory = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.ScanDirectory, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.ScanDirectory, ".*(<" & strOldName & ">).*", "$1"), "<" & strNewName & ">")
+                oNewWorkflow.ScanDirectory = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.ScanDirectory, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.ScanDirectory, ".*(<" & strOldName & ">).*", "$1", System.Text.RegularExpressions.RegexOptions.Singleline), "<" & strNewName & ">")
             Loop
             Do Until Not Text.RegularExpressions.Regex.IsMatch(oNewWorkflow.InputFilter, ".*(<" & strOldName & ">).*")
-                oNewWorkflow.InputFilter = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.InputFilter, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.InputFilter, ".*(<" & strOldName & ">).*", "$1"), "<" & strNewName & ">")
+                oNewWorkflow.InputFilter = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.InputFilter, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.InputFilter, ".*(<" & strOldName & ">).*", "$1", System.Text.RegularExpressions.RegexOptions.Singleline), "<" & strNewName & ">")
             Loop
             Do Until Not Text.RegularExpressions.Regex.IsMatch(oNewWorkflow.RejectFilter, ".*(<" & strOldName & ">).*")
-                oNewWorkflow.RejectFilter = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectFilter, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectFilter, ".*(<" & strOldName & ">).*", "$1"), "<" & strNewName & ">")
+                oNewWorkflow.RejectFilter = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectFilter, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectFilter, ".*(<" & strOldName & ">).*", "$1", System.Text.RegularExpressions.RegexOptions.Singleline), "<" & strNewName & ">")
             Loop
             Do Until Not Text.RegularExpressions.Regex.IsMatch(oNewWorkflow.RejectedDirectory, ".*(<" & strOldName & ">).*")
-                oNewWorkflow.RejectedDirectory = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectedDirectory, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectedDirectory, ".*(<" & strOldName & ">).*", "$1"), "<" & strNewName & ">")
+                oNewWorkflow.RejectedDirectory = System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectedDirectory, System.Text.RegularExpressions.Regex.Replace(oNewWorkflow.RejectedDirectory, ".*(<" & strOldName & ">).*", "$1", System.Text.RegularExpressions.RegexOptions.Singleline), "<" & strNewName & ">")
             Loop
         Next
 

@@ -297,6 +297,20 @@ Public Class WorkflowTests
     End Sub
 
     <Fact>
+    Public Sub RenamingAVariable_RenamesItInCommandDataOfSeveralLines()
+        LoadConfig({"[CONFIGURATION]"}, {"[CONFIGURATION]", "[Orders]", "DESCRIPTION=orders", "TRIGGER=TIME", "COMMAND=PDFAddWatermarkText]~[1]~[]~[a.pdf", "ENABLED=1"})
+        ' The watermark dialog keeps the text's line breaks as line feeds.
+        Workflow("Orders").Commands(1).Data = "a.pdf]|[For <Customer> only" & vbLf & "draft"
+        ' A rename that never ends is stopped after 20 s by taking the name out of the data, again and
+        ' again, as the loop may write its own text back over it.
+        Using stopper As New Threading.Timer(Sub(state) Workflow("Orders").Commands(1).Data = "never ended", Nothing, 20000, 100)
+            UpdateVariables("Customer", "Client", UserDefType.optLocal)
+        End Using
+
+        Assert.Equal("a.pdf]|[For <Client> only" & vbLf & "draft", Workflow("Orders").Commands(1).Data)
+    End Sub
+
+    <Fact>
     Public Sub ReadOnlyMode_SavesNothing()
         LoadConfig({"[CONFIGURATION]"}, {"[CONFIGURATION]", "[Orders]", "DESCRIPTION=orders", "ENABLED=1"})
         Dim before As String = File.ReadAllText(lIni)
