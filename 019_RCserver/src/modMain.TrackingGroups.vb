@@ -131,17 +131,20 @@ Partial Module modMain
                     End If
                     If PresetOpenDatabase(dbPreset, db) Then
                         '--- update the group definition now ---
-                        db.dbCON.Query("UPDATE groupdef SET " & _
+                        If db.dbCON.Query("UPDATE groupdef SET " & _
                                     "groupName = " & DR(strNewName) & "," & _
                                     "description = " & DR(strDescription) & " " & _
-                                    "WHERE groupName=" & DR(strGroup) & ";")
+                                    "WHERE groupName=" & DR(strGroup) & ";") AndAlso _
                         db.dbCON.Query("UPDATE aircraftdef SET " & _
                             "groupName = " & DR(strNewName) & " " & _
-                            "WHERE groupName = " & DR(strGroup) & ";")
+                            "WHERE groupName = " & DR(strGroup) & ";") AndAlso _
                         db.dbCON.Query("UPDATE oldaircraftdef SET " & _
                             "groupName = " & DR(strNewName) & " " & _
-                            "WHERE groupName = " & DR(strGroup) & ";")
-                        TrackingGroupEdit = GLOBALS_OK ' success
+                            "WHERE groupName = " & DR(strGroup) & ";") Then
+                            TrackingGroupEdit = GLOBALS_OK ' success
+                        Else
+                            TrackingGroupEdit = CStr(db.dbCON.ErrorMessage)
+                        End If
                     End If
                 Else
                     TrackingGroupEdit = "missing database preset " & TRACKING_DATABASE
@@ -178,13 +181,16 @@ Partial Module modMain
                     End If
                     If PresetOpenDatabase(dbPreset, db) Then
                         '--- remove data now ---
-                        db.dbCON.Query("DELETE FROM groupdef WHERE " & _
-                                "groupName = " & DR(strGroup) & ";")
+                        If db.dbCON.Query("DELETE FROM groupdef WHERE " & _
+                                "groupName = " & DR(strGroup) & ";") AndAlso _
                         db.dbCON.Query("DELETE FROM aircraftdef WHERE " & _
-                                "groupName = " & DR(strGroup) & ";")
+                                "groupName = " & DR(strGroup) & ";") AndAlso _
                         db.dbCON.Query("DELETE FROM oldaircraftdef WHERE " & _
-                                "groupName = " & DR(strGroup) & ";")
-                        TrackingGroupRemove = NO_ERRORS
+                                "groupName = " & DR(strGroup) & ";") Then
+                            TrackingGroupRemove = NO_ERRORS
+                        Else
+                            TrackingGroupRemove = CStr(db.dbCON.ErrorMessage)
+                        End If
                     End If
                 Else
                     TrackingGroupRemove = MISSING_DATABASE_PRESET

@@ -252,6 +252,25 @@ Public Class RCserverTests
     End Sub
 
     <Fact>
+    Public Sub Tracking_group_edit_and_remove_give_back_the_error_of_a_statement_that_fails()
+        ' oldaircraftdef is missing, so the last statement of each call fails after the others have run
+        Dim tables() As String = {"groupdef (groupName varchar(50), description varchar(100), timestamp datetime)", "aircraftdef (groupName varchar(50))"}
+        Sql("DROP TABLE IF EXISTS oldaircraftdef")
+        For Each table As String In tables
+            Sql("DROP TABLE IF EXISTS " & table.Split(" "c)(0))
+            Sql("CREATE TABLE " & table)
+        Next
+        Try
+            Assert.Contains("oldaircraftdef", server.TrackingGroupEdit(ServerFixture.Session, "'Orders'", "'Sales'", "'Sales orders'"))
+            Assert.Contains("oldaircraftdef", server.TrackingGroupRemove(ServerFixture.Session, "'Sales'"))
+        Finally
+            For Each table As String In tables
+                Sql("DROP TABLE IF EXISTS " & table.Split(" "c)(0))
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EncryptData_returns_data_that_myEncryption_decrypts_back()
         Dim encrypted As String = server.EncryptData(ServerFixture.Session, "payroll]|[secret")
         Assert.NotEqual("payroll]|[secret", encrypted)
