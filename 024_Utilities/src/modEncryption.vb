@@ -183,7 +183,7 @@ Module modEncryption
         Dim objInputStream As IO.MemoryStream
         Dim objOutputStream As CryptoStream
 
-        Dim arrbDecryptedTextAsByteArray() As Byte
+        Dim arrbDecryptedTextAsByteArray(0) As Byte
 
         Dim arrbEncryptedTextAsByteArray() As Byte
 

@@ -164,6 +164,11 @@ Public Class UtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub DecryptString128Bit_GivesEmptyTextForTextThatIsNotBase64()
+        Assert.Equal("", Utilities.modEncryption.DecryptString128Bit("[CONFIGURATION]", "key"))
+    End Sub
+
+    <Fact>
     Public Sub GetRdpStatus_Returns110WhenASwitchIsMissing()
         Assert.Equal(110, RunUtilities("GETRDPSTATUS -server=127.0.0.1 -username=u -serverType=rdp"))
     End Sub
