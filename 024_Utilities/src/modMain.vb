@@ -585,8 +585,11 @@ Module modMain
                 strContent = myFile.ReadToEnd
             End Using
             'Create:
+            strContent = modEncryption.DecryptString128Bit(strContent, GetMachineID)
+            ' Text that does not decrypt (a plain file the check above took for encrypted) is kept.
+            If strContent = "" Then Return
             Using myFile As New StreamWriter(strFilename, False, System.Text.Encoding.Default)
-                myFile.Write(modEncryption.DecryptString128Bit(strContent, GetMachineID))
+                myFile.Write(strContent)
             End Using
         Catch ex As Exception
             Return

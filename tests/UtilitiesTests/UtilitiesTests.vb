@@ -164,6 +164,18 @@ Public Class UtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub Uninstall_LeavesAPlainConfigurationAsItIs()
+        ' the manager writes its ini files plain, starting with a comment line
+        Dim ini As String = Path.Combine(exeDir, "Config", "fstp7d1.ini")
+        Dim plain As String = ";" & vbCrLf & "[CONFIGURATION]" & vbCrLf & "EnableLogging=1" & vbCrLf
+        Directory.CreateDirectory(Path.Combine(exeDir, "Config"))
+        File.WriteAllText(ini, plain)
+
+        Assert.Equal(0, RunUtilities("UNINSTALL"))
+        Assert.Equal(plain, File.ReadAllText(ini))
+    End Sub
+
+    <Fact>
     Public Sub DecryptString128Bit_GivesEmptyTextForTextThatIsNotBase64()
         Assert.Equal("", Utilities.modEncryption.DecryptString128Bit("[CONFIGURATION]", "key"))
     End Sub
