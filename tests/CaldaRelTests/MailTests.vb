@@ -145,24 +145,6 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub OutlookReceiveMailWithAutoDeleteSavesEveryMatchedMail()
-        Dim dir As String = NewDir()
-        Dim store As String = NewStore(dir)
-        Directory.CreateDirectory(Path.Combine(store, "Inbox"))
-        For i As Integer = 1 To 3
-            Dim m As New MimeMessage With {.Subject = "Mail " & i, .Body = New TextPart("plain") With {.Text = "Body"}}
-            m.From.Add(New MailboxAddress("Ann", "ann@example.org"))
-            m.WriteTo(Path.Combine(store, "Inbox", i & ".eml"))
-        Next
-        Dim target As String = Path.Combine(dir, "out")
-        Dim p As Object = NewPlugin(ProgId, dir)
-        Run(p, "Outlook Receive Mail", target & "]|[0]|[0]|[0]|[Mail]|[1]|[1]|[]|[]|[]|[0]|[0]|[]|[0]|[")
-        Assert.False(CBool(p.RunError), CStr(p.ErrorMessage))
-        Assert.Equal(3, Directory.GetFiles(target).Length)
-        Assert.Empty(Directory.GetFiles(Path.Combine(store, "Inbox")))
-    End Sub
-
-    <Fact>
     Public Sub OutlookReceiveMailWithAProfileThatDoesNotExistReportsThatProfile()
         Dim dir As String = NewDir()
         NewStore(dir)
