@@ -193,10 +193,10 @@ Module modPDFDraw1Dbarcode
                 Call LogMessage("BARCODE POSITION: " & Data(9) & " x " & Data(8), LogMessageEnum.eNormal, gAutoLog, False)
                 ' Pages are selected with 1-based numbers.
                 For j As Integer = 0 To aPDF.Pages.Count - 1
-                    ' And binds tighter than Or, so this reads as "all" Or (not "last" And
-                    ' contains ";n;"). The list was wrapped in semicolons above, so "1", "1;3" and
-                    ' ";1;3;" all match their pages. "last" stamps no page in this loop.
-                    If Data(4) = "all" Or Data(4) <> "last" And Data(4).Contains(";" & (j + 1).ToString & ";") Then
+                    ' "all" is every page, "last" (wrapped above as ";last;") the last; else the
+                    ' list was wrapped in semicolons above, so "1", "1;3" and ";1;3;" all match
+                    ' their pages.
+                    If Data(4) = "all" Or (Data(4) = ";last;" And j = aPDF.Pages.Count - 1) Or Data(4).Contains(";" & (j + 1).ToString & ";") Then
                     ' Data(8) is passed first and Data(9) second, in millimetres. The position log
                     ' above prints them in the opposite order.
                     Call CType(aPDF.Pages(j).Body, PDFTech.Canvas).Add1DBarcode(a1DBarcode, Double.Parse(Data(8)), Double.Parse(Data(9)))

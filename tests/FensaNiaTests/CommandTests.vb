@@ -132,10 +132,11 @@ Public Class CommandTests
         Assert.Equal({"Hello PDF world"}, Pages(dir & "/new.pdf"))
     End Sub
 
-    ' The dialog's default type (Code-128) and page (1) stamp the first page; "0" stamps every page.
+    ' The dialog's default type (Code-128) and page (1) stamp the first page; "0" stamps every page, "last" the last.
     <Theory>
     <InlineData("", "1")>
     <InlineData("0", "1,2,3")>
+    <InlineData("last", "3")>
     Public Sub Draw1Dbarcode_DrawsBarsOnTheListedPages(ByVal page As String, ByVal pages As String)
         SetupAndRun("PDFDraw1Dbarcode", Sub(f)
                                             Fill("txtSourcefile", Pdf("in.pdf", "one", "two", "three"), "txtOutput", dir & "/out.pdf", "txtBarcodeText", "HELLO", "txtLocationX", "20", "txtLocationY", "30")(f)
