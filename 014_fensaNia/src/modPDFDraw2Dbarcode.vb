@@ -122,7 +122,7 @@ Module modPDFDraw2Dbarcode
                         LogMessage("Columns= " & Data(13), LogMessageEnum.eNormal, gAutoLog, False)
                     End If
                     If Data(14) <> "" Then
-                        innerBarcode.ErrorCorrectionLevel = CBool(Data(14))
+                        innerBarcode.ErrorCorrectionLevel = Double.Parse(Data(14))
                         LogMessage("Error Correction Level= " & Data(14), LogMessageEnum.eNormal, gAutoLog, False)
                     End If
 
