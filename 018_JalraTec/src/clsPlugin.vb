@@ -4,7 +4,7 @@
 ''' </summary>
 Friend Class clsPlugin
 
-    Public Command As String
+    Public Command As String = ""
     Public MyKey As String
     Public Category As String
     Public IconSmall As Image

@@ -350,7 +350,7 @@ ErrorHandler:
                     vSortKey = CallByName(lMinItem, psKeyPropertyName, VbGet).ToString
                     ' The item is re-added with a key so lookups by key still work after the move.
                     ' A duplicate or failing key raises, and the handler puts the item back
-                    ' without a key and ends the sort silently.
+                    ' without a key where it was taken from, ends the sort and shows the error.
                     col.Add(lMinItem, vSortKey, i)
                 Else
                     ' Add the item with the value of its MyKey property as key
@@ -367,6 +367,7 @@ ErrorHandler:
 ErrorHandler:
 
         If Not lMinItem Is Nothing Then col.Add(lMinItem, , , iMinIndex - 1)
+        MessageBox.Show(Err.Description, "SortCollection", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
     End Sub
 

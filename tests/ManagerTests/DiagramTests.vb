@@ -259,4 +259,15 @@ Public Class DiagramTests
         Assert.Equal({"Attention"}, lMessages)
     End Sub
 
+    <Fact>
+    Public Sub CommandList_WithAPluginLoaded_ListsEachCategorysCommandsInOrder()
+        ' Reloaded with plug-in 001 in Plugins\ (see New): the entry for its library has no command.
+        Dim categories As TreeNodeCollection = Program.Forms.frmMain.tvCommandList.Nodes(0).Nodes
+        Assert.Equal(15, categories("CAT_Workflow").Nodes.Count)
+        For Each category As TreeNode In categories
+            Dim listed As String() = category.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray()
+            Assert.Equal(listed.OrderBy(Function(t) t.ToUpper, StringComparer.Ordinal), listed)
+        Next
+    End Sub
+
 End Class
