@@ -168,9 +168,10 @@ Friend Class DatabaseOLEDB
             dbTrans.Commit()
         Catch ex As Exception
             lErrorMessage = ex.Message
+            Throw
         End Try
-        ' The flag is cleared even when Commit throws, so it only says that no transaction is
-        ' being tracked.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful
+        ' one.
         lTransaction = False
     End Sub
 

@@ -120,9 +120,10 @@ Imports System.Text.RegularExpressions
             dbTrans.Commit()
         Catch eException As Exception
             lErrorMessage = eException.Message
+            Throw
         End Try
-        ' The flag is cleared even when Commit fails, so a failed commit shows only through
-        ' ErrorMessage.
+        ' A failed commit is passed to the caller; the flag is cleared only after a successful
+        ' one.
         lTransaction = False
     End Sub
 
@@ -132,7 +133,7 @@ Imports System.Text.RegularExpressions
         Catch eException As Exception
             lErrorMessage = eException.Message
         End Try
-        ' Cleared even when Rollback fails, as in CommitTransaction.
+        ' Cleared even when Rollback fails.
         lTransaction = False
     End Sub
 

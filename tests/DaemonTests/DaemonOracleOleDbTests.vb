@@ -2,8 +2,9 @@ Imports Xunit
 Imports lantetra
 
 ''' <summary>
-''' The daemon's two Oracle drivers over OLE DB, as its CommitTransaction command calls them (and logs
-''' what they throw). Mono has no OLE DB provider, so only what runs without a connection is tried.
+''' The daemon's Oracle and OLE DB drivers, as its CommitTransaction command calls them (and logs
+''' what they throw). Mono has no OLE DB provider and there is no Oracle client, so only what runs
+''' without a connection is tried.
 ''' </summary>
 Public Class DaemonOracleOleDbTests
 
@@ -14,6 +15,16 @@ Public Class DaemonOracleOleDbTests
         microsoft.BeginTransaction()
         Assert.ThrowsAny(Of Exception)(Sub() microsoft.CommitTransaction())
         Dim oledb As New DatabaseORACLEoledb
+        oledb.BeginTransaction()
+        Assert.ThrowsAny(Of Exception)(Sub() oledb.CommitTransaction())
+    End Sub
+
+    <Fact>
+    Public Sub DaemonDriverCommitThatFailsIsReportedToTheCaller()
+        Dim oracle As New DatabaseORACLE
+        oracle.BeginTransaction()
+        Assert.ThrowsAny(Of Exception)(Sub() oracle.CommitTransaction())
+        Dim oledb As New DatabaseOLEDB
         oledb.BeginTransaction()
         Assert.ThrowsAny(Of Exception)(Sub() oledb.CommitTransaction())
     End Sub
