@@ -307,7 +307,7 @@ ErrorHandler:
     If Not FTPconnect(Data) Then GoTo cleanup
 
     ' -- Try to go to root directory (used to specify full path in config table)
-    If lRootPath <> "" Then DoCwd(lRootPath)
+    If lRootPath <> "" AndAlso Not DoCwd(lRootPath) Then GoTo cleanup
     LogMessage(" • working directory is " & lCurrentDirectory, LogMessageEnum.eNormal, gAutoLog)
 
     ' Records the directory in effect after the optional change to the root path.

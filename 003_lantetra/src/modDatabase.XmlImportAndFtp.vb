@@ -313,7 +313,7 @@ ErrorHandler:
         DoCheckLink = True
     End Function
 
-    Private Sub DoCwd(ByVal d As String)
+    Private Function DoCwd(ByVal d As String) As Boolean
         ' This method will perform a CWD and remember the
         ' new current directory.
         Try
@@ -321,9 +321,10 @@ ErrorHandler:
             lCurrentDirectory = briderixFTP.GetDirectory
         Catch ex As Exception
             LogMessage(ex.Message, LogMessageEnum.eError, True)
+            Return False
         End Try
-
-    End Sub
+        Return True
+    End Function
 
     Private Function FTPconnect(ByVal Data() As String) As Boolean
         'data() 2=host, 3=port, 4=username, 5=password, 9=timeout (seconds), 10=passive, 11=controladdress,
