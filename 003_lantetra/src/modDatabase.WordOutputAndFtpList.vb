@@ -302,6 +302,7 @@ ErrorHandler:
 
     lRootPath = Data(6)
     lSearchPattern = Data(8)
+    lFileList = New Collection
 
     ' -- Connect to server
     If Not FTPconnect(Data) Then GoTo cleanup

@@ -43,4 +43,11 @@ Public Class DaemonFtpListTests
         Assert.Empty(List("/missing"))
     End Sub
 
+    <Fact>
+    Public Sub AListRunsAgainWithTheFilesOfItsFolder()
+        File.WriteAllText(Path.Combine(dir, "root", "out", "a.txt"), "x")
+        Assert.Equal({"/out/a.txt"}, List("/out"))
+        Assert.Equal({"/out/a.txt"}, List("/out"))
+    End Sub
+
 End Class
