@@ -76,7 +76,7 @@ Public Class TriggerFTPTests
     End Sub
 
     <Fact>
-    Public Sub SFTP_with_key_authentication_logs_in_with_the_key_file()
+    Public Sub SFTP_with_key_authentication_logs_in_with_the_key_file_and_finds_a_file_in_a_subfolder()
         ' The trigger's SFTP reaches port 22 alone: a private sshd there, its own host key, the key file's public half
         ' authorized for the local user quanovan (.ci/run makes the user and stops the machine's sshd).
         Dim f As String = Path.Combine(lServer.Folder, "ssh")
@@ -84,7 +84,9 @@ Public Class TriggerFTPTests
         For Each k As String In {"host", "id"}
             Process.Start(New ProcessStartInfo("ssh-keygen", "-q -t ed25519 -N """" -f " & Path.Combine(f, k)) With {.UseShellExecute = False}).WaitForExit()
         Next
-        File.WriteAllText(Path.Combine(f, "report1.csv"), "")
+        ' the matching file lies in a subfolder alone, so only the subdirectory scan finds it
+        Directory.CreateDirectory(Path.Combine(f, "deep"))
+        File.WriteAllText(Path.Combine(f, "deep", "report1.csv"), "")
         File.WriteAllText(Path.Combine(f, "sshd_config"), String.Join(vbLf, "Port 22", "ListenAddress 127.0.0.1", "HostKey " & Path.Combine(f, "host"),
             "PidFile " & Path.Combine(f, "sshd.pid"), "PasswordAuthentication no", "AuthorizedKeysFile " & Path.Combine(f, "id.pub"), "StrictModes no",
             "Subsystem sftp internal-sftp") & vbLf)
@@ -92,7 +94,7 @@ Public Class TriggerFTPTests
         Dim sshd As Process = Process.Start(New ProcessStartInfo("/usr/sbin/sshd", "-D -e -f " & Path.Combine(f, "sshd_config")) With {.UseShellExecute = False})
         Try
             WaitForPort(22)
-            Dim data() As String = Properties(22, "^report.*\.csv$", "NO")
+            Dim data() As String = Properties(22, "^report.*\.csv$", "YES")
             data(5) = f
             data(23) = "SFTP"
             data(24) = "Key authentication"
