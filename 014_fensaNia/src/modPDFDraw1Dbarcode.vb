@@ -8,7 +8,7 @@ Module modPDFDraw1Dbarcode
             'Anzeige<command>PDFDraw1Dbarcode|PDFTemplName|PDFOutFile|barcodetype|barcode|txtFont|bold|vpos|hpos|showText|PageDefinition|PageWidthMM|PageHeightMM|PageOrientation|Margin|xTiff</command>
             Call LogMessage("CALLED 1D-BARCODE DRAWING [" & Data(2) & "]", LogMessageEnum.eNormal, gAutoLog, False)
             If Data(4) = "0" Then Data(4) = "all" ' the dialog's "0 = all pages"
-            If Data(4) <> "all" Then Data(4) = ";" & Data(4) & ";"
+            If Data(4) <> "all" And Data(4) <> "last" Then Data(4) = ";" & Data(4) & ";"
             Call LogMessage("USING FONT: " & Data(5), LogMessageEnum.eNormal, gAutoLog, False)
             ' The literal may hold a character that does not display. Every occurrence of it is
             ' removed from the barcode text before the text is logged and encoded.
@@ -193,10 +193,9 @@ Module modPDFDraw1Dbarcode
                 Call LogMessage("BARCODE POSITION: " & Data(9) & " x " & Data(8), LogMessageEnum.eNormal, gAutoLog, False)
                 ' Pages are selected with 1-based numbers.
                 For j As Integer = 0 To aPDF.Pages.Count - 1
-                    ' "all" is every page, "last" (wrapped above as ";last;") the last; else the
-                    ' list was wrapped in semicolons above, so "1", "1;3" and ";1;3;" all match
-                    ' their pages.
-                    If Data(4) = "all" Or (Data(4) = ";last;" And j = aPDF.Pages.Count - 1) Or Data(4).Contains(";" & (j + 1).ToString & ";") Then
+                    ' "all" is every page, "last" the last; else the list was wrapped in
+                    ' semicolons above, so "1", "1;3" and ";1;3;" all match their pages.
+                    If Data(4) = "all" Or (Data(4) = "last" And j = aPDF.Pages.Count - 1) Or Data(4).Contains(";" & (j + 1).ToString & ";") Then
                     ' Data(8) is passed first and Data(9) second, in millimetres. The position log
                     ' above prints them in the opposite order.
                     Call CType(aPDF.Pages(j).Body, PDFTech.Canvas).Add1DBarcode(a1DBarcode, Double.Parse(Data(8)), Double.Parse(Data(9)))

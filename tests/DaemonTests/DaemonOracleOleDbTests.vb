@@ -9,18 +9,14 @@ Imports lantetra
 Public Class DaemonOracleOleDbTests
 
     <Fact>
-    Public Sub OracleCommitThatFailsIsReportedToTheCaller()
+    Public Sub CommitThatFailsIsReportedToTheCaller()
         ' No transaction could be begun, so the commit fails; the caller must not take the data as committed.
         Dim microsoft As New DatabaseORACLEmicrosoft
         microsoft.BeginTransaction()
         Assert.ThrowsAny(Of Exception)(Sub() microsoft.CommitTransaction())
-        Dim oledb As New DatabaseORACLEoledb
-        oledb.BeginTransaction()
-        Assert.ThrowsAny(Of Exception)(Sub() oledb.CommitTransaction())
-    End Sub
-
-    <Fact>
-    Public Sub DaemonDriverCommitThatFailsIsReportedToTheCaller()
+        Dim oracleOledb As New DatabaseORACLEoledb
+        oracleOledb.BeginTransaction()
+        Assert.ThrowsAny(Of Exception)(Sub() oracleOledb.CommitTransaction())
         Dim oracle As New DatabaseORACLE
         oracle.BeginTransaction()
         Assert.ThrowsAny(Of Exception)(Sub() oracle.CommitTransaction())
